@@ -302,7 +302,7 @@ namespace GarviLin.Client
 					byte[] ebuff = new byte[mMemStr.Length - 1L + 1L];
 					mMemStr.Position = 0L;
 					mMemStr.Read(ebuff, 0, (int)mMemStr.Length);
-					ASCIIEncoding asen = new ASCIIEncoding();
+					System.Text.Encoding asen = System.Text.Encoding.GetEncoding(28591);
 					return asen.GetString(ebuff);
 				}
 			}
@@ -333,7 +333,7 @@ namespace GarviLin.Client
 					byte[] ebuff = new byte[mMemStr.Length - 1L + 1L];
 					mMemStr.Position = 0L;
 					mMemStr.Read(ebuff, 0, (int)mMemStr.Length);
-					ASCIIEncoding asen = new ASCIIEncoding();
+					System.Text.Encoding asen = System.Text.Encoding.GetEncoding(28591);
 					return asen.GetString(ebuff);
 				}
 			}
@@ -378,8 +378,8 @@ namespace GarviLin.Client
 				mCryptProv.KeySize = 128;
 				byte[] key = GetKey(PrivateKey, checked((int)Math.Round(unchecked((double)mCryptProv.KeySize / 8.0))));
 				byte[] iv = GetKey(InitVector, checked((int)Math.Round(unchecked((double)mCryptProv.BlockSize / 8.0))));
-				mMemStr = new MemoryStream();
-				CryptoStream csDecrypt = new CryptoStream(mMemStr, mCryptProv.CreateDecryptor(key, iv), CryptoStreamMode.Write);
+				mMemStr = new MemoryStream(System.Text.Encoding.GetEncoding(28591).GetBytes(data));
+				CryptoStream csDecrypt = new CryptoStream(mMemStr, mCryptProv.CreateDecryptor(key, iv), CryptoStreamMode.Read);
 				StreamReader srDecrypt = new StreamReader(csDecrypt);
 				string returnStr = srDecrypt.ReadToEnd();
 				csDecrypt.Close();
@@ -402,8 +402,8 @@ namespace GarviLin.Client
 				mCryptProv.KeySize = 192;
 				byte[] key = GetKey(PrivateKey, checked((int)Math.Round(unchecked((double)mCryptProv.KeySize / 8.0))));
 				byte[] iv = GetKey(InitVector, checked((int)Math.Round(unchecked((double)mCryptProv.BlockSize / 8.0))));
-				mMemStr = new MemoryStream();
-				CryptoStream csDecrypt = new CryptoStream(mMemStr, mCryptProv.CreateDecryptor(key, iv), CryptoStreamMode.Write);
+				mMemStr = new MemoryStream(System.Text.Encoding.GetEncoding(28591).GetBytes(data));
+				CryptoStream csDecrypt = new CryptoStream(mMemStr, mCryptProv.CreateDecryptor(key, iv), CryptoStreamMode.Read);
 				StreamReader srDecrypt = new StreamReader(csDecrypt);
 				string returnStr = srDecrypt.ReadToEnd();
 				csDecrypt.Close();
