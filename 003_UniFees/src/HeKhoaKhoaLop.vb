@@ -25,9 +25,9 @@ Public Class HeKhoaKhoaLop
                 (mdtLop.DefaultView.Item(i).Item("Khoa_hoc") = mKhoa_hoc Or mKhoa_hoc = 0) And _
                 (mdtLop.DefaultView.Item(i).Item("ID_chuyen_nganh") = mID_chuyen_nganh Or mID_chuyen_nganh = 0) Then
                 mID_lop_list = mID_lop_list & "," & mdtLop.DefaultView.Item(i).Item("ID_lop").ToString
-                ' The "0" seed puts a comma before every entry, so ",id" is how an existing
-                ' program id is found.
-                If InStr(mID_dt_list, "," & mdtLop.DefaultView.Item(i).Item("ID_dt").ToString) = 0 Then
+                ' The "0" seed puts a comma before every entry, so ",id," (with a comma added at the
+                ' end) is how an existing program id is found; ",1" alone would also match ",12".
+                If InStr(mID_dt_list & ",", "," & mdtLop.DefaultView.Item(i).Item("ID_dt").ToString & ",") = 0 Then
                     mID_dt_list = mID_dt_list & "," & mdtLop.DefaultView.Item(i).Item("ID_dt").ToString
                 End If
             End If
@@ -128,9 +128,9 @@ Public Class HeKhoaKhoaLop
             If mdtLop.Rows(i).Item("ID_lop") = cmbID_lop.SelectedValue Then
                 ' A class with no program id gives a program list of "-1".
                 If mdtLop.Rows(i).Item("ID_dt").ToString <> "" Then
-                    If Not InStr(mID_dt_list, "," & mdtLop.Rows(i).Item("ID_dt").ToString) Then
-                        mID_dt_list = mdtLop.Rows(i).Item("ID_dt").ToString
-                    End If
+                    ' The chosen class narrows the program list to its own program. (This was
+                    ' "If Not InStr(...) Then": a bitwise Not of the position, so always true.)
+                    mID_dt_list = mdtLop.Rows(i).Item("ID_dt").ToString
                 Else
                     mID_dt_list = "-1"
                 End If
