@@ -1,0 +1,112 @@
+Imports GarviLin.DAL.DBManager
+Imports GarviLin.Entity.Entity
+
+''' <summary>
+''' Receipts and payment vouchers. Other issues add their members to this class in
+''' BienLaiThu_BLL.*.vb files (Partial).
+''' </summary>
+Partial Public Class BienLaiThu_BLL
+    Public Sub New()
+    End Sub
+
+    ''' <summary>
+    ''' Receipts of the classes in the list (a comma list; "" = every class, 0 = no class) whose
+    ''' date lies in the range, with one column KT&lt;ID_thu_chi&gt; per fee item holding what each
+    ''' receipt paid for it (the per-item reports read them).
+    ''' </summary>
+    Public Function Load_BienLaiThu_List(ByVal ID_lop_list As String, ByVal Tu_ngay As Date, ByVal Den_ngay As Date) As DataTable
+        Dim objDAL As New BienLaiThu_DAL
+        Dim dt As DataTable = objDAL.Load_BienLaiThu_List(ID_lop_list, Tu_ngay, Den_ngay)
+        Dim dtCT As DataTable = objDAL.Load_BienLaiThuChiTietCacKhoanThu_List(ID_lop_list, Tu_ngay, Den_ngay)
+        dt.PrimaryKey = {dt.Columns("ID_bien_lai")}
+        For Each r As DataRow In dtCT.Rows
+            Dim col As String = "KT" & r("ID_thu_chi").ToString()
+            If Not dt.Columns.Contains(col) Then dt.Columns.Add(col, GetType(Double)).DefaultValue = 0
+            Dim bl As DataRow = dt.Rows.Find(r("ID_bien_lai"))
+            If bl IsNot Nothing Then bl(col) = CDbl(r("So_tien"))
+        Next
+        For Each c As DataColumn In dt.Columns
+            If c.ColumnName.StartsWith("KT") Then
+                For Each r As DataRow In dt.Rows
+                    If IsDBNull(r(c)) Then r(c) = 0
+                Next
+            End If
+        Next
+        dt.AcceptChanges()
+        Return dt
+    End Function
+
+    Public Function Load_BienLaiThuChiTietCacKhoanThu_List(ByVal ID_lop_list As String, ByVal Tu_ngay As Date, ByVal Den_ngay As Date) As DataTable
+        Return New BienLaiThu_DAL().Load_BienLaiThuChiTietCacKhoanThu_List(ID_lop_list, Tu_ngay, Den_ngay)
+    End Function
+
+    Public Function Load_BienLaiThu_HeKhoanThuNguoiThu_List(ByVal ID_lop_list As String, ByVal Tu_ngay As Date, ByVal Den_ngay As Date) As DataTable
+        Return New BienLaiThu_DAL().Load_BienLaiThu_HeKhoanThuNguoiThu_List(ID_lop_list, Tu_ngay, Den_ngay)
+    End Function
+
+    Public Function Load_BienLaiThu(ByVal ID_bien_lai As Integer) As DataTable
+        Return New BienLaiThu_DAL().Load_BienLaiThu(ID_bien_lai)
+    End Function
+
+    ''' <summary>Lines of a receipt, with writable Chon (Boolean), STT and Ten_thu_chi for the form.</summary>
+    Public Function Load_BienLaiThuChiChiTiet(ByVal ID_bien_lai As Integer) As DataTable
+        Dim dt As DataTable = New BienLaiThu_DAL().Load_BienLaiThuChiChiTiet(ID_bien_lai)
+        dt.Columns.Add("Chon", GetType(Boolean)).DefaultValue = False
+        dt.Columns.Add("STT", GetType(Integer))
+        For i As Integer = 0 To dt.Rows.Count - 1
+            dt.Rows(i)("Chon") = False
+            dt.Rows(i)("STT") = i + 1
+        Next
+        For Each c As DataColumn In dt.Columns
+            c.ReadOnly = False
+        Next
+        dt.AcceptChanges()
+        Return dt
+    End Function
+
+    Public Function Insert_BienLaiThu(ByVal obj As BienLaiThu) As Integer
+        Return New BienLaiThu_DAL().Insert_BienLaiThu(obj)
+    End Function
+
+    Public Function Update_BienLaiThu(ByVal obj As BienLaiThu, ByVal ID_bien_lai As Integer) As Integer
+        Return New BienLaiThu_DAL().Update_BienLaiThu(obj, ID_bien_lai)
+    End Function
+
+    Public Function Insert_BienLaiThuChiTiet(ByVal obj As BienLaiThuChiTiet) As Integer
+        Return New BienLaiThu_DAL().Insert_BienLaiThuChiTiet(obj)
+    End Function
+
+    Public Function Update_BienLaiThuChiTiet(ByVal obj As BienLaiThuChiTiet, ByVal ID_bien_lai_sub As Integer) As Integer
+        Return New BienLaiThu_DAL().Update_BienLaiThuChiTiet(obj, ID_bien_lai_sub)
+    End Function
+
+    ''' <summary>Cancels a receipt with a reason; it stays in the table, marked Huy_phieu.</summary>
+    Public Function Update_BienLaiThu_HuyPhieu(ByVal ID_bien_lai As Integer, ByVal UserName As String, ByVal Ly_do As String) As Integer
+        Return New BienLaiThu_DAL().Update_BienLaiThu_HuyPhieu(ID_bien_lai, UserName, Ly_do)
+    End Function
+
+    Public Function Update_BienLaiThu_DuyetPhieu(ByVal ID_bien_lai As Integer, ByVal Duyet_phieu As Boolean, ByVal UserName As String) As Integer
+        Return New BienLaiThu_DAL().Update_BienLaiThu_DuyetPhieu(ID_bien_lai, Duyet_phieu, UserName)
+    End Function
+
+    ''' <summary>ID of the student with this code; 0 when there is none.</summary>
+    Public Function getID_sv(ByVal Ma_sv As String) As Integer
+        Return New BienLaiThu_DAL().getID_sv(Ma_sv)
+    End Function
+
+    Public Function getID_lop(ByVal ID_sv As Integer) As Integer
+        Return New BienLaiThu_DAL().getID_lop(ID_sv)
+    End Function
+
+    Public Function Load_ThongTin_SinhVien(ByVal ID_sv As Integer) As DataTable
+        Return New BienLaiThu_DAL().Load_ThongTin_SinhVien(ID_sv)
+    End Function
+
+    Public Function Load_DanhMucLoaiThuChi_List() As DataTable
+        Return New BienLaiThu_DAL().Load_DanhMucLoaiThuChi_List()
+    End Function
+
+    Public Function Check_khoan_thu(ByVal ID_sv As Integer, ByVal ID_thu_chi As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer) As Boolean
+        Return New BienLaiThu_DAL().Check_khoan_thu(ID_sv, ID_thu_chi, Hoc_ky, Nam_hoc, Dot)
+    End Function
+End Class
