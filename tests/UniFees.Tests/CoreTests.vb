@@ -63,3 +63,120 @@ Public Class CoreTests
         Assert.False(UniSoftSecurity.ValidatePasswordSafe(Nothing))
     End Sub
 End Class
+
+Public Class CoreFormTests
+    <Fact>
+    Public Sub frmLogin_RefusesEmptyNameAndWrongPassword_ThenSignsInTheAdministrator()
+        mdlCommon.gobjUser = Nothing
+        Using frm As New frmLogin, box As New MsgBoxCloser()
+            frm.Show()
+            frm.txtUserName.Text = ""
+            frm.txtPassWord.Text = "x"
+            frm.cmdOK.PerformClick()
+            Assert.Contains("tên đăng nhập", box.LastText)
+            frm.txtUserName.Text = TestLogin.AdminUser
+            frm.txtPassWord.Text = "UniFees@2025"
+            frm.cmdOK.PerformClick()
+            Assert.Contains("không đúng", box.LastText)
+            Assert.Equal("", frm.txtPassWord.Text)
+            Assert.Null(mdlCommon.gobjUser)
+            Assert.Equal(0, CInt(frm.Tag))
+            frm.txtPassWord.Text = TestLogin.AdminPassword
+            frm.cmdOK.PerformClick()
+            Assert.Equal(2, box.Count)
+            Assert.Equal(1, CInt(frm.Tag))
+            Assert.Equal("admin", mdlCommon.gobjUser.UserName)
+            Assert.True(mdlCommon.gobjUser.Quyen.Count >= 37)
+        End Using
+        Using frm As New frmLogin
+            frm.Show()
+            Assert.Equal("admin", frm.txtUserName.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub frmChangePassword_NewPasswordOnlyLetsTheUserIn()
+        Dim name As String = TestUsers.CreateUser("Cu@12345", "531:S")
+        Assert.True(mdlLogin.DangNhap(name, "Cu@12345"))
+        Using frm As New frmChangePassword, box As New MsgBoxCloser()
+            frm.Show()
+            frm.txtPassWordOld.Text = "Cu@12345"
+            frm.txtPassWordNew.Text = "yeu"
+            frm.txtPassWordConfirm.Text = "yeu"
+            frm.cmdSave.PerformClick()
+            Assert.Contains("chưa an toàn", box.LastText)
+            frm.txtPassWordNew.Text = "Moi#2026x"
+            frm.txtPassWordConfirm.Text = "Moi#2026y"
+            frm.cmdSave.PerformClick()
+            Assert.Contains("không khớp", box.LastText)
+            frm.txtPassWordOld.Text = "Sai@12345"
+            frm.txtPassWordConfirm.Text = "Moi#2026x"
+            frm.cmdSave.PerformClick()
+            Assert.Contains("cũ không đúng", box.LastText)
+            frm.txtPassWordOld.Text = "Cu@12345"
+            frm.cmdSave.PerformClick()
+            Assert.Contains("Đã đổi", box.LastText)
+        End Using
+        Assert.False(mdlLogin.DangNhap(name, "Cu@12345"))
+        Assert.True(mdlLogin.DangNhap(name, "Moi#2026x"))
+        Assert.Equal("Moi#2026x", mdlCommon.gobjUser.PassWord)
+    End Sub
+
+    <Fact>
+    Public Sub frmThamSoHeThong_SavedValueIsReadBackByDoc_tham_so()
+        TestLogin.SignInAdmin(532)
+        Dim ten As String = "Thu_" & Guid.NewGuid().ToString("N").Substring(0, 10)
+        DBHelper.ExecuteNonQuery("INSERT INTO htThamSoHeThong (ID_phan_he, Ten_tham_so, Gia_tri) VALUES (5, @t, 'cu')", DBHelper.P("@t", ten))
+        Using frm As New frmThamSoHeThong, box As New MsgBoxCloser()
+            frm.Show()
+            Assert.True(frm.cmdSave.Enabled)
+            Dim row = frm.grdThamSo.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("colTen_tham_so").Value) = ten)
+            row.Cells("colGia_tri").Value = "Giá trị mới"
+            frm.cmdSave.PerformClick()
+            Assert.Contains("Đã lưu 1", box.LastText)
+        End Using
+        Dim bll As New GarviLin.BLL.Business.ThamSoHeThong_BLL
+        Assert.Equal("Giá trị mới", bll.Doc_tham_so(ten))
+        Assert.Equal("Giá trị mới", bll.Doc_tham_so(bll.Load_ThamSoHeThong(5).DefaultView, ten))
+        Assert.Equal("", bll.Doc_tham_so("Khong_co_tham_so_nay"))
+    End Sub
+
+    <Fact>
+    Public Sub SetQuyenTruyCap_FollowsTheRightsOnTheCurrentFunction()
+        Dim name As String = TestUsers.CreateUser("Quyen@123", "541:T", "542:SX")
+        Assert.True(mdlLogin.DangNhap(name, "Quyen@123"))
+        Dim save As New ToolStripButton, add As New ToolStripButton, del As New Button
+        mdlCommon.gFunctionID = 541
+        mdlCommon.SetQuyenTruyCap(save, add, Nothing, del)
+        Assert.True(save.Enabled And add.Enabled)
+        Assert.False(del.Enabled)
+        mdlCommon.gFunctionID = 542
+        mdlCommon.SetQuyenTruyCap(save, add, del, del)
+        Assert.False(add.Enabled)
+        Assert.True(save.Enabled And del.Enabled)
+        mdlCommon.gFunctionID = 543
+        mdlCommon.SetQuyenTruyCap(save, add, Nothing, del)
+        Assert.False(save.Enabled Or add.Enabled Or del.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub Resources_HoldTheImagesAndHeaderTextsTheFormsUse()
+        Dim rm As New Resources.ResourceManager("UniFees.Resources", GetType(frmLogin).Assembly)
+        Assert.IsType(Of Bitmap)(rm.GetObject("Print"))
+        Assert.IsType(Of Bitmap)(rm.GetObject("search_pointer"))
+        Assert.Equal("Mã sinh viên", rm.GetString("Ma_sv"))
+    End Sub
+
+    <Fact>
+    Public Sub Convert_font_TurnsTcvn3AndVniTextIntoUnicode()
+        Dim dt As New DataTable
+        dt.Columns.Add("Ho_ten", GetType(String))
+        dt.Columns.Add("So_tien", GetType(Integer))
+        dt.Rows.Add("NguyÔn V¨n §øc", 5)
+        mdlConvetToUnicode.Convert_font("TCVN3 (ABC)", dt.DefaultView)
+        Assert.Equal("Nguyễn Văn Đức", dt.Rows(0)("Ho_ten"))
+        dt.Rows(0)("Ho_ten") = "Nguyeãn Vaên Ñöùc"
+        mdlConvetToUnicode.Convert_font("VNI Windows", dt)
+        Assert.Equal("Nguyễn Văn Đức", dt.Rows(0)("Ho_ten"))
+    End Sub
+End Class
