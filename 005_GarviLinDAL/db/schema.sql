@@ -78,6 +78,8 @@ CREATE TABLE svSinhVien (
   Xep_loai_tot_nghiep VARCHAR(50) NOT NULL DEFAULT '',
   Thoi_hoc TINYINT NULL,
   KEY IX_svSinhVien_Lop (ID_lop)
+);
+
 -- [9/15] receipts: receipt/payment voucher header and its fee lines
 CREATE TABLE svBienLaiThu (
   ID_bien_lai INT AUTO_INCREMENT PRIMARY KEY,
