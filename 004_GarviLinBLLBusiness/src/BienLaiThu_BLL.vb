@@ -50,18 +50,7 @@ Partial Public Class BienLaiThu_BLL
 
     ''' <summary>Lines of a receipt, with writable Chon (Boolean), STT and Ten_thu_chi for the form.</summary>
     Public Function Load_BienLaiThuChiChiTiet(ByVal ID_bien_lai As Integer) As DataTable
-        Dim dt As DataTable = New BienLaiThu_DAL().Load_BienLaiThuChiChiTiet(ID_bien_lai)
-        dt.Columns.Add("Chon", GetType(Boolean)).DefaultValue = False
-        dt.Columns.Add("STT", GetType(Integer))
-        For i As Integer = 0 To dt.Rows.Count - 1
-            dt.Rows(i)("Chon") = False
-            dt.Rows(i)("STT") = i + 1
-        Next
-        For Each c As DataColumn In dt.Columns
-            c.ReadOnly = False
-        Next
-        dt.AcceptChanges()
-        Return dt
+        Return AddChonSTT(New BienLaiThu_DAL().Load_BienLaiThuChiChiTiet(ID_bien_lai))
     End Function
 
     Public Function Insert_BienLaiThu(ByVal obj As BienLaiThu) As Integer
@@ -108,5 +97,67 @@ Partial Public Class BienLaiThu_BLL
 
     Public Function Check_khoan_thu(ByVal ID_sv As Integer, ByVal ID_thu_chi As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer) As Boolean
         Return New BienLaiThu_DAL().Check_khoan_thu(ID_sv, ID_thu_chi, Hoc_ky, Nam_hoc, Dot)
+    End Function
+
+    ''' <summary>Saves a new receipt with its lines and returns its ID.</summary>
+    Public Function Insert_BienLaiThu(ByVal obj As BienLaiThu, ByVal lines As IEnumerable(Of BienLaiThuChiTiet)) As Integer
+        Dim objDAL As New BienLaiThu_DAL
+        Dim ID_bien_lai As Integer = objDAL.Insert_BienLaiThu(obj)
+        For Each ct As BienLaiThuChiTiet In lines
+            ct.ID_bien_lai = ID_bien_lai
+            objDAL.Insert_BienLaiThuChiTiet(ct)
+        Next
+        Return ID_bien_lai
+    End Function
+
+    ''' <summary>
+    ''' What the student still owes for the term, year and instalment, limited to the receipt kind
+    ''' (Loai_thu), one row per fee item or course: due, exemption, paid before, and the remainder
+    ''' in So_tien_thuc_nop; Chon (unticked) and STT are added for the receipt form.
+    ''' </summary>
+    Public Function Load_KhoanNop_SinhVien(ByVal ID_sv As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal Loai_thu As Integer) As DataTable
+        Dim dt As DataTable = New BienLaiThu_DAL().Load_KhoanNop_SinhVien(ID_sv, Hoc_ky, Nam_hoc, Dot, Loai_thu)
+        Return AddChonSTT(dt)
+    End Function
+
+    Private Shared Function AddChonSTT(ByVal dt As DataTable) As DataTable
+        If Not dt.Columns.Contains("Chon") Then dt.Columns.Add("Chon", GetType(Boolean)).DefaultValue = False
+        If Not dt.Columns.Contains("STT") Then dt.Columns.Add("STT", GetType(Integer))
+        For Each c As DataColumn In dt.Columns
+            c.ReadOnly = False
+        Next
+        For i As Integer = 0 To dt.Rows.Count - 1
+            dt.Rows(i)("Chon") = False
+            dt.Rows(i)("STT") = i + 1
+        Next
+        dt.AcceptChanges()
+        Return dt
+    End Function
+
+    ''' <summary>A student's dues, exemptions, payments and refunds per fee item over all terms.</summary>
+    Public Function Load_TongHopKhoanThuNop(ByVal ID_sv As Integer) As DataTable
+        Return AddChonSTT(New BienLaiThu_DAL().Load_TongHopKhoanThuNop(ID_sv, False))
+    End Function
+
+    ''' <summary>As Load_TongHopKhoanThuNop, one row per fee item and term ("Học phí (HK1 2024-2025)").</summary>
+    Public Function Load_TongHopKhoanThuNopTheoKy(ByVal ID_sv As Integer) As DataTable
+        Dim dt As DataTable = AddChonSTT(New BienLaiThu_DAL().Load_TongHopKhoanThuNop(ID_sv, True))
+        For Each r As DataRow In dt.Rows
+            r("Ten_thu_chi") = r("Ten_thu_chi").ToString() & " (HK" & r("Hoc_ky").ToString() & " " & r("Nam_hoc").ToString() & ")"
+        Next
+        dt.AcceptChanges()
+        Return dt
+    End Function
+
+    ''' <summary>
+    ''' Next number of a receipt series, as text. Gian_thu and Loai_thu pick the start number the
+    ''' user set in frmDMMucBienLaiThuSoPhieu; theoUser counts only the user's own receipts.
+    ''' </summary>
+    Public Function getSo_phieu_thu(ByVal So_phieu_header As String, ByVal Gian_thu As Integer, ByVal Loai_thu As Integer, ByVal theoUser As Boolean, ByVal FullName As String, ByVal UserName As String) As String
+        Return New BienLaiThu_DAL().getSo_phieu_thu(So_phieu_header, Gian_thu, Loai_thu, theoUser, UserName).ToString()
+    End Function
+
+    Public Function getSo_phieu_header(ByVal UserName As String, ByVal Loai_thu As Integer, ByVal Gian_thu As Integer) As String
+        Return New BienLaiThu_DAL().getSo_phieu_header(UserName, Loai_thu, Gian_thu)
     End Function
 End Class

@@ -48,7 +48,7 @@ CREATE TABLE svBienLaiThu (
   TenHeThongVNPT VARCHAR(100) NOT NULL DEFAULT '',
   KEY ix_svBienLaiThu_sv (ID_sv, Hoc_ky, Nam_hoc),
   KEY ix_svBienLaiThu_ngay (Ngay_thu)
-) DEFAULT CHARSET=utf8mb4;
+);
 
 CREATE TABLE svBienLaiThuChiTiet (
   ID_bien_lai_sub INT AUTO_INCREMENT PRIMARY KEY,
@@ -66,7 +66,7 @@ CREATE TABLE svBienLaiThuChiTiet (
   Ghi_chu VARCHAR(500) NOT NULL DEFAULT '',
   KEY ix_svBienLaiThuChiTiet_bl (ID_bien_lai),
   KEY ix_svBienLaiThuChiTiet_tc (ID_thu_chi)
-) DEFAULT CHARSET=utf8mb4;
+);
 -- [2/15] core: users, functions and rights, class access, system parameters, user event log
 CREATE TABLE htQuyen (
   ID_quyen INT NOT NULL PRIMARY KEY,

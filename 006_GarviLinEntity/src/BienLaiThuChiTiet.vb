@@ -4,6 +4,8 @@ Namespace Entity
         Public Property ID_bien_lai As Integer
         Public Property ID_thu_chi As Integer
         Public Property Dot As Integer = 1
+        Public Property ID_mon As Integer
+        Public Property Ten_mon As String = ""
         Public Property Thieu_thua_ky_truoc As Double
         Public Property So_tien_phai_nop As Double
         Public Property So_tien_mien_giam As Double

@@ -49,7 +49,7 @@ Namespace DBManager
         Public Function Load_BienLaiThuChiChiTiet(ByVal ID_bien_lai As Integer) As DataTable
             Return DBHelper.ExecuteDataTable("SELECT c.ID_bien_lai_sub, c.ID_bien_lai, c.ID_thu_chi, c.Dot, c.ID_mon, c.Ten_mon, " &
                 "COALESCE(t.Ten_thu_chi,'') AS Ten_thu_chi, c.Thieu_thua_ky_truoc, c.So_tien_phai_nop, c.So_tien_mien_giam, c.So_tien_nop_ky, " &
-                "c.So_tien_da_nop, c.So_tien_thuc_nop, c.Ghi_chu, 0 AS STT, 1 AS Chon " &
+                "c.So_tien_da_nop, c.So_tien_thuc_nop, c.Ghi_chu " &
                 "FROM svBienLaiThuChiTiet c LEFT JOIN svLoaiThuChi t ON t.ID_thu_chi = c.ID_thu_chi " &
                 "WHERE c.ID_bien_lai = @id ORDER BY c.ID_bien_lai_sub", DBHelper.P("@id", ID_bien_lai))
         End Function
@@ -83,14 +83,14 @@ Namespace DBManager
 
         Private Shared Function ChiTietParams(ByVal obj As BienLaiThuChiTiet) As List(Of MySqlParameter)
             Return New List(Of MySqlParameter) From {DBHelper.P("@ID_bien_lai", obj.ID_bien_lai), DBHelper.P("@ID_thu_chi", obj.ID_thu_chi),
-                DBHelper.P("@Dot", obj.Dot), DBHelper.P("@Thieu_thua_ky_truoc", obj.Thieu_thua_ky_truoc), DBHelper.P("@So_tien_phai_nop", obj.So_tien_phai_nop),
+                DBHelper.P("@Dot", obj.Dot), DBHelper.P("@ID_mon", obj.ID_mon), DBHelper.P("@Ten_mon", If(obj.Ten_mon, "")), DBHelper.P("@Thieu_thua_ky_truoc", obj.Thieu_thua_ky_truoc), DBHelper.P("@So_tien_phai_nop", obj.So_tien_phai_nop),
                 DBHelper.P("@So_tien_mien_giam", obj.So_tien_mien_giam), DBHelper.P("@So_tien_nop_ky", obj.So_tien_nop_ky),
                 DBHelper.P("@So_tien_da_nop", obj.So_tien_da_nop), DBHelper.P("@So_tien_thuc_nop", obj.So_tien_thuc_nop), DBHelper.P("@Ghi_chu", If(obj.Ghi_chu, ""))}
         End Function
 
         Public Function Insert_BienLaiThuChiTiet(ByVal obj As BienLaiThuChiTiet) As Integer
-            Return DBHelper.ExecuteInsert("INSERT INTO svBienLaiThuChiTiet (ID_bien_lai, ID_thu_chi, Dot, Thieu_thua_ky_truoc, So_tien_phai_nop, " &
-                "So_tien_mien_giam, So_tien_nop_ky, So_tien_da_nop, So_tien_thuc_nop, Ghi_chu) VALUES (@ID_bien_lai, @ID_thu_chi, @Dot, " &
+            Return DBHelper.ExecuteInsert("INSERT INTO svBienLaiThuChiTiet (ID_bien_lai, ID_thu_chi, Dot, ID_mon, Ten_mon, Thieu_thua_ky_truoc, So_tien_phai_nop, " &
+                "So_tien_mien_giam, So_tien_nop_ky, So_tien_da_nop, So_tien_thuc_nop, Ghi_chu) VALUES (@ID_bien_lai, @ID_thu_chi, @Dot, @ID_mon, @Ten_mon, " &
                 "@Thieu_thua_ky_truoc, @So_tien_phai_nop, @So_tien_mien_giam, @So_tien_nop_ky, @So_tien_da_nop, @So_tien_thuc_nop, @Ghi_chu)",
                 ChiTietParams(obj).ToArray())
         End Function
@@ -98,7 +98,7 @@ Namespace DBManager
         Public Function Update_BienLaiThuChiTiet(ByVal obj As BienLaiThuChiTiet, ByVal ID_bien_lai_sub As Integer) As Integer
             Dim prms As List(Of MySqlParameter) = ChiTietParams(obj)
             prms.Add(DBHelper.P("@id", ID_bien_lai_sub))
-            Return DBHelper.ExecuteNonQuery("UPDATE svBienLaiThuChiTiet SET ID_bien_lai=@ID_bien_lai, ID_thu_chi=@ID_thu_chi, Dot=@Dot, " &
+            Return DBHelper.ExecuteNonQuery("UPDATE svBienLaiThuChiTiet SET ID_bien_lai=@ID_bien_lai, ID_thu_chi=@ID_thu_chi, Dot=@Dot, ID_mon=@ID_mon, Ten_mon=@Ten_mon, " &
                 "Thieu_thua_ky_truoc=@Thieu_thua_ky_truoc, So_tien_phai_nop=@So_tien_phai_nop, So_tien_mien_giam=@So_tien_mien_giam, " &
                 "So_tien_nop_ky=@So_tien_nop_ky, So_tien_da_nop=@So_tien_da_nop, So_tien_thuc_nop=@So_tien_thuc_nop, Ghi_chu=@Ghi_chu " &
                 "WHERE ID_bien_lai_sub=@id", prms.ToArray())
@@ -143,6 +143,96 @@ Namespace DBManager
                 "WHERE b.ID_sv=@sv AND c.ID_thu_chi=@tc AND b.Hoc_ky=@hk AND b.Nam_hoc=@nh AND c.Dot=@dot AND b.Huy_phieu=0 AND b.Thu_chi=1",
                 DBHelper.P("@sv", ID_sv), DBHelper.P("@tc", ID_thu_chi), DBHelper.P("@hk", Hoc_ky), DBHelper.P("@nh", Nam_hoc), DBHelper.P("@dot", Dot))
             Return CInt(o) > 0
+        End Function
+
+        ' What the student has paid (receipts) and been refunded (vouchers) per fee item, term, year,
+        ' instalment and course, on receipts that are not cancelled.
+        Private Const DaNop As String =
+            "SELECT b.ID_sv, b.Hoc_ky, b.Nam_hoc, c.Dot, c.ID_thu_chi, c.ID_mon, " &
+            "SUM(CASE WHEN b.Thu_chi = 1 THEN c.So_tien_thuc_nop ELSE 0 END) AS Da_nop, " &
+            "SUM(CASE WHEN b.Thu_chi = 0 THEN c.So_tien_thuc_nop ELSE 0 END) AS Hoan_tra " &
+            "FROM svBienLaiThuChiTiet c INNER JOIN svBienLaiThu b ON b.ID_bien_lai = c.ID_bien_lai " &
+            "WHERE b.Huy_phieu = 0 AND b.ID_sv = @sv GROUP BY b.ID_sv, b.Hoc_ky, b.Nam_hoc, c.Dot, c.ID_thu_chi, c.ID_mon"
+
+        ' Amounts due of one student: annual items, credit tuition, and per-course lines (ID_mon > 0).
+        ' Column Nguon: 1 annual (Loai_khoan_nop 1 = second major), 2 credit total, 3 course line.
+        Private Const KhoanNop As String =
+            "SELECT 1 AS Nguon, k.Loai_khoan_nop AS Nganh2, k.ID_thu_chi, k.Hoc_ky, k.Nam_hoc, k.Dot, 0 AS ID_mon, '' AS Ten_mon, " &
+            "k.So_tien AS Phai_nop, 0 AS Mien_giam, 0 AS Bu_kinh_phi FROM svDanhSachKhoanNopNienChe k WHERE k.ID_sv = @sv " &
+            "UNION ALL SELECT 2, 0, k.ID_thu_chi, k.Hoc_ky, k.Nam_hoc, k.Dot, 0, '', k.So_tien_phai_nop, k.So_tien_mien_giam, k.So_tien_bu_kinh_phi " &
+            "FROM svDanhSachKhoanNopTinChi k WHERE k.ID_sv = @sv " &
+            "UNION ALL SELECT 3, m.Chuyen_nganh2, k.ID_thu_chi, m.Hoc_ky, m.Nam_hoc, m.Dot, m.ID_mon, COALESCE(mh.Ten_mon,''), m.So_tien_phai_nop, " &
+            "m.So_tien_mien_giam, m.So_tien_bu_kinh_phi FROM svDanhSachKhoanNopTinChiMon m INNER JOIN svDanhSachKhoanNopTinChi k " &
+            "ON k.ID_sv = m.ID_sv AND k.Hoc_ky = m.Hoc_ky AND k.Nam_hoc = m.Nam_hoc AND k.Dot = m.Dot " &
+            "LEFT JOIN svMonHoc mh ON mh.ID_mon = m.ID_mon WHERE m.ID_sv = @sv"
+
+        ''' <summary>
+        ''' Amounts still due of a student for a term, year and instalment, limited to one receipt
+        ''' kind (Loai_thu: 0 all, 1 tuition, 2 fees, 3 training fund, 4 courses, 5 first major,
+        ''' 6 second major, 7 re-exams, 8 retakes). Kinds 0-3 and 7 take annual items and credit
+        ''' totals, 4-6 the per-course lines, 8 annual retake items and retaken courses.
+        ''' </summary>
+        Public Function Load_KhoanNop_SinhVien(ByVal ID_sv As Integer, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal Loai_thu As Integer) As DataTable
+            Dim kind As String
+            Select Case Loai_thu
+                Case 1 : kind = "k.Nguon IN (1,2) AND t.Hoc_phi = 1"
+                Case 2 : kind = "k.Nguon IN (1,2) AND t.Hoc_phi = 0 AND t.Kinh_phi_DT = 0 AND t.Hoc_lai = 0 AND t.Thi_lai = 0"
+                Case 3 : kind = "k.Nguon IN (1,2) AND t.Kinh_phi_DT = 1"
+                Case 4 : kind = "k.Nguon = 3"
+                Case 5 : kind = "k.Nguon = 3 AND k.Nganh2 = 0"
+                Case 6 : kind = "k.Nguon IN (1,3) AND k.Nganh2 = 1"
+                Case 7 : kind = "k.Nguon IN (1,2) AND t.Thi_lai = 1"
+                Case 8 : kind = "(k.Nguon = 1 AND t.Hoc_lai = 1) OR (k.Nguon = 3 AND EXISTS (SELECT 1 FROM svDanhSachKhoanNopTinChiMon x " &
+                    "WHERE x.ID_sv = @sv AND x.Hoc_ky = k.Hoc_ky AND x.Nam_hoc = k.Nam_hoc AND x.Dot = k.Dot AND x.ID_mon = k.ID_mon AND x.Hoc_lai = 1))"
+                Case Else : kind = "k.Nguon IN (1,2)"
+            End Select
+            Return DBHelper.ExecuteDataTable("SELECT k.ID_thu_chi, CASE WHEN k.ID_mon > 0 THEN CONCAT(COALESCE(t.Ten_thu_chi,''), ' - ', k.Ten_mon) " &
+                "ELSE COALESCE(t.Ten_thu_chi,'') END AS Ten_thu_chi, k.Dot, k.ID_mon, k.Ten_mon, 0 AS Thieu_thua_ky_truoc, " &
+                "k.Phai_nop AS So_tien_phai_nop, k.Mien_giam AS So_tien_mien_giam, k.Phai_nop - k.Mien_giam AS So_tien_nop_ky, " &
+                "COALESCE(d.Da_nop,0) - COALESCE(d.Hoan_tra,0) AS So_tien_da_nop, " &
+                "k.Phai_nop - k.Mien_giam - COALESCE(d.Da_nop,0) + COALESCE(d.Hoan_tra,0) AS So_tien_thuc_nop, '' AS Ghi_chu " &
+                "FROM (" & KhoanNop & ") k LEFT JOIN svLoaiThuChi t ON t.ID_thu_chi = k.ID_thu_chi " &
+                "LEFT JOIN (" & DaNop & ") d ON d.Hoc_ky = k.Hoc_ky AND d.Nam_hoc = k.Nam_hoc AND d.Dot = k.Dot AND d.ID_thu_chi = k.ID_thu_chi AND d.ID_mon = k.ID_mon " &
+                "WHERE k.Hoc_ky = @hk AND k.Nam_hoc = @nh AND k.Dot = @dot AND (" & kind & ") " &
+                "AND k.Phai_nop - k.Mien_giam - COALESCE(d.Da_nop,0) + COALESCE(d.Hoan_tra,0) > 0 ORDER BY k.Nguon, t.Ten_thu_chi, k.Ten_mon",
+                DBHelper.P("@sv", ID_sv), DBHelper.P("@hk", Hoc_ky), DBHelper.P("@nh", Nam_hoc), DBHelper.P("@dot", Dot))
+        End Function
+
+        ''' <summary>
+        ''' A student's dues against payments per fee item (theoKy: also per term and year). Course
+        ''' lines are left out: their credit total already counts them.
+        ''' </summary>
+        Public Function Load_TongHopKhoanThuNop(ByVal ID_sv As Integer, ByVal theoKy As Boolean) As DataTable
+            Dim ky As String = If(theoKy, ", u.Hoc_ky, u.Nam_hoc", "")
+            Return DBHelper.ExecuteDataTable("SELECT u.ID_thu_chi" & ky & ", COALESCE(t.Ten_thu_chi,'') AS Ten_thu_chi, COALESCE(t.Khoan_thu_ktx,0) AS Khoan_thu_ktx, " &
+                "SUM(u.Phai_nop) AS So_tien_phai_nop, SUM(u.Mien_giam) AS So_tien_mien_giam, SUM(u.Bu_kinh_phi) AS So_tien_bu_kinh_phi, " &
+                "SUM(u.Phai_nop - u.Mien_giam) AS So_tien_con_nop, SUM(u.Da_nop) AS So_tien_da_nop, SUM(u.Hoan_tra) AS So_tien_hoan_tra, " &
+                "SUM(u.Da_nop - u.Hoan_tra - u.Phai_nop + u.Mien_giam) AS So_tien_thieu_thua FROM (" &
+                "SELECT k.ID_thu_chi, k.Hoc_ky, k.Nam_hoc, k.Phai_nop, k.Mien_giam, k.Bu_kinh_phi, 0 AS Da_nop, 0 AS Hoan_tra FROM (" & KhoanNop & ") k WHERE k.Nguon < 3 " &
+                "UNION ALL SELECT d.ID_thu_chi, d.Hoc_ky, d.Nam_hoc, 0, 0, 0, d.Da_nop, d.Hoan_tra FROM (" & DaNop & ") d) u " &
+                "LEFT JOIN svLoaiThuChi t ON t.ID_thu_chi = u.ID_thu_chi GROUP BY u.ID_thu_chi" & ky & ", t.Ten_thu_chi, t.Khoan_thu_ktx " &
+                "ORDER BY " & If(theoKy, "u.Nam_hoc, u.Hoc_ky, ", "") & "t.Ten_thu_chi", DBHelper.P("@sv", ID_sv))
+        End Function
+
+        ''' <summary>
+        ''' Next receipt number of a series: one past the highest number used in it (by this user
+        ''' when theoUser), and never below the start number stored for the user, kind and Gian_thu.
+        ''' </summary>
+        Public Function getSo_phieu_thu(ByVal So_phieu_header As String, ByVal Gian_thu As Integer, ByVal Loai_thu As Integer, ByVal theoUser As Boolean, ByVal UserName As String) As Integer
+            Dim maxSo As Object = DBHelper.ExecuteScalar("SELECT MAX(So_phieu) FROM svBienLaiThu WHERE So_phieu_header = @h AND Thu_chi = 1 " &
+                "AND (@theo = 0 OR CreateUserName = @u)", DBHelper.P("@h", If(So_phieu_header, "")), DBHelper.P("@theo", If(theoUser, 1, 0)), DBHelper.P("@u", UserName))
+            Dim batDau As Object = DBHelper.ExecuteScalar("SELECT MAX(So_phieu_bat_dau) FROM svBienLaiThuSoPhieu WHERE UserName = @u AND Loai_thu = @l AND Gian_thu = @g",
+                DBHelper.P("@u", UserName), DBHelper.P("@l", Loai_thu), DBHelper.P("@g", Gian_thu))
+            Dim nextSo As Integer = If(maxSo Is Nothing OrElse IsDBNull(maxSo), 0, CInt(maxSo)) + 1
+            If Not (batDau Is Nothing OrElse IsDBNull(batDau)) AndAlso CInt(batDau) > nextSo Then nextSo = CInt(batDau)
+            Return nextSo
+        End Function
+
+        ''' <summary>Series header stored for the user, kind and Gian_thu ("" when none).</summary>
+        Public Function getSo_phieu_header(ByVal UserName As String, ByVal Loai_thu As Integer, ByVal Gian_thu As Integer) As String
+            Dim o As Object = DBHelper.ExecuteScalar("SELECT So_phieu_header FROM svBienLaiThuSoPhieu WHERE UserName = @u AND Loai_thu = @l AND Gian_thu = @g LIMIT 1",
+                DBHelper.P("@u", UserName), DBHelper.P("@l", Loai_thu), DBHelper.P("@g", Gian_thu))
+            Return If(o Is Nothing OrElse IsDBNull(o), "", o.ToString())
         End Function
     End Class
 End Namespace
