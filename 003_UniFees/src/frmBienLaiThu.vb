@@ -47,8 +47,8 @@ Partial Public Class frmBienLaiThu
         EnableControl(False)
         Dim cls As New BienLaiThu_BLL
         Dim MTien As Integer
-        Dim dt As DataTable = cls.Load_BienLaiThu(mID_bien_lai)
-        Dim dt1 As DataTable = cls.Load_BienLaiThuChiChiTiet(mID_bien_lai)
+        Dim dt As DataTable = cls.Load_BienLaiThu(ID_bien_lai)
+        Dim dt1 As DataTable = cls.Load_BienLaiThuChiChiTiet(ID_bien_lai)
         If dt.Rows.Count > 0 Then
             ' The stored term is 1-based and the combo is 0-based. For example, Hoc_ky 2 selects
             ' the second item.
@@ -57,6 +57,8 @@ Partial Public Class frmBienLaiThu
             cmbLan_thu.SelectedIndex = CInt(dt.Rows(0)("Lan_thu").ToString()) - 1
             cmbDot_thu.SelectedIndex = CInt(dt.Rows(0)("Dot_thu").ToString()) - 1
             txtMa_sv.Text = dt.Rows(0)("Ma_sv").ToString()
+            mID_bien_lai = ID_bien_lai
+            mID_sv = CInt(dt.Rows(0)("ID_sv"))
             dtpNgay_thu.Value = CDate(dt.Rows(0)("Ngay_thu").ToString())
             txtNguoi_thu.Text = dt.Rows(0)("Nguoi_thu").ToString()
             txtSo_phieu.Text = dt.Rows(0)("So_phieu").ToString()
@@ -70,7 +72,7 @@ Partial Public Class frmBienLaiThu
             lblSo_tien_chu_phai_nop.Text = dt.Rows(0)("So_tien_chu").ToString()
             txtSo_phieu.Text = dt.Rows(0)("So_phieu").ToString()
             labHo_ten.Text = dt.Rows(0)("Ho_ten").ToString()
-            labNgay_sinh.Text = dt.Rows(0)("Ngay_sinh").ToString()
+            labNgay_sinh.Text = If(IsDBNull(dt.Rows(0)("Ngay_sinh")), "", Format(dt.Rows(0)("Ngay_sinh"), "dd/MM/yyyy"))
             labTen_lop.Text = dt.Rows(0)("Ten_lop").ToString()
             mLoai_thu = CInt(dt.Rows(0)("Loai_thu").ToString())
             ' Only for the unit named GARDERO: a receipt dated today gets its payment-method box
@@ -122,9 +124,9 @@ Partial Public Class frmBienLaiThu
             Thongbao("Bạn phải chọn lần thu", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
             cmbLan_thu.Focus()
             Return False
-        ElseIf cmbLan_thu.SelectedIndex = -1 Then
-            Thongbao("Bạn phải chọn lần thu", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
-            cmbLan_thu.Focus()
+        ElseIf cmbDot_thu.SelectedIndex = -1 Then
+            Thongbao("Bạn phải chọn đợt thu", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
+            cmbDot_thu.Focus()
             Return False
         ElseIf cmbLoai_tien.SelectedIndex = -1 Then
             Thongbao("Bạn phải chọn loại tiền", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
@@ -218,59 +220,5 @@ Partial Public Class frmBienLaiThu
         ' The grid is the inverse of the other controls: it becomes read-only when they are
         ' disabled.
         grdViewBienLaiSub.ReadOnly = Not status
-    End Sub
-
-    Private Sub TaoHoaDonDienTuEFY(ByVal ID_bien_lai As Integer)
-        Try
-            Dim objBLL As New BienLaiThuHoaDonDienTu_BLL
-            Dim objInvoiceService As New ServiceHoadonEfy.ServiceHoadon
-            Dim ID_hoa_don_dien_tu As String
-            Dim drBT As DataRow
-            Dim resultInvoice As New ServiceHoadonEfy.ResultInvoice
-
-            Dim dt As DataTable = objBLL.Load_BienLaiThu(ID_bien_lai)
-
-            ' These columns are added so the service receives the header and the user details in a
-            ' single row.
-            dt.Columns.Add("templateNo")
-            dt.Columns.Add("serialNo")
-            dt.Columns.Add("paymentMethod")
-            dt.Columns.Add("userNameCreator")
-            dt.Columns.Add("userID")
-            dt.Columns.Add("department_code")
-            ' Only the first row is sent. If the receipt has no row, this throws and the handler
-            ' reports it.
-            drBT = dt.Rows(0)
-
-            If Not drBT.Table.Columns.Contains("ID_hoa_don_dien_tu") Then
-                drBT.Table.Columns.Add("ID_hoa_don_dien_tu", GetType(String))
-            End If
-            ' The ID joins the student code, the receipt ID, the day of the month and the minute,
-            ' with no padding. For example, "SV01", 25, day 7 and minute 5 give "SV012575".
-            ID_hoa_don_dien_tu = txtMa_sv.Text + ID_bien_lai.ToString + Now.Day.ToString + Now.Minute.ToString
-            drBT("ID_hoa_don_dien_tu") = ID_hoa_don_dien_tu
-            drBT("templateNo") = templateNo
-            ' A blank or false Gian_thu means cash, and anything else is sent as "CK".
-            If drBT("Gian_thu").ToString = "" OrElse Not CBool(drBT("Gian_thu").ToString) Then
-                drBT("paymentMethod") = "Tiền mặt"
-            Else
-                drBT("paymentMethod") = "CK"
-            End If
-            drBT("userNameCreator") = gobjUser.UserName
-            drBT("userID") = gobjUser.UserID
-            drBT("department_code") = gobjUser.ID_phong
-
-            Dim dtCT As DataTable = objBLL.Load_BienLaiThu_ChiTiet(ID_bien_lai)
-            resultInvoice = objInvoiceService.TaoHoaDon(drBT, dtCT, "", "", Url_address, Id_form_release, "1", base64)
-            ' Invoice details are stored with status "Done" only when the service reports success.
-            ' Otherwise its message is shown and nothing is saved.
-            If resultInvoice.status = "success" Then
-                objBLL.Update_BienLaiThu_HoaDonDienTuEFY(ID_bien_lai, resultInvoice.data.invoice.his_id, "Done", resultInvoice.data.invoice.invoice_number, resultInvoice.data.invoice.invoice_code, resultInvoice.data.invoice.number_form, resultInvoice.data.invoice.symbol, CDate(resultInvoice.data.invoice.invoice_date))
-            Else
-                Thongbao(resultInvoice.message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
-            End If
-        Catch ex As Exception
-            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
-        End Try
     End Sub
 End Class
