@@ -121,3 +121,33 @@ CREATE TABLE htThamSoHeThong (
   Mo_ta VARCHAR(500) NOT NULL DEFAULT '',
   UNIQUE KEY UQ_ThamSo (ID_phan_he, Ten_tham_so)
 );
+
+-- [7/15] lists: fee category of each student per term, of the first and of the second major (0 = none)
+-- (svDanhSachDoiTuongHocPhi; the category catalogue svDoiTuongHocPhi is [6/15]'s), exemptions per student, term and fee item (svDanhSachMienGiamHocPhi: a
+-- percentage and/or a fixed amount, both applied by the amounts-due lists), and the catalogue of policy
+-- groups (svDoiTuong; svSinhVien.ID_dt, shown as Ten_dt and filtered as ID_doi_tuong_TS).
+CREATE TABLE svDanhSachDoiTuongHocPhi (
+  ID_sv INT NOT NULL,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  ID_lop INT NULL,
+  ID_doi_tuong_hoc_phi INT NOT NULL DEFAULT 0,
+  ID_doi_tuong_hoc_phi_nganh2 INT NOT NULL DEFAULT 0,
+  PRIMARY KEY (ID_sv, Hoc_ky, Nam_hoc)
+);
+CREATE TABLE svDanhSachMienGiamHocPhi (
+  ID_sv INT NOT NULL,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  ID_thu_chi INT NOT NULL,
+  ID_lop INT NULL,
+  Phan_tram_mien_giam DOUBLE NOT NULL DEFAULT 0,
+  So_tien_mien_giam DECIMAL(18,0) NOT NULL DEFAULT 0,
+  Ghi_chu_mien_giam VARCHAR(500) NOT NULL DEFAULT '',
+  PRIMARY KEY (ID_sv, Hoc_ky, Nam_hoc, ID_thu_chi)
+);
+CREATE TABLE svDoiTuong (
+  ID_dt INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_dt VARCHAR(20) NOT NULL DEFAULT '',
+  Ten_dt VARCHAR(200) NOT NULL
+);
