@@ -229,3 +229,99 @@ CREATE TABLE svDoiTuong (
   Ma_dt VARCHAR(20) NOT NULL DEFAULT '',
   Ten_dt VARCHAR(200) NOT NULL
 );
+
+-- [6/15] catalogues: fee items (svLoaiThuChi; flags Hoc_phi, Kinh_phi_DT, Hoc_lai, Thi_lai pick the receipt kinds,
+-- Khoan_thu_ktx = dormitory item), per-credit rates (svMucHocPhiTinChi) and per-course credit rates
+-- (svMucHocPhiTinChiHocPhan), fee categories (svDoiTuongHocPhi), admission fees per year/programme/major
+-- (svKhoanThuNhapHoc), receipt series per year (svBienLaiHoaDon), receipt kinds (svLoaiThu, Loai_thu of
+-- svBienLaiThu) and the start number and series of each user per kind and Gian_thu (svBienLaiThuSoPhieu),
+-- banks for online payment (svNganHangThanhToanOnline).
+CREATE TABLE svLoaiThuChi (
+  ID_thu_chi INT AUTO_INCREMENT PRIMARY KEY,
+  Ten_thu_chi VARCHAR(200) NOT NULL,
+  So_tien DECIMAL(18,0) NOT NULL DEFAULT 0,
+  Thu_chi TINYINT(1) NOT NULL DEFAULT 1,
+  Hoc_phi TINYINT(1) NOT NULL DEFAULT 0,
+  Kinh_phi_DT TINYINT(1) NOT NULL DEFAULT 0,
+  Hoc_lai TINYINT(1) NOT NULL DEFAULT 0,
+  Thi_lai TINYINT(1) NOT NULL DEFAULT 0,
+  Khoan_thu_ktx TINYINT(1) NOT NULL DEFAULT 0
+);
+CREATE TABLE svDoiTuongHocPhi (
+  ID_doi_tuong_hoc_phi INT AUTO_INCREMENT PRIMARY KEY,
+  Ten_doi_tuong_hoc_phi VARCHAR(200) NOT NULL,
+  Ghi_chu VARCHAR(500) NOT NULL DEFAULT ''
+);
+CREATE TABLE svMucHocPhiTinChi (
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  ID_he INT NOT NULL,
+  Dot INT NOT NULL,
+  ID_doi_tuong_hoc_phi INT NOT NULL,
+  Nganh2 TINYINT(1) NOT NULL DEFAULT 0,
+  Hoc_lai TINYINT(1) NOT NULL DEFAULT 0,
+  Ngoai_gio TINYINT(1) NOT NULL DEFAULT 0,
+  Khoa_hoc INT NOT NULL DEFAULT 0,
+  Mien_giam TINYINT(1) NOT NULL DEFAULT 0,
+  Tinh_chat VARCHAR(50) NOT NULL DEFAULT '',
+  So_tien DECIMAL(18,0) NOT NULL DEFAULT 0,
+  So_tien_thuc_hanh DECIMAL(18,0) NOT NULL DEFAULT 0,
+  Bu_kinh_phi DECIMAL(18,0) NOT NULL DEFAULT 0,
+  PRIMARY KEY (Hoc_ky, Nam_hoc, ID_he, Dot, ID_doi_tuong_hoc_phi, Nganh2, Hoc_lai, Ngoai_gio, Khoa_hoc)
+);
+CREATE TABLE svMucHocPhiTinChiHocPhan (
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  ID_he INT NOT NULL,
+  Dot INT NOT NULL,
+  ID_doi_tuong_hoc_phi INT NOT NULL,
+  ID_mon INT NOT NULL,
+  So_tien DECIMAL(18,0) NOT NULL DEFAULT 0,
+  So_tien_thuc_hanh DECIMAL(18,0) NOT NULL DEFAULT 0,
+  PRIMARY KEY (Hoc_ky, Nam_hoc, ID_he, Dot, ID_doi_tuong_hoc_phi, ID_mon)
+);
+CREATE TABLE svKhoanThuNhapHoc (
+  Nam_hoc VARCHAR(20) NOT NULL,
+  ID_he INT NOT NULL,
+  ID_nganh INT NOT NULL,
+  ID_thu_chi INT NOT NULL,
+  So_tien DECIMAL(18,0) NOT NULL DEFAULT 0,
+  Chon_mac_dinh TINYINT(1) NOT NULL DEFAULT 0,
+  PRIMARY KEY (Nam_hoc, ID_he, ID_nganh, ID_thu_chi)
+);
+CREATE TABLE svBienLaiHoaDon (
+  Nam INT NOT NULL,
+  Ky_hieu_bien_lai VARCHAR(50) NOT NULL,
+  Ten_loai_bien_lai VARCHAR(200) NOT NULL DEFAULT '',
+  Ky_hieu_mau_bien_lai VARCHAR(50) NOT NULL DEFAULT '',
+  So_hoa_don_ton_tu INT NULL,
+  So_hoa_don_ton_den INT NULL,
+  So_hoa_don_phat_hanh_tu INT NULL,
+  So_hoa_don_phat_hanh_den INT NULL,
+  So_hoa_don_xoa_bo INT NULL,
+  Hoa_don_xoa_bo_so VARCHAR(500) NOT NULL DEFAULT '',
+  So_hoa_don_mat INT NULL,
+  Hoa_don_mat VARCHAR(500) NOT NULL DEFAULT '',
+  PRIMARY KEY (Nam, Ky_hieu_bien_lai)
+);
+CREATE TABLE svLoaiThu (
+  Loai_thu INT NOT NULL PRIMARY KEY,
+  Ten_loai_thu VARCHAR(100) NOT NULL
+);
+CREATE TABLE svBienLaiThuSoPhieu (
+  UserName VARCHAR(50) NOT NULL,
+  Loai_thu INT NOT NULL,
+  Gian_thu INT NOT NULL DEFAULT 0,
+  So_phieu_header VARCHAR(50) NOT NULL DEFAULT '',
+  So_phieu_bat_dau INT NOT NULL DEFAULT 1,
+  PRIMARY KEY (UserName, Loai_thu, Gian_thu)
+);
+CREATE TABLE svNganHangThanhToanOnline (
+  ID_ngan_hang INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_ngan_hang VARCHAR(20) NOT NULL DEFAULT '',
+  Ten_ngan_hang VARCHAR(200) NOT NULL,
+  So_tai_khoan VARCHAR(50) NOT NULL DEFAULT '',
+  Chu_tai_khoan VARCHAR(200) NOT NULL DEFAULT '',
+  Chi_nhanh VARCHAR(200) NOT NULL DEFAULT '',
+  Su_dung TINYINT(1) NOT NULL DEFAULT 1
+);

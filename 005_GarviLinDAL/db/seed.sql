@@ -71,3 +71,15 @@ INSERT INTO htThamSoHeThong (ID_phan_he, Ten_tham_so, Gia_tri, Mo_ta) VALUES
 (5, 'HoaDonDienTu_id_form_release', '', N'Mã mẫu phát hành'),
 (5, 'HoaDonDienTu_TieuDeMailXacNhan', N'Hóa đơn điện tử', N'Tiêu đề mail xác nhận'),
 (5, 'HoaDonDienTu_NoiDungMailXacNhan', N'Kính gửi anh/chị hóa đơn điện tử.', N'Nội dung mail xác nhận');
+
+-- [6/15] catalogues: receipt kinds (Loai_thu of a receipt; 0-3 as GarviLin.BLL.LoaiThu, 4-8 the course, major, re-exam and retake receipts)
+INSERT INTO svLoaiThu (Loai_thu, Ten_loai_thu) VALUES
+(0, N'Học phí và lệ phí'),
+(1, N'Học phí'),
+(2, N'Lệ phí'),
+(3, N'Kinh phí đào tạo'),
+(4, N'Học phí học phần'),
+(5, N'Học phí học phần ngành 1'),
+(6, N'Học phí học phần ngành 2'),
+(7, N'Lệ phí thi lại'),
+(8, N'Học phí học lại');
