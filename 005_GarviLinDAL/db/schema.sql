@@ -121,3 +121,36 @@ CREATE TABLE htThamSoHeThong (
   Mo_ta VARCHAR(500) NOT NULL DEFAULT '',
   UNIQUE KEY UQ_ThamSo (ID_phan_he, Ten_tham_so)
 );
+-- [5/15] reports: stored report layouts (C1Report XML by report name), titles and signers, print-menu settings
+CREATE TABLE htBaoCao (
+  ID_bao_cao INT AUTO_INCREMENT PRIMARY KEY,
+  ReportName VARCHAR(200) NOT NULL UNIQUE,
+  ReportNote LONGTEXT NOT NULL
+);
+-- UserID 0 = the unit's common row.
+CREATE TABLE htBaoCaoTieuDe (
+  ID_tieu_de INT AUTO_INCREMENT PRIMARY KEY,
+  ID_dv VARCHAR(20) NOT NULL,
+  UserID INT NOT NULL DEFAULT 0,
+  Tieu_de_ten_bo VARCHAR(300) NOT NULL DEFAULT '',
+  Tieu_de_Ten_truong VARCHAR(300) NOT NULL DEFAULT '',
+  Tieu_de_chuc_danh1 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_chuc_danh2 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_chuc_danh3 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_chuc_danh4 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_nguoi_ky1 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_nguoi_ky2 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_nguoi_ky3 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_nguoi_ky4 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_noi_ky VARCHAR(200) NOT NULL DEFAULT '',
+  UNIQUE KEY UQ_BaoCaoTieuDe (ID_dv, UserID)
+);
+-- One row per report of a screen's print menu (registered when the screen opens); Hien_thi = shown.
+CREATE TABLE htThietLapHienThiBaoCao (
+  ID_thiet_lap INT AUTO_INCREMENT PRIMARY KEY,
+  Form_name VARCHAR(100) NOT NULL,
+  Item_name VARCHAR(100) NOT NULL,
+  Item_text VARCHAR(300) NOT NULL DEFAULT '',
+  Hien_thi TINYINT(1) NOT NULL DEFAULT 1,
+  UNIQUE KEY UQ_ThietLap (Form_name, Item_name)
+);

@@ -1,0 +1,208 @@
+#!/usr/bin/env python3
+"""Writes the stored report layouts (htBaoCao rows of db/seed.sql, block "[5/15] reports: layouts").
+
+Each layout is the plainest working C1Report XML (see stubs/C1/C1Report.vb): a report header with the
+title fields that TaoBaoCaoMau fills, a page header of column labels, one detail field per column of the
+report's data, a footer with totals of the amount columns and the signature block, and page numbers.
+Usage: python3 scripts/gen_layouts.py   (rewrites the block in place)
+"""
+import os, re
+from xml.sax.saxutils import escape
+
+STUDENT = "Ma_sv Ho_ten Ngay_sinh Gioi_tinh Ten_lop"
+RECEIPTS = "So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Noi_dung Nguoi_thu Ghi_chu"
+LEPHI = "Ma_sv Ho_ten Ten_lop Thieu_thua_ky_truoc so_tien_nop So_tien_mien_giam So_tien_da_nop So_tien_tra_lai Thieu_thua Thieu_thua_cuoi_cung"
+TINCHI = "Ma_sv Ho_ten Ten_lop Thieu_thua_ky_truoc So_tien_phai_nop So_tien_mien_giam so_tien_nop So_tien_da_nop So_tien_tra_lai Thieu_thua Thieu_thua_cuoi_cung"
+MONTINCHI = "Ma_sv Ho_ten Ten_lop Ky_hieu Ten_mon So_tien_phai_nop So_tien_mien_giam So_tien_con_nop So_tien_bu_kinh_phi So_tien_da_nop Thieu_thua"
+NIENCHE = STUDENT + " So_tien_phai_nop Phan_tram_mien_giam So_tien_mien_giam So_tien_con_nop Ghi_chu"
+HOCPHITC = STUDENT + " Ten_doi_tuong_hoc_phi So_tin_chi_hoc_di So_tin_chi_hoc_lai So_tien_phai_nop Phan_tram_mien_giam So_tien_mien_giam So_tien_bu_kinh_phi So_tien_con_nop"
+CHUNGTU = "So_chung_tu Ngay_chung_tu Nguoi_nop Dia_chi Noi_dung So_tien"
+
+# name: (columns, options). Options: land = landscape; left = width kept for the fee columns that a
+# mdlBaoCaoTongHop builder adds to the right of the fixed ones; by = group columns (summary rows per
+# group, detail hidden); groups = group columns whose headers the builder fills.
+R = {
+    "BaoCaoTinhHinhSuDungHoaDon": ("Ten_loai_bien_lai Ky_hieu_mau_bien_lai Ky_hieu_bien_lai So_hoa_don_ton_tu So_hoa_don_ton_den So_hoa_don_phat_hanh_tu So_hoa_don_phat_hanh_den So_hoa_don_xoa_bo Hoa_don_xoa_bo_so So_hoa_don_mat Hoa_don_mat", {"land": 1}),
+    "BienLaiThuDanhSachChiTiet": (RECEIPTS, {"land": 1}),
+    "BienLaiThuDanhSachChiTietMau2": ("So_phieu Ngay_thu Ma_sv Ho_ten Ngay_sinh Ten_lop So_tien Noi_dung", {"land": 1}),
+    "BienLaiThuDanhSachChiTietMau3": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Nguoi_thu", {}),
+    "BienLaiThuDanhSachTongHopTheoHe": ("Ten_lop So_tien", {"by": ["Ten_lop"]}),
+    "BienLaiThuDanhSachTongHop": (RECEIPTS, {"land": 1}),
+    "BienLaiThuDanhSachTongHopKhoanThu": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Noi_dung So_tien_bang_chu", {"land": 1}),
+    "BienLaiThuDanhSachTongHopKhoanChi": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Noi_dung So_tien_bang_chu", {"land": 1}),
+    "BienLaiThuDanhSachChiTietKhoanThu": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 9015}),
+    "BienLaiThuDanhSachChiTietKhoanThuNhapHoc": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 9015}),
+    "BienLaiThuDanhSachChiTietKhoanThuTheoLop": ("Ten_lop", {"land": 1, "left": 2850, "groups": ["Ten_he", "Ten_khoa", "Ten_lop"]}),
+    "DanhSachTongHopBaoCaoThuChi": ("Ten_thu_chi So_tien_phai_nop So_tien_da_nop So_tien_hoan_tra So_tien_thieu", {}),
+    "DanhSachDoiTuongHocPhiChiTiet": (STUDENT + " Que_quan Ten_doi_tuong_hoc_phi Ten_loai_chi_tieu", {"land": 1}),
+    "DanhSachDoiTuongHocPhiTongHop": ("Ten_lop Ten_doi_tuong_hoc_phi", {"by": ["Ten_lop", "Ten_doi_tuong_hoc_phi"]}),
+    "DanhSachHoTroTienSinhHoatPhiChiTiet": ("Ma_sv Ho_ten Ten_lop", {"left": 6034}),
+    "DanhSachHoTroTienSinhHoatPhiChiTietMau2": ("Ma_sv Ho_ten Ngay_sinh", {"left": 6034}),
+    "DanhSachHoTroTienSinhHoatPhiTongHop": ("Ma_sv Ho_ten Ten_lop Ten_loai_chi_tieu So_tin_chi_dk " + " ".join("So_tien_thang%d" % m for m in range(1, 13)), {"land": 1}),
+    "Danhsachsinhviennoisinh": (STUDENT + " Noi_sinh", {}),
+    "DanhsachsinhviennoisinhNhieuLop": (STUDENT + " Noi_sinh", {}),
+    "DanhsachSinhVienSBD": ("SBD Ma_sv Ho_ten Ngay_sinh Ten_lop", {}),
+    "DanhsachsinhvienSBDNhieuLop": ("SBD Ma_sv Ho_ten Ngay_sinh Ten_lop", {}),
+    "DanhSachSinhVien": (STUDENT, {}),
+    "DanhSachSinhVienNhieuLop": (STUDENT, {}),
+    "DanhsachSinhVienTongDiem": ("Ma_sv Ho_ten Ngay_sinh Ten_lop Tong_diem", {}),
+    "DanhsachSinhVienTongDiemNhieuLop": ("Ma_sv Ho_ten Ngay_sinh Ten_lop Tong_diem", {}),
+    "DanhSachMienGiamChiTiet": (STUDENT + " Ten_dt Phan_tram_mien_giam So_tien_mien_giam Ghi_chu_mien_giam", {"land": 1}),
+    "DanhSachMienGiamTongHop": ("Ten_lop Ten_dt So_tien_mien_giam", {"by": ["Ten_lop", "Ten_dt"]}),
+    "PhieuThuHopDongDaoTao": (CHUNGTU, {}),
+    "PhieuChiHopDongDaoTao": (CHUNGTU, {}),
+    "DanhSachHopDongDaoTaoChungTu": (CHUNGTU + " Thu Chi", {"land": 1}),
+    "DanhSachHopDongDaoTao": ("So_HD Ngay_ky_hd Ma_lop Ten_lop Ngay_khai_giang So_hoc_vien Muc_hoc_phi Thanh_tien Tong_thu Da_thanh_toan So_tien_con_lai", {"land": 1}),
+    "BangTongHopCongNoPhaiThuCuaHocVien": ("So_HD Ngay_ky_hd Ten_lop Tong_thu Da_thanh_toan So_tien_con_lai Dot_thanh_toan So_tien_den_han Thoi_gian_den_han_thanh_toan", {"land": 1}),
+    "DanhSachSoTienMoLopTinChi": ("Ky_hieu Ten_mon So_tin_chi Ten_lop_tc So_sv_dang_ky Don_gia_tiet So_tien_lop_tin_chi Don_gia_nop_sv Ly_do", {"land": 1}),
+    "DanhSachKhoanThuChiTiet": (NIENCHE, {"land": 1}),
+    "DanhSachKhoanThuTongHop": ("Ten_lop So_tien_phai_nop So_tien_mien_giam So_tien_con_nop", {"by": ["Ten_lop"]}),
+    "DanhSachKhoanThuChiTietMienGiam": (NIENCHE, {"land": 1}),
+    "DanhSachKhoanThuChiTietNhieuKhoan": ("Ma_sv Ho_ten Ngay_sinh Ten_lop", {"land": 1, "left": 10084, "margin": 360}),
+    "DanhSachKhoanThuTongHopNhieuKhoanTheoLop": ("Ten_lop So_tien_phai_nop So_tien_mien_giam So_tien_con_nop", {"by": ["Ten_lop"]}),
+    "DanhSachKhoanThuTongHopNhieuKhoan": ("Ma_sv Ho_ten Ten_lop So_tien_phai_nop So_tien_mien_giam So_tien_con_nop", {}),
+    "DanhSachKhoanThuChiTietTinChi": (HOCPHITC, {"land": 1}),
+    "DanhSachKhoanThuTongHopTinChi": ("Ten_lop So_tien_phai_nop So_tien_mien_giam So_tien_bu_kinh_phi So_tien_con_nop", {"by": ["Ten_lop"]}),
+    "DanhSachKhoanThuTongHopTinChiKhoaHoc": ("Ten_lop So_tien_phai_nop So_tien_mien_giam So_tien_bu_kinh_phi So_tien_con_nop", {"by": ["Ten_lop"]}),
+    "DanhSachKhoanThuChiTietTinChiMienGiam": (STUDENT + " Ten_doi_tuong_hoc_phi So_tien_phai_nop Phan_tram_mien_giam So_tien_mien_giam", {"land": 1}),
+    "DanhSachKhoanThuChiTietTinChiHoTroHocPhi": (STUDENT + " So_tien_phai_nop So_tien_bu_kinh_phi So_tien_con_nop", {"land": 1}),
+    "DanhSachKhoanThuChiTietTinChiHoTroHocPhiMau2": ("Ma_sv Ho_ten Ten_lop So_tin_chi_hoc_di So_tien_bu_kinh_phi", {}),
+    "QuyetDinhThanhLapLop": ("Ten_lop So_sv Nien_khoa Ten_khoa Chuyen_nganh", {}),
+    "DanhSachTongHopHocPhiChiTietSinhVienMonTinChi": (MONTINCHI, {"land": 1}),
+    "DanhSachTongHopHocPhiChiTietSinhVienMonTinChiChuyenNganh": (MONTINCHI, {"land": 1}),
+    "DanhSachTongHopTheoMonTinChi": ("Ky_hieu Ten_mon So_tien_phai_nop So_tien_mien_giam So_tien_con_nop So_tien_bu_kinh_phi So_tien_da_nop Thieu_thua", {"land": 1, "by": ["Ky_hieu", "Ten_mon"]}),
+    "DanhSachTongHopHocPhiChiTietSinhVien": (TINCHI, {"land": 1}),
+    "DanhSachTongHopHocPhiChiTietSinhVienToanKhoa": (LEPHI, {"land": 1}),
+    "DanhSachTongHopTheoLop": ("Ten_lop Thieu_thua_ky_truoc So_tien_phai_nop So_tien_mien_giam so_tien_nop So_tien_da_nop So_tien_tra_lai Thieu_thua Thieu_thua_cuoi_cung", {"land": 1, "by": ["Ten_lop"]}),
+    "DanhSachTongHopTheoLopToanKhoa": ("Ten_lop Thieu_thua_ky_truoc so_tien_nop So_tien_mien_giam So_tien_da_nop So_tien_tra_lai Thieu_thua Thieu_thua_cuoi_cung", {"land": 1, "by": ["Ten_lop"]}),
+    "DanhSachTongHopTheoNopHocPhi": (LEPHI, {"land": 1}),
+    "DanhSachTongHopTheoNopLePhiLapThu": (LEPHI, {"land": 1}),
+    "GiayXacNhanHoanThanhNghiaVuTaiChinh": (None, {"letter": 1}),
+    "ThongTinTaiChinhSinhVien": ("Ten_thu_chi So_tien_phai_nop So_tien_mien_giam So_tien_bu_kinh_phi So_tien_con_nop So_tien_da_nop So_tien_hoan_tra So_tien_thieu_thua", {"land": 1, "student": 1}),
+    "ThongTinTaiChinhSinhVienPhaiNop": ("Hoc_ky Nam_hoc Ten_thu_chi So_tien_phai_nop So_tien_mien_giam So_tien_bu_kinh_phi So_tien_con_nop", {"land": 1}),
+    "ThongTinTaiChinhSinhVienBienLai": ("Hoc_ky Nam_hoc So_phieu Ngay_thu Nguoi_thu Ten_thu_chi So_tien_thuc_nop ThuCheck ChiCheck", {"land": 1}),
+    "ThongTinTaiChinhSinhVienHoTroHP": ("Hoc_ky Nam_hoc So_tin_chi_ho_tro Ten_thu_chi So_tien", {}),
+    "ThongTinTaiChinhSinhVienHoTroSHP": ("Thang Hoc_ky Nam_hoc Ten_thu_chi So_tien", {}),
+}
+
+LABEL = {
+    "Ma_sv": "Mã SV", "Ho_ten": "Họ và tên", "Ngay_sinh": "Ngày sinh", "Gioi_tinh": "Giới tính", "Ten_lop": "Lớp",
+    "Noi_sinh": "Nơi sinh", "Que_quan": "Quê quán", "SBD": "SBD", "Tong_diem": "Tổng điểm", "So_phieu": "Số phiếu",
+    "Ngay_thu": "Ngày thu", "So_tien": "Số tiền", "Noi_dung": "Nội dung", "Nguoi_thu": "Người thu", "Ghi_chu": "Ghi chú",
+    "Ten_thu_chi": "Khoản thu", "So_tien_phai_nop": "Phải nộp", "So_tien_mien_giam": "Miễn giảm", "So_tien_con_nop": "Còn nộp",
+    "So_tien_da_nop": "Đã nộp", "so_tien_nop": "Nộp kỳ này", "So_tien_tra_lai": "Trả lại", "So_tien_hoan_tra": "Hoàn trả",
+    "Thieu_thua": "Thiếu/thừa", "Thieu_thua_ky_truoc": "Thiếu/thừa kỳ trước", "Thieu_thua_cuoi_cung": "Thiếu/thừa cuối",
+    "So_tien_thieu_thua": "Thiếu/thừa", "So_tien_thieu": "Còn thiếu", "So_tien_bu_kinh_phi": "Hỗ trợ", "Phan_tram_mien_giam": "% miễn giảm",
+    "Ten_doi_tuong_hoc_phi": "Đối tượng học phí", "Ten_loai_chi_tieu": "Loại chỉ tiêu", "Ten_dt": "Đối tượng", "Hoc_ky": "Học kỳ",
+    "Nam_hoc": "Năm học", "Ky_hieu": "Ký hiệu", "Ten_mon": "Học phần", "So_tin_chi": "Số TC", "Thang": "Tháng",
+    "Ten_khoa": "Khoa", "Chuyen_nganh": "Chuyên ngành", "So_sv": "Số SV", "Nien_khoa": "Niên khóa", "So_tien_bang_chu": "Bằng chữ",
+}
+
+
+def label(c):
+    if c in LABEL:
+        return LABEL[c]
+    m = re.match(r"So_tien_thang(\d+)", c)
+    if m:
+        return "Tháng " + m.group(1)
+    s = c.replace("_", " ")
+    return s[:1].upper() + s[1:]
+
+
+def money(c):
+    return bool(re.match(r"(?i)(so_tien|thieu_thua|tong_thu|thanh_tien|muc_hoc_phi|da_thanh_toan|don_gia)", c))
+
+
+def fld(name, sec, text, x, y, w, h, calc=False, align=3, fmt="", size=11, bold=False, border=False):
+    a = [("Name", name), ("Section", sec)] + ([("Text", text)] if text else []) + ([("Calculated", -1)] if calc else [])
+    a += ([("Left", x)] if x else []) + ([("Top", y)] if y else []) + [("Width", w), ("Height", h)]
+    a += ([("Align", align)] if align != 3 else []) + ([("Format", fmt)] if fmt else [])
+    a += ([("FontSize", size)] if size != 11 else []) + ([("FontBold", -1)] if bold else []) + ([("BorderStyle", 1)] if border else [])
+    return "<Field %s/>" % " ".join('%s="%s"' % (k, escape(str(v), {'"': "&quot;"})) for k, v in a)
+
+
+def layout(name, cols, o):
+    land, margin = o.get("land"), o.get("margin", 720)
+    width = (16840 if land else 11907) - 2 * margin
+    groups = o.get("groups") or o.get("by") or []
+    fs, secs = [], {0: 320, 1: 2300, 2: 3000, 3: 520, 4: 300}
+    # report header: unit, school, titles
+    fs.append(fld("Tieu_de_ten_bo", 1, "", 0, 0, width // 2, 300, align=4))
+    fs.append(fld("Tieu_de_Ten_truong", 1, "", 0, 300, width // 2, 300, align=4, bold=True))
+    for i, (y, size) in enumerate([(800, 14), (1200, 12), (1550, 11), (1900, 11)], 1):
+        fs.append(fld("Tieu_de%d" % i, 1, "", 0, y, width, 350, align=4, size=size, bold=(i == 1)))
+    # signature block
+    q = width // 4
+    fs.append(fld("Tieu_de_noi_ky", 2, "", 2 * q, 700, 2 * q, 300, align=4))
+    for i in range(4):
+        fs.append(fld("Tieu_de_chuc_danh%d" % (i + 1), 2, "", i * q, 1050, q, 300, align=4, bold=True))
+        fs.append(fld("Tieu_de_nguoi_ky%d" % (i + 1), 2, "", i * q, 2400, q, 300, align=4, bold=True))
+    fs.append(fld("Trang", 4, '"Trang " & Page & "/" & Pages', 0, 0, width, 300, calc=True, align=5, size=9))
+    if o.get("letter"):
+        secs.update({0: 3200, 3: 0, 2: 3000})
+        lines = [('"Họ và tên: " & Ho_ten', ""), ('"Mã sinh viên: " & Ma_sv', ""), ('"Lớp: " & Ten_lop', ""),
+                 ('"Số tiền đã nộp: " & So_tien_da_nop', ""), ('"Thiếu/thừa: " & Thieu_thua_cuoi_cung', ""),
+                 ('"Đã hoàn thành nghĩa vụ tài chính với nhà trường."', "")]
+        for i, (t, _) in enumerate(lines):
+            fs.append(fld("Dong%d" % (i + 1), 0, t, 600, 200 + i * 450, width - 1200, 400, calc=True, size=12))
+        return xml(name, land, margin, [], secs, fs)
+    cols = cols.split()
+    left = o.get("left")
+    avail = (left if left else width)
+    w = avail // len(cols)
+    size = 9 if len(cols) > 9 or w < 1100 else 10
+    by = o.get("by")
+    row_sec = 0
+    if by:   # one summary row per group (its footer), no detail rows
+        secs[0] = 0
+        row_sec = 6 + 2 * (len(by) - 1)
+        secs[row_sec] = 320
+    if o.get("groups"):
+        for k in range(len(groups)):
+            secs[5 + 2 * k] = 0
+            secs[6 + 2 * k] = 0
+        secs[9] = 320
+        secs[0] = 0
+        row_sec = 9
+    if o.get("student"):
+        secs[1] = 3000
+        for i, c in enumerate(["Ma_sv", "Ho_ten", "Ten_lop"]):
+            fs.append(fld("SV_" + c, 1, '"%s: " & %s' % (label(c), c), i * (width // 3), 2350, width // 3, 350, calc=True))
+    for i, c in enumerate(cols):
+        x = i * w
+        fs.append(fld("H_" + c, 3, label(c), x, 0, w, 520, align=4, size=size, bold=True, border=True))
+        summed = money(c) and (by or o.get("groups"))
+        text = "SUM(%s)" % c if summed else c
+        fs.append(fld(c, row_sec, text, x, 0, w, 320, calc=True, align=5 if money(c) else 3,
+                      fmt="#,##0" if money(c) else "", size=size, border=True))
+        if money(c):
+            fs.append(fld("Tong_" + c, 2, "SUM(%s)" % c, x, 0, w, 320, calc=True, align=5, fmt="#,##0", size=size, bold=True, border=True))
+        elif i == 0:
+            fs.append(fld("Cong", 2, "Cộng", x, 0, w, 320, align=4, size=size, bold=True, border=True))
+    return xml(name, land, margin, groups, secs, fs)
+
+
+def xml(name, land, margin, groups, secs, fs):
+    s = "<Reports><Report><Name>%s</Name><Layout Orientation=\"%d\"%s/>" % (name, 2 if land else 1, "".join(
+        ' %s="%d"' % (m, margin) for m in ("MarginLeft", "MarginTop", "MarginRight", "MarginBottom") if margin != 720))
+    if groups:
+        s += "<Groups>" + "".join('<Group GroupBy="%s"/>' % g for g in groups) + "</Groups>"
+    s += "<Sections>" + "".join('<Section Type="%d" Height="%d"/>' % (t, h) for t, h in sorted(secs.items()) if h) + "</Sections>"
+    return s + "<Fields>" + "".join(fs) + "</Fields></Report></Reports>"
+
+
+def main():
+    root = os.path.join(os.path.dirname(os.path.abspath(__file__)), "..")
+    path = os.path.join(root, "005_GarviLinDAL", "db", "seed.sql")
+    head = "-- [5/15] reports: layouts (written by scripts/gen_layouts.py)\n"
+    rows = ",\n".join("('%s', '%s')" % (n, layout(n, c, o).replace("'", "''")) for n, (c, o) in sorted(R.items()))
+    block = head + "INSERT INTO htBaoCao (ReportName, ReportNote) VALUES\n" + rows + ";\n-- [5/15] reports: layouts end\n"
+    s = open(path, encoding="utf-8").read()
+    m = re.search(re.escape(head) + r".*?-- \[5/15\] reports: layouts end\n", s, re.S)
+    s = s[:m.start()] + block + s[m.end():] if m else s.rstrip("\n") + "\n\n" + block
+    open(path, "w", encoding="utf-8").write(s)
+    print(len(R), "layouts")
+
+
+if __name__ == "__main__":
+    main()

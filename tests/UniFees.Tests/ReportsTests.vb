@@ -1,0 +1,203 @@
+Imports GarviLin.DAL.DBManager
+Imports UniFees
+
+Public Class ReportsTests
+    ''' <summary>
+    ''' Runs show inside a message-box closer, closes the preview when it opens, and returns the text of every
+    ''' page that frmReportView rendered (Nothing when it rendered none).
+    ''' </summary>
+    Private Shared Function Preview(ByVal show As Action(Of frmReportView), ByRef box As MsgBoxCloser) As String
+        Dim frm As New frmReportView
+        Dim t As New Timer With {.Interval = 40}
+        AddHandler t.Tick, Sub()
+                               If frm.Visible AndAlso frm.Modal Then frm.DialogResult = DialogResult.Cancel
+                           End Sub
+        box = New MsgBoxCloser()
+        t.Start()
+        Using box
+            show(frm)
+        End Using
+        t.Dispose()
+        If frm.Pages Is Nothing Then Return Nothing
+        Return String.Join(vbLf, frm.Pages.Select(Function(p) p.Text))
+    End Function
+
+    Private Shared Function Students(ByVal n As Integer) As DataTable
+        Dim dt As New DataTable
+        dt.Columns.Add("Ma_sv", GetType(String))
+        dt.Columns.Add("Ho_ten", GetType(String))
+        dt.Columns.Add("Ngay_sinh", GetType(Date))
+        dt.Columns.Add("Gioi_tinh", GetType(String))
+        dt.Columns.Add("Ten_lop", GetType(String))
+        Dim tag As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        For i As Integer = 1 To n
+            dt.Rows.Add("SV" & tag & i.ToString("000"), "Nguyễn Văn " & i, New Date(2005, 3, i Mod 28 + 1), "Nam", "K1")
+        Next
+        Return dt
+    End Function
+
+    <Fact>
+    Public Sub NamedReport_RendersTitlesAndEveryRowOnPages()
+        TestLogin.SignInAdmin()
+        Dim dt As DataTable = Students(60)
+        Dim box As MsgBoxCloser = Nothing
+        Dim text As String = Preview(Sub(frm) frm.ShowDialog("DanhSachSinhVien", dt.DefaultView, "DANH SÁCH SINH VIÊN", "Lớp K1", "", "", False), box)
+        Assert.Equal(0, box.Count)
+        Assert.NotNull(text)
+        Assert.Contains("DANH SÁCH SINH VIÊN", text)
+        Assert.Contains("Lớp K1", text)
+        Assert.Contains("HIỆU TRƯỞNG", text)
+        Assert.Contains("Hà Nội, Ngày " & Now.Day & " tháng " & Now.Month & " năm " & Now.Year, text)
+        For Each r As DataRow In dt.Rows
+            Assert.Contains(r("Ma_sv").ToString(), text)
+        Next
+        Assert.Contains("04/03/2005", text)
+        Assert.Contains("Trang 1/2", text)
+        Assert.Contains("Trang 2/2", text)
+    End Sub
+
+    <Fact>
+    Public Sub SummaryByClass_SumsTheAmountsOfEachClass()
+        TestLogin.SignInAdmin()
+        Dim dt As New DataTable
+        For Each c As String In {"Ma_sv", "Ho_ten", "Ten_lop"}
+            dt.Columns.Add(c, GetType(String))
+        Next
+        For Each c As String In {"So_tien_phai_nop", "So_tien_da_nop"}
+            dt.Columns.Add(c, GetType(Decimal))
+        Next
+        dt.Rows.Add("A1", "An", "Lớp B", 1000000D, 400000D)
+        dt.Rows.Add("A2", "Bình", "Lớp A", 2000000D, 2000000D)
+        dt.Rows.Add("A3", "Chi", "Lớp B", 500000D, 100000D)
+        Dim box As MsgBoxCloser = Nothing
+        Dim text As String = Preview(Sub(frm) frm.ShowDialog("DanhSachTongHopTheoLop", dt, "TỔNG HỢP THEO LỚP", "", "", "", False), box)
+        Dim lines As String() = text.Split(CChar(vbLf))
+        ' Class A first, then class B with 1,500,000 due and 500,000 paid; the grand total below.
+        Assert.True(Array.IndexOf(lines, "Lớp A") < Array.IndexOf(lines, "Lớp B"))
+        Assert.Contains("1,500,000", text)
+        Assert.Contains("500,000", text)
+        Assert.Contains("3,500,000", text)
+        Assert.DoesNotContain("Bình", text)
+    End Sub
+
+    <Fact>
+    Public Sub FeeItemReport_GetsOneColumnPerFeeItem()
+        TestLogin.SignInAdmin()
+        Dim dv As DataView = Students(3).DefaultView
+        dv.Table.Columns.Add("So_phieu")
+        dv.Table.Columns.Add("KT11", GetType(Decimal))
+        dv.Table.Columns.Add("KT12", GetType(Decimal))
+        For i As Integer = 0 To 2
+            dv.Table.Rows(i)("KT11") = 1500000D
+            dv.Table.Rows(i)("KT12") = 250000D * (i + 1)
+        Next
+        Dim dtKhoanThu As New DataTable
+        dtKhoanThu.Columns.Add("ID_thu_chi")
+        dtKhoanThu.Columns.Add("Ten_thu_chi")
+        dtKhoanThu.Rows.Add("11", "Học phí kỳ 1")
+        dtKhoanThu.Rows.Add("12", "Bảo hiểm y tế")
+        Dim c1r As New C1.C1Report.C1Report
+        TaoBaoCaoBienLaiThuDanhSachChiTietKhoanThu(c1r, 5640, 9015, 0, 590, "BienLaiThuDanhSachChiTietKhoanThu", dv, "DANH SÁCH BIÊN LAI THU", "", "", dtKhoanThu)
+        Dim box As MsgBoxCloser = Nothing
+        Dim text As String = Preview(Sub(frm)
+                                         Assert.True(frm.CheckExist_BaoCao("BienLaiThuDanhSachChiTietKhoanThu"))
+                                         frm.ShowDialog(c1r)
+                                     End Sub, box)
+        Assert.Contains("Học phí kỳ 1", text)
+        Assert.Contains("Bảo hiểm y tế", text)
+        Assert.Contains("750,000", text)
+        Assert.Contains("4,500,000", text)   ' total of KT11
+        Assert.Contains("1,500,000", text)   ' total of KT12 and each KT11 cell
+        Assert.Equal(2, c1r.Sections(C1.C1Report.SectionTypeEnum.Detail).Fields.Where(Function(f) f.Name.StartsWith("1KT")).Count())
+    End Sub
+
+    <Fact>
+    Public Sub ReportWithoutStoredLayout_IsRefusedWithAMessage()
+        TestLogin.SignInAdmin()
+        Dim box As MsgBoxCloser = Nothing
+        Dim text As String = Preview(Sub(frm)
+                                         Assert.False(frm.CheckExist_BaoCao("KhongCoMauNay"))
+                                         frm.ShowDialog("KhongCoMauNay", Students(1), "", "", "", "", False)
+                                     End Sub, box)
+        Assert.Null(text)
+        Assert.Contains("Chưa có mẫu báo cáo ""KhongCoMauNay""", box.LastText)
+    End Sub
+
+    <Fact>
+    Public Sub TitlesSavedInTieuDeBaoCao_AppearOnTheNextReport()
+        Dim user As String = TestUsers.CreateUser("Mk@12345", "533:TSX")
+        Assert.True(mdlLogin.DangNhap(user, "Mk@12345"))
+        mdlCommon.gFunctionID = 533
+        Dim school As String = "TRƯỜNG THỬ " & user.ToUpper()
+        Using frm As New frmTieuDeBaoCao, box As New MsgBoxCloser()
+            frm.Show()
+            Assert.Equal("TRƯỜNG ĐẠI HỌC", frm.txtTieu_de_Ten_truong.Text)   ' the unit's common row
+            Assert.True(frm.chkDung_chung.Checked)
+            frm.chkDung_chung.Checked = False
+            frm.txtTieu_de_Ten_truong.Text = school
+            frm.txtTieu_de_nguoi_ky4.Text = "Trần Văn Ký"
+            frm.cmdSave.PerformClick()
+            Assert.Contains("Đã lưu", box.LastText)
+        End Using
+        Dim b As MsgBoxCloser = Nothing
+        Dim text As String = Preview(Sub(f) f.ShowDialog("DanhSachSinhVien", Students(2), "DS", "", "", "", False), b)
+        Assert.Contains(school, text)
+        Assert.Contains("Trần Văn Ký", text)
+        ' Only this user's reports change: the administrator still gets the common row.
+        TestLogin.SignInAdmin()
+        text = Preview(Sub(f) f.ShowDialog("DanhSachSinhVien", Students(2), "DS", "", "", "", False), b)
+        Assert.DoesNotContain(school, text)
+        Assert.Contains("TRƯỜNG ĐẠI HỌC", text)
+    End Sub
+
+    <Fact>
+    Public Sub ThreeReportForm_PrintsEachGivenReportAndSkipsAnEmptyPair()
+        TestLogin.SignInAdmin()
+        Dim hp As New DataTable
+        hp.Columns.Add("Hoc_ky") : hp.Columns.Add("Nam_hoc") : hp.Columns.Add("So_tien", GetType(Decimal))
+        hp.Rows.Add("1", "2025-2026", 1234000D)
+        Dim shp As DataTable = hp.Clone()
+        shp.Columns.Add("Thang")
+        shp.Rows.Add("2", "2025-2026", 567000D, "9")
+        Dim box As MsgBoxCloser = Nothing
+        Dim frmShown As frmReportView = Nothing
+        Dim text As String = Preview(Sub(frm)
+                                         frmShown = frm
+                                         frm.ShowDialog("ThongTinTaiChinhSinhVienHoTroHP", hp.DefaultView, "ThongTinTaiChinhSinhVienHoTroSHP", shp.DefaultView, "", Nothing, "BÁO CÁO HỖ TRỢ", "", "", "", False)
+                                     End Sub, box)
+        Assert.Equal(2, frmShown.Reports.Count)
+        Assert.Contains("1,234,000", text)
+        Assert.Contains("567,000", text)
+    End Sub
+
+    <Fact>
+    Public Sub PrintMenu_HidesTheReportsSwitchedOffInThietLapHienThiBaoCao()
+        TestLogin.SignInAdmin(534)
+        Dim formName As String = "frmThu" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim MakeForm = Function()
+                           Dim f As New Form With {.Name = formName}
+                           Dim ts As New ToolStrip
+                           Dim cmdPrint As New ToolStripDropDownButton("In")
+                           cmdPrint.DropDownItems.Add(New ToolStripMenuItem("Báo cáo tổng hợp") With {.Name = "cmdTongHop"})
+                           cmdPrint.DropDownItems.Add(New ToolStripMenuItem("Báo cáo chi tiết") With {.Name = "cmdChiTiet"})
+                           ts.Items.Add(cmdPrint)
+                           f.Controls.Add(ts)
+                           ThietLapHienThiBaoCao(cmdPrint, Nothing)
+                           Return cmdPrint
+                       End Function
+        Dim first As ToolStripDropDownButton = MakeForm()
+        Assert.True(first.DropDownItems(1).Available)
+        Using frm As New frmThietLapHienThiBaoCao, box As New MsgBoxCloser()
+            frm.Show()
+            Dim dt As DataTable = CType(frm.grdBaoCao.DataSource, DataTable)
+            Dim row As DataRow = dt.Select("Form_name='" & formName & "' AND Item_name='cmdChiTiet'").Single()
+            Assert.Equal("Báo cáo chi tiết", row("Item_text"))
+            row("Hien_thi") = False
+            frm.cmdSave.PerformClick()
+            Assert.Contains("Đã lưu 1", box.LastText)
+        End Using
+        Dim again As ToolStripDropDownButton = MakeForm()
+        Assert.True(again.DropDownItems(0).Available)
+        Assert.False(again.DropDownItems(1).Available)
+    End Sub
+End Class
