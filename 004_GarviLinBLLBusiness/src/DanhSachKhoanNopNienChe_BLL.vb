@@ -1,0 +1,53 @@
+Imports GarviLin.DAL.DBManager
+''' <summary>
+''' Annual-system amounts due per student, term, year, instalment (Dot) and fee item. The last key argument
+''' (Loai) is the sixth key part the screens pass, always 0. The lists carry the exemption applied when read.
+''' </summary>
+Public Class DanhSachKhoanNopNienChe_BLL
+    Public Function Load_DanhMucLoaiThuChi_List() As DataTable
+        Return New DanhSachKhoanNopNienChe_DAL().Load_DanhMucLoaiThuChi_List()
+    End Function
+
+    ''' <summary>The fee item's default amount (0 when none).</summary>
+    Public Function Load_so_tien_khoan_nop(ByVal ID_thu_chi As Integer) As Long
+        Return New DanhSachKhoanNopNienChe_DAL().Load_so_tien_khoan_nop(ID_thu_chi)
+    End Function
+
+    Public Function Load_DanhSachKhoanNopNienChe_List(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_thu_chi As Integer, ByVal dsID_lop As String, ByVal Loai As Integer) As DataTable
+        Return New DanhSachKhoanNopNienChe_DAL().Load_DanhSachKhoanNopNienChe_List(Hoc_ky, Nam_hoc, Dot, ID_thu_chi, dsID_lop, Loai)
+    End Function
+
+    Public Function Load_DanhSachKhoanNopNienCheChuaXacDinh_List(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_thu_chi As Integer, ByVal dsID_lop As String) As DataTable
+        Return New DanhSachKhoanNopNienChe_DAL().Load_DanhSachKhoanNopNienCheChuaXacDinh_List(Hoc_ky, Nam_hoc, Dot, ID_thu_chi, dsID_lop)
+    End Function
+
+    ''' <summary>Amounts due of the students following a second major of the programmes in Loai_sv (comma list of ID_dt).</summary>
+    Public Function Load_DanhSachKhoanNopNienChe_List_Nganh2(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_thu_chi As Integer, ByVal Loai_sv As String, ByVal Loai As Integer) As DataTable
+        Return New DanhSachKhoanNopNienChe_DAL().Load_DanhSachKhoanNopNienChe_List_Nganh2(Hoc_ky, Nam_hoc, Dot, ID_thu_chi, Loai_sv, Loai)
+    End Function
+
+    Public Function Load_DanhSachKhoanNopNienCheChuaXacDinh_List_Nganh2(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_thu_chi As Integer, ByVal Loai_sv As String) As DataTable
+        Return New DanhSachKhoanNopNienChe_DAL().Load_DanhSachKhoanNopNienCheChuaXacDinh_List_Nganh2(Hoc_ky, Nam_hoc, Dot, ID_thu_chi, Loai_sv)
+    End Function
+
+    Public Function CheckExist_svDanhSachKhoanNopNienChe(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_sv As Integer, ByVal ID_thu_chi As Integer, ByVal Loai As Integer) As Boolean
+        Return New DanhSachKhoanNopNienChe_DAL().CheckExist_DanhSachKhoanNopNienChe(Hoc_ky, Nam_hoc, Dot, ID_sv, ID_thu_chi, Loai)
+    End Function
+
+    Public Function Insert_DanhSachKhoanNopNienChe(ByVal obj As Entity.Entity.DanhSachKhoanNopNienChe) As Integer
+        Return New DanhSachKhoanNopNienChe_DAL().Insert_DanhSachKhoanNopNienChe(obj)
+    End Function
+
+    ''' <summary>The key in the order of CheckExist and Delete (Hoc_ky, Nam_hoc, Dot, ID_sv, ID_thu_chi, Loai); the entity carries the new values.</summary>
+    Public Function Update_DanhSachKhoanNopNienChe(ByVal obj As Entity.Entity.DanhSachKhoanNopNienChe, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_sv As Integer, ByVal ID_thu_chi As Integer, ByVal Loai As Integer) As Integer
+        Return New DanhSachKhoanNopNienChe_DAL().Update_DanhSachKhoanNopNienChe(obj, Hoc_ky, Nam_hoc, Dot, ID_sv, ID_thu_chi, Loai)
+    End Function
+
+    Public Function Delete_DanhSachKhoanNopNienChe(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_sv As Integer, ByVal ID_thu_chi As Integer, ByVal Loai As Integer) As Integer
+        Return New DanhSachKhoanNopNienChe_DAL().Delete_DanhSachKhoanNopNienChe(Hoc_ky, Nam_hoc, Dot, ID_sv, ID_thu_chi, Loai)
+    End Function
+
+    Public Function Coppy_DanhSachKhoanNopNienChe(ByVal Hoc_ky_old As Integer, ByVal Nam_hoc_old As String, ByVal Hoc_ky_new As Integer, ByVal Nam_hoc_new As String, ByVal ID_thu_chi As Integer) As Integer
+        Return New DanhSachKhoanNopNienChe_DAL().Coppy_DanhSachKhoanNopNienChe(Hoc_ky_old, Nam_hoc_old, Hoc_ky_new, Nam_hoc_new, ID_thu_chi)
+    End Function
+End Class
