@@ -110,6 +110,7 @@ Public Class frmNhapMienGiamExcel
                 Dim dt As New DataTable
                 dt = data.GetDataTable(xlsFileName, cmbChonFile.Text, 1)
                 Me.grdViewSinhVien.DataSource = dt
+                txtSo_sv.Text = dt.Rows.Count
                 If dt.Columns.Count > 0 Then
                     For i As Integer = 0 To dt.Columns.Count - 1
                         ' Names are added in column order, so a combo's SelectedIndex equals the
@@ -191,7 +192,13 @@ Public Class frmNhapMienGiamExcel
             ' columns. They are appended after the sheet columns, so the mapped column indexes
             ' stay valid.
             dt = CapNhatIDSinhVien(dt)
+            Dim sKhong_co As String = ""
             For i As Integer = 0 To dt.Rows.Count - 1
+                ' A code that is not found is skipped and reported, not saved with student 0.
+                If CInt(dt.Rows(i)("ID_sv")) = 0 Then
+                    If dt.Rows(i)("Ma_sv").ToString.Trim <> "" Then sKhong_co += dt.Rows(i)("Ma_sv").ToString + "; "
+                    Continue For
+                End If
                 Dim ods As New DanhSachMienGiamHocPhi
                 ods.ID_sv = dt.Rows(i)("ID_sv")
                 ods.ID_lop = dt.Rows(i)("ID_lop")
@@ -231,7 +238,7 @@ Public Class frmNhapMienGiamExcel
             SaveLog(mdlEnumNConst.LoaiSuKien.Them, Note)
             Call Load_danh_sach_sinhvien_miengiam()
             Me.Cursor = Cursors.Default
-            Call Thongbao("Đã thêm danh sách miễn giảm thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Call Thongbao("Đã thêm danh sách miễn giảm thành công !" & If(sKhong_co = "", "", vbCrLf & "Không tìm thấy mã sinh viên (không nhập): " & sKhong_co), MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
             Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
