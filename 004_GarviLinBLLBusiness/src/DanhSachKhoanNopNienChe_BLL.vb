@@ -1,7 +1,7 @@
 Imports GarviLin.DAL.DBManager
 ''' <summary>
 ''' Annual-system amounts due per student, term, year, instalment (Dot) and fee item. The last key argument
-''' (Loai) is the sixth key part the screens pass, always 0. The lists carry the exemption applied when read.
+''' (Loai) is the sixth key part: 0 = first major, 1 = second major. The lists carry the exemption applied when read.
 ''' </summary>
 Public Class DanhSachKhoanNopNienChe_BLL
     Public Function Load_DanhMucLoaiThuChi_List() As DataTable

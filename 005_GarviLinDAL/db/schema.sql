@@ -256,7 +256,7 @@ CREATE TABLE svDangKyTinChi (
   KEY IX_DangKy (Hoc_ky, Nam_hoc, Dot, ID_sv)
 );
 -- Annual-system amounts due: gross So_tien per student, term, year, instalment (Dot) and fee item;
--- Loai_khoan_nop is the sixth key part the callers pass (always 0). Exemptions are applied when read.
+-- Loai_khoan_nop: the sixth key part, 0 = first major, 1 = second major. Exemptions are applied when read.
 CREATE TABLE svDanhSachKhoanNopNienChe (
   ID INT AUTO_INCREMENT PRIMARY KEY,
   ID_sv INT NOT NULL,

@@ -7,6 +7,8 @@ Namespace Entity
         Public Property Nam_hoc As String = ""
         Public Property Dot As Integer = 1
         Public Property ID_thu_chi As Integer
+        ''' <summary>The sixth key part: 0 = first major, 1 = second major (frmLapDanhSachKhoanThuNienCheNganh2).</summary>
+        Public Property Loai_khoan_nop As Integer
         Public Property So_tien As Long
         Public Property Ghi_chu As String = ""
     End Class

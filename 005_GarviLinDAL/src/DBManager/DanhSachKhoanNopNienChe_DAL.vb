@@ -22,15 +22,19 @@ Namespace DBManager
         End Function
 
         ''' <summary>The amounts due of one fee item for the students that studentCond picks (a condition on s).</summary>
+        Private Shared Function DoiTuong(ByVal Loai As Integer) As String
+            Return If(Loai = 1, "dt.ID_doi_tuong_hoc_phi_nganh2", "dt.ID_doi_tuong_hoc_phi")
+        End Function
+
         Private Function Load_List(ByVal studentCond As String, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_thu_chi As Integer, ByVal Loai As Integer) As DataTable
-            Dim sql As String = "SELECT " & SinhVienCols & ", dt.ID_doi_tuong_hoc_phi, dm.Ten_doi_tuong_hoc_phi," &
+            Dim sql As String = "SELECT " & SinhVienCols & ", " & DoiTuong(Loai) & " AS ID_doi_tuong_hoc_phi, dm.Ten_doi_tuong_hoc_phi," &
                 " k.So_tien AS So_tien_phai_nop, IFNULL(m.Phan_tram_mien_giam,0) AS Phan_tram_mien_giam," &
                 " LEAST(k.So_tien, ROUND(k.So_tien*IFNULL(m.Phan_tram_mien_giam,0)/100)+IFNULL(m.So_tien_mien_giam,0)) AS So_tien_mien_giam," &
                 " k.So_tien-LEAST(k.So_tien, ROUND(k.So_tien*IFNULL(m.Phan_tram_mien_giam,0)/100)+IFNULL(m.So_tien_mien_giam,0)) AS So_tien_con_nop," &
                 " k.Ghi_chu, k.Ngay_cap_nhat" &
                 " FROM svDanhSachKhoanNopNienChe k INNER JOIN svSinhVien s ON s.ID_sv=k.ID_sv INNER JOIN svLop l ON l.ID_lop=s.ID_lop" &
                 " LEFT JOIN svDanhSachDoiTuongHocPhi dt ON dt.ID_sv=k.ID_sv AND dt.Hoc_ky=k.Hoc_ky AND dt.Nam_hoc=k.Nam_hoc" &
-                " LEFT JOIN svDoiTuongHocPhi dm ON dm.ID_doi_tuong_hoc_phi=dt.ID_doi_tuong_hoc_phi" &
+                " LEFT JOIN svDoiTuongHocPhi dm ON dm.ID_doi_tuong_hoc_phi=" & DoiTuong(Loai) &
                 " LEFT JOIN svDanhSachMienGiamHocPhi m ON m.ID_sv=k.ID_sv AND m.Hoc_ky=k.Hoc_ky AND m.Nam_hoc=k.Nam_hoc AND m.ID_thu_chi=k.ID_thu_chi" &
                 " WHERE k.Hoc_ky=@Hoc_ky AND k.Nam_hoc=@Nam_hoc AND k.Dot=@Dot AND k.ID_thu_chi=@ID_thu_chi AND k.Loai_khoan_nop=@Loai AND " & studentCond &
                 " ORDER BY s.Ma_sv"
@@ -38,14 +42,14 @@ Namespace DBManager
         End Function
 
         ''' <summary>Students that studentCond picks and that have no amount due of the item for the term and instalment.</summary>
-        Private Function Load_ChuaXacDinh(ByVal studentCond As String, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_thu_chi As Integer) As DataTable
-            Dim sql As String = "SELECT " & SinhVienCols & ", IF(IFNULL(s.Thoi_hoc,0)=0,1,0) AS Dang_hoc, dt.ID_doi_tuong_hoc_phi, dm.Ten_doi_tuong_hoc_phi" &
+        Private Function Load_ChuaXacDinh(ByVal studentCond As String, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_thu_chi As Integer, ByVal Loai As Integer) As DataTable
+            Dim sql As String = "SELECT " & SinhVienCols & ", IF(IFNULL(s.Thoi_hoc,0)=0,1,0) AS Dang_hoc, " & DoiTuong(Loai) & " AS ID_doi_tuong_hoc_phi, dm.Ten_doi_tuong_hoc_phi" &
                 " FROM svSinhVien s INNER JOIN svLop l ON l.ID_lop=s.ID_lop" &
                 " LEFT JOIN svDanhSachDoiTuongHocPhi dt ON dt.ID_sv=s.ID_sv AND dt.Hoc_ky=@Hoc_ky AND dt.Nam_hoc=@Nam_hoc" &
-                " LEFT JOIN svDoiTuongHocPhi dm ON dm.ID_doi_tuong_hoc_phi=dt.ID_doi_tuong_hoc_phi" &
+                " LEFT JOIN svDoiTuongHocPhi dm ON dm.ID_doi_tuong_hoc_phi=" & DoiTuong(Loai) &
                 " WHERE " & studentCond & " AND NOT EXISTS (SELECT 1 FROM svDanhSachKhoanNopNienChe k WHERE k.ID_sv=s.ID_sv AND k.Hoc_ky=@Hoc_ky" &
-                " AND k.Nam_hoc=@Nam_hoc AND k.Dot=@Dot AND k.ID_thu_chi=@ID_thu_chi) ORDER BY s.Ma_sv"
-            Return DBHelper.ExecuteDataTable(sql, DBHelper.P("@Hoc_ky", Hoc_ky), DBHelper.P("@Nam_hoc", Nam_hoc), DBHelper.P("@Dot", Dot), DBHelper.P("@ID_thu_chi", ID_thu_chi))
+                " AND k.Nam_hoc=@Nam_hoc AND k.Dot=@Dot AND k.ID_thu_chi=@ID_thu_chi AND k.Loai_khoan_nop=@Loai) ORDER BY s.Ma_sv"
+            Return DBHelper.ExecuteDataTable(sql, DBHelper.P("@Hoc_ky", Hoc_ky), DBHelper.P("@Nam_hoc", Nam_hoc), DBHelper.P("@Dot", Dot), DBHelper.P("@ID_thu_chi", ID_thu_chi), DBHelper.P("@Loai", Loai))
         End Function
 
         Private Shared Function CondLop(ByVal dsID_lop As String) As String
@@ -66,11 +70,11 @@ Namespace DBManager
         End Function
 
         Public Function Load_DanhSachKhoanNopNienCheChuaXacDinh_List(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_thu_chi As Integer, ByVal dsID_lop As String) As DataTable
-            Return Load_ChuaXacDinh(CondLop(dsID_lop), Hoc_ky, Nam_hoc, Dot, ID_thu_chi)
+            Return Load_ChuaXacDinh(CondLop(dsID_lop), Hoc_ky, Nam_hoc, Dot, ID_thu_chi, 0)
         End Function
 
         Public Function Load_DanhSachKhoanNopNienCheChuaXacDinh_List_Nganh2(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_thu_chi As Integer, ByVal dsID_dt As String) As DataTable
-            Return Load_ChuaXacDinh(CondNganh2(dsID_dt), Hoc_ky, Nam_hoc, Dot, ID_thu_chi)
+            Return Load_ChuaXacDinh(CondNganh2(dsID_dt), Hoc_ky, Nam_hoc, Dot, ID_thu_chi, 1)
         End Function
 
         Public Function CheckExist_DanhSachKhoanNopNienChe(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_sv As Integer, ByVal ID_thu_chi As Integer, ByVal Loai As Integer) As Boolean
@@ -79,9 +83,9 @@ Namespace DBManager
 
         Public Function Insert_DanhSachKhoanNopNienChe(ByVal obj As Entity.Entity.DanhSachKhoanNopNienChe) As Integer
             Return DBHelper.ExecuteInsert("INSERT INTO svDanhSachKhoanNopNienChe (ID_sv, ID_lop, Hoc_ky, Nam_hoc, Dot, ID_thu_chi, Loai_khoan_nop, So_tien, Ghi_chu, Ngay_cap_nhat)" &
-                " VALUES (@ID_sv, @ID_lop, @Hoc_ky, @Nam_hoc, @Dot, @ID_thu_chi, 0, @So_tien, @Ghi_chu, NOW())",
+                " VALUES (@ID_sv, @ID_lop, @Hoc_ky, @Nam_hoc, @Dot, @ID_thu_chi, @Loai, @So_tien, @Ghi_chu, NOW())",
                 DBHelper.P("@ID_sv", obj.ID_sv), DBHelper.P("@ID_lop", obj.ID_lop), DBHelper.P("@Hoc_ky", obj.Hoc_ky), DBHelper.P("@Nam_hoc", obj.Nam_hoc),
-                DBHelper.P("@Dot", obj.Dot), DBHelper.P("@ID_thu_chi", obj.ID_thu_chi), DBHelper.P("@So_tien", obj.So_tien), DBHelper.P("@Ghi_chu", If(obj.Ghi_chu, "")))
+                DBHelper.P("@Dot", obj.Dot), DBHelper.P("@ID_thu_chi", obj.ID_thu_chi), DBHelper.P("@Loai", obj.Loai_khoan_nop), DBHelper.P("@So_tien", obj.So_tien), DBHelper.P("@Ghi_chu", If(obj.Ghi_chu, "")))
         End Function
 
         Public Function Update_DanhSachKhoanNopNienChe(ByVal obj As Entity.Entity.DanhSachKhoanNopNienChe, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_sv As Integer, ByVal ID_thu_chi As Integer, ByVal Loai As Integer) As Integer

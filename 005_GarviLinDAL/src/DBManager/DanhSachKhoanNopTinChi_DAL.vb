@@ -7,6 +7,8 @@ Namespace DBManager
     Public Class DanhSachKhoanNopTinChi_DAL
         Private Const KEY As String = "Hoc_ky=@Hoc_ky AND Nam_hoc=@Nam_hoc AND Dot=@Dot AND ID_sv=@ID_sv"
         Private Const CHARGED As String = "d.Da_duyet=1 AND d.Thi_lai=0"
+        ''' <summary>The student's fee category for the registration: that of the second major for a second-major course.</summary>
+        Private Const DOI_TUONG As String = "IFNULL(IF(d.Chuyen_nganh2=1, dt.ID_doi_tuong_hoc_phi_nganh2, dt.ID_doi_tuong_hoc_phi),0)"
 
         Private Shared Function KeyParams(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_sv As Integer) As MySqlConnector.MySqlParameter()
             Return {DBHelper.P("@Hoc_ky", Hoc_ky), DBHelper.P("@Nam_hoc", Nam_hoc), DBHelper.P("@Dot", Dot), DBHelper.P("@ID_sv", ID_sv)}
@@ -61,9 +63,9 @@ Namespace DBManager
                 " INNER JOIN svSinhVien s ON s.ID_sv=d.ID_sv INNER JOIN svLop l ON l.ID_lop=s.ID_lop" &
                 " LEFT JOIN svDanhSachDoiTuongHocPhi dt ON dt.ID_sv=s.ID_sv AND dt.Hoc_ky=d.Hoc_ky AND dt.Nam_hoc=d.Nam_hoc" &
                 " LEFT JOIN svMucHocPhiTinChiHocPhan hp ON hp.Hoc_ky=d.Hoc_ky AND hp.Nam_hoc=d.Nam_hoc AND hp.Dot=d.Dot AND hp.ID_he=@ID_he" &
-                "   AND hp.ID_doi_tuong_hoc_phi=IFNULL(dt.ID_doi_tuong_hoc_phi,0) AND hp.ID_mon=d.ID_mon" &
+                "   AND hp.ID_doi_tuong_hoc_phi=" & DOI_TUONG & " AND hp.ID_mon=d.ID_mon" &
                 " LEFT JOIN svMucHocPhiTinChi r ON r.Hoc_ky=d.Hoc_ky AND r.Nam_hoc=d.Nam_hoc AND r.Dot=d.Dot AND r.ID_he=@ID_he" &
-                "   AND r.ID_doi_tuong_hoc_phi=IFNULL(dt.ID_doi_tuong_hoc_phi,0) AND r.Nganh2=d.Chuyen_nganh2 AND r.Hoc_lai=d.Hoc_lai" &
+                "   AND r.ID_doi_tuong_hoc_phi=" & DOI_TUONG & " AND r.Nganh2=d.Chuyen_nganh2 AND r.Hoc_lai=d.Hoc_lai" &
                 "   AND r.Ngoai_gio=IF(@NgoaiGio, d.Ngoai_gio, 0) AND r.Khoa_hoc=IF(@KhoaHoc, l.Khoa_hoc, 0)" &
                 " LEFT JOIN svDanhSachMienGiamHocPhi m ON m.ID_sv=d.ID_sv AND m.Hoc_ky=d.Hoc_ky AND m.Nam_hoc=d.Nam_hoc AND m.ID_thu_chi=@ID_thu_chi" &
                 " WHERE " & CHARGED & " AND d.Hoc_ky=@Hoc_ky AND d.Nam_hoc=@Nam_hoc AND d.Dot=@Dot AND s.ID_lop IN (" & Ids(dsID_lop) & ")" &
@@ -75,10 +77,11 @@ Namespace DBManager
         ''' <summary>A student's registrations of the term and round, as the registration dialog shows them.</summary>
         Public Function Load_DanhSachKhoanNopTinChiMonDangKy(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_sv As Integer) As DataTable
             Return DBHelper.ExecuteDataTable("SELECT mh.Ky_hieu, mh.Ten_mon, mh.So_tin_chi, mh.He_so, d.Hoc_lai, d.Chuyen_nganh2, d.Ngoai_gio, l.Khoa_hoc, l.Khoa_hoc AS Khoa_hoc2," &
-                " IFNULL(dm.Ten_doi_tuong_hoc_phi,'') AS Ten_doi_tuong_hoc_phi, IFNULL(dm.Ten_doi_tuong_hoc_phi,'') AS Ten_doi_tuong_hoc_phi_nganh2" &
+                " IFNULL(dm.Ten_doi_tuong_hoc_phi,'') AS Ten_doi_tuong_hoc_phi, IFNULL(dm2.Ten_doi_tuong_hoc_phi,'') AS Ten_doi_tuong_hoc_phi_nganh2" &
                 " FROM svDangKyTinChi d INNER JOIN svMonHoc mh ON mh.ID_mon=d.ID_mon INNER JOIN svSinhVien s ON s.ID_sv=d.ID_sv INNER JOIN svLop l ON l.ID_lop=s.ID_lop" &
                 " LEFT JOIN svDanhSachDoiTuongHocPhi dt ON dt.ID_sv=s.ID_sv AND dt.Hoc_ky=d.Hoc_ky AND dt.Nam_hoc=d.Nam_hoc" &
                 " LEFT JOIN svDoiTuongHocPhi dm ON dm.ID_doi_tuong_hoc_phi=dt.ID_doi_tuong_hoc_phi" &
+                " LEFT JOIN svDoiTuongHocPhi dm2 ON dm2.ID_doi_tuong_hoc_phi=dt.ID_doi_tuong_hoc_phi_nganh2" &
                 " WHERE d.Hoc_ky=@Hoc_ky AND d.Nam_hoc=@Nam_hoc AND d.Dot=@Dot AND d.ID_sv=@ID_sv ORDER BY mh.Ky_hieu", KeyParams(Hoc_ky, Nam_hoc, Dot, ID_sv))
         End Function
 

@@ -1,0 +1,173 @@
+Imports GarviLin.BLL.Business
+Imports GarviLin.DAL.DBManager
+Imports GarviLin.Entity.Entity
+
+''' <summary>[8/15] Amounts due: annual and credit fee lists, course pricing, retake fees, credit-class costs, debts.</summary>
+Public Class AmountsDueTests
+    ''' <summary>A class with students, fee items and the rest a test needs, all with unique names.</summary>
+    Private Class Du_lieu
+        Public ReadOnly Tag As String = Guid.NewGuid().ToString("N").Substring(0, 8)
+        Public ReadOnly Nam_hoc As String = "20" & (10 + New Random().Next(80)).ToString() & "-" & Guid.NewGuid().ToString("N").Substring(0, 4)
+        Public ID_lop As Integer
+
+        Public Function Lop(Optional ByVal Khoa_hoc As Integer = 15, Optional ByVal ID_dt As Object = Nothing) As Integer
+            ID_lop = DBHelper.ExecuteInsert("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt) VALUES (@t, 1, 1, @kh, 1, @dt)",
+                DBHelper.P("@t", "Lop" & Tag & Khoa_hoc), DBHelper.P("@kh", Khoa_hoc), DBHelper.P("@dt", ID_dt))
+            Return ID_lop
+        End Function
+        Public Function SinhVien(ByVal Ho_ten As String) As Integer
+            Return DBHelper.ExecuteInsert("INSERT INTO svSinhVien (Ma_sv, Ho_ten, Ngay_sinh, ID_lop) VALUES (@m, @t, '2005-03-15', @l)",
+                DBHelper.P("@m", Ho_ten & Tag), DBHelper.P("@t", Ho_ten), DBHelper.P("@l", ID_lop))
+        End Function
+        Public Function KhoanThu(ByVal So_tien As Long, Optional ByVal flag As String = "Hoc_phi") As Integer
+            Return DBHelper.ExecuteInsert("INSERT INTO svLoaiThuChi (Ten_thu_chi, So_tien, Thu_chi, " & flag & ") VALUES (@t, @s, 1, 1)",
+                DBHelper.P("@t", "Khoan" & Tag & flag), DBHelper.P("@s", So_tien))
+        End Function
+        Public Function DoiTuong(ByVal ten As String) As Integer
+            Return DBHelper.ExecuteInsert("INSERT INTO svDoiTuongHocPhi (Ten_doi_tuong_hoc_phi) VALUES (@t)", DBHelper.P("@t", ten & Tag))
+        End Function
+        Public Sub XepDoiTuong(ByVal ID_sv As Integer, ByVal ID_dt As Integer, Optional ByVal ID_dt_nganh2 As Integer = 0)
+            DBHelper.ExecuteNonQuery("INSERT INTO svDanhSachDoiTuongHocPhi (ID_sv, Hoc_ky, Nam_hoc, ID_doi_tuong_hoc_phi, ID_doi_tuong_hoc_phi_nganh2) VALUES (@sv, 1, @nh, @d, @d2)",
+                DBHelper.P("@sv", ID_sv), DBHelper.P("@nh", Nam_hoc), DBHelper.P("@d", ID_dt), DBHelper.P("@d2", ID_dt_nganh2))
+        End Sub
+        Public Sub MienGiam(ByVal ID_sv As Integer, ByVal ID_thu_chi As Integer, ByVal phan_tram As Double, ByVal so_tien As Long)
+            DBHelper.ExecuteNonQuery("INSERT INTO svDanhSachMienGiamHocPhi (ID_sv, Hoc_ky, Nam_hoc, ID_thu_chi, Phan_tram_mien_giam, So_tien_mien_giam) VALUES (@sv, 1, @nh, @tc, @p, @s)",
+                DBHelper.P("@sv", ID_sv), DBHelper.P("@nh", Nam_hoc), DBHelper.P("@tc", ID_thu_chi), DBHelper.P("@p", phan_tram), DBHelper.P("@s", so_tien))
+        End Sub
+        Public Function Mon(ByVal ky_hieu As String, ByVal tin_chi As Double) As Integer
+            Return DBHelper.ExecuteInsert("INSERT INTO svMonHoc (Ky_hieu, Ten_mon, So_tin_chi) VALUES (@k, @t, @tc)",
+                DBHelper.P("@k", ky_hieu & Tag), DBHelper.P("@t", "Môn " & ky_hieu), DBHelper.P("@tc", tin_chi))
+        End Function
+        Public Sub DangKy(ByVal ID_sv As Integer, ByVal ID_mon As Integer, Optional ByVal Hoc_lai As Boolean = False, Optional ByVal Nganh2 As Boolean = False,
+                          Optional ByVal Thi_lai As Boolean = False, Optional ByVal Da_duyet As Boolean = True, Optional ByVal ID_lop_tc As Object = Nothing)
+            DBHelper.ExecuteNonQuery("INSERT INTO svDangKyTinChi (ID_sv, Hoc_ky, Nam_hoc, Dot, ID_mon, ID_lop_tc, Hoc_lai, Thi_lai, Chuyen_nganh2, Da_duyet) VALUES (@sv, 1, @nh, 1, @m, @tc, @hl, @tl, @n2, @dd)",
+                DBHelper.P("@sv", ID_sv), DBHelper.P("@nh", Nam_hoc), DBHelper.P("@m", ID_mon), DBHelper.P("@tc", ID_lop_tc), DBHelper.P("@hl", Hoc_lai),
+                DBHelper.P("@tl", Thi_lai), DBHelper.P("@n2", Nganh2), DBHelper.P("@dd", Da_duyet))
+        End Sub
+        Public Sub MucTinChi(ByVal ID_dt As Integer, ByVal Nganh2 As Boolean, ByVal Hoc_lai As Boolean, ByVal So_tien As Long, Optional ByVal Bu_kinh_phi As Long = 0)
+            DBHelper.ExecuteNonQuery("INSERT INTO svMucHocPhiTinChi (Hoc_ky, Nam_hoc, ID_he, Dot, ID_doi_tuong_hoc_phi, Nganh2, Hoc_lai, Ngoai_gio, Khoa_hoc, So_tien, Bu_kinh_phi, Tinh_chat)" &
+                " VALUES (1, @nh, 1, 1, @d, @n2, @hl, 0, 0, @s, @b, 'LT')", DBHelper.P("@nh", Nam_hoc), DBHelper.P("@d", ID_dt), DBHelper.P("@n2", Nganh2),
+                DBHelper.P("@hl", Hoc_lai), DBHelper.P("@s", So_tien), DBHelper.P("@b", Bu_kinh_phi))
+        End Sub
+        Public Sub MucHocPhan(ByVal ID_dt As Integer, ByVal ID_mon As Integer, ByVal So_tien As Long)
+            DBHelper.ExecuteNonQuery("INSERT INTO svMucHocPhiTinChiHocPhan (Hoc_ky, Nam_hoc, ID_he, Dot, ID_doi_tuong_hoc_phi, ID_mon, So_tien) VALUES (1, @nh, 1, 1, @d, @m, @s)",
+                DBHelper.P("@nh", Nam_hoc), DBHelper.P("@d", ID_dt), DBHelper.P("@m", ID_mon), DBHelper.P("@s", So_tien))
+        End Sub
+    End Class
+
+    ''' <summary>Until [6/15] lands its fee-item, fee-category and rate tables (svLoaiThuChi, svDoiTuongHocPhi, svMucHocPhiTinChi[HocPhan]).</summary>
+    Private Const CanDanhMuc As String = "needs the catalogue tables of [6/15]"
+
+    Private Shared Function Dong(ByVal dt As DataTable, ByVal filter As String) As DataRow
+        Dim rows() As DataRow = dt.Select(filter)
+        Assert.Single(rows)
+        Return rows(0)
+    End Function
+
+    <Fact(Skip:=CanDanhMuc)>
+    Public Sub NienChe_Them_CapNhat_MienGiam_Xoa()
+        Dim d As New Du_lieu
+        d.Lop()
+        Dim sv1 As Integer = d.SinhVien("An"), sv2 As Integer = d.SinhVien("Binh")
+        Dim kt As Integer = d.KhoanThu(1200000)
+        d.MienGiam(sv2, kt, 10, 50000)
+        Dim bll As New DanhSachKhoanNopNienChe_BLL
+        Assert.Equal(1200000L, bll.Load_so_tien_khoan_nop(kt))
+        For Each sv As Integer In {sv1, sv2}
+            Assert.False(bll.CheckExist_svDanhSachKhoanNopNienChe(1, d.Nam_hoc, 2, sv, kt, 0))
+            bll.Insert_DanhSachKhoanNopNienChe(New DanhSachKhoanNopNienChe With {.ID_sv = sv, .ID_lop = d.ID_lop, .Hoc_ky = 1, .Nam_hoc = d.Nam_hoc, .Dot = 2, .ID_thu_chi = kt, .So_tien = 1000000})
+        Next
+        bll.Update_DanhSachKhoanNopNienChe(New DanhSachKhoanNopNienChe With {.ID_lop = d.ID_lop, .So_tien = 1100000, .Ghi_chu = "sửa"}, 1, d.Nam_hoc, 2, sv1, kt, 0)
+
+        Dim ds As DataTable = bll.Load_DanhSachKhoanNopNienChe_List(1, d.Nam_hoc, 2, kt, d.ID_lop.ToString(), 0)
+        Assert.Equal(2, ds.Rows.Count)
+        Dim an As DataRow = Dong(ds, "ID_sv=" & sv1)
+        Assert.Equal(1100000L, CLng(an("So_tien_con_nop")))
+        Assert.Equal("sửa", an("Ghi_chu"))
+        ' 10 % of 1,000,000 plus the fixed 50,000.
+        Dim binh As DataRow = Dong(ds, "ID_sv=" & sv2)
+        Assert.Equal(150000L, CLng(binh("So_tien_mien_giam")))
+        Assert.Equal(850000L, CLng(binh("So_tien_con_nop")))
+        Assert.Empty(bll.Load_DanhSachKhoanNopNienCheChuaXacDinh_List(1, d.Nam_hoc, 2, kt, d.ID_lop.ToString()).Rows)
+        ' The second major (sixth key part 1) is a list of its own.
+        Assert.Empty(bll.Load_DanhSachKhoanNopNienChe_List(1, d.Nam_hoc, 2, kt, d.ID_lop.ToString(), 1).Rows)
+
+        bll.Delete_DanhSachKhoanNopNienChe(1, d.Nam_hoc, 2, sv2, kt, 0)
+        Assert.Equal(sv2, CInt(Dong(bll.Load_DanhSachKhoanNopNienCheChuaXacDinh_List(1, d.Nam_hoc, 2, kt, d.ID_lop.ToString()), "1=1")("ID_sv")))
+    End Sub
+
+    <Fact(Skip:=CanDanhMuc)>
+    Public Sub TinChi_DinhGia_HaiSinhVien()
+        Dim d As New Du_lieu
+        d.Lop()
+        Dim sv1 As Integer = d.SinhVien("Chau"), sv2 As Integer = d.SinhVien("Dung")
+        Dim kt As Integer = d.KhoanThu(0)
+        Dim chinh As Integer = d.DoiTuong("Chính quy"), n2 As Integer = d.DoiTuong("Ngành 2")
+        d.XepDoiTuong(sv1, chinh, n2) : d.XepDoiTuong(sv2, chinh)
+        Dim m1 As Integer = d.Mon("A", 3), m2 As Integer = d.Mon("B", 2), m3 As Integer = d.Mon("C", 2.5)
+        d.MucTinChi(chinh, False, False, 300000, 10000)
+        d.MucTinChi(n2, True, True, 450000)
+        d.MucHocPhan(chinh, m3, 500000)
+        ' Chau: a second-major retake of A; Dung: A and B first time, C at its own course rate, an unapproved and a re-exam registration.
+        d.DangKy(sv1, m1, Hoc_lai:=True, Nganh2:=True)
+        d.DangKy(sv2, m1) : d.DangKy(sv2, m2) : d.DangKy(sv2, m3)
+        d.DangKy(sv2, d.Mon("D", 4), Da_duyet:=False) : d.DangKy(sv2, d.Mon("E", 4), Thi_lai:=True)
+        d.MienGiam(sv2, kt, 50, 100000)
+
+        Dim bll As New DanhSachKhoanNopTinChi_BLL
+        Dim gia As DataTable = bll.DanhSachKhoanNopTinChiMonDangKy_Load_List(1, 1, d.Nam_hoc, 1, d.ID_lop.ToString(), kt, False, False)
+        Assert.Equal(4, gia.Rows.Count)
+        Dim chau As DataRow = Dong(gia, "ID_sv=" & sv1)
+        Assert.True(CBool(chau("Hoc_lai")) AndAlso CBool(chau("Chuyen_nganh2")))
+        Assert.Equal(1350000, CInt(chau("So_tien_phai_nop")))
+        Assert.Equal(0, CInt(chau("So_tien_mien_giam")))
+        ' 50 % of each course, then the fixed 100,000 from the first course on.
+        Dim a As DataRow = Dong(gia, "ID_sv=" & sv2 & " AND ID_mon=" & m1)
+        Assert.Equal(900000, CInt(a("So_tien_phai_nop")))
+        Assert.Equal(550000, CInt(a("So_tien_mien_giam")))
+        Assert.Equal(350000, CInt(a("So_tien_con_nop")))
+        Assert.Equal(30000, CInt(a("So_tien_bu_kinh_phi")))
+        Dim c As DataRow = Dong(gia, "ID_sv=" & sv2 & " AND ID_mon=" & m3)
+        Assert.Equal(500000, CInt(c("Don_gia")))
+        Assert.Equal(1250000, CInt(c("So_tien_phai_nop")))
+        Assert.Equal(625000, CInt(c("So_tien_mien_giam")))
+        Assert.Equal(550000 + 300000 + 625000, CInt(c("So_tien_mien_giam_max")))
+
+        Dim tong As DataTable = bll.DanhSachKhoanNopTinChiTongHopDangKy_Load_List(1, d.Nam_hoc, 1, d.ID_lop.ToString(), kt, False, False)
+        Dim dung As DataRow = Dong(tong, "ID_sv=" & sv2)
+        Assert.Equal(7.5, CDbl(dung("So_tin_chi_hoc_di")))
+        Assert.Equal(4.0, CDbl(dung("So_tin_chi_chua_duyet")))
+        Assert.Equal(0.0, CDbl(Dong(tong, "ID_sv=" & sv1)("So_tin_chi_hoc_di")))
+    End Sub
+
+    <Fact>
+    Public Sub NoHocPhi_LietKe_Xoa()
+        Dim d As New Du_lieu
+        d.Lop()
+        Dim sv As Integer = d.SinhVien("Em")
+        Dim bll As New DanhSachNoHocPhiNienChe_BLL
+        bll.Insert_DanhSachNoHocPhiNienChe(New DanhSachNoHocPhiNienChe With {.ID_sv = sv, .Hoc_ky = 2, .Nam_hoc = d.Nam_hoc, .So_tien_no = 750000})
+        Assert.True(bll.CheckExist_svDanhSachNoHocPhiNienChe(sv, 2, d.Nam_hoc))
+        Assert.Equal(750000L, CLng(Dong(bll.Load_DanhSachNoHocPhiNienChe(d.ID_lop.ToString(), 2, d.Nam_hoc), "1=1")("So_tien_no")))
+        bll.Delete_DanhSachNoHocPhiNienChe(sv, 2, d.Nam_hoc)
+        Assert.Empty(bll.Load_DanhSachNoHocPhiNienChe(d.ID_lop.ToString(), 2, d.Nam_hoc).Rows)
+    End Sub
+
+    <Fact>
+    Public Sub LopTinChi_SoSinhVien_LuuSoTien()
+        Dim d As New Du_lieu
+        d.Lop()
+        Dim ky As Integer = DBHelper.ExecuteInsert("INSERT INTO svHocKyDangKy (Hoc_ky, Nam_hoc, Dot) VALUES (1, @nh, 1)", DBHelper.P("@nh", d.Nam_hoc))
+        Dim m As Integer = d.Mon("LTC", 3)
+        Dim tc As Integer = DBHelper.ExecuteInsert("INSERT INTO svLopTinChi (Ky_dang_ky, ID_mon, Ten_lop_tc, ID_he, Tong_so_tiet, So_sv_min) VALUES (@k, @m, 'N01', 1, 45, 2)",
+            DBHelper.P("@k", ky), DBHelper.P("@m", m))
+        d.DangKy(d.SinhVien("Giang"), m, ID_lop_tc:=tc) : d.DangKy(d.SinhVien("Hai"), m, ID_lop_tc:=tc)
+        Assert.Contains(d.Nam_hoc, Dong(New HocKyDangKy_BLL().DanhMucHocKyDangKy(), "Ky_dang_ky=" & ky)("Ten_ky_dang_ky").ToString())
+
+        Dim bll As New LopTinChi_BLL(0)
+        Assert.Equal(2, CInt(Dong(bll.Load_LopSVDangKyTinChi(ky, 1, 0, 0, 0, 0), "ID_lop_tc=" & tc)("So_sv_dang_ky")))
+        Assert.Empty(bll.Load_LopSVDangKyTinChi(ky, 2, 0, 0, 0, 0).Rows)
+        bll.Update_SoTienLopTC(tc, 100000, 4500000, 2250000)
+        Assert.Equal(2250000, CInt(Dong(bll.Load_LopSVDangKyTinChi(ky, 0, 0, 0, 0, 0), "1=1")("Don_gia_nop_sv")))
+    End Sub
+End Class
