@@ -8,11 +8,15 @@ Public Class AmountsDueTests
     Private Class Du_lieu
         Public ReadOnly Tag As String = Guid.NewGuid().ToString("N").Substring(0, 8)
         Public ReadOnly Nam_hoc As String = "20" & (10 + New Random().Next(80)).ToString() & "-" & Guid.NewGuid().ToString("N").Substring(0, 4)
-        Public ID_lop As Integer
+        Public ID_lop, ID_he As Integer
 
+        ''' <summary>A class of a programme, faculty and specialisation of its own (other tests count the classes they see).</summary>
         Public Function Lop(Optional ByVal Khoa_hoc As Integer = 15, Optional ByVal ID_dt As Object = Nothing) As Integer
-            ID_lop = DBHelper.ExecuteInsert("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt) VALUES (@t, 1, 1, @kh, 1, @dt)",
-                DBHelper.P("@t", "Lop" & Tag & Khoa_hoc), DBHelper.P("@kh", Khoa_hoc), DBHelper.P("@dt", ID_dt))
+            ID_he = DBHelper.ExecuteInsert("INSERT INTO svHe (Ten_he) VALUES (@t)", DBHelper.P("@t", "He" & Tag))
+            Dim khoa As Integer = DBHelper.ExecuteInsert("INSERT INTO svKhoa (Ten_khoa) VALUES (@t)", DBHelper.P("@t", "Khoa" & Tag))
+            Dim cn As Integer = DBHelper.ExecuteInsert("INSERT INTO svChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (@t, 0)", DBHelper.P("@t", "CN" & Tag))
+            ID_lop = DBHelper.ExecuteInsert("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt) VALUES (@t, @h, @k, @kh, @cn, @dt)",
+                DBHelper.P("@t", "Lop" & Tag & Khoa_hoc), DBHelper.P("@h", ID_he), DBHelper.P("@k", khoa), DBHelper.P("@kh", Khoa_hoc), DBHelper.P("@cn", cn), DBHelper.P("@dt", ID_dt))
             Return ID_lop
         End Function
         Public Function SinhVien(ByVal Ho_ten As String) As Integer
@@ -46,12 +50,12 @@ Public Class AmountsDueTests
         End Sub
         Public Sub MucTinChi(ByVal ID_dt As Integer, ByVal Nganh2 As Boolean, ByVal Hoc_lai As Boolean, ByVal So_tien As Long, Optional ByVal Bu_kinh_phi As Long = 0)
             DBHelper.ExecuteNonQuery("INSERT INTO svMucHocPhiTinChi (Hoc_ky, Nam_hoc, ID_he, Dot, ID_doi_tuong_hoc_phi, Nganh2, Hoc_lai, Ngoai_gio, Khoa_hoc, So_tien, Bu_kinh_phi, Tinh_chat)" &
-                " VALUES (1, @nh, 1, 1, @d, @n2, @hl, 0, 0, @s, @b, 'LT')", DBHelper.P("@nh", Nam_hoc), DBHelper.P("@d", ID_dt), DBHelper.P("@n2", Nganh2),
+                " VALUES (1, @nh, @h, 1, @d, @n2, @hl, 0, 0, @s, @b, 'LT')", DBHelper.P("@nh", Nam_hoc), DBHelper.P("@h", ID_he), DBHelper.P("@d", ID_dt), DBHelper.P("@n2", Nganh2),
                 DBHelper.P("@hl", Hoc_lai), DBHelper.P("@s", So_tien), DBHelper.P("@b", Bu_kinh_phi))
         End Sub
         Public Sub MucHocPhan(ByVal ID_dt As Integer, ByVal ID_mon As Integer, ByVal So_tien As Long)
-            DBHelper.ExecuteNonQuery("INSERT INTO svMucHocPhiTinChiHocPhan (Hoc_ky, Nam_hoc, ID_he, Dot, ID_doi_tuong_hoc_phi, ID_mon, So_tien) VALUES (1, @nh, 1, 1, @d, @m, @s)",
-                DBHelper.P("@nh", Nam_hoc), DBHelper.P("@d", ID_dt), DBHelper.P("@m", ID_mon), DBHelper.P("@s", So_tien))
+            DBHelper.ExecuteNonQuery("INSERT INTO svMucHocPhiTinChiHocPhan (Hoc_ky, Nam_hoc, ID_he, Dot, ID_doi_tuong_hoc_phi, ID_mon, So_tien) VALUES (1, @nh, @h, 1, @d, @m, @s)",
+                DBHelper.P("@nh", Nam_hoc), DBHelper.P("@h", ID_he), DBHelper.P("@d", ID_dt), DBHelper.P("@m", ID_mon), DBHelper.P("@s", So_tien))
         End Sub
     End Class
 
@@ -115,7 +119,7 @@ Public Class AmountsDueTests
         d.MienGiam(sv2, kt, 50, 100000)
 
         Dim bll As New DanhSachKhoanNopTinChi_BLL
-        Dim gia As DataTable = bll.DanhSachKhoanNopTinChiMonDangKy_Load_List(1, 1, d.Nam_hoc, 1, d.ID_lop.ToString(), kt, False, False)
+        Dim gia As DataTable = bll.DanhSachKhoanNopTinChiMonDangKy_Load_List(d.ID_he, 1, d.Nam_hoc, 1, d.ID_lop.ToString(), kt, False, False)
         Assert.Equal(4, gia.Rows.Count)
         Dim chau As DataRow = Dong(gia, "ID_sv=" & sv1)
         Assert.True(CBool(chau("Hoc_lai")) AndAlso CBool(chau("Chuyen_nganh2")))
@@ -159,14 +163,14 @@ Public Class AmountsDueTests
         d.Lop()
         Dim ky As Integer = DBHelper.ExecuteInsert("INSERT INTO svHocKyDangKy (Hoc_ky, Nam_hoc, Dot) VALUES (1, @nh, 1)", DBHelper.P("@nh", d.Nam_hoc))
         Dim m As Integer = d.Mon("LTC", 3)
-        Dim tc As Integer = DBHelper.ExecuteInsert("INSERT INTO svLopTinChi (Ky_dang_ky, ID_mon, Ten_lop_tc, ID_he, Tong_so_tiet, So_sv_min) VALUES (@k, @m, 'N01', 1, 45, 2)",
-            DBHelper.P("@k", ky), DBHelper.P("@m", m))
+        Dim tc As Integer = DBHelper.ExecuteInsert("INSERT INTO svLopTinChi (Ky_dang_ky, ID_mon, Ten_lop_tc, ID_he, Tong_so_tiet, So_sv_min) VALUES (@k, @m, 'N01', @h, 45, 2)",
+            DBHelper.P("@k", ky), DBHelper.P("@m", m), DBHelper.P("@h", d.ID_he))
         d.DangKy(d.SinhVien("Giang"), m, ID_lop_tc:=tc) : d.DangKy(d.SinhVien("Hai"), m, ID_lop_tc:=tc)
         Assert.Contains(d.Nam_hoc, Dong(New HocKyDangKy_BLL().DanhMucHocKyDangKy(), "Ky_dang_ky=" & ky)("Ten_ky_dang_ky").ToString())
 
         Dim bll As New LopTinChi_BLL(0)
-        Assert.Equal(2, CInt(Dong(bll.Load_LopSVDangKyTinChi(ky, 1, 0, 0, 0, 0), "ID_lop_tc=" & tc)("So_sv_dang_ky")))
-        Assert.Empty(bll.Load_LopSVDangKyTinChi(ky, 2, 0, 0, 0, 0).Rows)
+        Assert.Equal(2, CInt(Dong(bll.Load_LopSVDangKyTinChi(ky, d.ID_he, 0, 0, 0, 0), "ID_lop_tc=" & tc)("So_sv_dang_ky")))
+        Assert.Empty(bll.Load_LopSVDangKyTinChi(ky, d.ID_he + 1, 0, 0, 0, 0).Rows)
         bll.Update_SoTienLopTC(tc, 100000, 4500000, 2250000)
         Assert.Equal(2250000, CInt(Dong(bll.Load_LopSVDangKyTinChi(ky, 0, 0, 0, 0, 0), "1=1")("Don_gia_nop_sv")))
     End Sub
