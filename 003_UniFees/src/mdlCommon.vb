@@ -27,9 +27,13 @@ Partial Public Module mdlCommon
     Public gID_chuyen_nganh As Integer
     Public gID_lop As Integer
 
-    ''' <summary>Common look of the lists: no new/deleted rows by the user, whole-row selection, striped rows.</summary>
+    ''' <summary>
+    ''' Common look of the lists: only the designer's columns (forms that show a whole Excel sheet turn
+    ''' AutoGenerateColumns back on after this call), no new/deleted rows by the user, whole-row selection, striped rows.
+    ''' </summary>
     Public Sub SetUpDataGridView(ByVal grd As DataGridView)
         With grd
+            .AutoGenerateColumns = False
             .AllowUserToAddRows = False
             .AllowUserToDeleteRows = False
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect

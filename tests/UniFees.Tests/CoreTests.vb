@@ -180,3 +180,21 @@ Public Class CoreFormTests
         Assert.Equal("Nguyễn Văn Đức", dt.Rows(0)("Ho_ten"))
     End Sub
 End Class
+
+Public Class MsgBoxCloserTests
+    <Fact>
+    Public Sub ModalDialogsAreShownToOnDialogThenClosed()
+        Dim seen As String = Nothing
+        Using box As New MsgBoxCloser(), dlg As New frmTienTrinh
+            box.OnDialog = Sub(f)
+                               seen = f.Text
+                               Thongbao("Trong hộp thoại")
+                           End Sub
+            dlg.Text = "Đang xử lý"
+            Assert.Equal(DialogResult.Cancel, dlg.ShowDialog())
+            Assert.Equal("Đang xử lý", seen)
+            Assert.Equal({"frmTienTrinh"}, box.Dialogs.ToArray())
+            Assert.Equal("Trong hộp thoại", box.LastText)
+        End Using
+    End Sub
+End Class

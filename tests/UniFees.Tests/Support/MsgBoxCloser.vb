@@ -8,7 +8,9 @@ Imports System.Reflection
 '''       Assert.Contains("xóa", box.LastText)
 '''   End Using
 ''' Each box takes the next answer given (default Yes); a box without that button gets OK (or its only button).
-''' Forms the test opened itself are left alone: only the message box form of WinForms is closed.
+''' Other modal dialogs (ShowDialog: frmReportView, pickers ...) are closed too (DialogResult Cancel) and
+''' their type names recorded in Dialogs; set OnDialog to look at or drive such a dialog first (if it
+''' closes the dialog itself, the closer leaves it). Forms the test opened with Show() are left alone.
 ''' </summary>
 Public NotInheritable Class MsgBoxCloser
     Implements IDisposable
@@ -17,14 +19,28 @@ Public NotInheritable Class MsgBoxCloser
     Public ReadOnly Texts As New List(Of String)
     ''' <summary>Captions of the boxes closed so far, in order.</summary>
     Public ReadOnly Titles As New List(Of String)
+    ''' <summary>Type names of the other modal dialogs closed so far.</summary>
+    Public ReadOnly Dialogs As New List(Of String)
+    ''' <summary>Called once with each other modal dialog when it is shown, before it is closed.</summary>
+    Public Property OnDialog As Action(Of Form)
     Private ReadOnly mAnswers As New Queue(Of DialogResult)
-    Private WithEvents mTimer As New Timer With {.Interval = 40}
+    Private ReadOnly mSeen As New HashSet(Of Form)
+    ' Mono does not fire a timer again while its Tick runs, so a handler that blocks (OnDialog opening
+    ' a message box) gets a fresh timer for the nested modal loop.
+    Private ReadOnly mTimers As New List(Of Timer)
 
     Public Sub New(ByVal ParamArray answers() As DialogResult)
         For Each a As DialogResult In answers
             mAnswers.Enqueue(a)
         Next
-        mTimer.Start()
+        StartTimer()
+    End Sub
+
+    Private Sub StartTimer()
+        Dim t As New Timer With {.Interval = 40}
+        AddHandler t.Tick, AddressOf mTimer_Tick
+        mTimers.Add(t)
+        t.Start()
     End Sub
 
     Public ReadOnly Property Count As Integer
@@ -45,13 +61,20 @@ Public NotInheritable Class MsgBoxCloser
         End Get
     End Property
 
-    Private Shared Function IsMessageBox(ByVal f As Form) As Boolean
-        Return f.GetType().Name = "MessageBoxForm"
-    End Function
-
-    Private Sub mTimer_Tick(sender As Object, e As EventArgs) Handles mTimer.Tick
+    Private Sub mTimer_Tick(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If IsMessageBox(f) AndAlso f.Visible Then Answer(f)
+            If Not f.Visible OrElse Not f.Modal OrElse mSeen.Contains(f) Then Continue For
+            mSeen.Add(f)
+            If f.GetType().Name = "MessageBoxForm" Then
+                Answer(f)
+            Else
+                Dialogs.Add(f.GetType().Name)
+                If OnDialog IsNot Nothing Then
+                    StartTimer()
+                    OnDialog.Invoke(f)
+                End If
+                If Not f.IsDisposed AndAlso f.Visible Then f.DialogResult = DialogResult.Cancel
+            End If
         Next
     End Sub
 
@@ -77,7 +100,9 @@ Public NotInheritable Class MsgBoxCloser
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        mTimer.Stop()
-        mTimer.Dispose()
+        For Each t As Timer In mTimers
+            t.Stop()
+            t.Dispose()
+        Next
     End Sub
 End Class
