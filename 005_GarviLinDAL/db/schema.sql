@@ -2,6 +2,149 @@
 -- Loaded into a fresh database by the README's test and start commands.
 SET NAMES utf8mb4;
 
+-- [4/15] classes and students: programmes (svHe), faculties (svKhoa), majors (svNganh), specialisations
+-- (svChuyenNganh), classes (svLop), students (svSinhVien). Other issues join these; they hold every
+-- column the screens read from a student or class. svChuyenNganh has no ID_lop/ID_he/ID_khoa/Khoa_hoc,
+-- so access conditions on svLop stay unambiguous in "svLop a INNER JOIN svChuyenNganh b".
+CREATE TABLE svHe (
+  ID_he INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_he VARCHAR(20) NOT NULL DEFAULT '',
+  Ten_he VARCHAR(200) NOT NULL
+);
+CREATE TABLE svKhoa (
+  ID_khoa INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_khoa VARCHAR(20) NOT NULL DEFAULT '',
+  Ten_khoa VARCHAR(200) NOT NULL
+);
+CREATE TABLE svNganh (
+  ID_nganh INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_nganh VARCHAR(20) NOT NULL DEFAULT '',
+  Ten_nganh VARCHAR(200) NOT NULL
+);
+CREATE TABLE svChuyenNganh (
+  ID_chuyen_nganh INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_chuyen_nganh VARCHAR(20) NOT NULL DEFAULT '',
+  Chuyen_nganh VARCHAR(200) NOT NULL,
+  ID_nganh INT NOT NULL
+);
+-- Khoa_hoc: intake number; Nien_khoa: years of study ("2022-2026"); ID_dt: training programme (plan)
+-- of the class; Ra_truong: the class has graduated; Quyet_dinh: founding decision.
+CREATE TABLE svLop (
+  ID_lop INT AUTO_INCREMENT PRIMARY KEY,
+  Ten_lop VARCHAR(100) NOT NULL,
+  ID_he INT NOT NULL,
+  ID_khoa INT NOT NULL,
+  Khoa_hoc INT NOT NULL,
+  ID_chuyen_nganh INT NOT NULL,
+  Nien_khoa VARCHAR(20) NOT NULL DEFAULT '',
+  ID_dt INT NULL,
+  Ra_truong TINYINT(1) NOT NULL DEFAULT 0,
+  Quyet_dinh VARCHAR(500) NOT NULL DEFAULT ''
+);
+-- ID_lop NULL = not yet placed in a class; Thoi_hoc NULL = studying, 1 = stopped. ID_dt: policy group
+-- (đối tượng); ID_he_nhap_hoc/ID_nganh_nhap_hoc: programme/major of admission (fees of the intake).
+CREATE TABLE svSinhVien (
+  ID_sv INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_sv VARCHAR(20) NOT NULL UNIQUE,
+  Ho_ten VARCHAR(100) NOT NULL,
+  Ngay_sinh DATE NULL,
+  Gioi_tinh VARCHAR(10) NOT NULL DEFAULT 'Nam',
+  ID_lop INT NULL,
+  Ten_to VARCHAR(50) NOT NULL DEFAULT '',
+  SBD VARCHAR(20) NOT NULL DEFAULT '',
+  Noi_sinh VARCHAR(200) NOT NULL DEFAULT '',
+  Que_quan VARCHAR(200) NOT NULL DEFAULT '',
+  Ho_khau_tt VARCHAR(300) NOT NULL DEFAULT '',
+  Ten_tinh VARCHAR(100) NOT NULL DEFAULT '',
+  Ten_huyen VARCHAR(100) NOT NULL DEFAULT '',
+  ID_dt INT NULL,
+  Ten_kv VARCHAR(20) NOT NULL DEFAULT '',
+  Nganh_tuyen_sinh VARCHAR(200) NOT NULL DEFAULT '',
+  Diem1 DECIMAL(5,2) NULL,
+  Diem2 DECIMAL(5,2) NULL,
+  Diem3 DECIMAL(5,2) NULL,
+  Diem_thuong DECIMAL(5,2) NULL,
+  Tong_diem DECIMAL(5,2) NULL,
+  Dang_ky_hoc TINYINT(1) NOT NULL DEFAULT 0,
+  ID_he_nhap_hoc INT NULL,
+  ID_nganh_nhap_hoc INT NULL,
+  So_TK_ATM VARCHAR(30) NOT NULL DEFAULT '',
+  Ma_so_thue VARCHAR(20) NOT NULL DEFAULT '',
+  Ten_co_quan VARCHAR(200) NOT NULL DEFAULT '',
+  Dia_chi_co_quan VARCHAR(300) NOT NULL DEFAULT '',
+  Chuc_vu_don_vi_cong_tac VARCHAR(200) NOT NULL DEFAULT '',
+  Dienthoai_canhan VARCHAR(30) NOT NULL DEFAULT '',
+  Email VARCHAR(100) NOT NULL DEFAULT '',
+  Xep_loai_tot_nghiep VARCHAR(50) NOT NULL DEFAULT '',
+  Thoi_hoc TINYINT NULL,
+  KEY IX_svSinhVien_Lop (ID_lop)
+);
+
+-- [9/15] receipts: receipt/payment voucher header and its fee lines
+CREATE TABLE svBienLaiThu (
+  ID_bien_lai INT AUTO_INCREMENT PRIMARY KEY,
+  ID_sv INT NOT NULL,
+  ID_lop INT NOT NULL DEFAULT 0,
+  Hoc_ky INT NOT NULL DEFAULT 1,
+  Nam_hoc VARCHAR(20) NOT NULL DEFAULT '',
+  Lan_thu INT NOT NULL DEFAULT 1,
+  Dot_thu INT NOT NULL DEFAULT 1,
+  Ngay_thu DATETIME NOT NULL,
+  So_phieu_header VARCHAR(50) NOT NULL DEFAULT '',
+  So_phieu INT NOT NULL DEFAULT 0,
+  Noi_dung VARCHAR(500) NOT NULL DEFAULT '',
+  So_tien DECIMAL(18,0) NOT NULL DEFAULT 0,
+  So_tien_chu VARCHAR(500) NOT NULL DEFAULT '',
+  Ngoai_te VARCHAR(10) NOT NULL DEFAULT 'VND',
+  Nguoi_thu VARCHAR(200) NOT NULL DEFAULT '',
+  Ghi_chu VARCHAR(500) NOT NULL DEFAULT '',
+  Thu_chi TINYINT(1) NOT NULL DEFAULT 1,
+  Gian_thu INT NOT NULL DEFAULT 0,
+  Loai_thu INT NOT NULL DEFAULT 0,
+  Nhap_hoc TINYINT(1) NOT NULL DEFAULT 0,
+  Printed TINYINT(1) NOT NULL DEFAULT 0,
+  Ma_don_hang VARCHAR(100) NOT NULL DEFAULT '',
+  Huy_phieu TINYINT(1) NOT NULL DEFAULT 0,
+  Nguoi_huy VARCHAR(100) NULL,
+  Ngay_huy DATETIME NULL,
+  Ly_do_huy VARCHAR(200) NULL,
+  Duyet_phieu TINYINT(1) NOT NULL DEFAULT 0,
+  Nguoi_duyet VARCHAR(100) NULL,
+  Ngay_duyet DATETIME NULL,
+  CreateUserName VARCHAR(100) NOT NULL DEFAULT '',
+  CreateDate DATETIME NOT NULL DEFAULT CURRENT_TIMESTAMP,
+  idTransaction VARCHAR(100) NOT NULL DEFAULT '',
+  invoiceNo VARCHAR(50) NOT NULL DEFAULT '',
+  InvoiceStatus VARCHAR(50) NOT NULL DEFAULT '',
+  signStatus VARCHAR(50) NOT NULL DEFAULT '',
+  ID_hoa_don_dien_tu VARCHAR(100) NOT NULL DEFAULT '',
+  Huy_hoa_don_dien_tu TINYINT(1) NOT NULL DEFAULT 0,
+  invoice_code VARCHAR(100) NOT NULL DEFAULT '',
+  number_form VARCHAR(50) NOT NULL DEFAULT '',
+  symbol VARCHAR(50) NOT NULL DEFAULT '',
+  invoice_date DATETIME NULL,
+  TenHeThongVNPT VARCHAR(100) NOT NULL DEFAULT '',
+  KEY ix_svBienLaiThu_sv (ID_sv, Hoc_ky, Nam_hoc),
+  KEY ix_svBienLaiThu_ngay (Ngay_thu)
+);
+
+CREATE TABLE svBienLaiThuChiTiet (
+  ID_bien_lai_sub INT AUTO_INCREMENT PRIMARY KEY,
+  ID_bien_lai INT NOT NULL,
+  ID_thu_chi INT NOT NULL,
+  Dot INT NOT NULL DEFAULT 1,
+  ID_mon INT NOT NULL DEFAULT 0,
+  Ten_mon VARCHAR(200) NOT NULL DEFAULT '',
+  Thieu_thua_ky_truoc DECIMAL(18,0) NOT NULL DEFAULT 0,
+  So_tien_phai_nop DECIMAL(18,0) NOT NULL DEFAULT 0,
+  So_tien_mien_giam DECIMAL(18,0) NOT NULL DEFAULT 0,
+  So_tien_nop_ky DECIMAL(18,0) NOT NULL DEFAULT 0,
+  So_tien_da_nop DECIMAL(18,0) NOT NULL DEFAULT 0,
+  So_tien_thuc_nop DECIMAL(18,0) NOT NULL DEFAULT 0,
+  Ghi_chu VARCHAR(500) NOT NULL DEFAULT '',
+  KEY ix_svBienLaiThuChiTiet_bl (ID_bien_lai),
+  KEY ix_svBienLaiThuChiTiet_tc (ID_thu_chi)
+);
 -- [2/15] core: users, functions and rights, class access, system parameters, user event log
 CREATE TABLE htQuyen (
   ID_quyen INT NOT NULL PRIMARY KEY,
@@ -55,4 +198,34 @@ CREATE TABLE htThamSoHeThong (
   Gia_tri VARCHAR(2000) NOT NULL DEFAULT '',
   Mo_ta VARCHAR(500) NOT NULL DEFAULT '',
   UNIQUE KEY UQ_ThamSo (ID_phan_he, Ten_tham_so)
+);
+
+-- [7/15] lists: fee category of each student per term, of the first and of the second major (0 = none)
+-- (svDanhSachDoiTuongHocPhi; the category catalogue svDoiTuongHocPhi is [6/15]'s), exemptions per student, term and fee item (svDanhSachMienGiamHocPhi: a
+-- percentage and/or a fixed amount, both applied by the amounts-due lists), and the catalogue of policy
+-- groups (svDoiTuong; svSinhVien.ID_dt, shown as Ten_dt and filtered as ID_doi_tuong_TS).
+CREATE TABLE svDanhSachDoiTuongHocPhi (
+  ID_sv INT NOT NULL,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  ID_lop INT NULL,
+  ID_doi_tuong_hoc_phi INT NOT NULL DEFAULT 0,
+  ID_doi_tuong_hoc_phi_nganh2 INT NOT NULL DEFAULT 0,
+  PRIMARY KEY (ID_sv, Hoc_ky, Nam_hoc)
+);
+CREATE TABLE svDanhSachMienGiamHocPhi (
+  ID_sv INT NOT NULL,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  ID_thu_chi INT NOT NULL,
+  ID_lop INT NULL,
+  Phan_tram_mien_giam DOUBLE NOT NULL DEFAULT 0,
+  So_tien_mien_giam DECIMAL(18,0) NOT NULL DEFAULT 0,
+  Ghi_chu_mien_giam VARCHAR(500) NOT NULL DEFAULT '',
+  PRIMARY KEY (ID_sv, Hoc_ky, Nam_hoc, ID_thu_chi)
+);
+CREATE TABLE svDoiTuong (
+  ID_dt INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_dt VARCHAR(20) NOT NULL DEFAULT '',
+  Ten_dt VARCHAR(200) NOT NULL
 );
