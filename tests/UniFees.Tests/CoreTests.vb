@@ -55,6 +55,13 @@ Public Class CoreTests
     End Sub
 
     <Fact>
+    Public Sub LoadDanhMuc_RunsFrmMainsHelpQuery()
+        Dim dt = New GarviLin.BLL.Business.DanhMuc_BLL().LoadDanhMuc("SELECT * FROM htQuyen WHERE ID_quyen=" & 532)
+        Assert.Equal("532", dt.Rows(0)("ID_help").ToString())
+        Assert.Equal(0, New GarviLin.BLL.Business.DanhMuc_BLL().LoadDanhMuc("SELECT * FROM htQuyen WHERE ID_quyen=" & 0).Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub ValidatePasswordSafe_RejectsWeakPasswords()
         Assert.True(UniSoftSecurity.ValidatePasswordSafe("UniFees@2026"))
         Assert.False(UniSoftSecurity.ValidatePasswordSafe("123"))
