@@ -160,4 +160,8 @@ Partial Public Class BienLaiThu_BLL
     Public Function getSo_phieu_header(ByVal UserName As String, ByVal Loai_thu As Integer, ByVal Gian_thu As Integer) As String
         Return New BienLaiThu_DAL().getSo_phieu_header(UserName, Loai_thu, Gian_thu)
     End Function
+
+    Public Function getSo_phieu_chi() As Integer
+        Return New BienLaiThu_DAL().getSo_phieu_chi()
+    End Function
 End Class

@@ -234,5 +234,10 @@ Namespace DBManager
                 DBHelper.P("@u", UserName), DBHelper.P("@l", Loai_thu), DBHelper.P("@g", Gian_thu))
             Return If(o Is Nothing OrElse IsDBNull(o), "", o.ToString())
         End Function
+
+        ''' <summary>Next payment voucher number (vouchers have one series).</summary>
+        Public Function getSo_phieu_chi() As Integer
+            Return CInt(DBHelper.ExecuteScalar("SELECT COALESCE(MAX(So_phieu), 0) + 1 FROM svBienLaiThu WHERE Thu_chi = 0"))
+        End Function
     End Class
 End Namespace
