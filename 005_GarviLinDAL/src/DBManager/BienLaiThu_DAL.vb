@@ -154,11 +154,13 @@ Namespace DBManager
             "FROM svBienLaiThuChiTiet c INNER JOIN svBienLaiThu b ON b.ID_bien_lai = c.ID_bien_lai " &
             "WHERE b.Huy_phieu = 0 AND b.ID_sv = @sv GROUP BY b.ID_sv, b.Hoc_ky, b.Nam_hoc, c.Dot, c.ID_thu_chi, c.ID_mon"
 
-        ' Amounts due of one student: annual items, credit tuition, and per-course lines (ID_mon > 0).
+        ' Amounts due of one student: annual items (less their exemptions), credit tuition, and per-course lines (ID_mon > 0).
         ' Column Nguon: 1 annual (Loai_khoan_nop 1 = second major), 2 credit total, 3 course line.
         Private Const KhoanNop As String =
             "SELECT 1 AS Nguon, k.Loai_khoan_nop AS Nganh2, k.ID_thu_chi, k.Hoc_ky, k.Nam_hoc, k.Dot, 0 AS ID_mon, '' AS Ten_mon, " &
-            "k.So_tien AS Phai_nop, 0 AS Mien_giam, 0 AS Bu_kinh_phi FROM svDanhSachKhoanNopNienChe k WHERE k.ID_sv = @sv " &
+            "k.So_tien AS Phai_nop, LEAST(k.So_tien, ROUND(k.So_tien * IFNULL(m.Phan_tram_mien_giam,0) / 100) + IFNULL(m.So_tien_mien_giam,0)) AS Mien_giam, " &
+            "0 AS Bu_kinh_phi FROM svDanhSachKhoanNopNienChe k LEFT JOIN svDanhSachMienGiamHocPhi m ON m.ID_sv = k.ID_sv AND m.Hoc_ky = k.Hoc_ky " &
+            "AND m.Nam_hoc = k.Nam_hoc AND m.ID_thu_chi = k.ID_thu_chi WHERE k.ID_sv = @sv " &
             "UNION ALL SELECT 2, 0, k.ID_thu_chi, k.Hoc_ky, k.Nam_hoc, k.Dot, 0, '', k.So_tien_phai_nop, k.So_tien_mien_giam, k.So_tien_bu_kinh_phi " &
             "FROM svDanhSachKhoanNopTinChi k WHERE k.ID_sv = @sv " &
             "UNION ALL SELECT 3, m.Chuyen_nganh2, k.ID_thu_chi, m.Hoc_ky, m.Nam_hoc, m.Dot, m.ID_mon, COALESCE(mh.Ten_mon,''), m.So_tien_phai_nop, " &

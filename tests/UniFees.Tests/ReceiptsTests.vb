@@ -1,0 +1,294 @@
+Imports GarviLin.BLL.Business
+Imports GarviLin.DAL.DBManager
+Imports GarviLin.Entity.Entity
+
+''' <summary>A class, a student, fee items and amounts due made for one test.</summary>
+Friend Class ReceiptData
+    ''' <summary>Skip reason until [6/15] lands the fee items (svLoaiThuChi) and series start numbers (svBienLaiThuSoPhieu).</summary>
+    Public Const CanDanhMuc As String = "needs svLoaiThuChi and svBienLaiThuSoPhieu of [6/15]"
+    Public ReadOnly Tag As String = Guid.NewGuid().ToString("N").Substring(0, 8)
+    Public ReadOnly Nam_hoc As String = "2025-2026"
+    Public ID_lop, ID_sv, HocPhi, LePhi, KinhPhi, HocLai, ID_mon As Integer
+    Public Ma_sv As String
+
+    Public Sub New()
+        Dim he As Integer = DBHelper.ExecuteInsert("INSERT INTO svHe (Ten_he) VALUES (@t)", DBHelper.P("@t", "Hệ " & Tag))
+        ID_lop = DBHelper.ExecuteInsert("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh) VALUES (@t, @h, 0, 1, 0)",
+                                        DBHelper.P("@t", "L" & Tag), DBHelper.P("@h", he))
+        ID_sv = Student("SV" & Tag)
+        Ma_sv = "SV" & Tag
+        HocPhi = Item("Học phí", "Hoc_phi")
+        LePhi = Item("Lệ phí", Nothing)
+        KinhPhi = Item("Kinh phí", "Kinh_phi_DT")
+        HocLai = Item("Học lại", "Hoc_lai")
+        ID_mon = DBHelper.ExecuteInsert("INSERT INTO svMonHoc (Ky_hieu, Ten_mon) VALUES (@k, @t)", DBHelper.P("@k", Tag), DBHelper.P("@t", "Toán " & Tag))
+    End Sub
+
+    Public Function Student(ByVal Ma_sv As String) As Integer
+        Return DBHelper.ExecuteInsert("INSERT INTO svSinhVien (Ma_sv, Ho_ten, Ngay_sinh, ID_lop) VALUES (@m, @n, '2005-03-04', @l)",
+                                      DBHelper.P("@m", Ma_sv), DBHelper.P("@n", "Nguyễn Văn " & Ma_sv), DBHelper.P("@l", ID_lop))
+    End Function
+
+    Private Function Item(ByVal name As String, ByVal flag As String) As Integer
+        Return DBHelper.ExecuteInsert("INSERT INTO svLoaiThuChi (Ten_thu_chi, Thu_chi" & If(flag Is Nothing, "", ", " & flag) & ") VALUES (@t, 1" &
+                                      If(flag Is Nothing, "", ", 1") & ")", DBHelper.P("@t", name & " " & Tag))
+    End Function
+
+    ''' <summary>An annual-system amount due for term 1, instalment 1.</summary>
+    Public Sub Due(ByVal ID_thu_chi As Integer, ByVal So_tien As Long, Optional ByVal sv As Integer = 0)
+        DBHelper.ExecuteNonQuery("INSERT INTO svDanhSachKhoanNopNienChe (ID_sv, ID_lop, Hoc_ky, Nam_hoc, Dot, ID_thu_chi, So_tien) VALUES (@s, @l, 1, @n, 1, @t, @m)",
+                                 DBHelper.P("@s", If(sv = 0, ID_sv, sv)), DBHelper.P("@l", ID_lop), DBHelper.P("@n", Nam_hoc), DBHelper.P("@t", ID_thu_chi), DBHelper.P("@m", So_tien))
+    End Sub
+
+    ''' <summary>A credit-system retake of one course: total row plus its course line, with an exemption.</summary>
+    Public Sub CourseDue(ByVal So_tien As Long, ByVal Mien_giam As Long)
+        DBHelper.ExecuteNonQuery("INSERT INTO svDanhSachKhoanNopTinChi (ID_sv, ID_lop, Hoc_ky, Nam_hoc, Dot, ID_thu_chi, So_tien_phai_nop, So_tien_mien_giam, So_tien_con_nop) " &
+                                 "VALUES (@s, @l, 1, @n, 1, @t, @m, @g, @m - @g)", DBHelper.P("@s", ID_sv), DBHelper.P("@l", ID_lop), DBHelper.P("@n", Nam_hoc),
+                                 DBHelper.P("@t", HocLai), DBHelper.P("@m", So_tien), DBHelper.P("@g", Mien_giam))
+        DBHelper.ExecuteNonQuery("INSERT INTO svDanhSachKhoanNopTinChiMon (ID_sv, Hoc_ky, Nam_hoc, Dot, ID_mon, Hoc_lai, So_tien_phai_nop, So_tien_mien_giam, So_tien_con_nop) " &
+                                 "VALUES (@s, 1, @n, 1, @mon, 1, @m, @g, @m - @g)", DBHelper.P("@s", ID_sv), DBHelper.P("@n", Nam_hoc), DBHelper.P("@mon", ID_mon),
+                                 DBHelper.P("@m", So_tien), DBHelper.P("@g", Mien_giam))
+    End Sub
+
+    ''' <summary>Saves a receipt (Thu_chi 1) or voucher (0) of the ticked dues, paying the given amounts.</summary>
+    Public Function Pay(ByVal Loai_thu As Integer, ByVal Thu_chi As Integer, ByVal ParamArray amounts() As KeyValuePair(Of Integer, Double)) As Integer
+        Dim bl As New BienLaiThu With {.ID_sv = ID_sv, .ID_lop = ID_lop, .Hoc_ky = 1, .Nam_hoc = Nam_hoc, .Loai_thu = Loai_thu, .Thu_chi = Thu_chi,
+            .Noi_dung = "Thu " & Tag, .Nguoi_thu = "Thu ngân " & Tag, .Username = "u" & Tag, .So_phieu_header = "BL" & Tag}
+        Dim lines As New List(Of BienLaiThuChiTiet)
+        For Each a In amounts
+            lines.Add(New BienLaiThuChiTiet With {.ID_thu_chi = a.Key, .So_tien_thuc_nop = a.Value})
+            bl.So_tien += a.Value
+        Next
+        Return New BienLaiThu_BLL().Insert_BienLaiThu(bl, lines)
+    End Function
+
+    Public Shared Function Amt(ByVal ID_thu_chi As Integer, ByVal So_tien As Double) As KeyValuePair(Of Integer, Double)
+        Return New KeyValuePair(Of Integer, Double)(ID_thu_chi, So_tien)
+    End Function
+
+    Public Function ListRow(ByVal ID_bien_lai As Integer) As DataRow
+        Dim dt As DataTable = New BienLaiThu_BLL().Load_BienLaiThu_List(ID_lop.ToString() & ",0", Date.Today.AddDays(-1), Date.Today)
+        Return dt.Select("ID_bien_lai=" & ID_bien_lai).Single()
+    End Function
+End Class
+
+Public Class ReceiptsTests
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub TuitionReceipt_ForPartOfTheDues_IsListedWithItsTotalAndLeavesTheRest()
+        Dim d As New ReceiptData
+        d.Due(d.HocPhi, 5000000)
+        d.Due(d.LePhi, 300000)
+        ' An exemption of 10 % of the tuition.
+        DBHelper.ExecuteNonQuery("INSERT INTO svDanhSachMienGiamHocPhi (ID_sv, Hoc_ky, Nam_hoc, ID_thu_chi, Phan_tram_mien_giam) VALUES (@s, 1, @n, @t, 10)",
+                                 DBHelper.P("@s", d.ID_sv), DBHelper.P("@n", d.Nam_hoc), DBHelper.P("@t", d.HocPhi))
+        Dim bll As New BienLaiThu_BLL
+        Dim dues As DataTable = bll.Load_KhoanNop_SinhVien(d.ID_sv, 1, d.Nam_hoc, 1, 1)
+        Assert.Equal(1, dues.Rows.Count)
+        Assert.Equal(500000D, CDec(dues.Rows(0)("So_tien_mien_giam")))
+        Assert.Equal(4500000D, CDec(dues.Rows(0)("So_tien_thuc_nop")))
+        Assert.False(CBool(dues.Rows(0)("Chon")))
+
+        Dim id As Integer = d.Pay(1, 1, ReceiptData.Amt(d.HocPhi, 2000000))
+        Dim r As DataRow = d.ListRow(id)
+        Assert.Equal(2000000D, CDec(r("So_tien")))
+        Assert.Equal(2000000.0, CDbl(r("KT" & d.HocPhi)))
+        Assert.Equal(d.Ma_sv, r("Ma_sv"))
+        Assert.Equal("L" & d.Tag, r("Ten_lop"))
+
+        dues = bll.Load_KhoanNop_SinhVien(d.ID_sv, 1, d.Nam_hoc, 1, 1)
+        Assert.Equal(2000000D, CDec(dues.Rows(0)("So_tien_da_nop")))
+        Assert.Equal(2500000D, CDec(dues.Rows(0)("So_tien_thuc_nop")))
+        Dim th As DataTable = bll.Load_TongHopKhoanThuNop(d.ID_sv)
+        Dim hp As DataRow = th.Select("ID_thu_chi=" & d.HocPhi).Single()
+        Assert.Equal(-2500000D, CDec(hp("So_tien_thieu_thua")))
+    End Sub
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub CancelledReceipt_StaysWithItsReason_AndNoLongerCountsAsPaid()
+        Dim d As New ReceiptData
+        d.Due(d.LePhi, 300000)
+        Dim id As Integer = d.Pay(2, 1, ReceiptData.Amt(d.LePhi, 300000))
+        Dim bll As New BienLaiThu_BLL
+        Assert.Equal(0, bll.Load_KhoanNop_SinhVien(d.ID_sv, 1, d.Nam_hoc, 1, 2).Rows.Count)
+        Assert.True(bll.Check_khoan_thu(d.ID_sv, d.LePhi, 1, d.Nam_hoc, 1))
+
+        bll.Update_BienLaiThu_HuyPhieu(id, "u" & d.Tag, "Thu nhầm")
+        Dim r As DataRow = d.ListRow(id)
+        Assert.True(CBool(r("Huy_phieu")))
+        Assert.Equal("Thu nhầm", r("Ly_do_huy"))
+        Assert.Equal(1, bll.Load_KhoanNop_SinhVien(d.ID_sv, 1, d.Nam_hoc, 1, 2).Rows.Count)
+        Assert.False(bll.Check_khoan_thu(d.ID_sv, d.LePhi, 1, d.Nam_hoc, 1))
+    End Sub
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub ReceiptKinds_ListOnlyTheirOwnDues()
+        Dim d As New ReceiptData
+        d.Due(d.HocPhi, 1000)
+        d.Due(d.LePhi, 200)
+        d.Due(d.KinhPhi, 30)
+        d.CourseDue(900000, 100000)
+        Dim bll As New BienLaiThu_BLL
+        Dim names = Function(kind As Integer) bll.Load_KhoanNop_SinhVien(d.ID_sv, 1, d.Nam_hoc, 1, kind).Rows.Cast(Of DataRow)().Select(Function(x) CInt(x("ID_thu_chi"))).ToList()
+        Assert.Equal({d.HocPhi}, names(1))
+        Assert.Equal({d.LePhi}, names(2))
+        Assert.Equal({d.KinhPhi}, names(3))
+        Assert.Equal(4, names(0).Count)
+        ' Retakes: the course line, its exemption taken off.
+        Dim hl As DataTable = bll.Load_KhoanNop_SinhVien(d.ID_sv, 1, d.Nam_hoc, 1, 8)
+        Assert.Equal(d.ID_mon, CInt(hl.Rows.Cast(Of DataRow).Single()("ID_mon")))
+        Assert.Equal(800000D, CDec(hl.Rows(0)("So_tien_thuc_nop")))
+        Assert.Contains("Toán " & d.Tag, hl.Rows(0)("Ten_thu_chi").ToString())
+    End Sub
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub RefundVoucher_IsCountedAsRefunded()
+        Dim d As New ReceiptData
+        d.Due(d.HocPhi, 1000000)
+        d.Pay(1, 1, ReceiptData.Amt(d.HocPhi, 1200000))
+        Dim bll As New BienLaiThu_BLL
+        Assert.Equal(200000D, CDec(bll.Load_TongHopKhoanThuNop(d.ID_sv).Rows(0)("So_tien_thieu_thua")))
+        Dim id As Integer = d.Pay(1, 0, ReceiptData.Amt(d.HocPhi, 200000))
+        Dim th As DataRow = bll.Load_TongHopKhoanThuNop(d.ID_sv).Rows(0)
+        Assert.Equal(200000D, CDec(th("So_tien_hoan_tra")))
+        Assert.Equal(0D, CDec(th("So_tien_thieu_thua")))
+        Assert.False(CBool(d.ListRow(id)("Thu_chi")))
+    End Sub
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub ApprovedReceipts_AreMarked()
+        Dim d As New ReceiptData
+        Dim id As Integer = d.Pay(2, 1, ReceiptData.Amt(d.LePhi, 100))
+        Dim bll As New BienLaiThu_BLL
+        Assert.False(CBool(d.ListRow(id)("Duyet_phieu")))
+        bll.Update_BienLaiThu_DuyetPhieu(id, True, "u" & d.Tag)
+        Assert.True(CBool(d.ListRow(id)("Duyet_phieu")))
+    End Sub
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub ReceiptNumbers_FollowTheSeriesAndTheUsersStartNumber()
+        Dim d As New ReceiptData
+        Dim bll As New BienLaiThu_BLL
+        Dim user As String = "u" & d.Tag
+        Assert.Equal("1", bll.getSo_phieu_thu("BL" & d.Tag, 0, 1, True, "", user))
+        DBHelper.ExecuteNonQuery("INSERT INTO svBienLaiThuSoPhieu (UserName, Loai_thu, Gian_thu, So_phieu_header, So_phieu_bat_dau) VALUES (@u, 1, 0, @h, 500)",
+                                 DBHelper.P("@u", user), DBHelper.P("@h", "BL" & d.Tag))
+        Assert.Equal("BL" & d.Tag, bll.getSo_phieu_header(user, 1, 0))
+        Assert.Equal("500", bll.getSo_phieu_thu("BL" & d.Tag, 0, 1, True, "", user))
+        Dim bl = New BienLaiThu With {.ID_sv = d.ID_sv, .So_phieu_header = "BL" & d.Tag, .So_phieu = 730, .Username = user}
+        bll.Insert_BienLaiThu(bl)
+        Assert.Equal("731", bll.getSo_phieu_thu("BL" & d.Tag, 0, 1, True, "", user))
+        Assert.Equal("1", bll.getSo_phieu_thu("BL" & d.Tag, 0, 1, True, "", "other" & d.Tag))
+    End Sub
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub Student_IsFoundByCode()
+        Dim d As New ReceiptData
+        Dim bll As New BienLaiThu_BLL
+        Assert.Equal(d.ID_sv, bll.getID_sv(d.Ma_sv))
+        Assert.Equal(0, bll.getID_sv("không có " & d.Tag))
+        Assert.Equal(d.ID_lop, bll.getID_lop(d.ID_sv))
+        Assert.Equal("L" & d.Tag, bll.Load_ThongTin_SinhVien(d.ID_sv).Rows(0)("Ten_lop"))
+    End Sub
+End Class
+
+Public Class ReceiptFormTests
+    Private Shared Function NewReceipt(ByVal d As ReceiptData, ByVal Loai_thu As Integer) As frmBienLaiThu
+        TestLogin.SignInAdmin()
+        Dim frm As New frmBienLaiThu
+        frm.ShowDialogInBienLai(0, Loai_thu, False)
+        frm.Show()
+        frm.chkPrint.Checked = False
+        frm.cmbNam_hoc.Text = d.Nam_hoc
+        frm.cmbHoc_ky.SelectedIndex = 0
+        frm.txtMa_sv.Text = d.Ma_sv
+        frm.TimSinhVien()
+        Return frm
+    End Function
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub NewTuitionReceipt_SavesTheTickedPartOfTheDues_AndOpensReadOnly()
+        Dim d As New ReceiptData
+        d.Due(d.HocPhi, 4000000)
+        d.Due(d.LePhi, 100000)
+        Using frm = NewReceipt(d, 1), box As New MsgBoxCloser()
+            Dim dv As DataView = CType(frm.grdViewBienLaiSub.DataSource, DataView)
+            Assert.Equal(1, dv.Count)
+            Assert.Equal("Nguyễn Văn " & d.Ma_sv, frm.labHo_ten.Text)
+            dv(0)("Chon") = True
+            dv(0)("So_tien_thuc_nop") = 1500000
+            frm.cmdSave.PerformClick()
+            Assert.Equal(0, box.Count)
+            Assert.False(frm.cmdSave.Enabled)
+            Assert.Equal("1,500,000", frm.labTong_so_tien_nop.Text)
+        End Using
+        Dim bl As DataRow = New BienLaiThu_BLL().Load_BienLaiThu_List(d.ID_lop.ToString(), Date.Today, Date.Today).Rows.Cast(Of DataRow)().Single()
+        Assert.Equal(1500000D, CDec(bl("So_tien")))
+        Assert.Equal(1, CInt(bl("Loai_thu")))
+        Assert.Equal("Một triệu năm trăm nghìn đồng", bl("So_tien_chu"))
+        ' A stored receipt opens read-only with its lines ticked.
+        Using frm As New frmBienLaiThu
+            frm.ShowDialogInBienLai(CInt(bl("ID_bien_lai")), 1, False)
+            Dim lines As DataView = CType(frm.grdViewBienLaiSub.DataSource, DataView)
+            Assert.Equal(1, lines.Count)
+            Assert.True(CBool(lines(0)("Chon")))
+            Assert.True(frm.grdViewBienLaiSub.ReadOnly)
+            Assert.Equal(d.Ma_sv, frm.txtMa_sv.Text)
+            Assert.Equal("04/03/2005", frm.labNgay_sinh.Text)
+        End Using
+    End Sub
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub ReceiptWithoutTickedLine_IsRefused()
+        Dim d As New ReceiptData
+        d.Due(d.LePhi, 100000)
+        Using frm = NewReceipt(d, 2), box As New MsgBoxCloser()
+            frm.cmdSave.PerformClick()
+            Assert.Equal("Bạn phải chọn khoản thu !", box.LastText)
+        End Using
+        Assert.Equal(0, New BienLaiThu_BLL().Load_BienLaiThu_List(d.ID_lop.ToString(), Date.Today, Date.Today).Rows.Count)
+    End Sub
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub FeeItemAddedByHand_IsSaved_AndAPaidItemIsRefused()
+        Dim d As New ReceiptData
+        Using frm = NewReceipt(d, 2), box As New MsgBoxCloser()
+            frm.cmbID_thu_chi.SelectedValue = d.LePhi
+            frm.txtSo_tien.Text = "250000"
+            frm.btnThemKhoanThu.PerformClick()
+            frm.btnThemKhoanThu.PerformClick()
+            Assert.Equal("Số tiền phải lớn hơn 0 !", box.LastText)
+            frm.txtSo_tien.Text = "1000"
+            frm.btnThemKhoanThu.PerformClick()
+            Assert.Equal("Khoản thu này đã có trong biên lai hoặc đã thu !", box.LastText)
+            frm.cmdSave.PerformClick()
+            Assert.Equal(2, box.Count)
+        End Using
+        Dim bll As New BienLaiThu_BLL
+        Assert.True(bll.Check_khoan_thu(d.ID_sv, d.LePhi, 1, d.Nam_hoc, 1))
+    End Sub
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub RefundVoucher_PaysBackTheOverpaidPart()
+        Dim d As New ReceiptData
+        d.Due(d.HocPhi, 1000000)
+        d.Pay(1, 1, ReceiptData.Amt(d.HocPhi, 1300000))
+        TestLogin.SignInAdmin()
+        Using frm As New frmBienLaiChi, box As New MsgBoxCloser()
+            frm.Show()
+            frm.cmbNam_hoc.Text = d.Nam_hoc
+            frm.txtMa_sv.Text = d.Ma_sv
+            frm.TimSinhVien()
+            Dim dv As DataView = CType(frm.grdViewBienLaiSub.DataSource, DataView)
+            Assert.Equal(300000.0, CDbl(dv(0)("So_tien_thuc_nop")))
+            frm.cmdSave.PerformClick()
+            Assert.Equal("Bạn phải chọn khoản chi !", box.LastText)
+            dv(0)("Chon") = True
+            frm.cmdSave.PerformClick()
+            Assert.Equal(1, box.Count)
+            Assert.False(frm.cmdSave.Enabled)
+        End Using
+        Dim th As DataRow = New BienLaiThu_BLL().Load_TongHopKhoanThuNop(d.ID_sv).Rows(0)
+        Assert.Equal(300000D, CDec(th("So_tien_hoan_tra")))
+        Assert.Equal(0D, CDec(th("So_tien_thieu_thua")))
+    End Sub
+End Class
