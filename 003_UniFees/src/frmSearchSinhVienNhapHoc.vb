@@ -10,7 +10,21 @@ Public Class frmSearchSinhVienNhapHoc
         mID_nganh_nhap_hoc = ID_nganh_nhap_hoc
         ShowDialog()
     End Sub
+    ''' <summary>
+    ''' True here: choosing a student saves the admission programme and major. frmSearchSinhVien, the
+    ''' plain student picker, shares the search without that (and without the two lists).
+    ''' </summary>
+    Protected Overridable ReadOnly Property Luu_nganh_nhap_hoc() As Boolean
+        Get
+            Return True
+        End Get
+    End Property
     Private Sub frmSearchSinhVien_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        GroupBox2.Visible = Luu_nganh_nhap_hoc
+        If Not Luu_nganh_nhap_hoc Then
+            mdlCommon.SetUpDataGridView(grdDanhSachSinhVien)
+            Exit Sub
+        End If
         Load_danh_muc_he_dao_tao()
         Load_danh_muc_nganh_dao_tao()
         ' These run after the lists are filled, so the ids passed to ShowDialog replace the
@@ -91,6 +105,9 @@ Public Class frmSearchSinhVienNhapHoc
         grdDanhSachSinhVien.DataSource = DtSv
         labSoSv.Text = DtSv.Count
         loader = True
+        If DtSv.Count = 0 Then
+            Thongbao("Không tìm thấy sinh viên nào !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+        End If
     End Sub
 
 
@@ -100,7 +117,8 @@ Public Class frmSearchSinhVienNhapHoc
         DTVSv = grdDanhSachSinhVien.DataSource
         ' DataSource is Nothing until the first search, so choosing before then does nothing.
         If DTVSv Is Nothing Then Exit Sub
-        If cmbID_he_nhap_hoc.SelectedIndex < 0 Or cmbID_nganh_nhap_hoc.SelectedIndex < 0 Then
+        If DTVSv.Count = 0 Then Exit Sub
+        If Luu_nganh_nhap_hoc AndAlso (cmbID_he_nhap_hoc.SelectedIndex < 0 Or cmbID_nganh_nhap_hoc.SelectedIndex < 0) Then
             Thongbao("Bạn phải chọn hệ nhập, ngành nhập học để xác định mức học phí cho sinh viên !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             cmbID_he_nhap_hoc.Focus()
             Exit Sub
@@ -113,7 +131,7 @@ Public Class frmSearchSinhVienNhapHoc
         mID_he_nhap_hoc = CInt(cmbID_he_nhap_hoc.SelectedValue)
         mID_nganh_nhap_hoc = CInt(cmbID_nganh_nhap_hoc.SelectedValue)
         ' The choice is saved for the student before the dialog closes.
-        ojbBienLaiThu.Update_NganhNhapHoc(mID_sv, mID_he_nhap_hoc, mID_nganh_nhap_hoc)
+        If Luu_nganh_nhap_hoc Then ojbBienLaiThu.Update_NganhNhapHoc(mID_sv, mID_he_nhap_hoc, mID_nganh_nhap_hoc)
         Close()
     End Sub
 
