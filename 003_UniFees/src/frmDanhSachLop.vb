@@ -91,7 +91,8 @@ Public Class frmDanhSachLop
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Dim ID_lop As String = trvLop.ID_lop_list
         Dim frm As New frmDanhsach_lop_add(ID_lop)
-        frm.Show()
+        ' Modal (it was Show()), so the reload below shows the students just added.
+        frm.ShowDialog()
         trvLop_Select()
     End Sub
 
