@@ -7,16 +7,19 @@ Public Class AmountsDueTests
     ''' <summary>A class with students, fee items and the rest a test needs, all with unique names.</summary>
     Private Class Du_lieu
         Public ReadOnly Tag As String = Guid.NewGuid().ToString("N").Substring(0, 8)
-        Public ReadOnly Nam_hoc As String = "20" & (10 + New Random().Next(80)).ToString() & "-" & Guid.NewGuid().ToString("N").Substring(0, 4)
-        Public ID_lop, ID_he As Integer
+        ''' <summary>The school year Add_Namhoc selects; the data are told apart by their own programme, class and students.</summary>
+        Public ReadOnly Nam_hoc As String = NamHoc()
+        Public ID_lop, ID_he, ID_chuyen_nganh As Integer
 
         ''' <summary>A class of a programme, faculty and specialisation of its own (other tests count the classes they see).</summary>
         Public Function Lop(Optional ByVal Khoa_hoc As Integer = 15, Optional ByVal ID_dt As Object = Nothing) As Integer
             ID_he = DBHelper.ExecuteInsert("INSERT INTO svHe (Ten_he) VALUES (@t)", DBHelper.P("@t", "He" & Tag))
             Dim khoa As Integer = DBHelper.ExecuteInsert("INSERT INTO svKhoa (Ten_khoa) VALUES (@t)", DBHelper.P("@t", "Khoa" & Tag))
-            Dim cn As Integer = DBHelper.ExecuteInsert("INSERT INTO svChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (@t, 0)", DBHelper.P("@t", "CN" & Tag))
+            Dim nganh As Integer = DBHelper.ExecuteInsert("INSERT INTO svNganh (Ten_nganh) VALUES (@t)", DBHelper.P("@t", "Nganh" & Tag))
+            Dim cn As Integer = DBHelper.ExecuteInsert("INSERT INTO svChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (@t, @n)", DBHelper.P("@t", "CN" & Tag), DBHelper.P("@n", nganh))
             ID_lop = DBHelper.ExecuteInsert("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, ID_dt) VALUES (@t, @h, @k, @kh, @cn, @dt)",
                 DBHelper.P("@t", "Lop" & Tag & Khoa_hoc), DBHelper.P("@h", ID_he), DBHelper.P("@k", khoa), DBHelper.P("@kh", Khoa_hoc), DBHelper.P("@cn", cn), DBHelper.P("@dt", ID_dt))
+            ID_chuyen_nganh = cn
             Return ID_lop
         End Function
         Public Function SinhVien(ByVal Ho_ten As String) As Integer
@@ -61,6 +64,21 @@ Public Class AmountsDueTests
 
     ''' <summary>Until [6/15] lands its fee-item, fee-category and rate tables (svLoaiThuChi, svDoiTuongHocPhi, svMucHocPhiTinChi[HocPhan]).</summary>
     Private Const CanDanhMuc As String = "needs the catalogue tables of [6/15]"
+
+    Private Shared Function NamHoc() As String
+        Dim nam As Integer = If(Today.Month >= 8, Today.Year, Today.Year - 1)
+        Return nam & "-" & (nam + 1)
+    End Function
+
+    ''' <summary>Signs in the administrator, shows the form and narrows its class selector to the test's programme and class.</summary>
+    Private Shared Sub Mo(ByVal frm As Form, ByVal sel As UniFees.HeKhoaKhoaLop, ByVal d As Du_lieu)
+        TestLogin.SignInAdmin()
+        frm.Show()
+        sel.cmbID_he.SelectedValue = d.ID_he
+        sel.cmbID_chuyen_nganh.SelectedValue = d.ID_chuyen_nganh
+        sel.cmbID_lop.SelectedValue = d.ID_lop
+        Assert.Equal(d.ID_lop.ToString(), sel.ID_lop_list.Split(","c).Last())
+    End Sub
 
     Private Shared Function Dong(ByVal dt As DataTable, ByVal filter As String) As DataRow
         Dim rows() As DataRow = dt.Select(filter)
@@ -173,5 +191,31 @@ Public Class AmountsDueTests
         Assert.Empty(bll.Load_LopSVDangKyTinChi(ky, d.ID_he + 1, 0, 0, 0, 0).Rows)
         bll.Update_SoTienLopTC(tc, 100000, 4500000, 2250000)
         Assert.Equal(2250000, CInt(Dong(bll.Load_LopSVDangKyTinChi(ky, 0, 0, 0, 0, 0), "1=1")("Don_gia_nop_sv")))
+    End Sub
+
+    <Fact>
+    Public Sub frmNoHocPhi_LietKe_Xoa()
+        Dim d As New Du_lieu
+        d.Lop()
+        Dim sv1 As Integer = d.SinhVien("Khanh"), sv2 As Integer = d.SinhVien("Lan")
+        Dim bll As New DanhSachNoHocPhiNienChe_BLL
+        For Each sv As Integer In {sv1, sv2}
+            bll.Insert_DanhSachNoHocPhiNienChe(New DanhSachNoHocPhiNienChe With {.ID_sv = sv, .Hoc_ky = 2, .Nam_hoc = d.Nam_hoc, .So_tien_no = 750000})
+        Next
+        Using frm As New UniFees.frmLapDanhSachNoHocPhiNienChe, box As New MsgBoxCloser(DialogResult.Yes)
+            Mo(frm, frm.HeKhoaKhoaLop1, d)
+            frm.cmbHoc_ky.SelectedValue = 2
+            frm.cmbNam_hoc.Text = d.Nam_hoc
+            frm.cmdList.PerformClick()
+            Dim dv As DataView = CType(frm.grdViewDanhSachNoHocPhi.DataSource, DataView)
+            Assert.Equal(2, dv.Count)
+            Assert.Equal("2", frm.txtSo_sv.Text)
+            frm.txtHo_ten.Text = "Lan"
+            Assert.Equal(1, dv.Count)
+            dv(0)("Chon") = True
+            frm.cmdRemove.PerformClick()
+            Assert.Contains("Đã xóa", box.LastText)
+        End Using
+        Assert.Equal(sv1, CInt(Dong(bll.Load_DanhSachNoHocPhiNienChe(d.ID_lop.ToString(), 2, d.Nam_hoc), "1=1")("ID_sv")))
     End Sub
 End Class
