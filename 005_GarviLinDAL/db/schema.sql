@@ -2,6 +2,84 @@
 -- Loaded into a fresh database by the README's test and start commands.
 SET NAMES utf8mb4;
 
+-- [4/15] classes and students: programmes (svHe), faculties (svKhoa), majors (svNganh), specialisations
+-- (svChuyenNganh), classes (svLop), students (svSinhVien). Other issues join these; they hold every
+-- column the screens read from a student or class. svChuyenNganh has no ID_lop/ID_he/ID_khoa/Khoa_hoc,
+-- so access conditions on svLop stay unambiguous in "svLop a INNER JOIN svChuyenNganh b".
+CREATE TABLE svHe (
+  ID_he INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_he VARCHAR(20) NOT NULL DEFAULT '',
+  Ten_he VARCHAR(200) NOT NULL
+);
+CREATE TABLE svKhoa (
+  ID_khoa INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_khoa VARCHAR(20) NOT NULL DEFAULT '',
+  Ten_khoa VARCHAR(200) NOT NULL
+);
+CREATE TABLE svNganh (
+  ID_nganh INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_nganh VARCHAR(20) NOT NULL DEFAULT '',
+  Ten_nganh VARCHAR(200) NOT NULL
+);
+CREATE TABLE svChuyenNganh (
+  ID_chuyen_nganh INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_chuyen_nganh VARCHAR(20) NOT NULL DEFAULT '',
+  Chuyen_nganh VARCHAR(200) NOT NULL,
+  ID_nganh INT NOT NULL
+);
+-- Khoa_hoc: intake number; Nien_khoa: years of study ("2022-2026"); ID_dt: training programme (plan)
+-- of the class; Ra_truong: the class has graduated; Quyet_dinh: founding decision.
+CREATE TABLE svLop (
+  ID_lop INT AUTO_INCREMENT PRIMARY KEY,
+  Ten_lop VARCHAR(100) NOT NULL,
+  ID_he INT NOT NULL,
+  ID_khoa INT NOT NULL,
+  Khoa_hoc INT NOT NULL,
+  ID_chuyen_nganh INT NOT NULL,
+  Nien_khoa VARCHAR(20) NOT NULL DEFAULT '',
+  ID_dt INT NULL,
+  Ra_truong TINYINT(1) NOT NULL DEFAULT 0,
+  Quyet_dinh VARCHAR(500) NOT NULL DEFAULT ''
+);
+-- ID_lop NULL = not yet placed in a class; Thoi_hoc NULL = studying, 1 = stopped. ID_dt: policy group
+-- (đối tượng); ID_he_nhap_hoc/ID_nganh_nhap_hoc: programme/major of admission (fees of the intake).
+CREATE TABLE svSinhVien (
+  ID_sv INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_sv VARCHAR(20) NOT NULL UNIQUE,
+  Ho_ten VARCHAR(100) NOT NULL,
+  Ngay_sinh DATE NULL,
+  Gioi_tinh VARCHAR(10) NOT NULL DEFAULT 'Nam',
+  ID_lop INT NULL,
+  Ten_to VARCHAR(50) NOT NULL DEFAULT '',
+  SBD VARCHAR(20) NOT NULL DEFAULT '',
+  Noi_sinh VARCHAR(200) NOT NULL DEFAULT '',
+  Que_quan VARCHAR(200) NOT NULL DEFAULT '',
+  Ho_khau_tt VARCHAR(300) NOT NULL DEFAULT '',
+  Ten_tinh VARCHAR(100) NOT NULL DEFAULT '',
+  Ten_huyen VARCHAR(100) NOT NULL DEFAULT '',
+  ID_dt INT NULL,
+  Ten_kv VARCHAR(20) NOT NULL DEFAULT '',
+  Nganh_tuyen_sinh VARCHAR(200) NOT NULL DEFAULT '',
+  Diem1 DECIMAL(5,2) NULL,
+  Diem2 DECIMAL(5,2) NULL,
+  Diem3 DECIMAL(5,2) NULL,
+  Diem_thuong DECIMAL(5,2) NULL,
+  Tong_diem DECIMAL(5,2) NULL,
+  Dang_ky_hoc TINYINT(1) NOT NULL DEFAULT 0,
+  ID_he_nhap_hoc INT NULL,
+  ID_nganh_nhap_hoc INT NULL,
+  So_TK_ATM VARCHAR(30) NOT NULL DEFAULT '',
+  Ma_so_thue VARCHAR(20) NOT NULL DEFAULT '',
+  Ten_co_quan VARCHAR(200) NOT NULL DEFAULT '',
+  Dia_chi_co_quan VARCHAR(300) NOT NULL DEFAULT '',
+  Chuc_vu_don_vi_cong_tac VARCHAR(200) NOT NULL DEFAULT '',
+  Dienthoai_canhan VARCHAR(30) NOT NULL DEFAULT '',
+  Email VARCHAR(100) NOT NULL DEFAULT '',
+  Xep_loai_tot_nghiep VARCHAR(50) NOT NULL DEFAULT '',
+  Thoi_hoc TINYINT NULL,
+  KEY IX_svSinhVien_Lop (ID_lop)
+);
+
 -- [9/15] receipts: receipt/payment voucher header and its fee lines
 CREATE TABLE svBienLaiThu (
   ID_bien_lai INT AUTO_INCREMENT PRIMARY KEY,
@@ -153,4 +231,159 @@ CREATE TABLE htThietLapHienThiBaoCao (
   Item_text VARCHAR(300) NOT NULL DEFAULT '',
   Hien_thi TINYINT(1) NOT NULL DEFAULT 1,
   UNIQUE KEY UQ_ThietLap (Form_name, Item_name)
+
+-- [8/15] amounts due: credit registrations and classes, annual and credit amounts due, retake fees, debts
+-- Registration rounds of the credit system (HocKyDangKy_BLL).
+CREATE TABLE svHocKyDangKy (
+  Ky_dang_ky INT AUTO_INCREMENT PRIMARY KEY,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  Dot INT NOT NULL DEFAULT 1
+);
+-- Courses (subject catalogue of the credit system).
+CREATE TABLE svMonHoc (
+  ID_mon INT AUTO_INCREMENT PRIMARY KEY,
+  Ky_hieu VARCHAR(20) NOT NULL,
+  Ten_mon VARCHAR(200) NOT NULL,
+  So_tin_chi DECIMAL(5,1) NOT NULL DEFAULT 0,
+  He_so DECIMAL(5,2) NOT NULL DEFAULT 1
+);
+-- Credit classes of a registration round; ID_he..ID_chuyen_nganh = who it is opened for (0 = any).
+CREATE TABLE svLopTinChi (
+  ID_lop_tc INT AUTO_INCREMENT PRIMARY KEY,
+  Ky_dang_ky INT NOT NULL,
+  ID_mon INT NOT NULL,
+  Ten_lop_tc VARCHAR(100) NOT NULL,
+  ID_he INT NOT NULL DEFAULT 0,
+  ID_khoa INT NOT NULL DEFAULT 0,
+  Khoa_hoc INT NOT NULL DEFAULT 0,
+  ID_nganh INT NOT NULL DEFAULT 0,
+  ID_chuyen_nganh INT NOT NULL DEFAULT 0,
+  Tong_so_tiet INT NOT NULL DEFAULT 0,
+  So_sv_min INT NULL,
+  So_sv_max INT NULL,
+  Ca_hoc VARCHAR(50) NOT NULL DEFAULT '',
+  Giao_vien VARCHAR(200) NOT NULL DEFAULT '',
+  Ten_phong VARCHAR(50) NOT NULL DEFAULT '',
+  Huy_lop TINYINT(1) NOT NULL DEFAULT 0,
+  Ly_do VARCHAR(500) NOT NULL DEFAULT '',
+  Don_gia_tiet INT NOT NULL DEFAULT 0,
+  So_tien_lop_tin_chi BIGINT NOT NULL DEFAULT 0,
+  Don_gia_nop_sv INT NOT NULL DEFAULT 0
+);
+-- A student's course registration of a term/round; Da_duyet = approved, ID_lop_tc = credit class (if any).
+CREATE TABLE svDangKyTinChi (
+  ID_dk INT AUTO_INCREMENT PRIMARY KEY,
+  ID_sv INT NOT NULL,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  Dot INT NOT NULL DEFAULT 1,
+  ID_mon INT NOT NULL,
+  ID_lop_tc INT NULL,
+  Hoc_lai TINYINT(1) NOT NULL DEFAULT 0,
+  Thi_lai TINYINT(1) NOT NULL DEFAULT 0,
+  Chuyen_nganh2 TINYINT(1) NOT NULL DEFAULT 0,
+  Ngoai_gio TINYINT(1) NOT NULL DEFAULT 0,
+  Da_duyet TINYINT(1) NOT NULL DEFAULT 1,
+  KEY IX_DangKy (Hoc_ky, Nam_hoc, Dot, ID_sv)
+);
+-- Annual-system amounts due: gross So_tien per student, term, year, instalment (Dot) and fee item;
+-- Loai_khoan_nop: the sixth key part, 0 = first major, 1 = second major. Exemptions are applied when read.
+CREATE TABLE svDanhSachKhoanNopNienChe (
+  ID INT AUTO_INCREMENT PRIMARY KEY,
+  ID_sv INT NOT NULL,
+  ID_lop INT NOT NULL DEFAULT 0,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  Dot INT NOT NULL DEFAULT 1,
+  ID_thu_chi INT NOT NULL,
+  Loai_khoan_nop INT NOT NULL DEFAULT 0,
+  So_tien BIGINT NOT NULL DEFAULT 0,
+  Ghi_chu VARCHAR(500) NOT NULL DEFAULT '',
+  Ngay_cap_nhat DATETIME NULL,
+  UNIQUE KEY UQ_KhoanNopNienChe (Hoc_ky, Nam_hoc, Dot, ID_sv, ID_thu_chi, Loai_khoan_nop)
+);
+-- Credit-system amounts due, one row per student and term/round (ID_thu_chi = the fee item it was priced under).
+CREATE TABLE svDanhSachKhoanNopTinChi (
+  ID INT AUTO_INCREMENT PRIMARY KEY,
+  ID_sv INT NOT NULL,
+  ID_lop INT NOT NULL DEFAULT 0,
+  ID_doi_tuong_hoc_phi INT NOT NULL DEFAULT 0,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  Dot INT NOT NULL DEFAULT 1,
+  ID_thu_chi INT NOT NULL DEFAULT 0,
+  So_tc_hoc_di DECIMAL(6,1) NOT NULL DEFAULT 0,
+  So_tc_hoc_lai DECIMAL(6,1) NOT NULL DEFAULT 0,
+  So_tc_hoc_di_nganh2 DECIMAL(6,1) NOT NULL DEFAULT 0,
+  So_tc_hoc_lai_nganh2 DECIMAL(6,1) NOT NULL DEFAULT 0,
+  So_tien_hoc_di BIGINT NOT NULL DEFAULT 0,
+  So_tien_hoc_lai BIGINT NOT NULL DEFAULT 0,
+  So_tien_hoc_di_nganh2 BIGINT NOT NULL DEFAULT 0,
+  So_tien_hoc_lai_nganh2 BIGINT NOT NULL DEFAULT 0,
+  So_tien_phai_nop BIGINT NOT NULL DEFAULT 0,
+  So_tien_mien_giam BIGINT NOT NULL DEFAULT 0,
+  So_tien_con_nop BIGINT NOT NULL DEFAULT 0,
+  So_tien_bu_kinh_phi BIGINT NOT NULL DEFAULT 0,
+  Mon_dang_ky TEXT NULL,
+  Ngay_cap_nhat DATETIME NULL,
+  UNIQUE KEY UQ_KhoanNopTinChi (Hoc_ky, Nam_hoc, Dot, ID_sv)
+);
+-- Per-course lines of svDanhSachKhoanNopTinChi.
+CREATE TABLE svDanhSachKhoanNopTinChiMon (
+  ID INT AUTO_INCREMENT PRIMARY KEY,
+  ID_sv INT NOT NULL,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  Dot INT NOT NULL DEFAULT 1,
+  ID_mon INT NOT NULL,
+  Hoc_lai TINYINT(1) NOT NULL DEFAULT 0,
+  Chuyen_nganh2 TINYINT(1) NOT NULL DEFAULT 0,
+  So_tin_chi DECIMAL(5,1) NOT NULL DEFAULT 0,
+  Don_gia BIGINT NOT NULL DEFAULT 0,
+  So_tien_phai_nop BIGINT NOT NULL DEFAULT 0,
+  So_tien_mien_giam BIGINT NOT NULL DEFAULT 0,
+  So_tien_con_nop BIGINT NOT NULL DEFAULT 0,
+  So_tien_bu_kinh_phi BIGINT NOT NULL DEFAULT 0,
+  Tinh_chat VARCHAR(50) NOT NULL DEFAULT '',
+  KEY IX_KhoanNopTinChiMon (Hoc_ky, Nam_hoc, Dot, ID_sv)
+);
+-- Annual-system tuition debts per student and term.
+CREATE TABLE svDanhSachNoHocPhiNienChe (
+  ID_sv INT NOT NULL,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  So_tien_no BIGINT NOT NULL DEFAULT 0,
+  Ngay_cap_nhat DATETIME NULL,
+  UserName VARCHAR(50) NOT NULL DEFAULT '',
+  PRIMARY KEY (ID_sv, Hoc_ky, Nam_hoc)
+);
+-- [7/15] lists: fee category of each student per term, of the first and of the second major (0 = none)
+-- (svDanhSachDoiTuongHocPhi; the category catalogue svDoiTuongHocPhi is [6/15]'s), exemptions per student, term and fee item (svDanhSachMienGiamHocPhi: a
+-- percentage and/or a fixed amount, both applied by the amounts-due lists), and the catalogue of policy
+-- groups (svDoiTuong; svSinhVien.ID_dt, shown as Ten_dt and filtered as ID_doi_tuong_TS).
+CREATE TABLE svDanhSachDoiTuongHocPhi (
+  ID_sv INT NOT NULL,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  ID_lop INT NULL,
+  ID_doi_tuong_hoc_phi INT NOT NULL DEFAULT 0,
+  ID_doi_tuong_hoc_phi_nganh2 INT NOT NULL DEFAULT 0,
+  PRIMARY KEY (ID_sv, Hoc_ky, Nam_hoc)
+);
+CREATE TABLE svDanhSachMienGiamHocPhi (
+  ID_sv INT NOT NULL,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  ID_thu_chi INT NOT NULL,
+  ID_lop INT NULL,
+  Phan_tram_mien_giam DOUBLE NOT NULL DEFAULT 0,
+  So_tien_mien_giam DECIMAL(18,0) NOT NULL DEFAULT 0,
+  Ghi_chu_mien_giam VARCHAR(500) NOT NULL DEFAULT '',
+  PRIMARY KEY (ID_sv, Hoc_ky, Nam_hoc, ID_thu_chi)
+);
+CREATE TABLE svDoiTuong (
+  ID_dt INT AUTO_INCREMENT PRIMARY KEY,
+  Ma_dt VARCHAR(20) NOT NULL DEFAULT '',
+  Ten_dt VARCHAR(200) NOT NULL
 );

@@ -55,6 +55,13 @@ Public Class CoreTests
     End Sub
 
     <Fact>
+    Public Sub LoadDanhMuc_RunsFrmMainsHelpQuery()
+        Dim dt = New GarviLin.BLL.Business.DanhMuc_BLL().LoadDanhMuc("SELECT * FROM htQuyen WHERE ID_quyen=" & 532)
+        Assert.Equal("532", dt.Rows(0)("ID_help").ToString())
+        Assert.Equal(0, New GarviLin.BLL.Business.DanhMuc_BLL().LoadDanhMuc("SELECT * FROM htQuyen WHERE ID_quyen=" & 0).Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub ValidatePasswordSafe_RejectsWeakPasswords()
         Assert.True(UniSoftSecurity.ValidatePasswordSafe("UniFees@2026"))
         Assert.False(UniSoftSecurity.ValidatePasswordSafe("123"))
@@ -178,5 +185,23 @@ Public Class CoreFormTests
         dt.Rows(0)("Ho_ten") = "Nguyeãn Vaên Ñöùc"
         mdlConvetToUnicode.Convert_font("VNI Windows", dt)
         Assert.Equal("Nguyễn Văn Đức", dt.Rows(0)("Ho_ten"))
+    End Sub
+End Class
+
+Public Class MsgBoxCloserTests
+    <Fact>
+    Public Sub ModalDialogsAreShownToOnDialogThenClosed()
+        Dim seen As String = Nothing
+        Using box As New MsgBoxCloser(), dlg As New frmTienTrinh
+            box.OnDialog = Sub(f)
+                               seen = f.Text
+                               Thongbao("Trong hộp thoại")
+                           End Sub
+            dlg.Text = "Đang xử lý"
+            Assert.Equal(DialogResult.Cancel, dlg.ShowDialog())
+            Assert.Equal("Đang xử lý", seen)
+            Assert.Equal({"frmTienTrinh"}, box.Dialogs.ToArray())
+            Assert.Equal("Trong hộp thoại", box.LastText)
+        End Using
     End Sub
 End Class
