@@ -231,6 +231,7 @@ CREATE TABLE htThietLapHienThiBaoCao (
   Item_text VARCHAR(300) NOT NULL DEFAULT '',
   Hien_thi TINYINT(1) NOT NULL DEFAULT 1,
   UNIQUE KEY UQ_ThietLap (Form_name, Item_name)
+);
 
 -- [8/15] amounts due: credit registrations and classes, annual and credit amounts due, retake fees, debts
 -- Registration rounds of the credit system (HocKyDangKy_BLL).
