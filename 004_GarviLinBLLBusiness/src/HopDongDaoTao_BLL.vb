@@ -112,6 +112,8 @@ Public Class HopDongDaoTao_BLL
             dt_temp.Columns.Add("So_tien_con_lai", GetType(String))
             dt_temp.Columns.Add("So_tien_da_tra_benA", GetType(String))
             dt_temp.Columns.Add("So_tien_con_lai_benA", GetType(String))
+            dt_temp.Columns.Add("So_tin_chi", GetType(Integer))
+            dt_temp.Columns.Add("Chi_phi_tin_chi", GetType(Integer))
 
             Dim objHDDT As New GarviLin.Entity.Entity.HopDongDaoTao
             Dim NewRow As DataRow
@@ -144,20 +146,24 @@ Public Class HopDongDaoTao_BLL
                 NewRow("Thanh_toan_dot4") = objHDDT.Thanh_toan_dot4
                 NewRow("So_tien_tra_benA") = objHDDT.So_tien_tra_benA
                 NewRow("Dien_giai_tra_benA") = objHDDT.Dien_giai_tra_benA
+                NewRow("Ghi_chu") = objHDDT.Ghi_chu
                 NewRow("CreateUserName") = objHDDT.CreateUserName
                 NewRow("ModifyUserName") = objHDDT.ModifyUserName
-                NewRow("Han_thanh_toan_dot1") = objHDDT.Han_thanh_toan_dot1
-                NewRow("Han_thanh_toan_dot2") = objHDDT.Han_thanh_toan_dot2
-                NewRow("Han_thanh_toan_dot3") = objHDDT.Han_thanh_toan_dot3
-                NewRow("Han_thanh_toan_dot4") = objHDDT.Han_thanh_toan_dot4
+                If objHDDT.Han_thanh_toan_dot1 <> Nothing Then NewRow("Han_thanh_toan_dot1") = objHDDT.Han_thanh_toan_dot1
+                If objHDDT.Han_thanh_toan_dot2 <> Nothing Then NewRow("Han_thanh_toan_dot2") = objHDDT.Han_thanh_toan_dot2
+                If objHDDT.Han_thanh_toan_dot3 <> Nothing Then NewRow("Han_thanh_toan_dot3") = objHDDT.Han_thanh_toan_dot3
+                If objHDDT.Han_thanh_toan_dot4 <> Nothing Then NewRow("Han_thanh_toan_dot4") = objHDDT.Han_thanh_toan_dot4
                 NewRow("Thanh_ly_hop_dong") = objHDDT.Thanh_ly_hop_dong
                 NewRow("Noi_dung_hop_dong") = objHDDT.Noi_dung_hop_dong
-                NewRow("Ngay_ket_thuc_hop_dong") = objHDDT.Ngay_ket_thuc_hop_dong
+                If objHDDT.Ngay_ket_thuc_hop_dong <> Nothing Then NewRow("Ngay_ket_thuc_hop_dong") = objHDDT.Ngay_ket_thuc_hop_dong
+                NewRow("Thanh_tien") = objHDDT.Thanh_tien
                 NewRow("Tong_thu") = objHDDT.Tong_thu
                 NewRow("Da_thanh_toan") = objHDDT.Da_thanh_toan
                 NewRow("So_tien_con_lai") = objHDDT.So_tien_con_lai
                 NewRow("So_tien_da_tra_benA") = objHDDT.So_tien_da_tra_benA
                 NewRow("So_tien_con_lai_benA") = objHDDT.So_tien_con_lai_benA
+                NewRow("So_tin_chi") = objHDDT.So_tin_chi
+                NewRow("Chi_phi_tin_chi") = objHDDT.Chi_phi_tin_chi
 
                 dt_temp.Rows.Add(NewRow)
             Next
@@ -299,6 +305,8 @@ Public Class HopDongDaoTao_BLL
                     objHopDongDaoTao.So_tien_con_lai = drHopDongDaoTao("So_tien_con_lai").ToString()
                     objHopDongDaoTao.So_tien_da_tra_benA = drHopDongDaoTao("So_tien_da_tra_benA").ToString()
                     objHopDongDaoTao.So_tien_con_lai_benA = drHopDongDaoTao("So_tien_con_lai_benA").ToString()
+                    objHopDongDaoTao.So_tin_chi = drHopDongDaoTao("So_tin_chi")
+                    objHopDongDaoTao.Chi_phi_tin_chi = drHopDongDaoTao("Chi_phi_tin_chi")
             return objHopDongDaoTao
         Catch ex As Exception
             Throw ex
