@@ -40,7 +40,7 @@ CREATE TABLE HopDongDaoTao (
     ModifyUserName VARCHAR(50) NOT NULL DEFAULT '',
     CreateDate DATETIME NULL,
     ModifyDate DATETIME NULL
-) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+) ENGINE=InnoDB;
 
 CREATE TABLE HopDongDaoTaoThanhToan (
     ID_tt INT AUTO_INCREMENT PRIMARY KEY,
@@ -60,7 +60,7 @@ CREATE TABLE HopDongDaoTaoThanhToan (
     ModifyDate DATETIME NULL,
     KEY IX_HopDongDaoTaoThanhToan_ID_hd (ID_hd),
     CONSTRAINT FK_HopDongDaoTaoThanhToan_HopDongDaoTao FOREIGN KEY (ID_hd) REFERENCES HopDongDaoTao (ID_hd)
-) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+) ENGINE=InnoDB;
 -- [4/15] classes and students: programmes (svHe), faculties (svKhoa), majors (svNganh), specialisations
 -- (svChuyenNganh), classes (svLop), students (svSinhVien). Other issues join these; they hold every
 -- column the screens read from a student or class. svChuyenNganh has no ID_lop/ID_he/ID_khoa/Khoa_hoc,
