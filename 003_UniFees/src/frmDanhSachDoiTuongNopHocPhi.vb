@@ -28,6 +28,8 @@ Public Class frmDanhSachDoiTuongNopHocPhi
             dtView = objHocPhi.Load_DanhSachSinhVienChuaXacDinhDoiTuongHocPhi_List(Me.cmbHoc_ky.SelectedValue, Me.cmbNam_hoc.Text, Me.HeKhoaKhoaLop1.ID_lop_list).DefaultView
             Me.grdDanhSachSinhVien.DataSource = dtView
             Me.txtSo_sv.Text = dtView.Count
+            ' The new view gets the name filter that the box still shows.
+            Me.txtHo_ten_TextChanged(Nothing, Nothing)
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
@@ -225,8 +227,8 @@ Public Class frmDanhSachDoiTuongNopHocPhi
             Dim dt As DataView
             Dim str_LS As String
             dt = CType(Me.grdDanhSachSinhVien.DataSource, DataView)
-            str_LS = "Thêm đối tượng học phí học kỳ " & Me.cmbHoc_ky.SelectedValue.ToString & " năm học " & Me.cmbNam_hoc.Text & " gồm những sinh viên sau: "
             If Me.cmbHoc_ky.SelectedValue > 0 And Me.cmbNam_hoc.Text <> "" And Me.cmbDoi_tuong_hoc_phi.SelectedValue > 0 Then
+                str_LS = "Thêm đối tượng học phí học kỳ " & Me.cmbHoc_ky.SelectedValue.ToString & " năm học " & Me.cmbNam_hoc.Text & " gồm những sinh viên sau: "
                 Dim i As Integer
                 Dim obj As GarviLin.Entity.Entity.DanhSachDoiTuongHocPhi
                 Me.Cursor = Cursors.WaitCursor
@@ -357,8 +359,8 @@ Public Class frmDanhSachDoiTuongNopHocPhi
         End Try
     End Sub
     ''' <summary>
-    ''' Does nothing when the filtered view is empty. The report receives dt.Table, the whole loaded
-    ''' table, not only the rows left by the category filter.
+    ''' Does nothing when the filtered view is empty. The report receives the rows on screen (the
+    ''' category filter applied).
     ''' </summary>
     Private Sub cmdPrintChiTiet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintChiTiet.Click
         Try
@@ -374,7 +376,7 @@ Public Class frmDanhSachDoiTuongNopHocPhi
             tieu_de_phu = Me.HeKhoaKhoaLop1.Tieu_de
             Dim rptViewer As frmReportView = New frmReportView
             Dim Reportname As String = "DanhSachDoiTuongHocPhiChiTiet"
-            rptViewer.ShowDialog(Reportname, dt.Table, tieu_de_chinh, tieu_de_phu, Nguoi_ky, "", False)
+            rptViewer.ShowDialog(Reportname, dt.ToTable(), tieu_de_chinh, tieu_de_phu, Nguoi_ky, "", False)
             Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -382,8 +384,8 @@ Public Class frmDanhSachDoiTuongNopHocPhi
         End Try
     End Sub
     ''' <summary>
-    ''' Same data rules as the detailed report: the whole table is passed, and an empty view means
-    ''' no report.
+    ''' Same data rules as the detailed report: the rows on screen are passed, and an empty view
+    ''' means no report.
     ''' </summary>
     Private Sub cmdPrintTongHop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintTongHop.Click
         Try
@@ -399,7 +401,7 @@ Public Class frmDanhSachDoiTuongNopHocPhi
             tieu_de_phu = Me.HeKhoaKhoaLop1.Tieu_de
             Dim rptViewer As frmReportView = New frmReportView
             Dim Reportname As String = "DanhSachDoiTuongHocPhiTongHop"
-            rptViewer.ShowDialog(Reportname, dt.Table, tieu_de_chinh, tieu_de_phu, Nguoi_ky, "", False)
+            rptViewer.ShowDialog(Reportname, dt.ToTable(), tieu_de_chinh, tieu_de_phu, Nguoi_ky, "", False)
             Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default

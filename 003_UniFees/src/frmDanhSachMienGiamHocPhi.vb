@@ -354,8 +354,8 @@ Public Class frmDanhSachMienGiamHocPhi
             Dim pDonvi As String = HeKhoaKhoaLop1.Tieu_de
             Dim frm As New frmReportView
             Dim sTenBaocao As String = "DanhSachMienGiamChiTiet"
-            ' The report receives the whole table behind the view.
-            frm.ShowDialog(sTenBaocao, dtMienGiam.Table, pTitle, pSubTitle, pDonvi, "", False)
+            ' The report receives the rows on screen (the filters applied).
+            frm.ShowDialog(sTenBaocao, dtMienGiam.ToTable(), pTitle, pSubTitle, pDonvi, "", False)
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -374,7 +374,7 @@ Public Class frmDanhSachMienGiamHocPhi
             pSubTitle = HeKhoaKhoaLop1.Tieu_de
             Dim frm As New frmReportView
             Dim sTenBaocao As String = "DanhSachMienGiamTongHop"
-            frm.ShowDialog(sTenBaocao, dtMienGiam.Table, pTitle, pSubTitle, pNguoiKy, "", False)
+            frm.ShowDialog(sTenBaocao, dtMienGiam.ToTable(), pTitle, pSubTitle, pNguoiKy, "", False)
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default

@@ -120,6 +120,7 @@ Public Class frmNhapDoiTuongHocPhiExcel
                     Dim dt As New DataTable
                     dt = excel.GetDataTable(xlsFileName, Me.cmbChonFile.Text, 1)
                     Me.grdViewSinhVien.DataSource = dt
+                    Me.txtSo_sv.Text = dt.Rows.Count
                     If dt.Columns.Count > 0 Then
                         For i As Integer = 0 To dt.Columns.Count - 1
                             ' Column names are added in the same order as the table's columns, so
@@ -213,6 +214,7 @@ Public Class frmNhapDoiTuongHocPhiExcel
 
             Me.Cursor = Cursors.WaitCursor
             dt = CapNhatIDSinhVien(dt)
+            Dim sKhong_co As String = ""
             For i = 0 To dt.Rows.Count - 1
                 ' Rows whose code did not resolve to a student are skipped. The empty-string test
                 ' comes first, and AndAlso stops before the numeric comparison.
@@ -233,6 +235,9 @@ Public Class frmNhapDoiTuongHocPhiExcel
                         bll.Insert_DanhSachDoiTuongHocPhi(entity)
                         chuoi_log = chuoi_log & dt.Rows(i).Item("Ma_sv").ToString & "; "
                     End If
+                ElseIf dt.Rows(i).Item("Ma_sv").ToString.Trim <> "" Then
+                    ' A code that is not found is reported.
+                    sKhong_co = sKhong_co & dt.Rows(i).Item("Ma_sv").ToString & "; "
                 End If
 
             Next
@@ -241,7 +246,7 @@ Public Class frmNhapDoiTuongHocPhiExcel
             SaveLog(LoaiSuKien.Them, chuoi_log)
             Call Load_danh_sach_sinh_vien_doi_tuong_hoc_phi()
             Me.Cursor = Cursors.Default
-            Thongbao("Đã thêm danh sách đối tượng học phí thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Thongbao("Đã thêm danh sách đối tượng học phí thành công !" & If(sKhong_co = "", "", vbCrLf & "Không tìm thấy mã sinh viên (không nhập): " & sKhong_co), MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
