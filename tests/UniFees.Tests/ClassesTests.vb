@@ -2,7 +2,7 @@ Imports GarviLin.DAL.DBManager
 Imports UniFees
 
 ''' <summary>[4/15] Class selectors, class list, student list and student pickers, with data each test inserts.</summary>
-Public Class ClassesTests
+Partial Public Class ClassesTests
     ''' <summary>Programmes, faculties, majors, specialisations and classes with unique names; ids by short name.</summary>
     Private Class Du_lieu
         Public ReadOnly Id As New Dictionary(Of String, Integer)
