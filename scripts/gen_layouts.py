@@ -141,14 +141,16 @@ def layout(name, cols, o):
     if o.get("letter"):
         secs.update({0: 3200, 3: 0, 2: 3000})
         lines = [('"Họ và tên: " & Ho_ten', ""), ('"Mã sinh viên: " & Ma_sv', ""), ('"Lớp: " & Ten_lop', ""),
-                 ('"Số tiền đã nộp: " & So_tien_da_nop', ""), ('"Thiếu/thừa: " & Thieu_thua_cuoi_cung', ""),
+                 ('"Số tiền đã nộp: " & So_tien_da_nop', "#,##0"), ('"Thiếu/thừa: " & Thieu_thua_cuoi_cung', "#,##0"),
                  ('"Đã hoàn thành nghĩa vụ tài chính với nhà trường."', "")]
-        for i, (t, _) in enumerate(lines):
-            fs.append(fld("Dong%d" % (i + 1), 0, t, 600, 200 + i * 450, width - 1200, 400, calc=True, size=12))
+        for i, (t, fmt) in enumerate(lines):
+            fs.append(fld("Dong%d" % (i + 1), 0, t, 600, 200 + i * 450, width - 1200, 400, calc=True, fmt=fmt, size=12))
         return xml(name, land, margin, [], secs, fs)
     cols = cols.split()
     left = o.get("left")
     avail = (left if left else width)
+    wide = {"Ho_ten": 2, "Noi_dung": 2, "Ten_thu_chi": 2, "Ten_mon": 2, "Ten_loai_bien_lai": 2, "So_tien_bang_chu": 3}
+    unit = avail // sum(wide.get(c, 1) for c in cols)
     w = avail // len(cols)
     size = 9 if len(cols) > 9 or w < 1100 else 10
     by = o.get("by")
@@ -168,8 +170,9 @@ def layout(name, cols, o):
         secs[1] = 3000
         for i, c in enumerate(["Ma_sv", "Ho_ten", "Ten_lop"]):
             fs.append(fld("SV_" + c, 1, '"%s: " & %s' % (label(c), c), i * (width // 3), 2350, width // 3, 350, calc=True))
+    x = 0
     for i, c in enumerate(cols):
-        x = i * w
+        x, w = x + (w if i else 0), unit * wide.get(c, 1)
         fs.append(fld("H_" + c, 3, label(c), x, 0, w, 520, align=4, size=size, bold=True, border=True))
         summed = money(c) and (by or o.get("groups"))
         text = "SUM(%s)" % c if summed else c

@@ -99,7 +99,10 @@ Public Class frmReportView
                                               If mPrinted < mPages.Count Then e.PageSettings.Landscape = mPages(mPrinted).Landscape
                                           End Sub
         AddHandler doc.PrintPage, Sub(s As Object, e As PrintPageEventArgs)
-                                      If mPrinted < mPages.Count Then C1.C1Report.C1Report.DrawPage(e.Graphics, mPages(mPrinted))
+                                      If mPrinted < mPages.Count Then
+                                          Dim page As C1.C1Report.ReportPage = mPages(mPrinted)
+                                          C1.C1Report.C1Report.DrawPage(e.Graphics, page, page.Landscape AndAlso e.PageBounds.Width < e.PageBounds.Height)
+                                      End If
                                       mPrinted += 1
                                       e.HasMorePages = mPrinted < mPages.Count
                                   End Sub

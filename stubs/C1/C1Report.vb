@@ -425,10 +425,14 @@ Namespace C1.C1Report
 
         ' ---------------------------------------------------------------- printing
 
-        ''' <summary>Draws a rendered page (twips) on a printer page at 1/100 inch.</summary>
-        Public Shared Sub DrawPage(ByVal g As Graphics, ByVal page As ReportPage)
-            g.PageUnit = GraphicsUnit.Display
-            Const k As Single = 14.4F   ' twips per 1/100 inch
+        ''' <summary>Draws a rendered page (twips) on a printer page, in points (Mono takes the Display unit as a point).</summary>
+        Public Shared Sub DrawPage(ByVal g As Graphics, ByVal page As ReportPage, Optional ByVal rotate As Boolean = False)
+            g.PageUnit = GraphicsUnit.Point
+            Const k As Single = 20.0F   ' twips per point
+            If rotate Then   ' a landscape page on portrait paper (Mono prints every page portrait)
+                g.TranslateTransform(11907 / k, 0)
+                g.RotateTransform(90)
+            End If
             For Each it As PageItem In page.Items
                 Dim f As Field = it.Field
                 Dim r As New RectangleF(it.Bounds.X / k, it.Bounds.Y / k, it.Bounds.Width / k, it.Bounds.Height / k)
@@ -439,7 +443,7 @@ Namespace C1.C1Report
                 End Using
                 If it.Text = "" Then Continue For
                 Dim st As FontStyle = If(f.Font.Bold, FontStyle.Bold, FontStyle.Regular) Or If(f.Font.Italic, FontStyle.Italic, FontStyle.Regular)
-                Using fnt As New Font(f.Font.Name, Math.Max(f.Font.Size, 1), st, GraphicsUnit.Point), sf As New StringFormat
+                Using fnt As New Font(f.Font.Name, Math.Max(f.Font.Size, 1), st, GraphicsUnit.Point), sf As New StringFormat(StringFormatFlags.NoClip)
                     sf.Alignment = CType(f.Align Mod 3, StringAlignment)
                     sf.LineAlignment = CType(Math.Min(f.Align \ 3, 2), StringAlignment)
                     g.DrawString(it.Text, fnt, Brushes.Black, r, sf)

@@ -112,6 +112,32 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub PrintNow_PrintsWithoutPreviewAndThePdfLands()
+        TestLogin.SignInAdmin()
+        Dim dt As DataTable = Students(1)
+        dt.Columns.Add("So_tien_da_nop", GetType(Decimal))
+        dt.Rows(0)("So_tien_da_nop") = 2500000D
+        Dim pdfDir As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim before As New HashSet(Of String)(If(IO.Directory.Exists(pdfDir), IO.Directory.GetFiles(pdfDir), {}))
+        Dim shown As Boolean = False
+        Dim frm As New frmReportView
+        AddHandler frm.Shown, Sub() shown = True
+        Using box As New MsgBoxCloser()
+            frm.ShowDialog("GiayXacNhanHoanThanhNghiaVuTaiChinh", dt, "GIẤY XÁC NHẬN", "", "", "", True)
+            Assert.Equal(0, box.Count)
+        End Using
+        Assert.False(shown)
+        Assert.Contains("2,500,000", frm.Pages.Single().Text)
+        Dim pdf As String = Nothing
+        For i As Integer = 1 To 150
+            pdf = If(IO.Directory.Exists(pdfDir), IO.Directory.GetFiles(pdfDir, "*.pdf").FirstOrDefault(Function(f) Not before.Contains(f)), Nothing)
+            If pdf IsNot Nothing AndAlso New IO.FileInfo(pdf).Length > 0 Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+        Assert.NotNull(pdf)
+    End Sub
+
+    <Fact>
     Public Sub ReportWithoutStoredLayout_IsRefusedWithAMessage()
         TestLogin.SignInAdmin()
         Dim box As MsgBoxCloser = Nothing
