@@ -50,6 +50,7 @@ Public Class frmHopDongDaoTaoAdd
         Try
             Dim objhdr As New HopDongDaoTao, objbll As New HopDongDaoTao_BLL
             objhdr = getValueFromUI()
+            If objhdr Is Nothing Then Exit Sub
             objhdr.CreateDate = Now()
             objhdr.ModifyDate = Now()
             ' A positive ID means edit, so the record is updated under that ID with the modifying
@@ -66,7 +67,8 @@ Public Class frmHopDongDaoTaoAdd
             ' This runs after the contract row has been inserted or updated. If the credit count
             ' or cost per credit is empty or not a whole number, CInt throws and the catch shows
             ' the message. The form then stays open with the main record already saved.
-            objbll.Update_HopDongDaoTao_BRIDELIN(mID_hd, CInt(txtSo_tin_chi.Text), CInt(txtChi_phi_tin_chi.Text))
+            ' Blank credit boxes count as 0 (CInt("") threw after the contract was saved).
+            objbll.Update_HopDongDaoTao_DHCNDA(mID_hd, CInt(Val(txtSo_tin_chi.Text)), CInt(Val(txtChi_phi_tin_chi.Text)))
             ' Thông báo
             Thongbao("Đã cập nhật thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             ' Đóng form
@@ -118,7 +120,7 @@ Public Class frmHopDongDaoTaoAdd
 
             objHD.Thanh_ly_hop_dong = chkThanh_ly_hop_dong.Checked
             objHD.Noi_dung_hop_dong = txtNoi_dung_hop_dong.Text
-            If dtpHan_thanh_toan_dot2.Checked Then objHD.Ngay_ket_thuc_hop_dong = dtpNgay_ket_thuc_hop_dong.Value
+            If dtpNgay_ket_thuc_hop_dong.Checked Then objHD.Ngay_ket_thuc_hop_dong = dtpNgay_ket_thuc_hop_dong.Value
             Return objHD
 
         Catch ex As Exception
@@ -181,6 +183,8 @@ Public Class frmHopDongDaoTaoAdd
 
             txtDien_giai_tra_benA.Text = objsvHopDongDaoTao.Dien_giai_tra_benA
             txtGhi_chu.Text = objsvHopDongDaoTao.Ghi_chu
+            txtSo_tin_chi.Text = objsvHopDongDaoTao.So_tin_chi.ToString()
+            txtChi_phi_tin_chi.Text = objsvHopDongDaoTao.Chi_phi_tin_chi.ToString()
             chkThanh_ly_hop_dong.Checked = objsvHopDongDaoTao.Thanh_ly_hop_dong
             txtNoi_dung_hop_dong.Text = objsvHopDongDaoTao.Noi_dung_hop_dong
             If (objsvHopDongDaoTao.Ngay_ket_thuc_hop_dong.ToString = "") Or objsvHopDongDaoTao.Ngay_ket_thuc_hop_dong = #12:00:00 AM# Then

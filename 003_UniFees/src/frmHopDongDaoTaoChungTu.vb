@@ -30,8 +30,9 @@ Public Class frmHopDongDaoTaoChungTu
         ' 0.
         If mID_hd > 0 Then
             txtSo_HD.Text = mobjHD.So_HD
-            dtpNgay_HD.Value = mobjHD.Ngay_ky_hd
-            dtpNgay_khai_giang.Value = mobjHD.Ngay_khai_giang
+            ' An unset date (Nothing) is below the pickers' MinDate: the picker keeps today.
+            If mobjHD.Ngay_ky_hd <> Nothing Then dtpNgay_HD.Value = mobjHD.Ngay_ky_hd
+            If mobjHD.Ngay_khai_giang <> Nothing Then dtpNgay_khai_giang.Value = mobjHD.Ngay_khai_giang
             txtMa_lop.Text = mobjHD.Ma_lop
             txtTen_lop.Text = mobjHD.Ten_lop
             txtKhoa.Text = mobjHD.Khoa

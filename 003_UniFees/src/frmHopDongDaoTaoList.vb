@@ -17,7 +17,7 @@ Public Class frmHopDongDaoTaoList
         SetUpDataGridView(grdDanhSachHopDong)
         SetUpDataGridView(grdDanhSachChungTu)
         SetQuyenTruyCap(Nothing, cmdAddHopDong, cmdEditHopDong, cmdDeleteHopDong)
-        SetQuyenTruyCap(Nothing, btnAddChungTu, btnAddChungTu, cmdDeleteHopDong)
+        SetQuyenTruyCap(Nothing, btnAddChungTu, btnEditChungTu, btnDeleteChungTu)
         ' This is set last so that the event handlers only start reacting after both grids are set
         ' up.
         Loader = True
@@ -55,7 +55,7 @@ Public Class frmHopDongDaoTaoList
     Private Sub Fillter_hop_dong()
         If Loader Then
             ' The grid must already hold a DataView, which only Load_danh_sach_hop_dong sets.
-            ' Before the first listing this cast yields Nothing.
+            If grdDanhSachHopDong.DataSource Is Nothing Then Load_danh_sach_hop_dong()
             Dim dtHopDongDaoTao As DataView = CType(grdDanhSachHopDong.DataSource, DataView)
             ' The "1=1" base lets each condition be appended with AND. It also gives a fixed
             ' string to test for "no filter set".
@@ -185,6 +185,8 @@ Public Class frmHopDongDaoTaoList
 
             objHopDongDaoTao.Dien_giai_tra_benA = drHopDongDaoTao.Item("Dien_giai_tra_benA").ToString
             objHopDongDaoTao.Ghi_chu = drHopDongDaoTao.Item("Ghi_chu").ToString
+            objHopDongDaoTao.So_tin_chi = CInt(drHopDongDaoTao.Item("So_tin_chi"))
+            objHopDongDaoTao.Chi_phi_tin_chi = CInt(drHopDongDaoTao.Item("Chi_phi_tin_chi"))
             ' Thanh_ly_hop_dong must convert to Boolean as text. A blank value throws.
             objHopDongDaoTao.Thanh_ly_hop_dong = CType(drHopDongDaoTao.Item("Thanh_ly_hop_dong").ToString, Boolean)
             objHopDongDaoTao.Noi_dung_hop_dong = drHopDongDaoTao.Item("Noi_dung_hop_dong").ToString
@@ -319,6 +321,7 @@ Public Class frmHopDongDaoTaoList
                 Dim objHopDongDaoTao_BLL As New HopDongDaoTao_BLL
                 Dim ID_hd As Integer = 0
                 Dim nRows As Integer = 0
+                Dim Co_chung_tu As String = ""
                 For i As Integer = 0 To dtHopDong.Count - 1
                     ' Only rows visible through the current RowFilter are checked. The Chon cell
                     ' must convert to Boolean, so a DBNull value throws.
@@ -334,12 +337,17 @@ Public Class frmHopDongDaoTaoList
                             ' ones stay deleted and the list is not reloaded.
                             objHopDongDaoTao_BLL.Delete_HopDongDaoTao(ID_hd)
                             nRows += 1
+                        Else
+                            Co_chung_tu &= If(Co_chung_tu = "", "", ", ") & dtHopDong.Item(i)("So_HD").ToString
                         End If
                     End If
                 Next
                 If nRows > 0 Then
                     Thongbao("Đã xóa " & nRows.ToString & " hợp đồng thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                     Load_danh_sach_hop_dong()
+                End If
+                If Co_chung_tu <> "" Then
+                    Thongbao("Không xóa được hợp đồng đã có chứng từ: " & Co_chung_tu, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 End If
             End If
         Catch ex As Exception
@@ -395,6 +403,10 @@ Public Class frmHopDongDaoTaoList
 #Region "Xử lý chứng từ"
     Private Sub btnAddChungTu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddChungTu.Click
         Try
+            If mID_hd <= 0 Then
+                Thongbao("Bạn phải chọn hợp đồng để thêm chứng từ !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
+            End If
             Dim frm As New frmHopDongDaoTaoChungTu
             ' The voucher dialog receives the current contract entity and its ID. Both come from
             ' the last row-change event.
@@ -428,7 +440,7 @@ Public Class frmHopDongDaoTaoList
     Private Sub btnDeleteChungTu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDeleteChungTu.Click
         Try
             If grdDanhSachChungTu.DataSource Is Nothing Then Exit Sub
-            If Thongbao("Chắc chắn bạn muốn xóa những hợp đồng này không?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
+            If Thongbao("Chắc chắn bạn muốn xóa những chứng từ này không?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
                 Dim dtChungTu As DataView = CType(grdDanhSachChungTu.DataSource, DataView)
 
                 Dim objCT_BLL As New HopDongDaoTaoThanhToan_BLL
@@ -502,6 +514,15 @@ Public Class frmHopDongDaoTaoList
         End Try
     End Sub
 
+    ''' <summary>
+    ''' True when instalment dot of the row has an amount and a due date on or before checkDate (an
+    ''' instalment without amount or date is not one, and is neither counted nor shown as the last due).
+    ''' </summary>
+    Private Shared Function Den_han(ByVal row As DataRow, ByVal dot As Integer, ByVal checkDate As Date) As Boolean
+        If IsDBNull(row("Han_thanh_toan_dot" & dot)) OrElse row("Thanh_toan_dot" & dot).ToString.Trim = "" Then Return False
+        Return CDate(row("Han_thanh_toan_dot" & dot)).Date <= checkDate
+    End Function
+
     Private Sub cmdBaoCaoCongNoPhaiThu_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBaoCaoCongNoPhaiThu.Click
         'Load_Report
         Try
@@ -511,11 +532,8 @@ Public Class frmHopDongDaoTaoList
             Dim dt_HopDongDaoTao As DataTable = CType(grdDanhSachHopDong.DataSource.Table, DataTable)
             Dim dt As DataTable = dt_HopDongDaoTao.Copy
             If Not dt Is Nothing Then
-                ' The date is formatted as dd/MM/yyyy text and then converted back to a Date using
-                ' the current culture, so this relies on that culture reading day before month.
-                ' The round trip also drops the time of day, so it compares cleanly with the .Date
-                ' values below.
-                Dim checkDate As Date = Format(dtpNgay_thong_ke.Value, "dd/MM/yyyy")
+                ' The day of the picker, without its time, compared with the .Date values below.
+                Dim checkDate As Date = dtpNgay_thong_ke.Value.Date
                 Dim Tong_thu As Double = 0
                 Dim Da_thanh_toan As Double = 0
                 Dim So_tien_can_thanh_toan As Double = 0
@@ -532,9 +550,7 @@ Public Class frmHopDongDaoTaoList
                     So_tien_can_thanh_toan = 0
                     Dot_thanh_toan = -1
                     Ngay_thanh_toan_cuoi_cung = Nothing
-                    ' Every row needs all four Han_thanh_toan values. CDate of a blank one throws,
-                    ' the catch shows the message, and no report is produced.
-                    If CDate(dt.Rows(i).Item("Han_thanh_toan_dot1")).Date <= checkDate Then
+                    If Den_han(dt.Rows(i), 1, checkDate) Then
                         So_tien_can_thanh_toan += IIf(dt.Rows(i).Item("Thanh_toan_dot1").ToString = "", 0, dt.Rows(i).Item("Thanh_toan_dot1"))
                         ' The installments are tested in order 1 to 4, and each one that is due
                         ' overwrites the date and Dot_thanh_toan. The row therefore ends with the
@@ -545,19 +561,19 @@ Public Class frmHopDongDaoTaoList
                         Dot_thanh_toan = 1
                     End If
 
-                    If CDate(dt.Rows(i).Item("Han_thanh_toan_dot2")).Date <= checkDate Then
+                    If Den_han(dt.Rows(i), 2, checkDate) Then
                         So_tien_can_thanh_toan += IIf(dt.Rows(i).Item("Thanh_toan_dot2").ToString = "", 0, dt.Rows(i).Item("Thanh_toan_dot2"))
                         Ngay_thanh_toan_cuoi_cung = CDate(dt.Rows(i).Item("Han_thanh_toan_dot2")).Date
                         Dot_thanh_toan = 2
                     End If
 
-                    If CDate(dt.Rows(i).Item("Han_thanh_toan_dot3")).Date <= checkDate Then
+                    If Den_han(dt.Rows(i), 3, checkDate) Then
                         So_tien_can_thanh_toan += IIf(dt.Rows(i).Item("Thanh_toan_dot3").ToString = "", 0, dt.Rows(i).Item("Thanh_toan_dot3"))
                         Ngay_thanh_toan_cuoi_cung = CDate(dt.Rows(i).Item("Han_thanh_toan_dot3")).Date
                         Dot_thanh_toan = 3
                     End If
 
-                    If CDate(dt.Rows(i).Item("Han_thanh_toan_dot4")).Date <= checkDate Then
+                    If Den_han(dt.Rows(i), 4, checkDate) Then
                         So_tien_can_thanh_toan += IIf(dt.Rows(i).Item("Thanh_toan_dot4").ToString = "", 0, dt.Rows(i).Item("Thanh_toan_dot4"))
                         Ngay_thanh_toan_cuoi_cung = CDate(dt.Rows(i).Item("Han_thanh_toan_dot4")).Date
                         Dot_thanh_toan = 4
