@@ -10,8 +10,8 @@ Namespace DBManager
         Private Const SinhVienCols As String = "0 AS Chon, s.ID_sv, s.ID_lop, s.Ma_sv, s.Ho_ten, s.Ngay_sinh, s.Gioi_tinh, s.Que_quan, s.Ho_khau_tt," &
             " s.Xep_loai_tot_nghiep, IFNULL(l.Ten_lop,'') AS Ten_lop, '' AS Ten_loai_chi_tieu, '' AS Ten_loai_chi_tieu1"
         Private Const CondLop As String = " FIND_IN_SET(s.ID_lop, @ds) > 0"
-        ' Students that follow a second major of one of the programmes.
-        Private Const CondNganh2 As String = " s.ID_sv IN (SELECT n2.ID_sv FROM svSinhVienNganh2 n2 WHERE FIND_IN_SET(n2.ID_dt, @ds) > 0)"
+        ' Second-major students: those of the classes of the training programmes (svLop.ID_dt, as [8/15] reads them).
+        Private Const CondNganh2 As String = " FIND_IN_SET(l.ID_dt, @ds) > 0"
 
         Private Shared Function Params(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal ds As String) As MySqlParameter()
             Return {DBHelper.P("@Hoc_ky", Hoc_ky), DBHelper.P("@Nam_hoc", If(Nam_hoc, "")), DBHelper.P("@ds", If(ds, "").Replace(" ", ""))}
