@@ -183,7 +183,13 @@ Public Class frmNhapKhoanThuExcel
             ' overwritten.
             dt = CapNhatIDSinhVien(dt)
             Dim svKT As GarviLin.Entity.Entity.DanhSachKhoanNopNienChe
+            Dim strKhongCo As String = ""
             For i As Int32 = 0 To dt.Rows.Count - 1
+                ' A code that matches no student is skipped and reported, not saved with student 0.
+                If CInt(dt.Rows(i).Item("ID_sv")) <= 0 Then
+                    strKhongCo &= dt.Rows(i).Item(cmbCot_ma.SelectedIndex).ToString() & ", "
+                    Continue For
+                End If
                 svKT = New GarviLin.Entity.Entity.DanhSachKhoanNopNienChe
                 svKT.ID_sv = dt.Rows(i).Item("ID_sv")
                 svKT.ID_lop = dt.Rows(i).Item("ID_lop")
@@ -215,7 +221,11 @@ Public Class frmNhapKhoanThuExcel
             ' and this line is not reached.
             SaveLog(mdlEnumNConst.LoaiSuKien.Them, strLy_do)
             Me.Cursor = Cursors.Default
-            mdlMsg.Thongbao("Đã thêm danh sách khoản phải nộp thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            If strKhongCo <> "" Then
+                mdlMsg.Thongbao("Đã thêm danh sách khoản phải nộp. Không tìm thấy sinh viên có mã: " & strKhongCo.TrimEnd(" "c, ","c), MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Else
+                mdlMsg.Thongbao("Đã thêm danh sách khoản phải nộp thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            End If
         Catch ex As Exception
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
@@ -278,10 +288,9 @@ Public Class frmNhapKhoanThuExcel
         Dim id_sv As Int32 = 0
         Dim id_lop As Int32 = 0
         '---Nếu không tồn tại thì add thêm vào---
-        If Not dtKhoanThu.Columns.Contains("ID_sv") Then
-            dtKhoanThu.Columns.Add("ID_sv", GetType(Int32))
-            dtKhoanThu.Columns.Add("ID_lop", GetType(Int32))
-        End If
+        ' Each column is added when missing (a sheet may bring ID_sv without ID_lop).
+        If Not dtKhoanThu.Columns.Contains("ID_sv") Then dtKhoanThu.Columns.Add("ID_sv", GetType(Int32))
+        If Not dtKhoanThu.Columns.Contains("ID_lop") Then dtKhoanThu.Columns.Add("ID_lop", GetType(Int32))
 
         For i As Int32 = 0 To dtKhoanThu.Rows.Count - 1
             ''-----Lấy ID sinh viên--

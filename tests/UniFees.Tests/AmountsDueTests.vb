@@ -218,4 +218,58 @@ Public Class AmountsDueTests
         End Using
         Assert.Equal(sv1, CInt(Dong(bll.Load_DanhSachNoHocPhiNienChe(d.ID_lop.ToString(), 2, d.Nam_hoc), "1=1")("ID_sv")))
     End Sub
+
+    <Fact(Skip:=CanDanhMuc)>
+    Public Sub frmNhapKhoanThuExcel_NhapTuXlsx()
+        Dim d As New Du_lieu
+        d.Lop()
+        Dim sv1 As Integer = d.SinhVien("Minh"), sv2 As Integer = d.SinhVien("Nga")
+        Dim kt As Integer = d.KhoanThu(0)
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "khoanthu_" & d.Tag & ".xlsx")
+        Using wb As New ClosedXML.Excel.XLWorkbook()
+            Dim ws = wb.Worksheets.Add("KhoanThu")
+            ws.Cell("A1").Value = "Ma_sv" : ws.Cell("B1").Value = "So_tien"
+            ws.Cell("A2").Value = "Minh" & d.Tag : ws.Cell("B2").Value = 2500000
+            ws.Cell("A3").Value = "Nga" & d.Tag : ws.Cell("B3").Value = 0
+            ws.Cell("A4").Value = "KHONGCO" & d.Tag : ws.Cell("B4").Value = 900000
+            wb.SaveAs(path)
+        End Using
+        Dim bll As New DanhSachKhoanNopNienChe_BLL
+        bll.Insert_DanhSachKhoanNopNienChe(New DanhSachKhoanNopNienChe With {.ID_sv = sv2, .ID_lop = d.ID_lop, .Hoc_ky = 1, .Nam_hoc = d.Nam_hoc, .Dot = 3, .ID_thu_chi = kt, .So_tien = 100})
+        Dim texts As String = ""
+        Try
+            Using frm As New UniFees.frmNhapKhoanThuExcel, box As New MsgBoxCloser()
+                AddHandler frm.Shown,
+                    Sub()
+                        Try
+                            frm.HeKhoaKhoaLop1.cmbID_he.SelectedValue = d.ID_he
+                            frm.HeKhoaKhoaLop1.cmbID_chuyen_nganh.SelectedValue = d.ID_chuyen_nganh
+                            frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = d.ID_lop
+                            GetType(UniFees.frmNhapKhoanThuExcel).GetField("xlsFileName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(frm, path)
+                            UniFees.mdlCommon.FillCombo(frm.cmbChonFile, New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(path).DefaultView, "SheetName", "SheetName1")
+                            frm.cmbChonFile.SelectedIndex = 0
+                            frm.cmbCot_ma.SelectedIndex = 0
+                            frm.cmbCot_sotien.SelectedIndex = 1
+                            frm.cmdSave.PerformClick()
+                            Dim dv As DataView = CType(frm.grdDanhSachKhoanNopNienChe.DataSource, DataView)
+                            Assert.Equal(2, dv.Count)
+                            dv.RowFilter = "ID_sv=" & sv2
+                            dv(0)("Chon") = True
+                            frm.cmdDelete.PerformClick()
+                        Finally
+                            frm.Close()
+                        End Try
+                    End Sub
+                TestLogin.SignInAdmin()
+                frm.ShowDialog(1, d.Nam_hoc, 3, kt)
+                texts = box.AllText
+            End Using
+        Finally
+            IO.File.Delete(path)
+        End Try
+        Assert.Contains("KHONGCO" & d.Tag, texts)
+        Dim ds As DataTable = bll.Load_DanhSachKhoanNopNienChe_List(1, d.Nam_hoc, 3, kt, d.ID_lop.ToString(), 0)
+        Assert.Equal(2500000L, CLng(Dong(ds, "1=1")("So_tien_phai_nop")))
+        Assert.Equal(sv1, CInt(ds.Rows(0)("ID_sv")))
+    End Sub
 End Class
