@@ -135,6 +135,9 @@ Public Class frmLapChiPhiThanhToanTheoLopTinChi
                         ' zero, so nothing is divided by zero; otherwise the row keeps its
                         ' previous value.
                         dv.Item(i).Item("Don_gia_nop_sv") = dv.Item(i).Item("So_tien_lop_tin_chi") / dv.Item(i).Item("So_sv_dang_ky")
+                    Else
+                        ' No registered student: there is no share to charge (an old share is not kept).
+                        dv.Item(i).Item("Don_gia_nop_sv") = 0
                     End If
 
                     ' CInt stores each amount as a whole number, so a fractional per-student

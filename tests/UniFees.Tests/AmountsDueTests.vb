@@ -272,4 +272,35 @@ Public Class AmountsDueTests
         Assert.Equal(2500000L, CLng(Dong(ds, "1=1")("So_tien_phai_nop")))
         Assert.Equal(sv1, CInt(ds.Rows(0)("ID_sv")))
     End Sub
+
+    <Fact>
+    Public Sub frmChiPhiLopTinChi_LuuSoTien()
+        Dim d As New Du_lieu
+        d.Lop()
+        Dim ky As Integer = DBHelper.ExecuteInsert("INSERT INTO svHocKyDangKy (Hoc_ky, Nam_hoc, Dot) VALUES (1, @nh, 1)", DBHelper.P("@nh", d.Nam_hoc))
+        Dim m As Integer = d.Mon("CP", 3)
+        Dim lop As String = "INSERT INTO svLopTinChi (Ky_dang_ky, ID_mon, Ten_lop_tc, ID_he, Tong_so_tiet, So_sv_min, Don_gia_nop_sv) VALUES (@k, @m, @t, @h, 45, 0, 99)"
+        Dim tc1 As Integer = DBHelper.ExecuteInsert(lop, DBHelper.P("@k", ky), DBHelper.P("@m", m), DBHelper.P("@t", "N01"), DBHelper.P("@h", d.ID_he))
+        Dim tc2 As Integer = DBHelper.ExecuteInsert(lop, DBHelper.P("@k", ky), DBHelper.P("@m", m), DBHelper.P("@t", "N02"), DBHelper.P("@h", d.ID_he))
+        d.DangKy(d.SinhVien("Oanh"), m, ID_lop_tc:=tc1) : d.DangKy(d.SinhVien("Phuc"), m, ID_lop_tc:=tc1)
+        TestLogin.SignInAdmin()
+        UniFees.mdlCommon.gID_he = d.ID_he
+        Using frm As New UniFees.frmLapChiPhiThanhToanTheoLopTinChi, box As New MsgBoxCloser()
+            frm.Show()
+            frm.cmbKy_dang_ky.SelectedValue = ky
+            frm.cmdThongKe.PerformClick()
+            Dim dv As DataView = CType(frm.grdLopTinChi.DataSource, DataView)
+            Assert.Equal(2, dv.Count)
+            For Each r As DataRowView In dv
+                r("Don_gia_tiet") = 50000
+            Next
+            frm.cmdLuuSoTien.PerformClick()
+            Assert.Contains("2 lớp", box.LastText)
+        End Using
+        Dim ds As DataTable = New LopTinChi_BLL().Load_LopSVDangKyTinChi(ky, d.ID_he, 0, 0, 0, 0)
+        Assert.Equal(2250000L, CLng(Dong(ds, "ID_lop_tc=" & tc1)("So_tien_lop_tin_chi")))
+        Assert.Equal(1125000, CInt(Dong(ds, "ID_lop_tc=" & tc1)("Don_gia_nop_sv")))
+        ' A class nobody registered for keeps no share.
+        Assert.Equal(0, CInt(Dong(ds, "ID_lop_tc=" & tc2)("Don_gia_nop_sv")))
+    End Sub
 End Class
