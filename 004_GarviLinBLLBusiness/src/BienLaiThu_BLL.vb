@@ -164,4 +164,19 @@ Partial Public Class BienLaiThu_BLL
     Public Function getSo_phieu_chi() As Integer
         Return New BienLaiThu_DAL().getSo_phieu_chi()
     End Function
+
+    ''' <summary>A receipt for printing, one row per line (Loc: a filter on its lines, "" = all); So_tien is the total of those lines.</summary>
+    Public Function Load_BienLaiThu_In(ByVal ID_bien_lai As Integer, ByVal Loc As String) As DataView
+        Dim dt As DataTable = New BienLaiThu_DAL().Load_BienLaiThu_In(ID_bien_lai)
+        Dim dv As New DataView(dt, Loc, "", DataViewRowState.CurrentRows)
+        Dim tong As Double = 0
+        For i As Integer = 0 To dv.Count - 1
+            tong += CDbl(dv(i)("So_tien_thuc_nop"))
+        Next
+        dt.Columns.Add("So_tien", GetType(Double))
+        For Each r As DataRow In dt.Rows
+            r("So_tien") = tong
+        Next
+        Return dv
+    End Function
 End Class

@@ -241,5 +241,17 @@ Namespace DBManager
         Public Function getSo_phieu_chi() As Integer
             Return CInt(DBHelper.ExecuteScalar("SELECT COALESCE(MAX(So_phieu), 0) + 1 FROM svBienLaiThu WHERE Thu_chi = 0"))
         End Function
+
+        ''' <summary>A receipt for printing: one row per line, with the header, the student and the fee item's Hoc_phi flag.</summary>
+        Public Function Load_BienLaiThu_In(ByVal ID_bien_lai As Integer) As DataTable
+            Return DBHelper.ExecuteDataTable("SELECT b.ID_bien_lai, b.So_phieu_header, b.So_phieu, CONCAT(b.So_phieu_header, b.So_phieu) AS Ky_hieu_so_phieu, " &
+                "DATE_FORMAT(b.Ngay_thu, '%d/%m/%Y') AS Ngay_thu, b.Noi_dung, b.Nguoi_thu, b.Hoc_ky, b.Nam_hoc, b.Ngoai_te, b.Thu_chi, " &
+                "COALESCE(s.Ma_sv,'') AS Ma_sv, COALESCE(s.Ho_ten,'') AS Ho_ten, COALESCE(l.Ten_lop,'') AS Ten_lop, " &
+                "CASE WHEN c.Ten_mon <> '' THEN CONCAT(COALESCE(t.Ten_thu_chi,''), ' - ', c.Ten_mon) ELSE COALESCE(t.Ten_thu_chi,'') END AS Ten_thu_chi, " &
+                "c.So_tien_thuc_nop, COALESCE(t.Hoc_phi,0) AS Hoc_phi " &
+                "FROM svBienLaiThuChiTiet c INNER JOIN svBienLaiThu b ON b.ID_bien_lai = c.ID_bien_lai LEFT JOIN svSinhVien s ON s.ID_sv = b.ID_sv " &
+                "LEFT JOIN svLop l ON l.ID_lop = b.ID_lop LEFT JOIN svLoaiThuChi t ON t.ID_thu_chi = c.ID_thu_chi " &
+                "WHERE b.ID_bien_lai = @id ORDER BY c.ID_bien_lai_sub", DBHelper.P("@id", ID_bien_lai))
+        End Function
     End Class
 End Namespace
