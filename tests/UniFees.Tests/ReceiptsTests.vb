@@ -291,4 +291,31 @@ Public Class ReceiptFormTests
         Assert.Equal(300000D, CDec(th("So_tien_hoan_tra")))
         Assert.Equal(0D, CDec(th("So_tien_thieu_thua")))
     End Sub
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub PrintedReceipt_ShowsItsLinesAndTotalInWords()
+        Dim d As New ReceiptData
+        Dim id As Integer = d.Pay(0, 1, ReceiptData.Amt(d.HocPhi, 1200000), ReceiptData.Amt(d.LePhi, 50000))
+        TestLogin.SignInAdmin()
+        Using frm As New frmBienLaiThu, box As New MsgBoxCloser()
+            frm.ShowDialogInBienLai(id, 0, False)
+            frm.chkPrint.Checked = False
+            Dim texts As New List(Of String)
+            box.OnDialog = Sub(f)
+                               For Each p As C1.C1Report.ReportPage In CType(f, frmReportView).Pages
+                                   texts.AddRange(p.Items.Select(Function(it) it.Text))
+                               Next
+                           End Sub
+            frm.cmdPrint.PerformClick()
+            Assert.Equal({"frmReportView"}, box.Dialogs.ToArray())
+            Assert.Contains("Họ và tên: Nguyễn Văn " & d.Ma_sv, texts)
+            Assert.Contains("1,250,000", texts)
+            Assert.Contains("Bằng chữ: Một triệu hai trăm năm mươi nghìn đồng", texts)
+            ' Intake receipts print their tuition lines apart.
+            texts.Clear()
+            frm.cmdPrintNhapHocHocPhi.PerformClick()
+            Assert.Contains("1,200,000", texts)
+            Assert.DoesNotContain("Lệ phí " & d.Tag, texts)
+        End Using
+    End Sub
 End Class
