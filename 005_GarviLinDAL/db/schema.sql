@@ -2,6 +2,65 @@
 -- Loaded into a fresh database by the README's test and start commands.
 SET NAMES utf8mb4;
 
+-- [14/15] training contracts
+CREATE TABLE HopDongDaoTao (
+    ID_hd INT AUTO_INCREMENT PRIMARY KEY,
+    So_HD VARCHAR(50) NOT NULL DEFAULT '',
+    Ngay_ky_hd DATETIME NULL,
+    Ma_lop VARCHAR(50) NOT NULL DEFAULT '',
+    Ten_lop VARCHAR(255) NOT NULL DEFAULT '',
+    Khoa VARCHAR(50) NOT NULL DEFAULT '',
+    Ngay_khai_giang DATETIME NULL,
+    Dia_chi VARCHAR(255) NOT NULL DEFAULT '',
+    Dien_thoai_lien_lac VARCHAR(100) NOT NULL DEFAULT '',
+    So_hoc_vien INT NOT NULL DEFAULT 0,
+    Muc_hoc_phi DECIMAL(18,0) NOT NULL DEFAULT 0,
+    So_tien_bo_sung1 DECIMAL(18,0) NOT NULL DEFAULT 0,
+    Dien_giai_bo_sung1 VARCHAR(255) NOT NULL DEFAULT '',
+    So_tien_bo_sung2 DECIMAL(18,0) NOT NULL DEFAULT 0,
+    Dien_giai_bo_sung2 VARCHAR(255) NOT NULL DEFAULT '',
+    -- instalments hold the text typed on the form (e.g. "1,500,000.0")
+    Thanh_toan_dot1 VARCHAR(50) NOT NULL DEFAULT '',
+    Thanh_toan_dot2 VARCHAR(50) NOT NULL DEFAULT '',
+    Thanh_toan_dot3 VARCHAR(50) NOT NULL DEFAULT '',
+    Thanh_toan_dot4 VARCHAR(50) NOT NULL DEFAULT '',
+    Han_thanh_toan_dot1 DATETIME NULL,
+    Han_thanh_toan_dot2 DATETIME NULL,
+    Han_thanh_toan_dot3 DATETIME NULL,
+    Han_thanh_toan_dot4 DATETIME NULL,
+    So_tien_tra_benA DECIMAL(18,0) NOT NULL DEFAULT 0,
+    Dien_giai_tra_benA VARCHAR(255) NOT NULL DEFAULT '',
+    Ghi_chu VARCHAR(500) NOT NULL DEFAULT '',
+    Noi_dung_hop_dong TEXT NULL,
+    Ngay_ket_thuc_hop_dong DATETIME NULL,
+    Thanh_ly_hop_dong TINYINT(1) NOT NULL DEFAULT 0,
+    So_tin_chi INT NOT NULL DEFAULT 0,
+    Chi_phi_tin_chi INT NOT NULL DEFAULT 0,
+    CreateUserName VARCHAR(50) NOT NULL DEFAULT '',
+    ModifyUserName VARCHAR(50) NOT NULL DEFAULT '',
+    CreateDate DATETIME NULL,
+    ModifyDate DATETIME NULL
+) ENGINE=InnoDB;
+
+CREATE TABLE HopDongDaoTaoThanhToan (
+    ID_tt INT AUTO_INCREMENT PRIMARY KEY,
+    ID_hd INT NOT NULL,
+    So_chung_tu VARCHAR(50) NOT NULL DEFAULT '',
+    Ngay_chung_tu DATETIME NOT NULL,
+    Nguoi_nop VARCHAR(255) NOT NULL DEFAULT '',
+    Dia_chi VARCHAR(255) NOT NULL DEFAULT '',
+    Noi_dung VARCHAR(500) NOT NULL DEFAULT '',
+    So_tien DECIMAL(18,0) NOT NULL DEFAULT 0,
+    Thu TINYINT(1) NOT NULL DEFAULT 0,
+    Chi TINYINT(1) NOT NULL DEFAULT 0,
+    Ghi_chu VARCHAR(500) NOT NULL DEFAULT '',
+    CreateUserName VARCHAR(50) NOT NULL DEFAULT '',
+    ModifyUserName VARCHAR(50) NOT NULL DEFAULT '',
+    CreateDate DATETIME NULL,
+    ModifyDate DATETIME NULL,
+    KEY IX_HopDongDaoTaoThanhToan_ID_hd (ID_hd),
+    CONSTRAINT FK_HopDongDaoTaoThanhToan_HopDongDaoTao FOREIGN KEY (ID_hd) REFERENCES HopDongDaoTao (ID_hd)
+) ENGINE=InnoDB;
 -- [4/15] classes and students: programmes (svHe), faculties (svKhoa), majors (svNganh), specialisations
 -- (svChuyenNganh), classes (svLop), students (svSinhVien). Other issues join these; they hold every
 -- column the screens read from a student or class. svChuyenNganh has no ID_lop/ID_he/ID_khoa/Khoa_hoc,
@@ -198,6 +257,39 @@ CREATE TABLE htThamSoHeThong (
   Gia_tri VARCHAR(2000) NOT NULL DEFAULT '',
   Mo_ta VARCHAR(500) NOT NULL DEFAULT '',
   UNIQUE KEY UQ_ThamSo (ID_phan_he, Ten_tham_so)
+);
+-- [5/15] reports: stored report layouts (C1Report XML by report name), titles and signers, print-menu settings
+CREATE TABLE htBaoCao (
+  ID_bao_cao INT AUTO_INCREMENT PRIMARY KEY,
+  ReportName VARCHAR(200) NOT NULL UNIQUE,
+  ReportNote LONGTEXT NOT NULL
+);
+-- UserID 0 = the unit's common row.
+CREATE TABLE htBaoCaoTieuDe (
+  ID_tieu_de INT AUTO_INCREMENT PRIMARY KEY,
+  ID_dv VARCHAR(20) NOT NULL,
+  UserID INT NOT NULL DEFAULT 0,
+  Tieu_de_ten_bo VARCHAR(300) NOT NULL DEFAULT '',
+  Tieu_de_Ten_truong VARCHAR(300) NOT NULL DEFAULT '',
+  Tieu_de_chuc_danh1 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_chuc_danh2 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_chuc_danh3 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_chuc_danh4 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_nguoi_ky1 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_nguoi_ky2 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_nguoi_ky3 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_nguoi_ky4 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_noi_ky VARCHAR(200) NOT NULL DEFAULT '',
+  UNIQUE KEY UQ_BaoCaoTieuDe (ID_dv, UserID)
+);
+-- One row per report of a screen's print menu (registered when the screen opens); Hien_thi = shown.
+CREATE TABLE htThietLapHienThiBaoCao (
+  ID_thiet_lap INT AUTO_INCREMENT PRIMARY KEY,
+  Form_name VARCHAR(100) NOT NULL,
+  Item_name VARCHAR(100) NOT NULL,
+  Item_text VARCHAR(300) NOT NULL DEFAULT '',
+  Hien_thi TINYINT(1) NOT NULL DEFAULT 1,
+  UNIQUE KEY UQ_ThietLap (Form_name, Item_name)
 );
 
 -- [8/15] amounts due: credit registrations and classes, annual and credit amounts due, retake fees, debts

@@ -218,4 +218,89 @@ Public Class AmountsDueTests
         End Using
         Assert.Equal(sv1, CInt(Dong(bll.Load_DanhSachNoHocPhiNienChe(d.ID_lop.ToString(), 2, d.Nam_hoc), "1=1")("ID_sv")))
     End Sub
+
+    <Fact(Skip:=CanDanhMuc)>
+    Public Sub frmNhapKhoanThuExcel_NhapTuXlsx()
+        Dim d As New Du_lieu
+        d.Lop()
+        Dim sv1 As Integer = d.SinhVien("Minh"), sv2 As Integer = d.SinhVien("Nga")
+        Dim kt As Integer = d.KhoanThu(0)
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "khoanthu_" & d.Tag & ".xlsx")
+        Using wb As New ClosedXML.Excel.XLWorkbook()
+            Dim ws = wb.Worksheets.Add("KhoanThu")
+            ws.Cell("A1").Value = "Ma_sv" : ws.Cell("B1").Value = "So_tien"
+            ws.Cell("A2").Value = "Minh" & d.Tag : ws.Cell("B2").Value = 2500000
+            ws.Cell("A3").Value = "Nga" & d.Tag : ws.Cell("B3").Value = 0
+            ws.Cell("A4").Value = "KHONGCO" & d.Tag : ws.Cell("B4").Value = 900000
+            wb.SaveAs(path)
+        End Using
+        Dim bll As New DanhSachKhoanNopNienChe_BLL
+        bll.Insert_DanhSachKhoanNopNienChe(New DanhSachKhoanNopNienChe With {.ID_sv = sv2, .ID_lop = d.ID_lop, .Hoc_ky = 1, .Nam_hoc = d.Nam_hoc, .Dot = 3, .ID_thu_chi = kt, .So_tien = 100})
+        Dim texts As String = ""
+        Try
+            Using frm As New UniFees.frmNhapKhoanThuExcel, box As New MsgBoxCloser()
+                AddHandler frm.Shown,
+                    Sub()
+                        Try
+                            frm.HeKhoaKhoaLop1.cmbID_he.SelectedValue = d.ID_he
+                            frm.HeKhoaKhoaLop1.cmbID_chuyen_nganh.SelectedValue = d.ID_chuyen_nganh
+                            frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = d.ID_lop
+                            GetType(UniFees.frmNhapKhoanThuExcel).GetField("xlsFileName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(frm, path)
+                            UniFees.mdlCommon.FillCombo(frm.cmbChonFile, New GarviLin.UniLibrary.ExportToExcel().GetSheetNameTable(path).DefaultView, "SheetName", "SheetName1")
+                            frm.cmbChonFile.SelectedIndex = 0
+                            frm.cmbCot_ma.SelectedIndex = 0
+                            frm.cmbCot_sotien.SelectedIndex = 1
+                            frm.cmdSave.PerformClick()
+                            Dim dv As DataView = CType(frm.grdDanhSachKhoanNopNienChe.DataSource, DataView)
+                            Assert.Equal(2, dv.Count)
+                            dv.RowFilter = "ID_sv=" & sv2
+                            dv(0)("Chon") = True
+                            frm.cmdDelete.PerformClick()
+                        Finally
+                            frm.Close()
+                        End Try
+                    End Sub
+                TestLogin.SignInAdmin()
+                frm.ShowDialog(1, d.Nam_hoc, 3, kt)
+                texts = box.AllText
+            End Using
+        Finally
+            IO.File.Delete(path)
+        End Try
+        Assert.Contains("KHONGCO" & d.Tag, texts)
+        Dim ds As DataTable = bll.Load_DanhSachKhoanNopNienChe_List(1, d.Nam_hoc, 3, kt, d.ID_lop.ToString(), 0)
+        Assert.Equal(2500000L, CLng(Dong(ds, "1=1")("So_tien_phai_nop")))
+        Assert.Equal(sv1, CInt(ds.Rows(0)("ID_sv")))
+    End Sub
+
+    <Fact>
+    Public Sub frmChiPhiLopTinChi_LuuSoTien()
+        Dim d As New Du_lieu
+        d.Lop()
+        Dim ky As Integer = DBHelper.ExecuteInsert("INSERT INTO svHocKyDangKy (Hoc_ky, Nam_hoc, Dot) VALUES (1, @nh, 1)", DBHelper.P("@nh", d.Nam_hoc))
+        Dim m As Integer = d.Mon("CP", 3)
+        Dim lop As String = "INSERT INTO svLopTinChi (Ky_dang_ky, ID_mon, Ten_lop_tc, ID_he, Tong_so_tiet, So_sv_min, Don_gia_nop_sv) VALUES (@k, @m, @t, @h, 45, 0, 99)"
+        Dim tc1 As Integer = DBHelper.ExecuteInsert(lop, DBHelper.P("@k", ky), DBHelper.P("@m", m), DBHelper.P("@t", "N01"), DBHelper.P("@h", d.ID_he))
+        Dim tc2 As Integer = DBHelper.ExecuteInsert(lop, DBHelper.P("@k", ky), DBHelper.P("@m", m), DBHelper.P("@t", "N02"), DBHelper.P("@h", d.ID_he))
+        d.DangKy(d.SinhVien("Oanh"), m, ID_lop_tc:=tc1) : d.DangKy(d.SinhVien("Phuc"), m, ID_lop_tc:=tc1)
+        TestLogin.SignInAdmin()
+        UniFees.mdlCommon.gID_he = d.ID_he
+        Using frm As New UniFees.frmLapChiPhiThanhToanTheoLopTinChi, box As New MsgBoxCloser()
+            frm.Show()
+            frm.cmbKy_dang_ky.SelectedValue = ky
+            frm.cmdThongKe.PerformClick()
+            Dim dv As DataView = CType(frm.grdLopTinChi.DataSource, DataView)
+            Assert.Equal(2, dv.Count)
+            For Each r As DataRowView In dv
+                r("Don_gia_tiet") = 50000
+            Next
+            frm.cmdLuuSoTien.PerformClick()
+            Assert.Contains("2 lớp", box.LastText)
+        End Using
+        Dim ds As DataTable = New LopTinChi_BLL().Load_LopSVDangKyTinChi(ky, d.ID_he, 0, 0, 0, 0)
+        Assert.Equal(2250000L, CLng(Dong(ds, "ID_lop_tc=" & tc1)("So_tien_lop_tin_chi")))
+        Assert.Equal(1125000, CInt(Dong(ds, "ID_lop_tc=" & tc1)("Don_gia_nop_sv")))
+        ' A class nobody registered for keeps no share.
+        Assert.Equal(0, CInt(Dong(ds, "ID_lop_tc=" & tc2)("Don_gia_nop_sv")))
+    End Sub
 End Class
