@@ -355,3 +355,34 @@ CREATE TABLE svDoiTuong (
   Ma_dt VARCHAR(20) NOT NULL DEFAULT '',
   Ten_dt VARCHAR(200) NOT NULL
 );
+
+-- [11/15] e-invoices: the VNPT account of each user (one row per UserID, written by frmCapNhatThongTinHoaDon),
+-- and the Viettel/BKAV connection settings. The invoice columns of a receipt are in svBienLaiThu ([9/15]).
+CREATE TABLE htHoaDonDienTu (
+  UserID INT NOT NULL PRIMARY KEY,
+  Ten_dang_nhap_hoa_don VARCHAR(100) NOT NULL DEFAULT '',
+  Mat_khau_hoa_don VARCHAR(200) NOT NULL DEFAULT '',
+  Ten_dang_nhap_service_hoa_don VARCHAR(100) NOT NULL DEFAULT '',
+  Mat_khau_service_hoa_don VARCHAR(200) NOT NULL DEFAULT '',
+  PatternVNPT VARCHAR(50) NOT NULL DEFAULT '',
+  SerialVNPT VARCHAR(50) NOT NULL DEFAULT '',
+  LinkPublishService VARCHAR(500) NOT NULL DEFAULT '',
+  LinkPortalService VARCHAR(500) NOT NULL DEFAULT '',
+  LinkBusinessService VARCHAR(500) NOT NULL DEFAULT ''
+);
+CREATE TABLE svHoaDonDienTuViettelCauHinh (
+  ID INT AUTO_INCREMENT PRIMARY KEY,
+  UserName VARCHAR(100) NOT NULL DEFAULT '',
+  PassWord VARCHAR(200) NOT NULL DEFAULT '',
+  templateCode VARCHAR(50) NOT NULL DEFAULT '',
+  invoiceSeries VARCHAR(50) NOT NULL DEFAULT '',
+  LinkAPI VARCHAR(500) NOT NULL DEFAULT '',
+  sellerLegalName VARCHAR(300) NOT NULL DEFAULT '',
+  sellerAddressLine VARCHAR(500) NOT NULL DEFAULT '',
+  sellerTaxCode VARCHAR(50) NOT NULL DEFAULT '',
+  sellerPhoneNumber VARCHAR(50) NOT NULL DEFAULT '',
+  sellerEmail VARCHAR(200) NOT NULL DEFAULT '',
+  sellerBankName VARCHAR(200) NOT NULL DEFAULT '',
+  sellerBankAccount VARCHAR(50) NOT NULL DEFAULT '',
+  Supplier VARCHAR(20) NOT NULL DEFAULT ''
+);
