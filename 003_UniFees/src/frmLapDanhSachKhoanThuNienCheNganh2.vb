@@ -14,6 +14,8 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
     Inherits Form
 
     Dim Loader As Boolean = False
+    ''' <summary>The sixth key part of the amounts due of this screen: 1 = second major.</summary>
+    Private Const NGANH2 As Integer = 1
     Public mID_lops As String = ""
     Dim dtKhoanThu As DataTable
     Dim strUnicode As String = "AÁÀẢẠÃaáàảạãĂẮẰẲẶẴăắằẳặẵÂẤẨẬẪâấầậẫBbCcDdĐđEÉÈẺẼẸeéèẻẽẹÊẾỀỂỄỆêếềểễệFfGgHhIÍÌỈĨỊiíìỉĩịJjKkLlMmNnOÓÒỎÕỌoóòỏõọÔỐỒỔỖỘôốồổỗộƠỚỜỞỠỢơớờởỡợPpQqRrSsTtUÚÙỦŨỤuúùủũụƯỨỪỬỮỰưứừửựVvXxYÝỲỶỸỴyýỳỷỹỵ"
@@ -311,7 +313,8 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
     Private Sub ThemTruongSapXepTheoHoTen()
         Dim mDv = CType(grdDanhSachSinhVien.DataSource, DataView)
         Dim mDv2 = CType(grdDanhSachKhoanNopSinhVien.DataSource, DataView)
-        If mDv.Table.Columns.Contains("Hoten_Order") = False Then
+        ' Either list may not be loaded yet (no fee item chosen).
+        If mDv IsNot Nothing AndAlso mDv.Table.Columns.Contains("Hoten_Order") = False Then
             ' Added without a type, so Hoten_Order is a string column and sorting on it compares
             ' text. The key is built only when the table lacks the column, so a table that already
             ' has it is not recomputed.
@@ -320,7 +323,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
                 mDv.Table.Rows(i)("Hoten_Order") = mdlCommon.ConvertToNumber(strUnicode, mDv.Table.Rows(i)("Ho_ten").ToString())
             Next
         End If
-        If mDv2.Table.Columns.Contains("Hoten_Order") = False Then
+        If mDv2 IsNot Nothing AndAlso mDv2.Table.Columns.Contains("Hoten_Order") = False Then
             mDv2.Table.Columns.Add("Hoten_Order")
             For i As Integer = 0 To mDv2.Table.Rows.Count - 1
                 mDv2.Table.Rows(i)("Hoten_Order") = mdlCommon.ConvertToNumber(strUnicode, mDv2.Table.Rows(i)("Ho_ten").ToString())
@@ -329,8 +332,8 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
         ' Ends with both views sorted by Ma_sv, whatever cmbOrder currently shows. Both grids must
         ' already be bound to DataViews. This method has no Catch of its own, so errors go to the
         ' caller's.
-        mDv.Sort = "Ma_sv"
-        mDv2.Sort = "Ma_sv"
+        ' The order chosen in cmbOrder is kept.
+        cmbOrder_SelectedIndexChanged(Nothing, Nothing)
     End Sub
 
     Private Sub frmLapDanhSachMienGiam_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -425,7 +428,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
             Dim Dot = cmbDot.SelectedIndex + 1
             Dim ID_thu_chi = cmbKhoan_thu.SelectedValue
             Dim Loai_sv = HeKhoaKhoaNganh21.ID_dt_list
-            Dim objData = objBLL.Load_DanhSachKhoanNopNienChe_List_Nganh2(Hoc_ky, Nam_hoc, Dot, ID_thu_chi, Loai_sv, 0)
+            Dim objData = objBLL.Load_DanhSachKhoanNopNienChe_List_Nganh2(Hoc_ky, Nam_hoc, Dot, ID_thu_chi, Loai_sv, NGANH2)
             ' Rebuilds the columns before binding, replacing the designer columns. Their
             ' DataPropertyName values must match the fields returned above.
             FormatDataViewTungKhoanNop()
@@ -577,8 +580,13 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
                 ' reloads.
                 If cmbKhoan_thu.SelectedIndex >= 0 Then
                     Load_danh_sach_hoc_sinh_khoan_nop()
+                Else
+                    grdDanhSachKhoanNopSinhVien.DataSource = Nothing
+                    txtSo_sv_nop.Text = "0"
                 End If
                 Load_danh_sach_hoc_sinh_chua_xac_dinh_khoan_nop()
+                ' The name, fee-group and studying filters are applied again to the new lists.
+                txtHo_ten_TextChanged(Nothing, Nothing)
                 ThemTruongSapXepTheoHoTen()
                 Me.Cursor = Cursors.Default
             End If
@@ -638,11 +646,12 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
                                 objEnti.ID_thu_chi = cmbKhoan_thu.SelectedValue
                                 objEnti.So_tien = CInt(txtSo_tien.Text)
                                 objEnti.Ghi_chu = txtGhi_chu.Text
+                                objEnti.Loai_khoan_nop = NGANH2
                                 ' Updates when the student already has this item for the semester,
                                 ' year and installment, and inserts otherwise, so pressing Add
                                 ' twice does not duplicate rows.
-                                If objBLL.CheckExist_svDanhSachKhoanNopNienChe(cmbHoc_ky.SelectedValue, cmbNam_hoc.Text, cmbDot.SelectedIndex + 1, mDv(i)("ID_sv"), cmbKhoan_thu.SelectedValue, 0) Then
-                                    objBLL.Update_DanhSachKhoanNopNienChe(objEnti, objEnti.ID_sv, objEnti.Hoc_ky.ToString, objEnti.Nam_hoc, objEnti.Dot, objEnti.ID_thu_chi, 0)
+                                If objBLL.CheckExist_svDanhSachKhoanNopNienChe(cmbHoc_ky.SelectedValue, cmbNam_hoc.Text, cmbDot.SelectedIndex + 1, mDv(i)("ID_sv"), cmbKhoan_thu.SelectedValue, NGANH2) Then
+                                    objBLL.Update_DanhSachKhoanNopNienChe(objEnti, objEnti.Hoc_ky, objEnti.Nam_hoc, objEnti.Dot, objEnti.ID_sv, objEnti.ID_thu_chi, NGANH2)
                                 Else
                                     objBLL.Insert_DanhSachKhoanNopNienChe(objEnti)
                                 End If
@@ -686,7 +695,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
                 ' Add writes with.
                 For i As Integer = 0 To mDv.Count - 1
                     If CBool(mDv(i)("Chon")) Then
-                        objBLL.Delete_DanhSachKhoanNopNienChe(cmbHoc_ky.SelectedValue, cmbNam_hoc.Text, cmbDot.SelectedIndex + 1, mDv(i)("ID_sv"), cmbKhoan_thu.SelectedValue, 0)
+                        objBLL.Delete_DanhSachKhoanNopNienChe(cmbHoc_ky.SelectedValue, cmbNam_hoc.Text, cmbDot.SelectedIndex + 1, mDv(i)("ID_sv"), cmbKhoan_thu.SelectedValue, NGANH2)
                         mStr &= mDv(i)("Ma_sv").ToString & ", "
                     End If
                 Next
@@ -708,6 +717,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
     Private Sub cmdImportExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImportExcel.Click
         If (cmbHoc_ky.SelectedValue > 0 And cmbNam_hoc.Text <> "" And cmbDot.SelectedIndex >= 0 And cmbKhoan_thu.SelectedValue > 0) Then
             Dim fr As New frmNhapKhoanThuExcel()
+            fr.Loai_khoan_nop = NGANH2
             fr.ShowDialog(cmbHoc_ky.SelectedIndex + 1, cmbNam_hoc.Text, cmbDot.SelectedIndex + 1, cmbKhoan_thu.SelectedValue)
             ' Only the assigned list is reloaded after the import dialog closes.
             Load_danh_sach_hoc_sinh_khoan_nop()

@@ -10,6 +10,8 @@ Public Class frmNhapKhoanThuExcel
     Private mNam_hoc As String = ""
     Private mDot_thu As Int32 = 0
     Private mID_thu_chi As Int32 = 0
+    ''' <summary>The sixth key part of the amounts due: 0 = first major, 1 = second major (set by the second-major screen).</summary>
+    Public Loai_khoan_nop As Integer = 0
     ''' <summary>
     ''' Hoc_ky and Dot_thu are 1-based and become SelectedIndex - 1 in Load. A value of 0 leaves no
     ''' selection, and a value beyond the item count throws in Load.
@@ -199,6 +201,7 @@ Public Class frmNhapKhoanThuExcel
                 ' 1 done in Load.
                 svKT.Dot = cmbDot.SelectedIndex + 1
                 svKT.ID_thu_chi = cmbKhoan_thu.SelectedValue
+                svKT.Loai_khoan_nop = Loai_khoan_nop
                 strLy_do &= dt.Rows(i).Item("ID_sv").ToString() & ", "
                 ''-------------------Nếu tồn tại thì Update, ngược lại thì Insert lại---'
                 If IsNumeric(dt.Rows(i).Item(cmbCot_sotien.SelectedIndex).ToString()) And dt.Rows(i).Item(cmbCot_sotien.SelectedIndex).ToString() <> "0" Then
@@ -206,8 +209,8 @@ Public Class frmNhapKhoanThuExcel
                     ' The key is term, year, instalment, student and fee type, with the trailing 0
                     ' used the same way in the load and delete calls. An existing row is updated;
                     ' otherwise a new one is inserted.
-                    If daKT.CheckExist_svDanhSachKhoanNopNienChe(cmbHoc_ky.SelectedValue, cmbNam_hoc.Text, cmbDot.SelectedIndex + 1, dt.Rows(i).Item("ID_sv"), cmbKhoan_thu.SelectedValue, 0) Then
-                        daKT.Update_DanhSachKhoanNopNienChe(svKT, svKT.Hoc_ky, svKT.Nam_hoc, svKT.Dot, svKT.ID_sv, svKT.ID_thu_chi, 0)
+                    If daKT.CheckExist_svDanhSachKhoanNopNienChe(cmbHoc_ky.SelectedValue, cmbNam_hoc.Text, cmbDot.SelectedIndex + 1, dt.Rows(i).Item("ID_sv"), cmbKhoan_thu.SelectedValue, Loai_khoan_nop) Then
+                        daKT.Update_DanhSachKhoanNopNienChe(svKT, svKT.Hoc_ky, svKT.Nam_hoc, svKT.Dot, svKT.ID_sv, svKT.ID_thu_chi, Loai_khoan_nop)
                     Else
                         daKT.Insert_DanhSachKhoanNopNienChe(svKT)
                     End If
@@ -247,7 +250,7 @@ Public Class frmNhapKhoanThuExcel
                     ' The Chon column holds the check box value, with "1" when ticked and "0" when
                     ' not.
                     If dv(i).Item("Chon") Then
-                        daKT.Delete_DanhSachKhoanNopNienChe(cmbHoc_ky.SelectedValue, cmbNam_hoc.Text, cmbDot.SelectedIndex + 1, dv(i).Item("ID_sv"), cmbKhoan_thu.SelectedValue, 0)
+                        daKT.Delete_DanhSachKhoanNopNienChe(cmbHoc_ky.SelectedValue, cmbNam_hoc.Text, cmbDot.SelectedIndex + 1, dv(i).Item("ID_sv"), cmbKhoan_thu.SelectedValue, Loai_khoan_nop)
                         strLy_do &= dv(i).Item("Ma_sv").ToString() & ", "
                     End If
                 Next
@@ -269,7 +272,7 @@ Public Class frmNhapKhoanThuExcel
         Try
             Dim daKT As New GarviLin.BLL.Business.DanhSachKhoanNopNienChe_BLL
             ' The class list from HeKhoaKhoaLop1 narrows the students loaded.
-            Dim dt As DataTable = daKT.Load_DanhSachKhoanNopNienChe_List(cmbHoc_ky.SelectedValue, cmbNam_hoc.Text, cmbDot.SelectedIndex + 1, cmbKhoan_thu.SelectedValue, HeKhoaKhoaLop1.ID_lop_list, 0)
+            Dim dt As DataTable = daKT.Load_DanhSachKhoanNopNienChe_List(cmbHoc_ky.SelectedValue, cmbNam_hoc.Text, cmbDot.SelectedIndex + 1, cmbKhoan_thu.SelectedValue, HeKhoaKhoaLop1.ID_lop_list, Loai_khoan_nop)
             grdDanhSachKhoanNopNienChe.DataSource = dt.DefaultView
             ''-----Load số sinh viên phải nộp----
             txtSo_sv_nop.Text = dt.DefaultView.Count

@@ -235,7 +235,9 @@ Public Class AmountsDueTests
             wb.SaveAs(path)
         End Using
         Dim bll As New DanhSachKhoanNopNienChe_BLL
-        bll.Insert_DanhSachKhoanNopNienChe(New DanhSachKhoanNopNienChe With {.ID_sv = sv2, .ID_lop = d.ID_lop, .Hoc_ky = 1, .Nam_hoc = d.Nam_hoc, .Dot = 3, .ID_thu_chi = kt, .So_tien = 100})
+        For Each sv As Integer In {sv1, sv2}
+            bll.Insert_DanhSachKhoanNopNienChe(New DanhSachKhoanNopNienChe With {.ID_sv = sv, .ID_lop = d.ID_lop, .Hoc_ky = 1, .Nam_hoc = d.Nam_hoc, .Dot = 3, .ID_thu_chi = kt, .So_tien = 100})
+        Next
         Dim texts As String = ""
         Try
             Using frm As New UniFees.frmNhapKhoanThuExcel, box As New MsgBoxCloser()
@@ -303,4 +305,5 @@ Public Class AmountsDueTests
         ' A class nobody registered for keeps no share.
         Assert.Equal(0, CInt(Dong(ds, "ID_lop_tc=" & tc2)("Don_gia_nop_sv")))
     End Sub
+
 End Class
