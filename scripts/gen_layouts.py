@@ -23,6 +23,7 @@ CHUNGTU = "So_chung_tu Ngay_chung_tu Nguoi_nop Dia_chi Noi_dung So_tien"
 # group, detail hidden); groups = group columns whose headers the builder fills.
 R = {
     "BaoCaoTinhHinhSuDungHoaDon": ("Ten_loai_bien_lai Ky_hieu_mau_bien_lai Ky_hieu_bien_lai So_hoa_don_ton_tu So_hoa_don_ton_den So_hoa_don_phat_hanh_tu So_hoa_don_phat_hanh_den So_hoa_don_xoa_bo Hoa_don_xoa_bo_so So_hoa_don_mat Hoa_don_mat", {"land": 1}),
+    "BienLaiThu": ("Ten_thu_chi So_tien_thuc_nop", {"student": 1, "words": "So_tien_chu"}),
     "BienLaiThuDanhSachChiTiet": (RECEIPTS, {"land": 1}),
     "BienLaiThuDanhSachChiTietMau2": ("So_phieu Ngay_thu Ma_sv Ho_ten Ngay_sinh Ten_lop So_tien Noi_dung", {"land": 1}),
     "BienLaiThuDanhSachChiTietMau3": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Nguoi_thu", {}),
@@ -135,7 +136,7 @@ def layout(name, cols, o):
     q = width // 4
     fs.append(fld("Tieu_de_noi_ky", 2, "", 2 * q, 700, 2 * q, 300, align=4))
     for i in range(4):
-        fs.append(fld("Tieu_de_chuc_danh%d" % (i + 1), 2, "", i * q, 1050, q, 300, align=4, bold=True))
+        fs.append(fld("Tieu_de_chuc_danh%d" % (i + 1), 2, "", i * q, 1050, q, 300, align=4, size=10, bold=True))
         fs.append(fld("Tieu_de_nguoi_ky%d" % (i + 1), 2, "", i * q, 2400, q, 300, align=4, bold=True))
     fs.append(fld("Trang", 4, '"Trang " & Page & "/" & Pages', 0, 0, width, 300, calc=True, align=5, size=9))
     if o.get("letter"):
@@ -170,6 +171,8 @@ def layout(name, cols, o):
         secs[1] = 3000
         for i, c in enumerate(["Ma_sv", "Ho_ten", "Ten_lop"]):
             fs.append(fld("SV_" + c, 1, '"%s: " & %s' % (label(c), c), i * (width // 3), 2350, width // 3, 350, calc=True))
+    if o.get("words"):
+        fs.append(fld("Bang_chu", 2, '"Bằng chữ: " & ' + o["words"], 0, 350, width, 300, calc=True))
     x = 0
     for i, c in enumerate(cols):
         x, w = x + (w if i else 0), unit * wide.get(c, 1)

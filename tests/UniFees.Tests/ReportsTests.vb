@@ -14,10 +14,13 @@ Public Class ReportsTests
                            End Sub
         box = New MsgBoxCloser()
         t.Start()
-        Using box
-            show(frm)
-        End Using
-        t.Dispose()
+        Try
+            Using box
+                show(frm)
+            End Using
+        Finally
+            t.Dispose()
+        End Try
         If frm.Pages Is Nothing Then Return Nothing
         Return String.Join(vbLf, frm.Pages.Select(Function(p) p.Text))
     End Function
