@@ -23,7 +23,6 @@ CHUNGTU = "So_chung_tu Ngay_chung_tu Nguoi_nop Dia_chi Noi_dung So_tien"
 # group, detail hidden); groups = group columns whose headers the builder fills.
 R = {
     "BaoCaoTinhHinhSuDungHoaDon": ("Ten_loai_bien_lai Ky_hieu_mau_bien_lai Ky_hieu_bien_lai So_hoa_don_ton_tu So_hoa_don_ton_den So_hoa_don_phat_hanh_tu So_hoa_don_phat_hanh_den So_hoa_don_xoa_bo Hoa_don_xoa_bo_so So_hoa_don_mat Hoa_don_mat", {"land": 1}),
-    "BienLaiThu": ("Ten_thu_chi So_tien_thuc_nop", {"student": 1, "words": "So_tien_chu"}),
     "BienLaiThuDanhSachChiTiet": (RECEIPTS, {"land": 1}),
     "BienLaiThuDanhSachChiTietMau2": ("So_phieu Ngay_thu Ma_sv Ho_ten Ngay_sinh Ten_lop So_tien Noi_dung", {"land": 1}),
     "BienLaiThuDanhSachChiTietMau3": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Nguoi_thu", {}),
@@ -171,8 +170,6 @@ def layout(name, cols, o):
         secs[1] = 3000
         for i, c in enumerate(["Ma_sv", "Ho_ten", "Ten_lop"]):
             fs.append(fld("SV_" + c, 1, '"%s: " & %s' % (label(c), c), i * (width // 3), 2350, width // 3, 350, calc=True))
-    if o.get("words"):
-        fs.append(fld("Bang_chu", 2, '"Bằng chữ: " & ' + o["words"], 0, 350, width, 300, calc=True))
     x = 0
     for i, c in enumerate(cols):
         x, w = x + (w if i else 0), unit * wide.get(c, 1)
