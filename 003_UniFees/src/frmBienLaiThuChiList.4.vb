@@ -7,7 +7,12 @@ Partial Public Class frmBienLaiThuChiList
 
     Private Sub frmBienLaiThuChiList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            Add_Hocky(cmbHoc_ky)
+            Add_Namhoc(cmbNam_hoc)
+            Load_DanhMucLoaiThuChi_List()
             LoadComboBox()
+            cmbHoc_ky.SelectedIndex = -1
+            cmbNam_hoc.SelectedIndex = -1
             Dim objThamSo As New ThamSoHeThong_BLL
             Dim dv As DataView = objThamSo.Load_ThamSoHeThong(5).DefaultView
             Don_vi_su_dung = objThamSo.Doc_tham_so(dv, "Don_vi_su_dung")
@@ -40,6 +45,10 @@ Partial Public Class frmBienLaiThuChiList
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
+    End Sub
+
+    ' Term, year, fee item and category filters: frmBienLaiThuChiList.DoiTuong.vb, with [6/15].
+    Partial Private Sub LoadComboBox()
     End Sub
 
     Private Sub frmBienLaiThuChiList_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
@@ -139,10 +148,10 @@ Partial Public Class frmBienLaiThuChiList
     End Sub
 
     ' The current row of the list, or Nothing with a message.
-    Private Function BienLaiChon(ByVal thongBao As String) As DataRowView
+    Private Function BienLaiChon(ByVal loi As String) As DataRowView
         Dim dv As DataView = TryCast(grdViewBienLai.DataSource, DataView)
         If dv Is Nothing OrElse grdViewBienLai.CurrentRow Is Nothing OrElse grdViewBienLai.CurrentRow.Index >= dv.Count Then
-            Thongbao(thongBao, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Thongbao(loi, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             Return Nothing
         End If
         Return dv(grdViewBienLai.CurrentRow.Index)

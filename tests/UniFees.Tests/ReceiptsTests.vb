@@ -319,3 +319,137 @@ Public Class ReceiptFormTests
         End Using
     End Sub
 End Class
+
+Public Class ReceiptListTests
+    ' The list of today's receipts, narrowed to the test's cashier.
+    Private Shared Function OpenList(ByVal d As ReceiptData) As frmBienLaiThuChiList
+        TestLogin.SignInAdmin(525)
+        Dim frm As New frmBienLaiThuChiList
+        frm.Show()
+        frm.dtpTu_ngay.Value = Date.Today
+        frm.dtpDen_ngay.Value = Date.Today
+        frm.txtNguoi_thu.Text = "Thu ngân " & d.Tag
+        frm.cmdList.PerformClick()
+        Return frm
+    End Function
+
+    Private Shared Function Row(ByVal frm As frmBienLaiThuChiList, ByVal ID_bien_lai As Integer) As Integer
+        Dim dv As DataView = CType(frm.grdViewBienLai.DataSource, DataView)
+        Dim i As Integer = Enumerable.Range(0, dv.Count).First(Function(k) CInt(dv(k)("ID_bien_lai")) = ID_bien_lai)
+        frm.grdViewBienLai.CurrentCell = frm.grdViewBienLai.Rows(i).Cells(0)
+        Return i
+    End Function
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub List_CountsAndTotals_UnderItsFilters()
+        Dim d As New ReceiptData
+        Dim sv2 As Integer = d.Student("SV2" & d.Tag)
+        d.Pay(1, 1, ReceiptData.Amt(d.HocPhi, 2000000))
+        d.Pay(2, 1, ReceiptData.Amt(d.LePhi, 150000))
+        d.Pay(1, 0, ReceiptData.Amt(d.HocPhi, 100000))
+        Using frm = OpenList(d), box As New MsgBoxCloser()
+            Assert.Equal("2", frm.lblSo_phieu.Text)
+            Assert.Equal("2,150,000", frm.lblVND.Text)
+            Assert.Equal("1", frm.lblSo_sv.Text)
+            frm.cmbID_thu_chi.SelectedValue = d.LePhi
+            frm.cmdList.PerformClick()
+            Assert.Equal("150,000", frm.lblVND.Text)
+            frm.cmbID_thu_chi.SelectedIndex = -1
+            frm.cmbID_thu_chi.SelectedIndex = -1
+            frm.txtMa_sv.Text = "SV2" & d.Tag
+            Assert.Equal("0", frm.lblSo_phieu.Text)
+            frm.txtMa_sv.Text = ""
+            frm.optPhieu_chi.Checked = True
+            frm.cmdList.PerformClick()
+            Assert.Equal("100,000", frm.lblVND.Text)
+            frm.optPhieu_thu.Checked = True
+            frm.cmbHinhthucThu.SelectedIndex = 1
+            frm.cmdList.PerformClick()
+            Assert.Equal("0", frm.lblSo_phieu.Text)
+            Assert.Equal(0, box.Count)
+        End Using
+    End Sub
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub Cancel_AsksAReason_AndKeepsTheReceiptAsCancelled()
+        Dim d As New ReceiptData
+        Dim id As Integer = d.Pay(2, 1, ReceiptData.Amt(d.LePhi, 150000))
+        Using frm = OpenList(d), box As New MsgBoxCloser(DialogResult.Yes)
+            Row(frm, id)
+            box.OnDialog = Sub(f)
+                               f.Controls.OfType(Of TextBox)().Single().Text = "Thu nhầm sinh viên"
+                               ' Hidden with OK, so that the closer does not answer Cancel afterwards.
+                               f.DialogResult = DialogResult.OK
+                               f.Hide()
+                           End Sub
+            frm.cmdHuyPhieu.PerformClick()
+            Assert.Equal("Bạn có muốn hủy phiếu không ?", box.Texts(0))
+            Assert.Equal("0", frm.lblSo_phieu.Text)
+            frm.chkPhieu_huy.Checked = True
+            frm.cmdList.PerformClick()
+            Assert.Equal("1", frm.lblSo_phieu.Text)
+        End Using
+        Assert.Equal("Thu nhầm sinh viên", d.ListRow(id)("Ly_do_huy"))
+    End Sub
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub Approve_SavesTheTicks()
+        Dim d As New ReceiptData
+        Dim id1 As Integer = d.Pay(2, 1, ReceiptData.Amt(d.LePhi, 100))
+        Dim id2 As Integer = d.Pay(2, 1, ReceiptData.Amt(d.LePhi, 200))
+        Using frm = OpenList(d), box As New MsgBoxCloser()
+            CType(frm.grdViewBienLai.DataSource, DataView)(Row(frm, id2))("Duyet_phieu") = True
+            frm.cmdDuyetPhieu.PerformClick()
+            Assert.Equal("Đã cập nhật duyệt 1 phiếu !", box.LastText)
+            frm.chkPhieu_duyet.Checked = True
+            frm.cmdList.PerformClick()
+            Assert.Equal("1", frm.lblSo_phieu.Text)
+        End Using
+        Assert.True(CBool(d.ListRow(id2)("Duyet_phieu")))
+        Assert.False(CBool(d.ListRow(id1)("Duyet_phieu")))
+    End Sub
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub ReceiptsOfEachKind_AreWrittenFromTheMenu_AndViewed()
+        Dim d As New ReceiptData
+        d.CourseDue(700000, 0)
+        d.Due(d.KinhPhi, 90000)
+        Using frm = OpenList(d), box As New MsgBoxCloser()
+            ' Each menu item opens a new receipt of its kind; write the retake and the training-fund ones.
+            Dim paid As New List(Of String)
+            box.OnDialog = Sub(f)
+                               Dim fb As frmBienLaiThu = CType(f, frmBienLaiThu)
+                               fb.chkPrint.Checked = False
+                               fb.cmbNam_hoc.Text = d.Nam_hoc
+                               fb.cmbHoc_ky.SelectedIndex = 0
+                               fb.txtMa_sv.Text = d.Ma_sv
+                               fb.TimSinhVien()
+                               Dim dv As DataView = CType(fb.grdViewBienLaiSub.DataSource, DataView)
+                               paid.Add(fb.txtNoi_dung.Text.Split(" "c).Skip(1).First() & ":" & dv.Count)
+                               If dv.Count > 0 Then
+                                   dv(0)("Chon") = True
+                                   fb.cmdSave.PerformClick()
+                               End If
+                           End Sub
+            frm.cmdLapPhieuThuHocLai.PerformClick()
+            frm.cmdLapPhieuThuLKinhPhi.PerformClick()
+            frm.cmdLapPhieuThuLePhi.PerformClick()
+            Assert.Equal({"học:1", "kinh:1", "lệ:0"}, paid.ToArray())
+            frm.txtNguoi_thu.Text = ""
+            frm.txtMa_sv.Text = d.Ma_sv
+            Assert.Equal("2", frm.lblSo_phieu.Text)
+            Assert.Equal("790,000", frm.lblVND.Text)
+            Dim kinds = CType(frm.grdViewBienLai.DataSource, DataView).Cast(Of DataRowView)().Select(Function(r) CInt(r("Loai_thu"))).OrderBy(Function(k) k)
+            Assert.Equal({3, 8}, kinds.ToArray())
+            ' View: the stored receipt opens read-only with its line.
+            Dim seen As String = ""
+            box.OnDialog = Sub(f)
+                               Dim fb As frmBienLaiThu = CType(f, frmBienLaiThu)
+                               seen = fb.txtMa_sv.Text & "/" & CType(fb.grdViewBienLaiSub.DataSource, DataView).Count & "/" & fb.cmdSave.Enabled
+                           End Sub
+            frm.grdViewBienLai.CurrentCell = frm.grdViewBienLai.Rows(0).Cells(0)
+            frm.cmdXemBienLai.PerformClick()
+            Assert.Equal(d.Ma_sv & "/1/False", seen)
+        End Using
+    End Sub
+End Class
