@@ -2,6 +2,65 @@
 -- Loaded into a fresh database by the README's test and start commands.
 SET NAMES utf8mb4;
 
+-- [14/15] training contracts
+CREATE TABLE HopDongDaoTao (
+    ID_hd INT AUTO_INCREMENT PRIMARY KEY,
+    So_HD VARCHAR(50) NOT NULL DEFAULT '',
+    Ngay_ky_hd DATETIME NULL,
+    Ma_lop VARCHAR(50) NOT NULL DEFAULT '',
+    Ten_lop VARCHAR(255) NOT NULL DEFAULT '',
+    Khoa VARCHAR(50) NOT NULL DEFAULT '',
+    Ngay_khai_giang DATETIME NULL,
+    Dia_chi VARCHAR(255) NOT NULL DEFAULT '',
+    Dien_thoai_lien_lac VARCHAR(100) NOT NULL DEFAULT '',
+    So_hoc_vien INT NOT NULL DEFAULT 0,
+    Muc_hoc_phi DECIMAL(18,0) NOT NULL DEFAULT 0,
+    So_tien_bo_sung1 DECIMAL(18,0) NOT NULL DEFAULT 0,
+    Dien_giai_bo_sung1 VARCHAR(255) NOT NULL DEFAULT '',
+    So_tien_bo_sung2 DECIMAL(18,0) NOT NULL DEFAULT 0,
+    Dien_giai_bo_sung2 VARCHAR(255) NOT NULL DEFAULT '',
+    -- instalments hold the text typed on the form (e.g. "1,500,000.0")
+    Thanh_toan_dot1 VARCHAR(50) NOT NULL DEFAULT '',
+    Thanh_toan_dot2 VARCHAR(50) NOT NULL DEFAULT '',
+    Thanh_toan_dot3 VARCHAR(50) NOT NULL DEFAULT '',
+    Thanh_toan_dot4 VARCHAR(50) NOT NULL DEFAULT '',
+    Han_thanh_toan_dot1 DATETIME NULL,
+    Han_thanh_toan_dot2 DATETIME NULL,
+    Han_thanh_toan_dot3 DATETIME NULL,
+    Han_thanh_toan_dot4 DATETIME NULL,
+    So_tien_tra_benA DECIMAL(18,0) NOT NULL DEFAULT 0,
+    Dien_giai_tra_benA VARCHAR(255) NOT NULL DEFAULT '',
+    Ghi_chu VARCHAR(500) NOT NULL DEFAULT '',
+    Noi_dung_hop_dong TEXT NULL,
+    Ngay_ket_thuc_hop_dong DATETIME NULL,
+    Thanh_ly_hop_dong TINYINT(1) NOT NULL DEFAULT 0,
+    So_tin_chi INT NOT NULL DEFAULT 0,
+    Chi_phi_tin_chi INT NOT NULL DEFAULT 0,
+    CreateUserName VARCHAR(50) NOT NULL DEFAULT '',
+    ModifyUserName VARCHAR(50) NOT NULL DEFAULT '',
+    CreateDate DATETIME NULL,
+    ModifyDate DATETIME NULL
+) ENGINE=InnoDB;
+
+CREATE TABLE HopDongDaoTaoThanhToan (
+    ID_tt INT AUTO_INCREMENT PRIMARY KEY,
+    ID_hd INT NOT NULL,
+    So_chung_tu VARCHAR(50) NOT NULL DEFAULT '',
+    Ngay_chung_tu DATETIME NOT NULL,
+    Nguoi_nop VARCHAR(255) NOT NULL DEFAULT '',
+    Dia_chi VARCHAR(255) NOT NULL DEFAULT '',
+    Noi_dung VARCHAR(500) NOT NULL DEFAULT '',
+    So_tien DECIMAL(18,0) NOT NULL DEFAULT 0,
+    Thu TINYINT(1) NOT NULL DEFAULT 0,
+    Chi TINYINT(1) NOT NULL DEFAULT 0,
+    Ghi_chu VARCHAR(500) NOT NULL DEFAULT '',
+    CreateUserName VARCHAR(50) NOT NULL DEFAULT '',
+    ModifyUserName VARCHAR(50) NOT NULL DEFAULT '',
+    CreateDate DATETIME NULL,
+    ModifyDate DATETIME NULL,
+    KEY IX_HopDongDaoTaoThanhToan_ID_hd (ID_hd),
+    CONSTRAINT FK_HopDongDaoTaoThanhToan_HopDongDaoTao FOREIGN KEY (ID_hd) REFERENCES HopDongDaoTao (ID_hd)
+) ENGINE=InnoDB;
 -- [4/15] classes and students: programmes (svHe), faculties (svKhoa), majors (svNganh), specialisations
 -- (svChuyenNganh), classes (svLop), students (svSinhVien). Other issues join these; they hold every
 -- column the screens read from a student or class. svChuyenNganh has no ID_lop/ID_he/ID_khoa/Khoa_hoc,
@@ -199,7 +258,166 @@ CREATE TABLE htThamSoHeThong (
   Mo_ta VARCHAR(500) NOT NULL DEFAULT '',
   UNIQUE KEY UQ_ThamSo (ID_phan_he, Ten_tham_so)
 );
+-- [5/15] reports: stored report layouts (C1Report XML by report name), titles and signers, print-menu settings
+CREATE TABLE htBaoCao (
+  ID_bao_cao INT AUTO_INCREMENT PRIMARY KEY,
+  ReportName VARCHAR(200) NOT NULL UNIQUE,
+  ReportNote LONGTEXT NOT NULL
+);
+-- UserID 0 = the unit's common row.
+CREATE TABLE htBaoCaoTieuDe (
+  ID_tieu_de INT AUTO_INCREMENT PRIMARY KEY,
+  ID_dv VARCHAR(20) NOT NULL,
+  UserID INT NOT NULL DEFAULT 0,
+  Tieu_de_ten_bo VARCHAR(300) NOT NULL DEFAULT '',
+  Tieu_de_Ten_truong VARCHAR(300) NOT NULL DEFAULT '',
+  Tieu_de_chuc_danh1 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_chuc_danh2 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_chuc_danh3 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_chuc_danh4 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_nguoi_ky1 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_nguoi_ky2 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_nguoi_ky3 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_nguoi_ky4 VARCHAR(200) NOT NULL DEFAULT '',
+  Tieu_de_noi_ky VARCHAR(200) NOT NULL DEFAULT '',
+  UNIQUE KEY UQ_BaoCaoTieuDe (ID_dv, UserID)
+);
+-- One row per report of a screen's print menu (registered when the screen opens); Hien_thi = shown.
+CREATE TABLE htThietLapHienThiBaoCao (
+  ID_thiet_lap INT AUTO_INCREMENT PRIMARY KEY,
+  Form_name VARCHAR(100) NOT NULL,
+  Item_name VARCHAR(100) NOT NULL,
+  Item_text VARCHAR(300) NOT NULL DEFAULT '',
+  Hien_thi TINYINT(1) NOT NULL DEFAULT 1,
+  UNIQUE KEY UQ_ThietLap (Form_name, Item_name)
+);
 
+-- [8/15] amounts due: credit registrations and classes, annual and credit amounts due, retake fees, debts
+-- Registration rounds of the credit system (HocKyDangKy_BLL).
+CREATE TABLE svHocKyDangKy (
+  Ky_dang_ky INT AUTO_INCREMENT PRIMARY KEY,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  Dot INT NOT NULL DEFAULT 1
+);
+-- Courses (subject catalogue of the credit system).
+CREATE TABLE svMonHoc (
+  ID_mon INT AUTO_INCREMENT PRIMARY KEY,
+  Ky_hieu VARCHAR(20) NOT NULL,
+  Ten_mon VARCHAR(200) NOT NULL,
+  So_tin_chi DECIMAL(5,1) NOT NULL DEFAULT 0,
+  He_so DECIMAL(5,2) NOT NULL DEFAULT 1
+);
+-- Credit classes of a registration round; ID_he..ID_chuyen_nganh = who it is opened for (0 = any).
+CREATE TABLE svLopTinChi (
+  ID_lop_tc INT AUTO_INCREMENT PRIMARY KEY,
+  Ky_dang_ky INT NOT NULL,
+  ID_mon INT NOT NULL,
+  Ten_lop_tc VARCHAR(100) NOT NULL,
+  ID_he INT NOT NULL DEFAULT 0,
+  ID_khoa INT NOT NULL DEFAULT 0,
+  Khoa_hoc INT NOT NULL DEFAULT 0,
+  ID_nganh INT NOT NULL DEFAULT 0,
+  ID_chuyen_nganh INT NOT NULL DEFAULT 0,
+  Tong_so_tiet INT NOT NULL DEFAULT 0,
+  So_sv_min INT NULL,
+  So_sv_max INT NULL,
+  Ca_hoc VARCHAR(50) NOT NULL DEFAULT '',
+  Giao_vien VARCHAR(200) NOT NULL DEFAULT '',
+  Ten_phong VARCHAR(50) NOT NULL DEFAULT '',
+  Huy_lop TINYINT(1) NOT NULL DEFAULT 0,
+  Ly_do VARCHAR(500) NOT NULL DEFAULT '',
+  Don_gia_tiet INT NOT NULL DEFAULT 0,
+  So_tien_lop_tin_chi BIGINT NOT NULL DEFAULT 0,
+  Don_gia_nop_sv INT NOT NULL DEFAULT 0
+);
+-- A student's course registration of a term/round; Da_duyet = approved, ID_lop_tc = credit class (if any).
+CREATE TABLE svDangKyTinChi (
+  ID_dk INT AUTO_INCREMENT PRIMARY KEY,
+  ID_sv INT NOT NULL,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  Dot INT NOT NULL DEFAULT 1,
+  ID_mon INT NOT NULL,
+  ID_lop_tc INT NULL,
+  Hoc_lai TINYINT(1) NOT NULL DEFAULT 0,
+  Thi_lai TINYINT(1) NOT NULL DEFAULT 0,
+  Chuyen_nganh2 TINYINT(1) NOT NULL DEFAULT 0,
+  Ngoai_gio TINYINT(1) NOT NULL DEFAULT 0,
+  Da_duyet TINYINT(1) NOT NULL DEFAULT 1,
+  KEY IX_DangKy (Hoc_ky, Nam_hoc, Dot, ID_sv)
+);
+-- Annual-system amounts due: gross So_tien per student, term, year, instalment (Dot) and fee item;
+-- Loai_khoan_nop: the sixth key part, 0 = first major, 1 = second major. Exemptions are applied when read.
+CREATE TABLE svDanhSachKhoanNopNienChe (
+  ID INT AUTO_INCREMENT PRIMARY KEY,
+  ID_sv INT NOT NULL,
+  ID_lop INT NOT NULL DEFAULT 0,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  Dot INT NOT NULL DEFAULT 1,
+  ID_thu_chi INT NOT NULL,
+  Loai_khoan_nop INT NOT NULL DEFAULT 0,
+  So_tien BIGINT NOT NULL DEFAULT 0,
+  Ghi_chu VARCHAR(500) NOT NULL DEFAULT '',
+  Ngay_cap_nhat DATETIME NULL,
+  UNIQUE KEY UQ_KhoanNopNienChe (Hoc_ky, Nam_hoc, Dot, ID_sv, ID_thu_chi, Loai_khoan_nop)
+);
+-- Credit-system amounts due, one row per student and term/round (ID_thu_chi = the fee item it was priced under).
+CREATE TABLE svDanhSachKhoanNopTinChi (
+  ID INT AUTO_INCREMENT PRIMARY KEY,
+  ID_sv INT NOT NULL,
+  ID_lop INT NOT NULL DEFAULT 0,
+  ID_doi_tuong_hoc_phi INT NOT NULL DEFAULT 0,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  Dot INT NOT NULL DEFAULT 1,
+  ID_thu_chi INT NOT NULL DEFAULT 0,
+  So_tc_hoc_di DECIMAL(6,1) NOT NULL DEFAULT 0,
+  So_tc_hoc_lai DECIMAL(6,1) NOT NULL DEFAULT 0,
+  So_tc_hoc_di_nganh2 DECIMAL(6,1) NOT NULL DEFAULT 0,
+  So_tc_hoc_lai_nganh2 DECIMAL(6,1) NOT NULL DEFAULT 0,
+  So_tien_hoc_di BIGINT NOT NULL DEFAULT 0,
+  So_tien_hoc_lai BIGINT NOT NULL DEFAULT 0,
+  So_tien_hoc_di_nganh2 BIGINT NOT NULL DEFAULT 0,
+  So_tien_hoc_lai_nganh2 BIGINT NOT NULL DEFAULT 0,
+  So_tien_phai_nop BIGINT NOT NULL DEFAULT 0,
+  So_tien_mien_giam BIGINT NOT NULL DEFAULT 0,
+  So_tien_con_nop BIGINT NOT NULL DEFAULT 0,
+  So_tien_bu_kinh_phi BIGINT NOT NULL DEFAULT 0,
+  Mon_dang_ky TEXT NULL,
+  Ngay_cap_nhat DATETIME NULL,
+  UNIQUE KEY UQ_KhoanNopTinChi (Hoc_ky, Nam_hoc, Dot, ID_sv)
+);
+-- Per-course lines of svDanhSachKhoanNopTinChi.
+CREATE TABLE svDanhSachKhoanNopTinChiMon (
+  ID INT AUTO_INCREMENT PRIMARY KEY,
+  ID_sv INT NOT NULL,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  Dot INT NOT NULL DEFAULT 1,
+  ID_mon INT NOT NULL,
+  Hoc_lai TINYINT(1) NOT NULL DEFAULT 0,
+  Chuyen_nganh2 TINYINT(1) NOT NULL DEFAULT 0,
+  So_tin_chi DECIMAL(5,1) NOT NULL DEFAULT 0,
+  Don_gia BIGINT NOT NULL DEFAULT 0,
+  So_tien_phai_nop BIGINT NOT NULL DEFAULT 0,
+  So_tien_mien_giam BIGINT NOT NULL DEFAULT 0,
+  So_tien_con_nop BIGINT NOT NULL DEFAULT 0,
+  So_tien_bu_kinh_phi BIGINT NOT NULL DEFAULT 0,
+  Tinh_chat VARCHAR(50) NOT NULL DEFAULT '',
+  KEY IX_KhoanNopTinChiMon (Hoc_ky, Nam_hoc, Dot, ID_sv)
+);
+-- Annual-system tuition debts per student and term.
+CREATE TABLE svDanhSachNoHocPhiNienChe (
+  ID_sv INT NOT NULL,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  So_tien_no BIGINT NOT NULL DEFAULT 0,
+  Ngay_cap_nhat DATETIME NULL,
+  UserName VARCHAR(50) NOT NULL DEFAULT '',
+  PRIMARY KEY (ID_sv, Hoc_ky, Nam_hoc)
+);
 -- [7/15] lists: fee category of each student per term, of the first and of the second major (0 = none)
 -- (svDanhSachDoiTuongHocPhi; the category catalogue svDoiTuongHocPhi is [6/15]'s), exemptions per student, term and fee item (svDanhSachMienGiamHocPhi: a
 -- percentage and/or a fixed amount, both applied by the amounts-due lists), and the catalogue of policy
@@ -324,4 +542,33 @@ CREATE TABLE svNganHangThanhToanOnline (
   Chu_tai_khoan VARCHAR(200) NOT NULL DEFAULT '',
   Chi_nhanh VARCHAR(200) NOT NULL DEFAULT '',
   Su_dung TINYINT(1) NOT NULL DEFAULT 1
+-- [11/15] e-invoices: the VNPT account of each user (one row per UserID, written by frmCapNhatThongTinHoaDon),
+-- and the Viettel/BKAV connection settings. The invoice columns of a receipt are in svBienLaiThu ([9/15]).
+CREATE TABLE htHoaDonDienTu (
+  UserID INT NOT NULL PRIMARY KEY,
+  Ten_dang_nhap_hoa_don VARCHAR(100) NOT NULL DEFAULT '',
+  Mat_khau_hoa_don VARCHAR(200) NOT NULL DEFAULT '',
+  Ten_dang_nhap_service_hoa_don VARCHAR(100) NOT NULL DEFAULT '',
+  Mat_khau_service_hoa_don VARCHAR(200) NOT NULL DEFAULT '',
+  PatternVNPT VARCHAR(50) NOT NULL DEFAULT '',
+  SerialVNPT VARCHAR(50) NOT NULL DEFAULT '',
+  LinkPublishService VARCHAR(500) NOT NULL DEFAULT '',
+  LinkPortalService VARCHAR(500) NOT NULL DEFAULT '',
+  LinkBusinessService VARCHAR(500) NOT NULL DEFAULT ''
+);
+CREATE TABLE svHoaDonDienTuViettelCauHinh (
+  ID INT AUTO_INCREMENT PRIMARY KEY,
+  UserName VARCHAR(100) NOT NULL DEFAULT '',
+  PassWord VARCHAR(200) NOT NULL DEFAULT '',
+  templateCode VARCHAR(50) NOT NULL DEFAULT '',
+  invoiceSeries VARCHAR(50) NOT NULL DEFAULT '',
+  LinkAPI VARCHAR(500) NOT NULL DEFAULT '',
+  sellerLegalName VARCHAR(300) NOT NULL DEFAULT '',
+  sellerAddressLine VARCHAR(500) NOT NULL DEFAULT '',
+  sellerTaxCode VARCHAR(50) NOT NULL DEFAULT '',
+  sellerPhoneNumber VARCHAR(50) NOT NULL DEFAULT '',
+  sellerEmail VARCHAR(200) NOT NULL DEFAULT '',
+  sellerBankName VARCHAR(200) NOT NULL DEFAULT '',
+  sellerBankAccount VARCHAR(50) NOT NULL DEFAULT '',
+  Supplier VARCHAR(20) NOT NULL DEFAULT ''
 );

@@ -154,11 +154,13 @@ Namespace DBManager
             "FROM svBienLaiThuChiTiet c INNER JOIN svBienLaiThu b ON b.ID_bien_lai = c.ID_bien_lai " &
             "WHERE b.Huy_phieu = 0 AND b.ID_sv = @sv GROUP BY b.ID_sv, b.Hoc_ky, b.Nam_hoc, c.Dot, c.ID_thu_chi, c.ID_mon"
 
-        ' Amounts due of one student: annual items, credit tuition, and per-course lines (ID_mon > 0).
+        ' Amounts due of one student: annual items (less their exemptions), credit tuition, and per-course lines (ID_mon > 0).
         ' Column Nguon: 1 annual (Loai_khoan_nop 1 = second major), 2 credit total, 3 course line.
         Private Const KhoanNop As String =
             "SELECT 1 AS Nguon, k.Loai_khoan_nop AS Nganh2, k.ID_thu_chi, k.Hoc_ky, k.Nam_hoc, k.Dot, 0 AS ID_mon, '' AS Ten_mon, " &
-            "k.So_tien AS Phai_nop, 0 AS Mien_giam, 0 AS Bu_kinh_phi FROM svDanhSachKhoanNopNienChe k WHERE k.ID_sv = @sv " &
+            "k.So_tien AS Phai_nop, LEAST(k.So_tien, ROUND(k.So_tien * IFNULL(m.Phan_tram_mien_giam,0) / 100) + IFNULL(m.So_tien_mien_giam,0)) AS Mien_giam, " &
+            "0 AS Bu_kinh_phi FROM svDanhSachKhoanNopNienChe k LEFT JOIN svDanhSachMienGiamHocPhi m ON m.ID_sv = k.ID_sv AND m.Hoc_ky = k.Hoc_ky " &
+            "AND m.Nam_hoc = k.Nam_hoc AND m.ID_thu_chi = k.ID_thu_chi WHERE k.ID_sv = @sv " &
             "UNION ALL SELECT 2, 0, k.ID_thu_chi, k.Hoc_ky, k.Nam_hoc, k.Dot, 0, '', k.So_tien_phai_nop, k.So_tien_mien_giam, k.So_tien_bu_kinh_phi " &
             "FROM svDanhSachKhoanNopTinChi k WHERE k.ID_sv = @sv " &
             "UNION ALL SELECT 3, m.Chuyen_nganh2, k.ID_thu_chi, m.Hoc_ky, m.Nam_hoc, m.Dot, m.ID_mon, COALESCE(mh.Ten_mon,''), m.So_tien_phai_nop, " &
@@ -233,6 +235,23 @@ Namespace DBManager
             Dim o As Object = DBHelper.ExecuteScalar("SELECT So_phieu_header FROM svBienLaiThuSoPhieu WHERE UserName = @u AND Loai_thu = @l AND Gian_thu = @g LIMIT 1",
                 DBHelper.P("@u", UserName), DBHelper.P("@l", Loai_thu), DBHelper.P("@g", Gian_thu))
             Return If(o Is Nothing OrElse IsDBNull(o), "", o.ToString())
+        End Function
+
+        ''' <summary>Next payment voucher number (vouchers have one series).</summary>
+        Public Function getSo_phieu_chi() As Integer
+            Return CInt(DBHelper.ExecuteScalar("SELECT COALESCE(MAX(So_phieu), 0) + 1 FROM svBienLaiThu WHERE Thu_chi = 0"))
+        End Function
+
+        ''' <summary>A receipt for printing: one row per line, with the header, the student and the fee item's Hoc_phi flag.</summary>
+        Public Function Load_BienLaiThu_In(ByVal ID_bien_lai As Integer) As DataTable
+            Return DBHelper.ExecuteDataTable("SELECT b.ID_bien_lai, b.So_phieu_header, b.So_phieu, CONCAT(b.So_phieu_header, b.So_phieu) AS Ky_hieu_so_phieu, " &
+                "DATE_FORMAT(b.Ngay_thu, '%d/%m/%Y') AS Ngay_thu, b.Noi_dung, b.Nguoi_thu, b.Hoc_ky, b.Nam_hoc, b.Ngoai_te, b.Thu_chi, " &
+                "COALESCE(s.Ma_sv,'') AS Ma_sv, COALESCE(s.Ho_ten,'') AS Ho_ten, COALESCE(l.Ten_lop,'') AS Ten_lop, " &
+                "CASE WHEN c.Ten_mon <> '' THEN CONCAT(COALESCE(t.Ten_thu_chi,''), ' - ', c.Ten_mon) ELSE COALESCE(t.Ten_thu_chi,'') END AS Ten_thu_chi, " &
+                "c.So_tien_thuc_nop, COALESCE(t.Hoc_phi,0) AS Hoc_phi " &
+                "FROM svBienLaiThuChiTiet c INNER JOIN svBienLaiThu b ON b.ID_bien_lai = c.ID_bien_lai LEFT JOIN svSinhVien s ON s.ID_sv = b.ID_sv " &
+                "LEFT JOIN svLop l ON l.ID_lop = b.ID_lop LEFT JOIN svLoaiThuChi t ON t.ID_thu_chi = c.ID_thu_chi " &
+                "WHERE b.ID_bien_lai = @id ORDER BY c.ID_bien_lai_sub", DBHelper.P("@id", ID_bien_lai))
         End Function
     End Class
 End Namespace
