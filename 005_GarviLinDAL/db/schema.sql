@@ -542,6 +542,7 @@ CREATE TABLE svNganHangThanhToanOnline (
   Chu_tai_khoan VARCHAR(200) NOT NULL DEFAULT '',
   Chi_nhanh VARCHAR(200) NOT NULL DEFAULT '',
   Su_dung TINYINT(1) NOT NULL DEFAULT 1
+);
 -- [11/15] e-invoices: the VNPT account of each user (one row per UserID, written by frmCapNhatThongTinHoaDon),
 -- and the Viettel/BKAV connection settings. The invoice columns of a receipt are in svBienLaiThu ([9/15]).
 CREATE TABLE htHoaDonDienTu (
