@@ -162,7 +162,7 @@ Public Class frmBienLaiThuHoaDonDienTuList
         ' The result is year, month and day as digits, with month and day padded to two places.
         ' Month 3 and day 5 become "03" and "05", so the result ends in "0305".
         Dim Ngay As String = Year(d).ToString + IIf(Month(d).ToString.Length = 1, "0" + Month(d).ToString, Month(d).ToString) _
-                + IIf(Day(d).ToString.Length = 1, "0" + Day(d).ToString, Day(d).ToString)
+                + IIf(DateAndTime.Day(d).ToString.Length = 1, "0" + DateAndTime.Day(d).ToString, DateAndTime.Day(d).ToString)
 
         Return Ngay
     End Function
@@ -505,7 +505,7 @@ Public Class frmBienLaiThuHoaDonDienTuList
         End If
     End Sub
 
-    Private Sub trvLop_TreeNodeSelected_()
+    Private Sub trvLop_TreeNodeSelected_() Handles HeKhoaKhoaLop1.HeKhoaKhoaChuyenNganhLop_Selected_
         Try
             If Loader Then
                 grdViewBienLai.DataSource = Nothing

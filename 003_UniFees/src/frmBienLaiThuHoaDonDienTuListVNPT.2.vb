@@ -190,7 +190,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
     Private Function ConvertDateSearch(d As Date) As String
         Dim namSearch As String = Year(d).ToString
         Dim thangSearch As String = IIf(Month(d).ToString.Length = 1, "0" & Month(d).ToString, Month(d).ToString)
-        Dim ngaySearch As String = IIf(Day(d).ToString.Length = 1, "0" & Day(d).ToString, Day(d).ToString)
+        Dim ngaySearch As String = IIf(DateAndTime.Day(d).ToString.Length = 1, "0" & DateAndTime.Day(d).ToString, DateAndTime.Day(d).ToString)
         Return namSearch & thangSearch & ngaySearch
     End Function
     Private Sub TaoHoaDonDienTuERP()

@@ -355,7 +355,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                     Call Load_BienLai()
 
                 Else
-                    mdlMsg.Thongbao("Không tạo được hóa đơn điện tử nào, có lỗi tạo hóa đơn điện tử như sau: ", MsgBoxStyle.Information)
+                    mdlMsg.Thongbao("Không tạo được hóa đơn điện tử nào, có lỗi tạo hóa đơn điện tử như sau: " & oRet.Message, MsgBoxStyle.Information)
                 End If
             Else
                 Call Thongbao("Bạn phải chọn biên lai thu để tạo hóa đơn !", MsgBoxStyle.Information)

@@ -69,7 +69,8 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                     dt.Columns.Add("userNameCreator")
                     dt.Columns.Add("userID")
                     dt.Columns.Add("department_code")
-                    dt.Columns.Add("ID_hoa_don_dien_tu")
+                    ' The tuition-only header already has the column (the ERP/EFY paths write it).
+                    If Not dt.Columns.Contains("ID_hoa_don_dien_tu") Then dt.Columns.Add("ID_hoa_don_dien_tu")
                     row = dt.Rows(0)
 
                     ' Rebuilt after the receipt load, so the key uses the time after loading.
@@ -95,7 +96,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                     Dim vCustomerName As String
                     ' With an organization name, the invoice goes to the organization and the
                     ' student's name, code, class and major go into Buyer. Without one, the
-                    ' student's Nien_khoa becomes CusName and class plus group becomes the
+                    ' student's name becomes CusName and class plus group becomes the
                     ' address.
                     If dv.Item(grdViewBienLai.CurrentRow.Index)("Ten_co_quan").ToString = "" Then
                         vCustomerName = ""
@@ -127,7 +128,8 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                         invoiceData.KindOfService = DateTime.Now.Month
                     Else
                         invoiceData.CusAddress = CType(dv.Item(grdViewBienLai.CurrentRow.Index)("Ten_lop") + ", Tổ " + dv.Item(grdViewBienLai.CurrentRow.Index)("Ten_to"), String)
-                        invoiceData.CusName = CType(dv.Item(grdViewBienLai.CurrentRow.Index)("Nien_khoa"), String)
+                        ' (This read Nien_khoa, the years of study, as the customer's name.)
+                        invoiceData.CusName = CType(dv.Item(grdViewBienLai.CurrentRow.Index)("Ho_ten"), String)
                         invoiceData.CusCode = CType(dv.Item(grdViewBienLai.CurrentRow.Index)("Ma_sv"), String)
                         invoiceData.CusPhone = CType(dv.Item(grdViewBienLai.CurrentRow.Index)("Dienthoai_canhan"), String)
                         invoiceData.Buyer = CType(dv.Item(grdViewBienLai.CurrentRow.Index)("Ho_ten") + "         Mã SV: " + dv.Item(grdViewBienLai.CurrentRow.Index)("Ma_sv"), String)

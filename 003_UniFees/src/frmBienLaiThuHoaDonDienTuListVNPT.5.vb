@@ -91,7 +91,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                         dtBienLaiThu.Columns.Add("userNameCreator")
                         dtBienLaiThu.Columns.Add("userID")
                         dtBienLaiThu.Columns.Add("department_code")
-                        dtBienLaiThu.Columns.Add("ID_hoa_don_dien_tu")
+                        If Not dtBienLaiThu.Columns.Contains("ID_hoa_don_dien_tu") Then dtBienLaiThu.Columns.Add("ID_hoa_don_dien_tu")
 
                         dtRow = dtBienLaiThu.Rows(0)
                         Dim InvNoBase2 As String = dvBienLai(grdViewBienLai.CurrentRow.Index).Item("Ma_sv").ToString()

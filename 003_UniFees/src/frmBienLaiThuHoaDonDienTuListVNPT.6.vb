@@ -302,7 +302,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
         Dim rect As New Rectangle(0, 0, Width, Height)
         ' An angle of 90 degrees paints a vertical gradient from gBgColor1 at the top to gBgColor2
         ' at the bottom.
-        Dim brush As Drawing.Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0)
+        Dim brush As Drawing.Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Width, Height)
     End Sub
 
@@ -312,7 +312,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
         End If
     End Sub
 
-    Private Sub trvLop_TreeNodeSelected_()
+    Private Sub trvLop_TreeNodeSelected_() Handles HeKhoaKhoaLop1.HeKhoaKhoaChuyenNganhLop_Selected_
         Try
             If Loader = True Then
                 grdViewBienLai.DataSource = Nothing

@@ -289,7 +289,12 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                 aFileName = aFileName.Replace(" ", "")
                 aFileName = System.IO.Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal), aFileName & ".html")
                 File.WriteAllText(aFileName, htmlFile.Data)
-                Process.Start(aFileName)
+                Try
+                    Process.Start(aFileName)
+                Catch ex As System.ComponentModel.Win32Exception
+                    ' No program opens this kind of file here: the file stays where it was saved.
+                    Thongbao("Đã lưu hóa đơn tại " & aFileName, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                End Try
             Else
                 Thongbao("Hiện chưa thể in hóa đơn lúc này, hệ thống HDDT đã trả về lỗi sau: " & htmlFile.Data, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
@@ -326,7 +331,12 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                 aFileName = aFileName.Replace(" ", "")
                 aFileName = System.IO.Path.Combine(System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal), aFileName & ".pdf")
                 File.WriteAllBytes(aFileName, Convert.FromBase64String(pdfFile.Data))
-                Process.Start(aFileName)
+                Try
+                    Process.Start(aFileName)
+                Catch ex As System.ComponentModel.Win32Exception
+                    ' No program opens this kind of file here: the file stays where it was saved.
+                    Thongbao("Đã lưu hóa đơn tại " & aFileName, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                End Try
             Else
                 Thongbao("Hiện chưa thể in hóa đơn lúc này", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If

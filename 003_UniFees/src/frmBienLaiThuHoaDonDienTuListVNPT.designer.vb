@@ -350,7 +350,7 @@ Partial Class frmBienLaiThuHoaDonDienTuListVNPT
         'cmbTrangThaiHoaDon
         '
         Me.cmbTrangThaiHoaDon.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbTrangThaiHoaDon.Items.AddRange(New Object() {"Chưa tạo", "Đã tạo", "Đã hủy"})
+        Me.cmbTrangThaiHoaDon.Items.AddRange(New Object() {"Chưa tạo", "Đã tạo", "Đã hủy", "Đã điều chỉnh", "Đã thay thế"})
         Me.cmbTrangThaiHoaDon.Location = New System.Drawing.Point(335, 92)
         Me.cmbTrangThaiHoaDon.MaxDropDownItems = 5
         Me.cmbTrangThaiHoaDon.Name = "cmbTrangThaiHoaDon"

@@ -1,5 +1,7 @@
+Imports System.IO
 Imports GarviLin.BLL.Business
 Imports GarviLin.DAL.DBManager
+Imports UniFees
 
 ''' <summary>A class, a student, a tuition and a non-tuition fee item, and receipts made for one e-invoice test.</summary>
 Friend Class EInvoiceData
@@ -12,9 +14,11 @@ Friend Class EInvoiceData
 
     Public Sub New(Optional ByVal Ten_co_quan As String = "", Optional ByVal items As Boolean = True)
         Dim he As Integer = DBHelper.ExecuteInsert("INSERT INTO svHe (Ten_he) VALUES (@t)", DBHelper.P("@t", "Hệ " & Tag))
-        Dim cn As Integer = DBHelper.ExecuteInsert("INSERT INTO svChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (@t, 0)", DBHelper.P("@t", "Kế toán " & Tag))
-        ID_lop = DBHelper.ExecuteInsert("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, Nien_khoa) VALUES (@t, @h, 0, 1, @c, '2024-2028')",
-                                        DBHelper.P("@t", "L" & Tag), DBHelper.P("@h", he), DBHelper.P("@c", cn))
+        Dim khoa As Integer = DBHelper.ExecuteInsert("INSERT INTO svKhoa (Ten_khoa) VALUES (@t)", DBHelper.P("@t", "Khoa " & Tag))
+        Dim nganh As Integer = DBHelper.ExecuteInsert("INSERT INTO svNganh (Ten_nganh) VALUES (@t)", DBHelper.P("@t", "Ngành " & Tag))
+        Dim cn As Integer = DBHelper.ExecuteInsert("INSERT INTO svChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (@t, @n)", DBHelper.P("@t", "Kế toán " & Tag), DBHelper.P("@n", nganh))
+        ID_lop = DBHelper.ExecuteInsert("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh, Nien_khoa) VALUES (@t, @h, @k, 1, @c, '2024-2028')",
+                                        DBHelper.P("@t", "L" & Tag), DBHelper.P("@h", he), DBHelper.P("@k", khoa), DBHelper.P("@c", cn))
         Ma_sv = "SV" & Tag
         ID_sv = DBHelper.ExecuteInsert("INSERT INTO svSinhVien (Ma_sv, Ho_ten, ID_lop, Email, Ten_co_quan, Dia_chi_co_quan) VALUES (@m, @n, @l, @e, @c, @d)",
                                        DBHelper.P("@m", Ma_sv), DBHelper.P("@n", "Nguyễn Văn " & Tag), DBHelper.P("@l", ID_lop),
@@ -39,6 +43,38 @@ Friend Class EInvoiceData
     Public Function ListRow(ByVal ID_bien_lai As Integer) As DataRow
         Return New BienLaiThuHoaDonDienTu_BLL().Load_BienLaiThu_List(ID_lop & ",0", Date.Today, Date.Today).Select("ID_bien_lai=" & ID_bien_lai).Single()
     End Function
+
+    Public Function Stored(ByVal ID_bien_lai As Integer) As DataRow
+        Return DBHelper.ExecuteDataTable("SELECT * FROM svBienLaiThu WHERE ID_bien_lai=@id", DBHelper.P("@id", ID_bien_lai)).Rows(0)
+    End Function
+
+    ''' <summary>Lists this student's receipts of the given invoice state on an e-invoice list screen (shown).</summary>
+    Public Sub List(ByVal frm As Form, ByVal state As Integer)
+        If Not frm.Visible Then frm.Show()
+        Ctl(frm, "txtNguoi_thu").Text = ""
+        Ctl(frm, "txtMa_sv").Text = Ma_sv
+        Ctl(frm, "cmbTrangThaiHoaDon").SelectedIndex = state
+        Ctl(frm, "cmdList").PerformClick()
+    End Sub
+
+    ''' <summary>A designer control (Friend) of either list screen.</summary>
+    Private Shared Function Ctl(ByVal frm As Form, ByVal name As String) As Object
+        Return frm.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(frm)
+    End Function
+
+    ''' <summary>Ticks the receipt's row (Chon = 1) and makes it the grid's current row.</summary>
+    Public Shared Sub Pick(ByVal frm As Form, ByVal ID_bien_lai As Integer, Optional ByVal tick As Boolean = True)
+        Dim grd As DataGridView = Ctl(frm, "grdViewBienLai")
+        Dim dv As DataView = grd.DataSource
+        For i As Integer = 0 To dv.Count - 1
+            If CInt(dv(i)("ID_bien_lai")) = ID_bien_lai Then
+                If tick Then dv(i)("Chon") = 1
+                grd.CurrentCell = grd.Rows(i).Cells("So_phieu")
+                Return
+            End If
+        Next
+        Throw New InvalidOperationException("Receipt " & ID_bien_lai & " is not listed.")
+    End Sub
 
     ''' <summary>Sets a system parameter of group 5 (the e-invoice provider and its settings).</summary>
     Public Shared Sub Param(ByVal name As String, ByVal value As String)
@@ -88,5 +124,234 @@ Public Class EInvoiceTests
         r = d.ListRow(id)
         Assert.Equal({"", "E" & d.Tag}, {r("idTransaction"), r("ID_hoa_don_dien_tu")})
         Assert.True(CBool(r("Huy_hoa_don_dien_tu")))
+    End Sub
+
+    ''' <summary>The admin's VNPT account and the provider parameter, as frmCapNhatThongTinHoaDon stores them.</summary>
+    Private Shared Sub VnptAccount()
+        TestLogin.SignInAdmin(5216)
+        EInvoiceData.Param("HoaDonDienTu_CongTy_TichHop", "VNPT")
+        Call New BienLaiThuHoaDonDienTu_BLL().Update_HoaDonDienTu(mdlCommon.gobjUser.UserID, "acc", "accpass", "svc", "svcpass",
+            "http://127.0.0.1:8765/hanoi/PublishService.asmx", "http://127.0.0.1:8765/PortalService.asmx", "1/001", "C26TAA", "http://127.0.0.1:8765/BusinessService.asmx")
+    End Sub
+
+    Private Shared Function Outbox() As String
+        Return Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "UniFees", "HoaDonDienTu", "outbox")
+    End Function
+
+    <Fact>
+    Public Sub VnptSettings_AreSavedAndReadBack()
+        TestLogin.SignInAdmin(5216)
+        Dim user As String = TestUsers.CreateUser("x")
+        mdlLogin.DangNhap(user, "x")
+        Using frm As New frmCapNhatThongTinHoaDon, box As New MsgBoxCloser()
+            frm.Show()
+            Assert.Equal("", frm.txtTen_dang_nhap_service_hoa_don.Text)
+            frm.txtTen_dang_nhap_hoa_don.Text = "acc"
+            frm.txtTen_dang_nhap_service_hoa_don.Text = "svc"
+            frm.txtMat_khau_service_hoa_don.Text = "svcpass"
+            frm.txtLinkPublishService.Text = "http://127.0.0.1:8765/PublishService.asmx"
+            frm.txtLinkPortalService.Text = "http://127.0.0.1:8765/PortalService.asmx"
+            frm.txtPatternVNPT.Text = "1/001"
+            frm.txtEmail.Text = "ketoan@example.edu.vn"
+            frm.cmdLuuNguoidung.PerformClick()
+            Assert.Contains("(*)", box.LastText)
+            frm.txtSerialVNPT.Text = "C26TAA"
+            frm.cmdLuuNguoidung.PerformClick()
+            Assert.Equal("Thông tin đã được cập nhật!", box.LastText)
+        End Using
+        Using frm As New frmCapNhatThongTinHoaDon
+            frm.Show()
+            Assert.Equal({"acc", "svc", "C26TAA", "http://127.0.0.1:8765/PortalService.asmx", "ketoan@example.edu.vn"},
+                         {frm.txtTen_dang_nhap_hoa_don.Text, frm.txtTen_dang_nhap_service_hoa_don.Text, frm.txtSerialVNPT.Text, frm.txtLinkPortalService.Text, frm.txtEmail.Text})
+        End Using
+    End Sub
+
+    <Fact(Skip:=EInvoiceData.CanDanhMuc)>
+    Public Sub Vnpt_CreatesTheTickedReceipts_RefusesNoneTicked()
+        VnptAccount()
+        Dim d As New EInvoiceData("Công ty " & Guid.NewGuid().ToString("N").Substring(0, 6))
+        Dim a As Integer = d.Receipt(1500000, 200000), b As Integer = d.Receipt(800000, 0), c As Integer = d.Receipt(900000, 0)
+        Using frm As New frmBienLaiThuHoaDonDienTuListVNPT, box As New MsgBoxCloser()
+            d.List(frm, 0)
+            frm.cmdCreateHoaDon.PerformClick()
+            Assert.Equal("Bạn phải chọn biên lai thu để tạo hóa đơn !", box.LastText)
+            EInvoiceData.Pick(frm, a)
+            EInvoiceData.Pick(frm, b)
+            frm.cboHDDT.SelectedIndex = 1
+            frm.cmdCreateHoaDon.PerformClick()
+            Assert.Equal("Đã tạo 2 hóa đơn điện tử thành công !", box.LastText)
+            Assert.Equal(1, CType(frm.grdViewBienLai.DataSource, DataView).Count)
+        End Using
+        Dim ra As DataRow = d.Stored(a), rb As DataRow = d.Stored(b)
+        Assert.Equal({"Done", "1/001", "C26TAA", "VNPT"}, {ra("InvoiceStatus"), ra("number_form"), ra("symbol"), ra("TenHeThongVNPT")})
+        Assert.NotEqual("", ra("invoiceNo"))
+        Assert.NotEqual(ra("invoiceNo"), rb("invoiceNo"))
+        Assert.StartsWith(d.Ma_sv & a, ra("idTransaction").ToString())
+        Assert.Equal("", d.Stored(c)("idTransaction"))
+    End Sub
+
+    <Fact(Skip:=EInvoiceData.CanDanhMuc)>
+    Public Sub Vnpt_AdjustsAndReplacesAnInvoice_CancelKeepsToTheQuarter()
+        VnptAccount()
+        Dim d As New EInvoiceData()
+        Dim a As Integer = d.Receipt(1500000, 0), b As Integer = d.Receipt(700000, 0), c As Integer = d.Receipt(600000, 0)
+        Using frm As New frmBienLaiThuHoaDonDienTuListVNPT, box As New MsgBoxCloser()
+            d.List(frm, 0)
+            EInvoiceData.Pick(frm, a)
+            EInvoiceData.Pick(frm, b)
+            EInvoiceData.Pick(frm, c)
+            frm.cmdCreateHoaDon.PerformClick()
+            Assert.Equal("Đã tạo 3 hóa đơn điện tử thành công !", box.LastText)
+            Dim numA As String = d.Stored(a)("invoiceNo").ToString()
+
+            d.List(frm, 1)
+            EInvoiceData.Pick(frm, a, False)
+            frm.cmdDieuChinhHD.PerformClick()
+            Assert.Equal("Đã điều chỉnh hóa đơn điện tử thành công !", box.LastText)
+            EInvoiceData.Pick(frm, b, False)
+            frm.cmdThayTheHD.PerformClick()
+            Assert.Equal("Đã thay thế hóa đơn điện tử thành công !", box.LastText)
+            Dim ra As DataRow = d.Stored(a)
+            Assert.Equal({"AdjustInv", "HDDT Trụ sở chính"}, {ra("InvoiceStatus"), ra("TenHeThongVNPT")})
+            Assert.NotEqual(numA, ra("invoiceNo"))
+            Assert.Equal({"ReplaceInv", "HDDT trường MIRATOR"}, {d.Stored(b)("InvoiceStatus"), d.Stored(b)("TenHeThongVNPT")})
+            ' The adjusted invoice is listed under its own state again.
+            d.List(frm, 3)
+            Assert.Equal(1, CType(frm.grdViewBienLai.DataSource, DataView).Count)
+
+            ' An invoice of an earlier quarter cannot be cancelled; one of this quarter can.
+            DBHelper.ExecuteNonQuery("UPDATE svBienLaiThu SET invoice_date=@d WHERE ID_bien_lai=@id", DBHelper.P("@d", Date.Today.AddMonths(-3)), DBHelper.P("@id", c))
+            d.List(frm, 1)
+            EInvoiceData.Pick(frm, c, False)
+            frm.cmdHuyHoaDon.PerformClick()
+            Assert.Equal("Bạn không thể hủy hóa đơn của quý khác!", box.LastText)
+            DBHelper.ExecuteNonQuery("UPDATE svBienLaiThu SET invoice_date=NOW() WHERE ID_bien_lai=@id", DBHelper.P("@id", c))
+            d.List(frm, 1)
+            EInvoiceData.Pick(frm, c, False)
+            frm.cmdHuyHoaDon.PerformClick()
+            Assert.StartsWith("Hủy hóa đơn điện tử thành công", box.LastText)
+            Assert.Equal("cancelled", d.Stored(c)("InvoiceStatus"))
+            ' The provider no longer knows the cancelled invoice as a valid one: a second cancel is refused.
+            d.List(frm, 2)
+            EInvoiceData.Pick(frm, c, False)
+            frm.cmdHuyHoaDon.Enabled = True
+            frm.cmdHuyHoaDon.PerformClick()
+            Assert.StartsWith("Không hủy được hóa đơn điện tử", box.LastText)
+        End Using
+    End Sub
+
+    <Fact(Skip:=EInvoiceData.CanDanhMuc)>
+    Public Sub Vnpt_PrintsThePdf_AndMailsTheInvoice()
+        VnptAccount()
+        Dim d As New EInvoiceData()
+        Dim a As Integer = d.Receipt(1200000, 0)
+        Dim start As Date = Date.Now.AddSeconds(-1)
+        UniFees.My.MySettings.Default.EmailHDDT = "ketoan@example.edu.vn"
+        UniFees.My.MySettings.Default.EmailHDDTPass = "app-password"
+        Using frm As New frmBienLaiThuHoaDonDienTuListVNPT, box As New MsgBoxCloser()
+            d.List(frm, 0)
+            EInvoiceData.Pick(frm, a)
+            frm.cmdCreateHoaDon.PerformClick()
+            d.List(frm, 1)
+            EInvoiceData.Pick(frm, a)
+            frm.InHDDTToolStripMenuItem.PerformClick()
+            Dim pdf As String = Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "*" & d.Tag & ".pdf").Single()
+            Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(File.ReadAllBytes(pdf), 0, 4))
+            File.Delete(pdf)
+
+            frm.ToolStripButton2.PerformClick()
+            Assert.Equal("Đã gửi hóa đơn điện tử thành công đến 1/1!", box.LastText)
+        End Using
+        Dim mail As String = Directory.GetFiles(Outbox(), "*.eml").Where(Function(f) File.GetLastWriteTime(f) >= start).
+            Select(Function(f) File.ReadAllText(f)).Single(Function(t) t.Contains("To: " & d.Tag & "@sv.example.edu.vn"))
+        Assert.Contains("application/pdf", mail)
+        Assert.Contains("From: ketoan@example.edu.vn", mail)
+    End Sub
+
+    <Fact(Skip:=EInvoiceData.CanDanhMuc)>
+    Public Sub Erp_CreatesTheTickedReceipts_AndCancelsOne()
+        TestLogin.SignInAdmin(5216)
+        EInvoiceData.Param("HoaDonDienTu_CongTy_TichHop", "ERP")
+        Dim d As New EInvoiceData()
+        Dim a As Integer = d.Receipt(1500000, 0), b As Integer = d.Receipt(800000, 0)
+        Using frm As New frmBienLaiThuHoaDonDienTuList, box As New MsgBoxCloser()
+            d.List(frm, 0)
+            EInvoiceData.Pick(frm, a)
+            EInvoiceData.Pick(frm, b)
+            frm.cmdCreateHoaDon.PerformClick()
+            Assert.Equal("Bạn hãy nhập tên đăng nhập và mật khẩu vào hệ thống hóa đơn điện tử !", box.LastText)
+            frm.txtUserName.Text = "erp"
+            frm.txtPassWord.Text = "erp"
+            frm.cmdCreateHoaDon.PerformClick()
+            Assert.Equal("Đã tạo 2 hóa đơn điện tử thành công !", box.LastText)
+            Dim ra As DataRow = d.Stored(a)
+            Assert.Equal({"Done", "Signed"}, {ra("InvoiceStatus"), ra("signStatus")})
+            Assert.NotEqual(ra("invoiceNo"), d.Stored(b)("invoiceNo"))
+
+            d.List(frm, 1)
+            EInvoiceData.Pick(frm, a, False)
+            frm.cmdCancel.PerformClick()
+            ra = d.Stored(a)
+            Assert.True(CBool(ra("Huy_hoa_don_dien_tu")))
+            Assert.Equal("", ra("idTransaction"))
+            d.List(frm, 2)
+            Assert.Equal(1, CType(frm.grdViewBienLai.DataSource, DataView).Count)
+        End Using
+    End Sub
+
+    <Fact(Skip:=EInvoiceData.CanDanhMuc)>
+    Public Sub Efy_CreatesTheTickedReceipts_AndCancelsOne()
+        TestLogin.SignInAdmin(5216)
+        EInvoiceData.Param("HoaDonDienTu_CongTy_TichHop", "efy")
+        Dim d As New EInvoiceData()
+        Dim a As Integer = d.Receipt(1500000, 0), b As Integer = d.Receipt(800000, 0)
+        Using frm As New frmBienLaiThuHoaDonDienTuList, box As New MsgBoxCloser()
+            d.List(frm, 0)
+            EInvoiceData.Pick(frm, a)
+            EInvoiceData.Pick(frm, b)
+            frm.cmdCreateHoaDon.PerformClick()
+            Assert.Equal("Đã tạo 2 hóa đơn điện tử thành công !", box.LastText)
+            Assert.Equal({"Done", "01GTKT0/001"}, {d.Stored(a)("InvoiceStatus"), d.Stored(a)("number_form")})
+            Assert.NotEqual(d.Stored(a)("invoiceNo"), d.Stored(b)("invoiceNo"))
+
+            d.List(frm, 1)
+            EInvoiceData.Pick(frm, b, False)
+            frm.cmdCancel.PerformClick()
+            Dim rb As DataRow = d.Stored(b)
+            Assert.Equal("cancelled", rb("InvoiceStatus"))
+            Assert.True(CBool(rb("Huy_phieu")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ViettelSettings_Saved_LoginAndTestInvoice()
+        TestLogin.SignInAdmin()
+        DBHelper.ExecuteNonQuery("DELETE FROM svHoaDonDienTuViettelCauHinh")
+        Using frm As New frmCapNhatThongTinHoaDonViettel, box As New MsgBoxCloser()
+            frm.Show()
+            frm.cmdCheckLogin.PerformClick()
+            Assert.Equal("Bạn phải lưu thông tin cấu hình tích hợp với đối tác hóa đơn !", box.LastText)
+            frm.txtUserName.Text = "vt"
+            frm.txtPassWord.Text = "vtpass"
+            frm.txttemplateCode.Text = "1/001"
+            frm.txtinvoiceSeries.Text = "K26TAA"
+            frm.txtsellerLegalName.Text = "Trường Đại học"
+            frm.txtsellerAddressLine.Text = "Hà Nội"
+            frm.txtsellerTaxCode.Text = "0100000000"
+            frm.cmdLuuNguoidung.PerformClick()
+            Assert.Contains("(*)", box.LastText)
+            frm.txtLinkAPI.Text = "http://127.0.0.1:8765/api"
+            frm.cmdLuuNguoidung.PerformClick()
+            frm.txtPassWord.Text = "changed"
+            frm.cmdLuuNguoidung.PerformClick()
+            Assert.Equal("Thông tin đã được cập nhật!", box.LastText)
+            frm.cmdCheckLogin.PerformClick()
+            Assert.Equal("Đăng nhập đến hệ thống hóa đơn điện tử của Viettel thành công !", box.LastText)
+            frm.cmdTestCreateInvoice.PerformClick()
+            Assert.Equal("Đã kiểm thử tạo hóa đơn của đối tác Viettel thành công !", box.LastText)
+        End Using
+        Dim dt As DataTable = New HoaDonDienTuViettelCauHinh_BLL().Load_HoaDonDienTuViettelCauHinh_List()
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal({"changed", "Viettel"}, {dt.Rows(0)("PassWord"), dt.Rows(0)("Supplier")})
     End Sub
 End Class
