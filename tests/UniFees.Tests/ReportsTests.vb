@@ -115,6 +115,30 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub FeeItemReportByClass_SumsEachFeeItemPerClass()
+        TestLogin.SignInAdmin()
+        Dim dv As DataView = Students(3).DefaultView
+        dv.Table.Columns.Add("KT7", GetType(Decimal))
+        dv.Table.Rows(0)("Ten_lop") = "K2"
+        For i As Integer = 0 To 2
+            dv.Table.Rows(i)("KT7") = 100000D * (i + 1)
+        Next
+        Dim dtKhoanThu As New DataTable
+        dtKhoanThu.Columns.Add("ID_thu_chi")
+        dtKhoanThu.Columns.Add("Ten_thu_chi")
+        dtKhoanThu.Rows.Add("7", "Lệ phí thi")
+        Dim c1r As New C1.C1Report.C1Report
+        TaoBaoCaoBienLaiThuDanhSachChiTietKhoanThuTheoLop(c1r, 11880, 2850, 0, 590, "BienLaiThuDanhSachChiTietKhoanThuTheoLop", dv, "TỔNG HỢP THEO LỚP", "", "", dtKhoanThu)
+        Dim box As MsgBoxCloser = Nothing
+        Dim lines As String() = Preview(Sub(frm) frm.ShowDialog(c1r), box).Split(CChar(vbLf))
+        ' K1 has the 2nd and 3rd rows (500,000), K2 the first (100,000); the footer sums all (600,000).
+        Assert.Equal("500,000", lines(Array.IndexOf(lines, "K1") + 1))
+        Assert.Equal("100,000", lines(Array.IndexOf(lines, "K2") + 1))
+        Assert.Contains("600,000", lines)
+        Assert.Contains("Lệ phí thi", lines)
+    End Sub
+
+    <Fact>
     Public Sub PrintNow_PrintsWithoutPreviewAndThePdfLands()
         TestLogin.SignInAdmin()
         Dim dt As DataTable = Students(1)
