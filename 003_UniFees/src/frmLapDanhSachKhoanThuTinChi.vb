@@ -250,7 +250,7 @@ Public Class frmLapDanhSachKhoanThuTinChi
             End If
             If dv2 IsNot Nothing Then
                 dv2.RowFilter = RowFilter
-                txtSo_sv_nop.Text = dv2.Count
+                txtSo_sv_hp.Text = dv2.Count
             End If
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -361,6 +361,8 @@ Public Class frmLapDanhSachKhoanThuTinChi
                             So_tien_hoc_lai = 0
                             So_tien_hoc_di_nganh2 = 0
                             So_tien_hoc_lai_nganh2 = 0
+                            ' The student's course lines are priced and stored afresh: earlier lines go first.
+                            objBLL.Delete_DanhSachKhoanNopTinChiMon(Me.cmbHoc_ky.SelectedValue, Me.cmbNam_hoc.Text, Me.cmbDot.SelectedIndex + 1, dv.Item(i).Item("ID_sv"))
                             For j As Integer = 0 To dv2.Count - 1
 
                                 Dim objAddInfo As New GarviLin.Entity.Entity.DanhSachKhoanNopTinChiMon
