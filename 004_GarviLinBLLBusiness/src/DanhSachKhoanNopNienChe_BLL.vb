@@ -50,4 +50,14 @@ Public Class DanhSachKhoanNopNienChe_BLL
     Public Function Coppy_DanhSachKhoanNopNienChe(ByVal Hoc_ky_old As Integer, ByVal Nam_hoc_old As String, ByVal Hoc_ky_new As Integer, ByVal Nam_hoc_new As String, ByVal ID_thu_chi As Integer) As Integer
         Return New DanhSachKhoanNopNienChe_DAL().Coppy_DanhSachKhoanNopNienChe(Hoc_ky_old, Nam_hoc_old, Hoc_ky_new, Nam_hoc_new, ID_thu_chi)
     End Function
+
+    ''' <summary>Fee items flagged retake (Hoc_lai) or re-exam (Thi_lai), for frmLapDanhSachKhoanThuHocLaiThiLai.</summary>
+    Public Function Load_DanhMucLoaiThuChiHocLaiThiLai_List() As DataTable
+        Return New DanhSachKhoanNopNienChe_DAL().Load_DanhMucLoaiThuChiHocLaiThiLai_List()
+    End Function
+
+    ''' <summary>The retake or re-exam registrations the item charges, one priced row per student and course (So_tien).</summary>
+    Public Function Load_DangKyHocLaiThiLai_List(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_thu_chi As Integer, ByVal dsID_lop As String) As DataTable
+        Return New DanhSachKhoanNopNienChe_DAL().Load_DangKyHocLaiThiLai_List(Hoc_ky, Nam_hoc, Dot, ID_thu_chi, dsID_lop)
+    End Function
 End Class

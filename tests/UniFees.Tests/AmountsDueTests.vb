@@ -306,4 +306,33 @@ Public Class AmountsDueTests
         Assert.Equal(0, CInt(Dong(ds, "ID_lop_tc=" & tc2)("Don_gia_nop_sv")))
     End Sub
 
+
+    <Fact(Skip:=CanDanhMuc)>
+    Public Sub frmHocLaiThiLai_LietKe_Them()
+        Dim d As New Du_lieu
+        d.Lop()
+        Dim sv1 As Integer = d.SinhVien("Xuan"), sv2 As Integer = d.SinhVien("Yen")
+        Dim hl As Integer = d.KhoanThu(200000, "Hoc_lai")
+        Dim m1 As Integer = d.Mon("R1", 3), m2 As Integer = d.Mon("R2", 2)
+        d.DangKy(sv1, m1, Hoc_lai:=True) : d.DangKy(sv1, m2, Hoc_lai:=True) : d.DangKy(sv2, m1, Hoc_lai:=True)
+        d.DangKy(sv2, m2) : d.DangKy(sv2, d.Mon("R3", 2), Thi_lai:=True)
+        Using frm As New UniFees.frmLapDanhSachKhoanThuHocLaiThiLai, box As New MsgBoxCloser()
+            Mo(frm, frm.HeKhoaKhoaLop1, d)
+            frm.cmbHoc_ky.SelectedValue = 1
+            frm.cmbNam_hoc.Text = d.Nam_hoc
+            frm.cmbKhoan_thu.SelectedValue = hl
+            frm.cmdList.PerformClick()
+            Dim dk As DataView = CType(frm.grdDangKy.DataSource, DataView)
+            Assert.Equal(3, dk.Count)
+            Assert.Equal(600000L, CLng(dk(0)("So_tien")))
+            frm.chkAllDK.Checked = True
+            frm.cmdAdd.PerformClick()
+            Assert.Contains("thành công", box.LastText)
+            Assert.Equal(2, CType(frm.grdKhoanNop.DataSource, DataView).Count)
+        End Using
+        Dim ds As DataTable = New DanhSachKhoanNopNienChe_BLL().Load_DanhSachKhoanNopNienChe_List(1, d.Nam_hoc, 1, hl, d.ID_lop.ToString(), 0)
+        Assert.Equal(1000000L, CLng(Dong(ds, "ID_sv=" & sv1)("So_tien_phai_nop")))
+        Assert.Equal("R1" & d.Tag & ", R2" & d.Tag, Dong(ds, "ID_sv=" & sv1)("Ghi_chu"))
+        Assert.Equal(600000L, CLng(Dong(ds, "ID_sv=" & sv2)("So_tien_phai_nop")))
+    End Sub
 End Class

@@ -107,5 +107,24 @@ Namespace DBManager
                 " WHERE Hoc_ky=@Hoc_ky_old AND Nam_hoc=@Nam_hoc_old AND ID_thu_chi=@ID_thu_chi",
                 DBHelper.P("@Hoc_ky_new", Hoc_ky_new), DBHelper.P("@Nam_hoc_new", Nam_hoc_new), DBHelper.P("@Hoc_ky_old", Hoc_ky_old), DBHelper.P("@Nam_hoc_old", Nam_hoc_old), DBHelper.P("@ID_thu_chi", ID_thu_chi))
         End Function
+
+        Public Function Load_DanhMucLoaiThuChiHocLaiThiLai_List() As DataTable
+            Return DBHelper.ExecuteDataTable("SELECT ID_thu_chi, Ten_thu_chi, So_tien, Hoc_lai, Thi_lai FROM svLoaiThuChi WHERE Thu_chi=1 AND (Hoc_lai=1 OR Thi_lai=1) ORDER BY Ten_thu_chi")
+        End Function
+
+        ''' <summary>
+        ''' The approved retake registrations (item flagged Hoc_lai) or re-exam registrations (item flagged Thi_lai) of the
+        ''' classes' students for the term and round, priced: a retake at the item's amount per credit, a re-exam at the
+        ''' item's amount per course.
+        ''' </summary>
+        Public Function Load_DangKyHocLaiThiLai_List(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_thu_chi As Integer, ByVal dsID_lop As String) As DataTable
+            Return DBHelper.ExecuteDataTable("SELECT " & SinhVienCols & ", d.ID_mon, mh.Ky_hieu, mh.Ten_mon, mh.So_tin_chi," &
+                " CAST(IF(t.Thi_lai=1, t.So_tien, ROUND(t.So_tien*mh.So_tin_chi)) AS SIGNED) AS So_tien" &
+                " FROM svDangKyTinChi d INNER JOIN svMonHoc mh ON mh.ID_mon=d.ID_mon INNER JOIN svSinhVien s ON s.ID_sv=d.ID_sv" &
+                " INNER JOIN svLop l ON l.ID_lop=s.ID_lop INNER JOIN svLoaiThuChi t ON t.ID_thu_chi=@ID_thu_chi" &
+                " WHERE d.Da_duyet=1 AND d.Hoc_ky=@Hoc_ky AND d.Nam_hoc=@Nam_hoc AND d.Dot=@Dot AND s.ID_lop IN (" & Ids(dsID_lop) & ")" &
+                " AND ((t.Hoc_lai=1 AND d.Hoc_lai=1) OR (t.Thi_lai=1 AND d.Thi_lai=1)) ORDER BY s.Ma_sv, mh.Ky_hieu",
+                DBHelper.P("@Hoc_ky", Hoc_ky), DBHelper.P("@Nam_hoc", Nam_hoc), DBHelper.P("@Dot", Dot), DBHelper.P("@ID_thu_chi", ID_thu_chi))
+        End Function
     End Class
 End Namespace
