@@ -1,4 +1,4 @@
-Imports GarviLin.Entity
+﻿Imports GarviLin.Entity
 Imports GarviLin.Entity.Entity
 Imports GarviLin.Common.Utility
 Imports GarviLin.BLL
@@ -29,6 +29,9 @@ Public Class frmDMLoaiThuChi
         Enabled_Control(False)
         SetQuyenTruyCap(cmdSave, cmdAdd, cmdEdit, cmdDelete)
         Loader = True
+        ' Binding the grid above ran while Loader was False, so the first row was never loaded and
+        ' Delete or Edit+Save right after opening acted on ID 0: load the current row now.
+        Fill_Data()
     End Sub
 #End Region
 

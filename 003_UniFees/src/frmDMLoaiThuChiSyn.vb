@@ -1,4 +1,4 @@
-Public Class frmDMLoaiThuChiSyn
+﻿Public Class frmDMLoaiThuChiSyn
     Dim mID_thu_chi_chinh As Integer = 0
     Dim mdvKhoanThu As DataView
     Dim Loader As Boolean = False
@@ -74,7 +74,8 @@ Public Class frmDMLoaiThuChiSyn
 
         ' With main ID 5 the filter is "ID_thu_chi<>5", so the main category cannot be merged into
         ' itself.
-        dsData.DefaultView.RowFilter = "ID_thu_chi<>" & mID_thu_chi_chinh.ToString
+        ' The caller's filter is kept too: rows it hides have no Chon value, and CBool(DBNull) would stop Save.
+        dsData.DefaultView.RowFilter = If(mdvKhoanThu.RowFilter <> "", "(" & mdvKhoanThu.RowFilter & ") AND ", "") & "ID_thu_chi<>" & mID_thu_chi_chinh.ToString
         dsData.DefaultView.Sort = "Ten_thu_chi"
         Me.grdViewLoaiThuChi.DataSource = dsData.DefaultView
     End Sub

@@ -1,52 +1,201 @@
 Imports GarviLin.BLL.Business
 Imports GarviLin.DAL.DBManager
-Imports GarviLin.Entity.Entity
+Imports UniFees
 
-''' <summary>[6/15] Catalogues: fee items, rates, admission fees, receipt series and numbers, fee categories, banks.</summary>
+''' <summary>[6/15] Catalogues through their screens: fee items, rates, admission fees, receipt series and numbers, fee categories, banks.</summary>
 Public Class CatalogTests
     Private ReadOnly Tag As String = Guid.NewGuid().ToString("N").Substring(0, 8)
 
-    Private Function KhoanThu(ByVal ten As String, Optional ByVal hoc_phi As Boolean = False) As Integer
-        Return New LoaiThuChi_BLL().Insert_LoaiThuChi(New LoaiThuChi With {.Ten_thu_chi = ten & Tag, .So_tien = 100000, .Hoc_phi = hoc_phi})
-    End Function
-
-    Private Function DoiTuong(ByVal ten As String) As Integer
-        Return New DanhSachDoiTuongHocPhi_BLL().Insert_DanhMucDoiTuongHocPhi(ten & Tag, "")
-    End Function
-
-    Private Function Them(ByVal sql As String, ByVal ParamArray prms() As MySqlConnector.MySqlParameter) As Integer
+    Private Shared Function Them(ByVal sql As String, ByVal ParamArray prms() As MySqlConnector.MySqlParameter) As Integer
         Return DBHelper.ExecuteInsert(sql, prms)
     End Function
+    Private Shared Function Gia_tri(ByVal sql As String, ByVal ParamArray prms() As MySqlConnector.MySqlParameter) As Object
+        Return DBHelper.ExecuteScalar(sql, prms)
+    End Function
+    Private Function He() As Integer
+        Return Them("INSERT INTO svHe (Ten_he) VALUES (@t)", DBHelper.P("@t", "Hệ " & Tag))
+    End Function
+    Private Function Nganh() As Integer
+        Return Them("INSERT INTO svNganh (Ten_nganh) VALUES (@t)", DBHelper.P("@t", "Ngành " & Tag))
+    End Function
+    Private Function KhoanThu(ByVal ten As String) As Integer
+        Return Them("INSERT INTO svLoaiThuChi (Ten_thu_chi) VALUES (@t)", DBHelper.P("@t", ten & Tag))
+    End Function
+    Private Function DoiTuong() As Integer
+        Return Them("INSERT INTO svDoiTuongHocPhi (Ten_doi_tuong_hoc_phi) VALUES (@t)", DBHelper.P("@t", "Đối tượng " & Tag))
+    End Function
+    Private Shared Sub Dung_khoan_thu(ByVal ID_thu_chi As Integer, ByVal ID_he As Integer, ByVal ID_nganh As Integer)
+        DBHelper.ExecuteNonQuery("INSERT INTO svKhoanThuNhapHoc (Nam_hoc, ID_he, ID_nganh, ID_thu_chi, So_tien) VALUES ('2030-2031', @h, @n, @t, 500000)",
+            DBHelper.P("@h", ID_he), DBHelper.P("@n", ID_nganh), DBHelper.P("@t", ID_thu_chi))
+    End Sub
 
-    <Fact>
-    Public Sub LoaiThuChi_MergeMovesUsesToTheMainItem_AndAUsedItemIsKept()
-        Dim bll As New LoaiThuChi_BLL
-        Dim chinh As Integer = KhoanThu("Học phí "), phu As Integer = KhoanThu("Học phí cũ ")
-        Dim he As Integer = Them("INSERT INTO svHe (Ten_he) VALUES (@t)", DBHelper.P("@t", "He" & Tag))
-        Dim nganh As Integer = Them("INSERT INTO svNganh (Ten_nganh) VALUES (@t)", DBHelper.P("@t", "Ng" & Tag))
-        Call New KhoanThuNhapHoc_BLL().Insert_KhoanThuNhapHoc(New KhoanThuNhapHoc With {.Nam_hoc = "2030-2031", .ID_he = he, .ID_nganh = nganh, .ID_thu_chi = phu, .So_tien = 500000})
-        Assert.True(bll.CheckUsed_LoaiThuChi(phu))
-        Assert.False(bll.CheckUsed_LoaiThuChi(chinh))
-        Assert.Equal(0, bll.Syn_LoaiThuChi(chinh, chinh))
-        Assert.NotEqual(0, bll.Syn_LoaiThuChi(chinh, phu))
-        Assert.False(bll.CheckUsed_LoaiThuChi(phu))
-        Assert.Equal(500000D, CDec(DBHelper.ExecuteScalar("SELECT So_tien FROM svKhoanThuNhapHoc WHERE ID_thu_chi=@id", DBHelper.P("@id", chinh))))
+    ''' <summary>Makes the grid row whose column col holds id the current one.</summary>
+    Private Shared Sub Chon_dong(ByVal grd As DataGridView, ByVal col As String, ByVal id As Integer)
+        Dim i As Integer = grd.Rows.Cast(Of DataGridViewRow).First(Function(r) CInt(CType(r.DataBoundItem, DataRowView)(col)) = id).Index
+        grd.CurrentCell = grd.Rows(i).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
     End Sub
 
     <Fact>
-    Public Sub MucHocPhiTinChi_ListsEveryCategoryAndFlag_SavesAndCopiesToTheNextTerm()
-        Dim bll As New MucHocPhiTinChi_BLL
-        Dim dt As Integer = DoiTuong("Chính quy ")
-        Dim he As Integer = Them("INSERT INTO svHe (Ten_he) VALUES (@t)", DBHelper.P("@t", "He" & Tag))
-        Dim rows = bll.Load_MucHocPhiTinChi_List(1, "2031-2032", 1, he).Select("ID_doi_tuong_hoc_phi=" & dt)
-        Assert.Equal(4, rows.Length)
-        Assert.True(rows.All(Function(r) IsDBNull(r("So_tien")) AndAlso TypeOf r("Hoc_lai") Is Boolean))
-        Dim o As New MucHocPhiTinChi With {.Hoc_ky = 1, .Nam_hoc = "2031-2032", .Dot = 1, .ID_he = he, .ID_doi_tuong_hoc_phi = dt, .Hoc_lai = True, .So_tien = 350000}
-        bll.Insert_MucHocPhiTinChi(o)
-        Assert.True(bll.CheckExist_svMucHocPhiTinChi(1, "2031-2032", he, 1, dt, False, True, False, 0))
-        Assert.False(bll.CheckExist_svMucHocPhiTinChi(1, "2031-2032", he, 1, dt, False, False, False, 0))
-        bll.Coppy_MucHocPhiTinChi(1, "2031-2032", 2, "2031-2032")
-        Dim r2 = bll.Load_MucHocPhiTinChi_List(2, "2031-2032", 1, he).Select("ID_doi_tuong_hoc_phi=" & dt & " AND Hoc_lai=1 AND Nganh2=0")
-        Assert.Equal(350000D, CDec(r2(0)("So_tien")))
+    Public Sub frmDMLoaiThuChi_AddsEditsDeletes_RefusesEmptyName_NonAdministrator_AndUsedItem()
+        TestLogin.SignInAdmin(541)
+        Dim ten As String = "Lệ phí thi lại " & Tag, id As Integer
+        Using frm As New frmDMLoaiThuChi, box As New MsgBoxCloser()
+            frm.Show()
+            Dim dv As DataView = frm.grdViewLoaiThuChi.DataSource
+            If dv.Count > 0 Then Assert.Equal(dv(0)("Ten_thu_chi").ToString, frm.txtTen_thu_chi.Text)
+            frm.cmdAdd.PerformClick()
+            frm.cmdSave.PerformClick()
+            Assert.Contains("dấu đỏ", box.LastText)
+            frm.txtTen_thu_chi.Text = ten : frm.txtSo_tien.Text = "25000" : frm.chkThi_lai.Checked = True
+            frm.cmdSave.PerformClick()
+            id = CInt(Gia_tri("SELECT ID_thu_chi FROM svLoaiThuChi WHERE Ten_thu_chi=@t AND Thi_lai=1 AND Thu_chi=1", DBHelper.P("@t", ten)))
+            Chon_dong(frm.grdViewLoaiThuChi, "ID_thu_chi", id)
+            Assert.Equal(ten, frm.txtTen_thu_chi.Text)
+            frm.cmdEdit.PerformClick()
+            frm.txtSo_tien.Text = "30000"
+            frm.cmdSave.PerformClick()
+            Assert.Equal(30000D, CDec(Gia_tri("SELECT So_tien FROM svLoaiThuChi WHERE ID_thu_chi=@i", DBHelper.P("@i", id))))
+
+            mdlCommon.gobjUser.UserGroup = 0
+            frm.cmdDelete.PerformClick()
+            Assert.Contains("Quản trị hệ thống", box.LastText)
+            mdlCommon.gobjUser.UserGroup = -1
+            Dim h As Integer = He(), n As Integer = Nganh()
+            Dung_khoan_thu(id, h, n)
+            Chon_dong(frm.grdViewLoaiThuChi, "ID_thu_chi", id)
+            frm.cmdDelete.PerformClick()
+            Assert.Contains("đã được sử dụng", box.LastText)
+            DBHelper.ExecuteNonQuery("DELETE FROM svKhoanThuNhapHoc WHERE ID_thu_chi=@i", DBHelper.P("@i", id))
+            frm.cmdDelete.PerformClick()
+            Assert.Contains("xóa thành công", box.LastText)
+        End Using
+        Assert.Null(Gia_tri("SELECT 1 FROM svLoaiThuChi WHERE ID_thu_chi=@i", DBHelper.P("@i", id)))
+    End Sub
+
+    <Fact>
+    Public Sub frmDMLoaiThuChiSyn_MergesTheTickedItemIntoTheMainOne()
+        TestLogin.SignInAdmin(541)
+        Dim chinh As Integer = KhoanThu("Học phí "), phu As Integer = KhoanThu("Học phí cũ ")
+        Dim h As Integer = He(), n As Integer = Nganh()
+        Dung_khoan_thu(phu, h, n)
+        Using frm As New frmDMLoaiThuChi, box As New MsgBoxCloser()
+            box.OnDialog = Sub(f)
+                               Dim syn As frmDMLoaiThuChiSyn = CType(f, frmDMLoaiThuChiSyn)
+                               Assert.Equal(chinh, CInt(syn.cmbKhoanThu.SelectedValue))
+                               For Each r As DataRowView In CType(syn.grdViewLoaiThuChi.DataSource, DataView)
+                                   If CInt(r("ID_thu_chi")) = phu Then r("Chon") = True
+                               Next
+                               syn.cmdSave.PerformClick()
+                           End Sub
+            frm.Show()
+            Chon_dong(frm.grdViewLoaiThuChi, "ID_thu_chi", chinh)
+            frm.cmdSyn.PerformClick()
+            Assert.Contains("đồng bộ thành công", box.AllText)
+        End Using
+        Assert.Null(Gia_tri("SELECT 1 FROM svLoaiThuChi WHERE ID_thu_chi=@i", DBHelper.P("@i", phu)))
+        Assert.Equal(chinh, CInt(Gia_tri("SELECT ID_thu_chi FROM svKhoanThuNhapHoc WHERE ID_he=@h", DBHelper.P("@h", h))))
+    End Sub
+
+    <Fact>
+    Public Sub frmDMMucHocPhiTinChi_SavesARate_AndCopiesItToTheNextTerm()
+        TestLogin.SignInAdmin(542)
+        Dim h As Integer = He(), dt As Integer = DoiTuong()
+        Using frm As New frmDMMucHocPhiTinChi, box As New MsgBoxCloser()
+            frm.Show()
+            frm.cmbHoc_ky.SelectedValue = 1
+            frm.cmbNam_hoc.SelectedIndex = 0
+            frm.cmbDot.SelectedIndex = 2
+            frm.cmbID_he.SelectedValue = h
+            frm.cmbDoi_tuong_hoc_phi.SelectedValue = dt
+            Dim dv As DataView = frm.grdDonGiaTinChi.DataSource
+            Assert.Equal(4, dv.Count)
+            Dim r As DataRowView = dv.Cast(Of DataRowView).Single(Function(x) CBool(x("Hoc_lai")) AndAlso Not CBool(x("Nganh2")))
+            r("So_tien") = 350000 : r("Mien_giam") = True
+            frm.cmdSave.PerformClick()
+            Assert.Contains("thành công", box.LastText)
+            frm.cmdCopy.PerformClick()
+            Assert.Contains("kỳ 2", box.LastText)
+        End Using
+        Dim rows As DataTable = DBHelper.ExecuteDataTable("SELECT Hoc_ky, So_tien, Mien_giam FROM svMucHocPhiTinChi WHERE ID_he=@h AND Dot=3 AND Hoc_lai=1 AND Nganh2=0 ORDER BY Hoc_ky", DBHelper.P("@h", h))
+        Assert.Equal({1, 2}, rows.Rows.Cast(Of DataRow).Select(Function(x) CInt(x("Hoc_ky"))).ToArray())
+        Assert.True(rows.Rows.Cast(Of DataRow).All(Function(x) CDec(x("So_tien")) = 350000D AndAlso CBool(x("Mien_giam"))))
+    End Sub
+
+    <Fact>
+    Public Sub frmDMKhoanThuNhapHoc_SavesAnAdmissionFee_AndCopiesItToTheNextYear()
+        TestLogin.SignInAdmin(545)
+        Dim h As Integer = He(), n As Integer = Nganh(), tc As Integer = KhoanThu("Phí nhập học ")
+        Dim nam As String
+        Using frm As New frmDMKhoanThuNhapHoc, box As New MsgBoxCloser()
+            frm.Show()
+            frm.cmbNam_hoc.SelectedIndex = 0
+            nam = frm.cmbNam_hoc.Text
+            frm.cmbID_he.SelectedValue = h
+            frm.cmbID_nganh.SelectedValue = n
+            Dim dv As DataView = frm.grdKhoanThuNhapHoc.DataSource
+            Dim r As DataRowView = dv.Cast(Of DataRowView).Single(Function(x) CInt(x("ID_thu_chi")) = tc)
+            r("So_tien") = 1200000 : r("Chon_mac_dinh") = True
+            frm.cmdSave.PerformClick()
+            Assert.Contains("thành công", box.LastText)
+            frm.cmdCopy.PerformClick()
+            Assert.Contains("thành công", box.LastText)
+        End Using
+        Dim nam2 As String = (CInt(nam.Substring(0, 4)) + 1) & "-" & (CInt(nam.Substring(0, 4)) + 2)
+        Dim rows As DataTable = DBHelper.ExecuteDataTable("SELECT Nam_hoc, So_tien, Chon_mac_dinh FROM svKhoanThuNhapHoc WHERE ID_he=@h AND ID_nganh=@n AND ID_thu_chi=@t ORDER BY Nam_hoc",
+            DBHelper.P("@h", h), DBHelper.P("@n", n), DBHelper.P("@t", tc))
+        Assert.Equal({nam, nam2}, rows.Rows.Cast(Of DataRow).Select(Function(x) x("Nam_hoc").ToString).ToArray())
+        Assert.True(rows.Rows.Cast(Of DataRow).All(Function(x) CDec(x("So_tien")) = 1200000D AndAlso CBool(x("Chon_mac_dinh"))))
+    End Sub
+
+    <Fact>
+    Public Sub frmBienLaiHoaDon_SavesASeries_AndItsUsageReportCountsTheCancelledNumbers()
+        TestLogin.SignInAdmin(544)
+        Dim kh As String = "KH" & Tag
+        Dim bao_cao As DataView = Nothing
+        Using frm As New frmBienLaiHoaDon, box As New MsgBoxCloser()
+            frm.Show()
+            Dim nam As Integer = CInt(frm.cmbNam.Text)
+            frm.cmdAdd.PerformClick()
+            Dim dv As DataView = frm.grdViewBienLai.DataSource
+            Dim r As DataRowView = dv(dv.Count - 1)
+            r("Ky_hieu_bien_lai") = kh : r("Ten_loai_bien_lai") = "Biên lai thu học phí" : r("So_hoa_don_phat_hanh_tu") = 1 : r("So_hoa_don_phat_hanh_den") = 100
+            frm.cmdSave.PerformClick()
+            Assert.Contains("thành công", box.LastText)
+            Assert.True(New BienLaiHoaDon_BLL().CheckExist_svBienLaiHoaDon(nam, kh))
+            For so As Integer = 1 To 3
+                DBHelper.ExecuteNonQuery("INSERT INTO svBienLaiThu (ID_sv, Ngay_thu, So_phieu_header, So_phieu, Huy_phieu) VALUES (0, @d, @h, @s, @huy)",
+                    DBHelper.P("@d", New Date(nam, 3, so)), DBHelper.P("@h", kh), DBHelper.P("@s", so), DBHelper.P("@huy", so > 1))
+            Next
+            box.OnDialog = Sub(f) bao_cao = CType(f, frmReportView).Reports(0).DataSource.Recordset
+            frm.cmdPrint.PerformClick()
+        End Using
+        Dim dong As DataRowView = bao_cao.Cast(Of DataRowView).Single(Function(x) x("Ky_hieu_bien_lai").ToString = kh)
+        Assert.Equal(2, CInt(dong("So_hoa_don_huy")))
+        Assert.Equal("2,3", dong("Hoa_don_huy"))
+        Assert.Equal(3, CInt(dong("So_da_su_dung")))
+    End Sub
+
+    <Fact>
+    Public Sub frmDMMucBienLaiThuSoPhieu_SavesTheUsersStartNumbersPerKind()
+        Dim user As String = TestUsers.CreateUser("UniFees@2026", "546:TS")
+        Assert.True(mdlLogin.DangNhap(user, "UniFees@2026"))
+        mdlCommon.gFunctionID = 546
+        Using frm As New frmDMMucBienLaiThuSoPhieu, box As New MsgBoxCloser()
+            frm.Show()
+            frm.radGian_thu.Checked = True
+            Dim dv As DataView = frm.grdViewSoPhieu.DataSource
+            Assert.Equal(9, dv.Count)
+            For Each so As Integer In {500, 600}
+                dv(1)("So_phieu_header") = "HP" & Tag : dv(1)("So_phieu_bat_dau") = so
+                frm.cmdSave.PerformClick()
+                Assert.Contains("thành công", box.LastText)
+            Next
+            frm.radTruc_thu.Checked = True
+            Assert.True(CType(frm.grdViewSoPhieu.DataSource, DataView).Cast(Of DataRowView).All(Function(x) IsDBNull(x("So_phieu_bat_dau"))))
+        End Using
+        Dim rows As DataTable = DBHelper.ExecuteDataTable("SELECT Loai_thu, Gian_thu, So_phieu_header, So_phieu_bat_dau FROM svBienLaiThuSoPhieu WHERE UserName=@u", DBHelper.P("@u", user))
+        Assert.Equal(1, rows.Rows.Count)
+        Assert.Equal({1, 1, 600}, {CInt(rows.Rows(0)("Loai_thu")), CInt(rows.Rows(0)("Gian_thu")), CInt(rows.Rows(0)("So_phieu_bat_dau"))})
+        Assert.Equal(CObj("HP" & Tag), rows.Rows(0)("So_phieu_header"))
     End Sub
 End Class
