@@ -269,6 +269,46 @@ Public Class EInvoiceTests
     End Sub
 
     <Fact(Skip:=EInvoiceData.CanDanhMuc)>
+    Public Sub Vnpt_Confirmation_ConvertedInvoice_Export_Settings()
+        VnptAccount()
+        Dim d As New EInvoiceData()
+        Dim a As Integer = d.Receipt(1300000, 100000)
+        Dim start As Date = Date.Now.AddSeconds(-1)
+        UniFees.My.MySettings.Default.EmailHDDT = "ketoan@example.edu.vn"
+        UniFees.My.MySettings.Default.EmailHDDTPass = "app-password"
+        Dim personal As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+        Using frm As New frmBienLaiThuHoaDonDienTuListVNPT, box As New MsgBoxCloser()
+            d.List(frm, 0)
+            EInvoiceData.Pick(frm, a)
+            frm.ToolStripButton3.PerformClick()
+            Assert.Equal("Đã gửi xác nhận thành công đến 1/1!", box.LastText)
+            frm.cmdCreateHoaDon.PerformClick()
+
+            d.List(frm, 1)
+            EInvoiceData.Pick(frm, a)
+            frm.InHDCDToolStripMenuItem.PerformClick()
+            Dim html As String = Directory.GetFiles(personal, "*" & d.Tag & ".html").Single()
+            Assert.Contains("HÓA ĐƠN CHUYỂN ĐỔI", File.ReadAllText(html))
+            File.Delete(html)
+            frm.HDCDToolStripMenuItem.PerformClick()
+            Assert.Equal("Đã gửi hóa đơn điện tử thành công đến 1/1!", box.LastText)
+            For Each f In Directory.GetFiles(personal, "*" & d.Tag & ".html")
+                File.Delete(f)
+            Next
+
+            Dim n As Integer = box.Count
+            frm.ToolStripButton1.PerformClick()
+            Assert.Equal(n, box.Count)
+            frm.cmdLuuNguoidung.PerformClick()
+            Assert.Contains("frmCapNhatThongTinHoaDon", box.Dialogs)
+        End Using
+        Dim mails = Directory.GetFiles(Outbox(), "*.eml").Where(Function(f) File.GetLastWriteTime(f) >= start).
+            Select(Function(f) File.ReadAllText(f)).Where(Function(t) t.Contains("To: " & d.Tag & "@sv.example.edu.vn")).ToList()
+        Assert.Equal(2, mails.Count)
+        Assert.Single(mails, Function(t) t.Contains("text/html; charset=utf-8; name="))
+    End Sub
+
+    <Fact(Skip:=EInvoiceData.CanDanhMuc)>
     Public Sub Erp_CreatesTheTickedReceipts_AndCancelsOne()
         TestLogin.SignInAdmin(5216)
         EInvoiceData.Param("HoaDonDienTu_CongTy_TichHop", "ERP")
