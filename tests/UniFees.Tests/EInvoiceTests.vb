@@ -83,6 +83,13 @@ Friend Class EInvoiceData
 End Class
 
 Public Class EInvoiceTests
+    Implements IDisposable
+
+    ''' <summary>Other screens (frmBienLaiThu) act on the provider parameter: each test leaves it as seeded.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        EInvoiceData.Param("HoaDonDienTu_CongTy_TichHop", "")
+    End Sub
+
     <Fact(Skip:=EInvoiceData.CanDanhMuc)>
     Public Sub List_And_Headers_TuitionOnlyOrAll()
         Dim d As New EInvoiceData()
@@ -164,6 +171,7 @@ Public Class EInvoiceTests
             Assert.Equal({"acc", "svc", "C26TAA", "http://127.0.0.1:8765/PortalService.asmx", "ketoan@example.edu.vn"},
                          {frm.txtTen_dang_nhap_hoa_don.Text, frm.txtTen_dang_nhap_service_hoa_don.Text, frm.txtSerialVNPT.Text, frm.txtLinkPortalService.Text, frm.txtEmail.Text})
         End Using
+        TestLogin.SignInAdmin()
     End Sub
 
     <Fact(Skip:=EInvoiceData.CanDanhMuc)>
