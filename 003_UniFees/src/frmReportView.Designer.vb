@@ -36,6 +36,7 @@ Partial Class frmReportView
         Me.ppvReport.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ppvReport.Name = "ppvReport"
         Me.ppvReport.UseAntiAlias = True
+        Me.ppvReport.Zoom = 1.0R
         Me.ClientSize = New System.Drawing.Size(900, 650)
         Me.Controls.Add(Me.ppvReport)
         Me.Controls.Add(Me.ToolStrip1)

@@ -14,6 +14,7 @@ Public Class frmReportView
     Friend ReadOnly Reports As New List(Of C1.C1Report.C1Report)
     Private mPages As List(Of C1.C1Report.ReportPage)
     Private mPrinted As Integer
+    Private mPrinting As Boolean
 
     ''' <summary>True when a layout is stored under ReportName.</summary>
     Public Function CheckExist_BaoCao(ByVal ReportName As String) As Boolean
@@ -101,7 +102,7 @@ Public Class frmReportView
         AddHandler doc.PrintPage, Sub(s As Object, e As PrintPageEventArgs)
                                       If mPrinted < mPages.Count Then
                                           Dim page As C1.C1Report.ReportPage = mPages(mPrinted)
-                                          C1.C1Report.C1Report.DrawPage(e.Graphics, page, page.Landscape AndAlso e.PageBounds.Width < e.PageBounds.Height)
+                                          C1.C1Report.C1Report.DrawPage(e.Graphics, page, page.Landscape AndAlso e.PageBounds.Width < e.PageBounds.Height, mPrinting)
                                       End If
                                       mPrinted += 1
                                       e.HasMorePages = mPrinted < mPages.Count
@@ -113,7 +114,12 @@ Public Class frmReportView
     Friend Sub Print(ByVal settings As PrinterSettings)
         Dim doc As PrintDocument = NewDocument()
         doc.PrinterSettings = settings
-        doc.Print()
+        mPrinting = True
+        Try
+            doc.Print()
+        Finally
+            mPrinting = False
+        End Try
     End Sub
 
     Private Sub ShowPage(ByVal i As Integer)
