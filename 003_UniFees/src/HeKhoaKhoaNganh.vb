@@ -57,7 +57,7 @@ Public Class HeKhoaKhoaNganh
     End Sub
 
 #Region " Properties "
-    ''' <summary>The classes the filter works on (Lop_BLL.Danh_sach_lop_dang_hoc).</summary>
+    ''' <summary>Set Nothing by the designers; the lists come from Lop_BLL.</summary>
     Public Property dtLop() As DataTable
 
     Public ReadOnly Property ID_he() As Integer
