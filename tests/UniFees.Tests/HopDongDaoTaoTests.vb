@@ -160,6 +160,8 @@ Public Class HopDongDaoTaoTests
             Assert.Equal("2000000", r("So_tien_con_lai"))
             Dim ct As DataView = CType(frm.grdDanhSachChungTu.DataSource, DataView)
             Assert.Equal(2, ct.Count)
+            Assert.Contains(soHD, Chay(Sub() frm.cmdPrintDSHopDong.PerformClick(), Nothing, box))
+            Assert.Contains("PT500000", Chay(Sub() frm.btnPrintChungTu.PerformClick(), Nothing, box))
 
             ' Print a voucher from its dialog: a receipt, with the amount in words.
             frm.grdDanhSachChungTu.CurrentCell = frm.grdDanhSachChungTu.Rows(0).Cells(1)
