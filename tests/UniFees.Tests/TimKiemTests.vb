@@ -68,4 +68,43 @@ Public Class TimKiemTests
             Assert.Contains("Không tìm thấy", box.LastText)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub frmTimKiemNangCao_CombinesClassFeeCategoryAndOwing()
+        Dim tag As String = Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim ID_he, ID_lop As Integer
+        Dim no As Integer = Sinh_vien(tag, ID_he, ID_lop)
+        Dim du As Integer = DBHelper.ExecuteInsert("INSERT INTO svSinhVien (Ma_sv, Ho_ten, ID_lop) VALUES (@m, @t, @l)",
+            DBHelper.P("@m", "SW" & tag), DBHelper.P("@t", "Lê Văn Đủ " & tag), DBHelper.P("@l", ID_lop))
+        ' The first student owes 1,000,000 of an annual item and has fee category dt; the second owes nothing.
+        DBHelper.ExecuteNonQuery("INSERT INTO svDanhSachKhoanNopNienChe (ID_sv, ID_lop, Hoc_ky, Nam_hoc, ID_thu_chi, So_tien) VALUES (@sv, @l, 1, '2025-2026', 1, 1000000)",
+            DBHelper.P("@sv", no), DBHelper.P("@l", ID_lop))
+        Dim dt As Integer = DBHelper.ExecuteInsert("INSERT INTO svDoiTuongHocPhi (Ten_doi_tuong_hoc_phi) VALUES (@t)", DBHelper.P("@t", "ĐT " & tag))
+        DBHelper.ExecuteNonQuery("INSERT INTO svDanhSachDoiTuongHocPhi (ID_sv, Hoc_ky, Nam_hoc, ID_lop, ID_doi_tuong_hoc_phi) VALUES (@sv, 1, '2025-2026', @l, @dt)",
+            DBHelper.P("@sv", no), DBHelper.P("@l", ID_lop), DBHelper.P("@dt", dt))
+        TestLogin.SignInAdmin(552)
+        Using frm As New frmTimKiemNangCao
+            frm.Show()
+            frm.HeKhoaKhoaLop1.cmbID_he.SelectedValue = ID_he
+            Dim Tim = Function() As String()
+                          frm.cmdSearch.PerformClick()
+                          Return frm.grdDanhSachSinhVien.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("Ma_sv").Value)).ToArray()
+                      End Function
+            Assert.Equal({"SV" & tag, "SW" & tag}, Tim())
+            frm.cmbNo_hoc_phi.SelectedIndex = 1
+            Assert.Equal({"SV" & tag}, Tim())
+            Assert.Equal(1000000D, frm.grdDanhSachSinhVien.Rows(0).Cells("So_tien_no").Value)
+            Mo_ho_so(frm.cmdThongTinTaiChinh)
+            frm.cmbNo_hoc_phi.SelectedIndex = 2
+            Assert.Equal({"SW" & tag}, Tim())
+            frm.cmbNo_hoc_phi.SelectedIndex = 0
+            frm.cmbDoi_tuong_hoc_phi.SelectedValue = dt
+            Assert.Equal({"SV" & tag}, Tim())
+            frm.txtHo_ten.Text = "Đủ"
+            Using box As New MsgBoxCloser()
+                Assert.Empty(Tim())
+                Assert.Equal("Không tìm thấy sinh viên nào thỏa mãn điều kiện tìm kiếm !", box.LastText)
+            End Using
+        End Using
+    End Sub
 End Class
