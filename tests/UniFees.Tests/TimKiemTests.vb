@@ -77,8 +77,9 @@ Public Class TimKiemTests
         Dim du As Integer = DBHelper.ExecuteInsert("INSERT INTO svSinhVien (Ma_sv, Ho_ten, ID_lop) VALUES (@m, @t, @l)",
             DBHelper.P("@m", "SW" & tag), DBHelper.P("@t", "Lê Văn Đủ " & tag), DBHelper.P("@l", ID_lop))
         ' The first student owes 1,000,000 of an annual item and has fee category dt; the second owes nothing.
-        DBHelper.ExecuteNonQuery("INSERT INTO svDanhSachKhoanNopNienChe (ID_sv, ID_lop, Hoc_ky, Nam_hoc, ID_thu_chi, So_tien) VALUES (@sv, @l, 1, '2025-2026', 1, 1000000)",
-            DBHelper.P("@sv", no), DBHelper.P("@l", ID_lop))
+        Dim khoan As Integer = DBHelper.ExecuteInsert("INSERT INTO svLoaiThuChi (Ten_thu_chi) VALUES (@t)", DBHelper.P("@t", "Học phí " & tag))
+        DBHelper.ExecuteNonQuery("INSERT INTO svDanhSachKhoanNopNienChe (ID_sv, ID_lop, Hoc_ky, Nam_hoc, ID_thu_chi, So_tien) VALUES (@sv, @l, 1, '2025-2026', @k, 1000000)",
+            DBHelper.P("@sv", no), DBHelper.P("@l", ID_lop), DBHelper.P("@k", khoan))
         Dim dt As Integer = DBHelper.ExecuteInsert("INSERT INTO svDoiTuongHocPhi (Ten_doi_tuong_hoc_phi) VALUES (@t)", DBHelper.P("@t", "ĐT " & tag))
         DBHelper.ExecuteNonQuery("INSERT INTO svDanhSachDoiTuongHocPhi (ID_sv, Hoc_ky, Nam_hoc, ID_lop, ID_doi_tuong_hoc_phi) VALUES (@sv, 1, '2025-2026', @l, @dt)",
             DBHelper.P("@sv", no), DBHelper.P("@l", ID_lop), DBHelper.P("@dt", dt))
