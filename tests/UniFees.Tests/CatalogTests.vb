@@ -198,4 +198,52 @@ Public Class CatalogTests
         Assert.Equal({1, 1, 600}, {CInt(rows.Rows(0)("Loai_thu")), CInt(rows.Rows(0)("Gian_thu")), CInt(rows.Rows(0)("So_phieu_bat_dau"))})
         Assert.Equal(CObj("HP" & Tag), rows.Rows(0)("So_phieu_header"))
     End Sub
+
+    ''' <summary>Adds a row named ten through the screen, edits it to ten2, and returns its id.</summary>
+    Private Shared Function Them_sua(ByVal frm As frmDanhMucDon, ByVal box As MsgBoxCloser, ByVal ten_box As TextBox, ByVal cot As String, ByVal ten As String, ByVal ten2 As String) As Integer
+        frm.cmdAdd.PerformClick()
+        frm.cmdSave.PerformClick()
+        Assert.Contains("dấu đỏ", box.LastText)
+        ten_box.Text = ten
+        frm.cmdSave.PerformClick()
+        Dim id As Integer = CInt(CType(frm.grdDanhMuc.DataSource, DataView).Cast(Of DataRowView).Single(Function(r) r(1).ToString = ten OrElse r(2).ToString = ten)(cot))
+        Chon_dong(frm.grdDanhMuc, cot, id)
+        frm.cmdEdit.PerformClick()
+        ten_box.Text = ten2
+        frm.cmdSave.PerformClick()
+        Assert.Contains("thành công", box.LastText)
+        Chon_dong(frm.grdDanhMuc, cot, id)
+        Assert.Equal(ten2, ten_box.Text)
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub frmDMDoiTuongHocPhi_AddsEditsDeletes_AndKeepsACategoryInUse()
+        TestLogin.SignInAdmin(543)
+        Dim id As Integer
+        Using frm As New GarviLin.Catalogue.frmDMDoiTuongHocPhi, box As New MsgBoxCloser()
+            frm.Show()
+            id = Them_sua(frm, box, frm.txtTen_doi_tuong_hoc_phi, "ID_doi_tuong_hoc_phi", "Chính quy " & Tag, "Chính quy đại trà " & Tag)
+            DBHelper.ExecuteNonQuery("INSERT INTO svMucHocPhiTinChi (Hoc_ky, Nam_hoc, ID_he, Dot, ID_doi_tuong_hoc_phi) VALUES (1, '2030-2031', 0, 1, @d)", DBHelper.P("@d", id))
+            frm.cmdDelete.PerformClick()
+            Assert.Contains("đã được sử dụng", box.LastText)
+            DBHelper.ExecuteNonQuery("DELETE FROM svMucHocPhiTinChi WHERE ID_doi_tuong_hoc_phi=@d", DBHelper.P("@d", id))
+            frm.cmdDelete.PerformClick()
+            Assert.Contains("xóa thành công", box.LastText)
+        End Using
+        Assert.Null(Gia_tri("SELECT 1 FROM svDoiTuongHocPhi WHERE ID_doi_tuong_hoc_phi=@i", DBHelper.P("@i", id)))
+    End Sub
+
+    <Fact>
+    Public Sub frmDMNganHangThanhToanOnline_AddsEditsAndDeletesABank()
+        TestLogin.SignInAdmin(548)
+        Dim id As Integer
+        Using frm As New frmDMNganHangThanhToanOnline, box As New MsgBoxCloser()
+            frm.Show()
+            id = Them_sua(frm, box, frm.txtTen_ngan_hang, "ID_ngan_hang", "Ngân hàng A " & Tag, "Ngân hàng B " & Tag)
+            frm.cmdDelete.PerformClick()
+            Assert.Contains("xóa thành công", box.LastText)
+        End Using
+        Assert.Null(Gia_tri("SELECT 1 FROM svNganHangThanhToanOnline WHERE ID_ngan_hang=@i", DBHelper.P("@i", id)))
+    End Sub
 End Class
