@@ -253,10 +253,11 @@ Friend NotInheritable Class InvoiceRegister
         Return "=?utf-8?B?" & Convert.ToBase64String(Encoding.UTF8.GetBytes(If(s, ""))) & "?="
     End Function
 
-    ''' <summary>Writes the mail as an .eml file into the outbox instead of sending it; False without both addresses.</summary>
+    ''' <summary>Writes the mail as an .eml file into the outbox instead of sending it; False unless both are mail addresses
+    ''' (the program's default sender setting is a prompt text, which a mail server refuses too).</summary>
     Public Shared Function SaveMail(ByVal toEmail As String, ByVal fromEmail As String, ByVal subject As String, ByVal htmlBody As String,
                                     Optional ByVal attachName As String = Nothing, Optional ByVal attachment As Byte() = Nothing) As Boolean
-        If String.IsNullOrWhiteSpace(toEmail) OrElse Not toEmail.Contains("@") OrElse String.IsNullOrWhiteSpace(fromEmail) Then Return False
+        If Not If(toEmail, "").Contains("@") OrElse Not If(fromEmail, "").Contains("@") Then Return False
         Dim boundary As String = "----=_UniFees_" & Guid.NewGuid().ToString("N")
         Dim sb As New StringBuilder()
         sb.Append("From: " & fromEmail & vbCrLf & "To: " & toEmail & vbCrLf & "Subject: " & Header(subject) & vbCrLf)
