@@ -9,10 +9,7 @@ Friend Class EInvoiceData
     Public ID_lop, ID_sv, HocPhi, LePhi As Integer
     Public Ma_sv As String
 
-    ''' <summary>Skip reason until [6/15] lands the fee items (svLoaiThuChi) that the invoice lines name.</summary>
-    Public Const CanDanhMuc As String = "needs svLoaiThuChi of [6/15]"
-
-    Public Sub New(Optional ByVal Ten_co_quan As String = "", Optional ByVal items As Boolean = True)
+    Public Sub New(Optional ByVal Ten_co_quan As String = "")
         Dim he As Integer = DBHelper.ExecuteInsert("INSERT INTO svHe (Ten_he) VALUES (@t)", DBHelper.P("@t", "Hệ " & Tag))
         Dim khoa As Integer = DBHelper.ExecuteInsert("INSERT INTO svKhoa (Ten_khoa) VALUES (@t)", DBHelper.P("@t", "Khoa " & Tag))
         Dim nganh As Integer = DBHelper.ExecuteInsert("INSERT INTO svNganh (Ten_nganh) VALUES (@t)", DBHelper.P("@t", "Ngành " & Tag))
@@ -23,7 +20,6 @@ Friend Class EInvoiceData
         ID_sv = DBHelper.ExecuteInsert("INSERT INTO svSinhVien (Ma_sv, Ho_ten, ID_lop, Email, Ten_co_quan, Dia_chi_co_quan) VALUES (@m, @n, @l, @e, @c, @d)",
                                        DBHelper.P("@m", Ma_sv), DBHelper.P("@n", "Nguyễn Văn " & Tag), DBHelper.P("@l", ID_lop),
                                        DBHelper.P("@e", Tag & "@sv.example.edu.vn"), DBHelper.P("@c", Ten_co_quan), DBHelper.P("@d", If(Ten_co_quan = "", "", "Hà Nội")))
-        If Not items Then Return
         HocPhi = DBHelper.ExecuteInsert("INSERT INTO svLoaiThuChi (Ten_thu_chi, Thu_chi, Hoc_phi) VALUES (@t, 1, 1)", DBHelper.P("@t", "Học phí " & Tag))
         LePhi = DBHelper.ExecuteInsert("INSERT INTO svLoaiThuChi (Ten_thu_chi, Thu_chi) VALUES (@t, 1)", DBHelper.P("@t", "Lệ phí " & Tag))
     End Sub
@@ -90,7 +86,7 @@ Public Class EInvoiceTests
         EInvoiceData.Param("HoaDonDienTu_CongTy_TichHop", "")
     End Sub
 
-    <Fact(Skip:=EInvoiceData.CanDanhMuc)>
+    <Fact>
     Public Sub List_And_Headers_TuitionOnlyOrAll()
         Dim d As New EInvoiceData()
         Dim mixed As Integer = d.Receipt(1500000, 200000)
@@ -119,7 +115,7 @@ Public Class EInvoiceTests
 
     <Fact>
     Public Sub VnptInvoice_IsStoredOnTheReceipt_ErpCancelKeepsTheKey()
-        Dim d As New EInvoiceData(items:=False)
+        Dim d As New EInvoiceData()
         Dim id As Integer = d.Receipt(1000000, 0)
         Dim bl As New BienLaiThuHoaDonDienTu_BLL()
         bl.Update_BienLaiThu_HoaDonDienTuVNPT(id, "K" & d.Tag, "Done", "12", "K" & d.Tag, "01GTKT0/001", "AA/26E", New Date(2026, 3, 2), "VNPT")
@@ -174,7 +170,7 @@ Public Class EInvoiceTests
         TestLogin.SignInAdmin()
     End Sub
 
-    <Fact(Skip:=EInvoiceData.CanDanhMuc)>
+    <Fact>
     Public Sub Vnpt_CreatesTheTickedReceipts_RefusesNoneTicked()
         VnptAccount()
         Dim d As New EInvoiceData("Công ty " & Guid.NewGuid().ToString("N").Substring(0, 6))
@@ -198,7 +194,7 @@ Public Class EInvoiceTests
         Assert.Equal("", d.Stored(c)("idTransaction"))
     End Sub
 
-    <Fact(Skip:=EInvoiceData.CanDanhMuc)>
+    <Fact>
     Public Sub Vnpt_AdjustsAndReplacesAnInvoice_CancelKeepsToTheQuarter()
         VnptAccount()
         Dim d As New EInvoiceData()
@@ -248,7 +244,7 @@ Public Class EInvoiceTests
         End Using
     End Sub
 
-    <Fact(Skip:=EInvoiceData.CanDanhMuc)>
+    <Fact>
     Public Sub Vnpt_PrintsThePdf_AndMailsTheInvoice()
         VnptAccount()
         Dim d As New EInvoiceData()
@@ -276,7 +272,7 @@ Public Class EInvoiceTests
         Assert.Contains("From: ketoan@example.edu.vn", mail)
     End Sub
 
-    <Fact(Skip:=EInvoiceData.CanDanhMuc)>
+    <Fact>
     Public Sub Vnpt_Confirmation_ConvertedInvoice_Export_Settings()
         VnptAccount()
         Dim d As New EInvoiceData()
@@ -316,7 +312,7 @@ Public Class EInvoiceTests
         Assert.Single(mails, Function(t) t.Contains("text/html; charset=utf-8; name="))
     End Sub
 
-    <Fact(Skip:=EInvoiceData.CanDanhMuc)>
+    <Fact>
     Public Sub Erp_CreatesTheTickedReceipts_AndCancelsOne()
         TestLogin.SignInAdmin(5216)
         EInvoiceData.Param("HoaDonDienTu_CongTy_TichHop", "ERP")
@@ -347,7 +343,7 @@ Public Class EInvoiceTests
         End Using
     End Sub
 
-    <Fact(Skip:=EInvoiceData.CanDanhMuc)>
+    <Fact>
     Public Sub Efy_CreatesTheTickedReceipts_AndCancelsOne()
         TestLogin.SignInAdmin(5216)
         EInvoiceData.Param("HoaDonDienTu_CongTy_TichHop", "efy")
