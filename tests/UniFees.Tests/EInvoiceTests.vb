@@ -46,7 +46,11 @@ Friend Class EInvoiceData
 
     ''' <summary>Lists this student's receipts of the given invoice state on an e-invoice list screen (shown).</summary>
     Public Sub List(ByVal frm As Form, ByVal state As Integer)
-        If Not frm.Visible Then frm.Show()
+        If Not frm.Visible Then
+            ' The class selector restores the last selection of the session: start from all classes.
+            mdlCommon.gID_he = 0 : mdlCommon.gID_khoa = 0 : mdlCommon.gKhoa_hoc = 0 : mdlCommon.gID_chuyen_nganh = 0 : mdlCommon.gID_lop = 0
+            frm.Show()
+        End If
         Ctl(frm, "txtNguoi_thu").Text = ""
         Ctl(frm, "txtMa_sv").Text = Ma_sv
         Ctl(frm, "cmbTrangThaiHoaDon").SelectedIndex = state
