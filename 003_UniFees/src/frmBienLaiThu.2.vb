@@ -353,7 +353,8 @@ Partial Public Class frmBienLaiThu
             mID_bien_lai = mclsBL.Insert_BienLaiThu(obj, lines)
             txtSo_phieu.Text = obj.So_phieu.ToString()
             SaveLog(mdlEnumNConst.LoaiSuKien.Them, "Thêm biên lai, số phiếu: " & obj.So_phieu_header & obj.So_phieu.ToString())
-            If HoaDonDienTu_CongTy_TichHop.ToUpper = "EFY" Then TaoHoaDonDienTuEFY(mID_bien_lai)
+            ' The e-invoice covers the tuition lines (BienLaiThuHoaDonDienTu_BLL.Load_BienLaiThu), so only a receipt with one gets it.
+            If HoaDonDienTu_CongTy_TichHop.ToUpper = "EFY" AndAlso mclsBL.Load_BienLaiThu_In(mID_bien_lai, "Hoc_phi=1").Count > 0 Then TaoHoaDonDienTuEFY(mID_bien_lai)
             LoadBienLai(mID_bien_lai)
             HienThiTongHocPhi()
             If chkPrint.Checked Then cmdPrint_Click(Nothing, Nothing)

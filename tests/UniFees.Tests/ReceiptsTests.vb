@@ -238,6 +238,26 @@ Public Class ReceiptFormTests
     End Sub
 
     <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    Public Sub SavedReceipt_GetsItsEInvoice_WhenTheProviderIsEfy()
+        Dim d As New ReceiptData
+        d.Due(d.HocPhi, 120000)
+        EInvoiceData.Param("HoaDonDienTu_CongTy_TichHop", "EFY")
+        Try
+            Using frm = NewReceipt(d, 1), box As New MsgBoxCloser()
+                CType(frm.grdViewBienLaiSub.DataSource, DataView)(0)("Chon") = True
+                frm.cmdSave.PerformClick()
+                Assert.Equal("", box.AllText)
+            End Using
+        Finally
+            EInvoiceData.Param("HoaDonDienTu_CongTy_TichHop", "")
+        End Try
+        Dim id As Integer = CInt(New BienLaiThu_BLL().Load_BienLaiThu_List(d.ID_lop.ToString(), Date.Today, Date.Today).Rows(0)("ID_bien_lai"))
+        Dim r As DataRow = DBHelper.ExecuteDataTable("SELECT InvoiceStatus, idTransaction FROM svBienLaiThu WHERE ID_bien_lai=@id", DBHelper.P("@id", id)).Rows(0)
+        Assert.Equal("Done", r("InvoiceStatus"))
+        Assert.NotEqual("", r("idTransaction").ToString())
+    End Sub
+
+    <Fact(Skip:=ReceiptData.CanDanhMuc)>
     Public Sub ReceiptWithoutTickedLine_IsRefused()
         Dim d As New ReceiptData
         d.Due(d.LePhi, 100000)
