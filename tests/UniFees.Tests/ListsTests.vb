@@ -29,6 +29,12 @@ Public Class ListsTests
         Return lop
     End Function
 
+    ''' <summary>Signs in the administrator; the class pickers start with no programme, faculty, intake or class chosen.</summary>
+    Private Shared Sub Dang_nhap(ByVal FunctionID As Integer)
+        TestLogin.SignInAdmin(FunctionID)
+        mdlCommon.gID_he = 0 : mdlCommon.gID_khoa = 0 : mdlCommon.gKhoa_hoc = 0 : mdlCommon.gID_chuyen_nganh = 0 : mdlCommon.gID_lop = 0
+    End Sub
+
     ''' <summary>A new fee item that is collected; returns its id.</summary>
     Friend Shared Function Khoan_thu_moi() As Integer
         Return DBHelper.ExecuteInsert("INSERT INTO svLoaiThuChi (Ten_thu_chi, Thu_chi) VALUES (@t, 1)", DBHelper.P("@t", "Học phí " & Guid.NewGuid().ToString("N").Substring(0, 8)))
@@ -133,7 +139,7 @@ Public Class ListsTests
         Dim path As String = Tep_excel({"STT", "Ma_sv", "So_tien", "Phan_tram"},
             {1, ma(0), 1500000, Nothing}, {2, ma(1), Nothing, 30}, {3, "X" & ma(0), 200000, Nothing}, {4, Nothing, Nothing, Nothing})
         Dim nam As String
-        TestLogin.SignInAdmin(522)
+        Dang_nhap(522)
         Try
             Using frm As New frmNhapMienGiamExcel, box As New MsgBoxCloser()
                 frm.Show()
@@ -192,7 +198,7 @@ Public Class ListsTests
         Dim sv As List(Of Integer) = Nothing, ma As List(Of String) = Nothing
         Dim lop As Integer = Lop_moi(3, sv, ma)
         Dim dt_hp As Integer = Doi_tuong_moi()
-        TestLogin.SignInAdmin(521)
+        Dang_nhap(521)
         Using frm As New frmDanhSachDoiTuongNopHocPhi
             frm.Show()
             frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = lop
@@ -227,7 +233,7 @@ Public Class ListsTests
         Dim sv As List(Of Integer) = Nothing, ma As List(Of String) = Nothing
         Dim lop As Integer = Lop_moi(3, sv, ma)
         Dim thu_chi As Integer = Khoan_thu_moi()
-        TestLogin.SignInAdmin(522)
+        Dang_nhap(522)
         Using frm As New frmDanhSachMienGiamHocPhi
             frm.Show()
             frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = lop
@@ -269,7 +275,7 @@ Public Class ListsTests
         Dim dt_hp As Integer = Doi_tuong_moi()
         Dim path As String = Tep_excel({"Ho_ten", "Ma_sv"}, {"Sinh viên 1", ma(0)}, {"Không có", "X" & ma(0)}, {"Sinh viên 2", ma(1)})
         Dim nam As String
-        TestLogin.SignInAdmin(521)
+        Dang_nhap(521)
         Try
             Using frm As New frmNhapDoiTuongHocPhiExcel, box As New MsgBoxCloser()
                 frm.Show()
@@ -297,7 +303,7 @@ Public Class ListsTests
         Dim lop As Integer = Lop_moi(2, sv, ma, New Random().Next(100000, 999999))
         Dim dt_hp As Integer = Doi_tuong_moi()
         Dim bll As New DanhSachDoiTuongHocPhi_BLL
-        TestLogin.SignInAdmin(5214)
+        Dang_nhap(5214)
         Using frm As New frmDanhSachDoiTuongNopHocPhiNganh2, box As New MsgBoxCloser()
             frm.Show()
             frm.cmbHoc_ky.SelectedValue = 1
