@@ -614,9 +614,8 @@ Public Class frmLapDanhSachKhoanNopNienChe
     Private Sub cmdPrintChiTietCacKhoan_Click(sender As System.Object, e As System.EventArgs) Handles cmdPrintChiTietCacKhoan.Click
         Try
             Dim mDv As DataView
-            ' The bound view must hold the KT columns that FormatDataViewNhieuKhoanNop describes.
-            ' Reading a missing column throws into the Catch below.
-            mDv = CType(grdDanhSachKhoanNopSinhVien.DataSource, DataView)
+            ' Every item of the term and instalment, one KT<ID_thu_chi> column each (dtKhoanThu lists the items).
+            mDv = New DanhSachKhoanNopNienChe_BLL().Load_DanhSachKhoanNopNienChe_NhieuKhoan(cmbHoc_ky.SelectedValue, cmbNam_hoc.Text, cmbDot.SelectedIndex + 1, HeKhoaKhoaLop1.ID_lop_list, LOAI, dtKhoanThu).DefaultView
             Me.Cursor = Cursors.WaitCursor
             Dim Tieu_de As String = "DANH SÁCH CÁC KHOẢN THU HỌC KỲ " & cmbHoc_ky.SelectedValue.ToString & " NĂM HỌC " & cmbNam_hoc.Text
             Dim Tieu_de_truong_khoa = HeKhoaKhoaLop1.Tieu_de

@@ -60,4 +60,45 @@ Public Class DanhSachKhoanNopNienChe_BLL
     Public Function Load_DangKyHocLaiThiLai_List(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_thu_chi As Integer, ByVal dsID_lop As String) As DataTable
         Return New DanhSachKhoanNopNienChe_DAL().Load_DangKyHocLaiThiLai_List(Hoc_ky, Nam_hoc, Dot, ID_thu_chi, dsID_lop)
     End Function
+
+    ''' <summary>
+    ''' Every item's amounts due of the students (of the classes dsID, or for Loai = 1 of the programmes dsID), one row
+    ''' per student with the totals and a column KT&lt;ID_thu_chi&gt; holding what is still due of each item; dtKhoanThu
+    ''' gets the items that occur (ID_thu_chi, Ten_thu_chi), for the many-items report.
+    ''' </summary>
+    Public Function Load_DanhSachKhoanNopNienChe_NhieuKhoan(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal dsID As String, ByVal Loai As Integer, ByRef dtKhoanThu As DataTable) As DataTable
+        Dim dal As New DanhSachKhoanNopNienChe_DAL
+        Dim src As DataTable = If(Loai = 1, dal.Load_DanhSachKhoanNopNienChe_List_Nganh2(Hoc_ky, Nam_hoc, Dot, 0, dsID, Loai), dal.Load_DanhSachKhoanNopNienChe_List(Hoc_ky, Nam_hoc, Dot, 0, dsID, Loai))
+        dtKhoanThu = dal.Load_DanhMucLoaiThuChi_List().Clone()
+        For Each item As DataRow In dal.Load_DanhMucLoaiThuChi_List().Rows
+            If src.Select("ID_thu_chi=" & item("ID_thu_chi").ToString()).Length > 0 Then dtKhoanThu.ImportRow(item)
+        Next
+        Dim dt As DataTable = src.Clone()
+        For Each c As String In {"So_tien_phai_nop", "So_tien_mien_giam", "So_tien_con_nop"}
+            dt.Columns(c).DataType = GetType(Long)
+        Next
+        For Each item As DataRow In dtKhoanThu.Rows
+            dt.Columns.Add("KT" & item("ID_thu_chi").ToString(), GetType(Long))
+        Next
+        Dim hang As New Dictionary(Of Integer, DataRow)
+        For Each r As DataRow In src.Rows
+            Dim ID_sv As Integer = CInt(r("ID_sv"))
+            If Not hang.ContainsKey(ID_sv) Then
+                hang(ID_sv) = dt.NewRow()
+                For Each c As DataColumn In src.Columns
+                    hang(ID_sv)(c.ColumnName) = r(c)
+                Next
+                For Each c As String In {"So_tien_phai_nop", "So_tien_mien_giam", "So_tien_con_nop"}
+                    hang(ID_sv)(c) = 0L
+                Next
+                dt.Rows.Add(hang(ID_sv))
+            End If
+            For Each c As String In {"So_tien_phai_nop", "So_tien_mien_giam", "So_tien_con_nop"}
+                hang(ID_sv)(c) = CLng(hang(ID_sv)(c)) + CLng(r(c))
+            Next
+            hang(ID_sv)("KT" & r("ID_thu_chi").ToString()) = CLng(r("So_tien_con_nop"))
+        Next
+        dt.AcceptChanges()
+        Return dt
+    End Function
 End Class

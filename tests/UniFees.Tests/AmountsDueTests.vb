@@ -114,6 +114,16 @@ Public Class AmountsDueTests
         ' The second major (sixth key part 1) is a list of its own.
         Assert.Empty(bll.Load_DanhSachKhoanNopNienChe_List(1, d.Nam_hoc, 2, kt, d.ID_lop.ToString(), 1).Rows)
 
+        ' The many-items list: one row per student, a KT<ID> column per item.
+        Dim kt2 As Integer = d.KhoanThu(300000, "Kinh_phi_DT")
+        bll.Insert_DanhSachKhoanNopNienChe(New DanhSachKhoanNopNienChe With {.ID_sv = sv1, .ID_lop = d.ID_lop, .Hoc_ky = 1, .Nam_hoc = d.Nam_hoc, .Dot = 2, .ID_thu_chi = kt2, .So_tien = 300000})
+        Dim dsKhoan As DataTable = Nothing
+        Dim nhieu As DataTable = bll.Load_DanhSachKhoanNopNienChe_NhieuKhoan(1, d.Nam_hoc, 2, d.ID_lop.ToString(), 0, dsKhoan)
+        Assert.Equal(2, dsKhoan.Rows.Count)
+        Dim an2 As DataRow = Dong(nhieu, "ID_sv=" & sv1)
+        Assert.Equal(1400000L, CLng(an2("So_tien_con_nop")))
+        Assert.Equal(300000L, CLng(an2("KT" & kt2)))
+        Assert.True(IsDBNull(Dong(nhieu, "ID_sv=" & sv2)("KT" & kt2)))
         bll.Delete_DanhSachKhoanNopNienChe(1, d.Nam_hoc, 2, sv2, kt, 0)
         Assert.Equal(sv2, CInt(Dong(bll.Load_DanhSachKhoanNopNienCheChuaXacDinh_List(1, d.Nam_hoc, 2, kt, d.ID_lop.ToString()), "1=1")("ID_sv")))
     End Sub

@@ -21,7 +21,7 @@ Namespace DBManager
             Return CLng(v)
         End Function
 
-        ''' <summary>The amounts due of one fee item for the students that studentCond picks (a condition on s).</summary>
+        ''' <summary>The amounts due of one fee item (0 = every item) for the students that studentCond picks (a condition on s).</summary>
         Private Shared Function DoiTuong(ByVal Loai As Integer) As String
             Return If(Loai = 1, "dt.ID_doi_tuong_hoc_phi_nganh2", "dt.ID_doi_tuong_hoc_phi")
         End Function
@@ -31,12 +31,12 @@ Namespace DBManager
                 " k.So_tien AS So_tien_phai_nop, IFNULL(m.Phan_tram_mien_giam,0) AS Phan_tram_mien_giam," &
                 " LEAST(k.So_tien, ROUND(k.So_tien*IFNULL(m.Phan_tram_mien_giam,0)/100)+IFNULL(m.So_tien_mien_giam,0)) AS So_tien_mien_giam," &
                 " k.So_tien-LEAST(k.So_tien, ROUND(k.So_tien*IFNULL(m.Phan_tram_mien_giam,0)/100)+IFNULL(m.So_tien_mien_giam,0)) AS So_tien_con_nop," &
-                " k.Ghi_chu, k.Ngay_cap_nhat" &
+                " k.Ghi_chu, k.Ngay_cap_nhat, k.ID_thu_chi" &
                 " FROM svDanhSachKhoanNopNienChe k INNER JOIN svSinhVien s ON s.ID_sv=k.ID_sv INNER JOIN svLop l ON l.ID_lop=s.ID_lop" &
                 " LEFT JOIN svDanhSachDoiTuongHocPhi dt ON dt.ID_sv=k.ID_sv AND dt.Hoc_ky=k.Hoc_ky AND dt.Nam_hoc=k.Nam_hoc" &
                 " LEFT JOIN svDoiTuongHocPhi dm ON dm.ID_doi_tuong_hoc_phi=" & DoiTuong(Loai) &
                 " LEFT JOIN svDanhSachMienGiamHocPhi m ON m.ID_sv=k.ID_sv AND m.Hoc_ky=k.Hoc_ky AND m.Nam_hoc=k.Nam_hoc AND m.ID_thu_chi=k.ID_thu_chi" &
-                " WHERE k.Hoc_ky=@Hoc_ky AND k.Nam_hoc=@Nam_hoc AND k.Dot=@Dot AND k.ID_thu_chi=@ID_thu_chi AND k.Loai_khoan_nop=@Loai AND " & studentCond &
+                " WHERE k.Hoc_ky=@Hoc_ky AND k.Nam_hoc=@Nam_hoc AND k.Dot=@Dot AND (@ID_thu_chi=0 OR k.ID_thu_chi=@ID_thu_chi) AND k.Loai_khoan_nop=@Loai AND " & studentCond &
                 " ORDER BY s.Ma_sv"
             Return DBHelper.ExecuteDataTable(sql, DBHelper.P("@Hoc_ky", Hoc_ky), DBHelper.P("@Nam_hoc", Nam_hoc), DBHelper.P("@Dot", Dot), DBHelper.P("@ID_thu_chi", ID_thu_chi), DBHelper.P("@Loai", Loai))
         End Function
