@@ -62,9 +62,6 @@ Public Class AmountsDueTests
         End Sub
     End Class
 
-    ''' <summary>Until [6/15] lands its fee-item, fee-category and rate tables (svLoaiThuChi, svDoiTuongHocPhi, svMucHocPhiTinChi[HocPhan]).</summary>
-    Private Const CanDanhMuc As String = "needs the catalogue tables of [6/15]"
-
     Private Shared Function NamHoc() As String
         Dim nam As Integer = If(Today.Month >= 8, Today.Year, Today.Year - 1)
         Return nam & "-" & (nam + 1)
@@ -86,7 +83,7 @@ Public Class AmountsDueTests
         Return rows(0)
     End Function
 
-    <Fact(Skip:=CanDanhMuc)>
+    <Fact>
     Public Sub NienChe_Them_CapNhat_MienGiam_Xoa()
         Dim d As New Du_lieu
         d.Lop()
@@ -128,7 +125,7 @@ Public Class AmountsDueTests
         Assert.Equal(sv2, CInt(Dong(bll.Load_DanhSachKhoanNopNienCheChuaXacDinh_List(1, d.Nam_hoc, 2, kt, d.ID_lop.ToString()), "1=1")("ID_sv")))
     End Sub
 
-    <Fact(Skip:=CanDanhMuc)>
+    <Fact>
     Public Sub TinChi_DinhGia_HaiSinhVien()
         Dim d As New Du_lieu
         d.Lop()
@@ -229,7 +226,7 @@ Public Class AmountsDueTests
         Assert.Equal(sv1, CInt(Dong(bll.Load_DanhSachNoHocPhiNienChe(d.ID_lop.ToString(), 2, d.Nam_hoc), "1=1")("ID_sv")))
     End Sub
 
-    <Fact(Skip:=CanDanhMuc)>
+    <Fact>
     Public Sub frmNhapKhoanThuExcel_NhapTuXlsx()
         Dim d As New Du_lieu
         d.Lop()
@@ -317,7 +314,7 @@ Public Class AmountsDueTests
     End Sub
 
 
-    <Fact(Skip:=CanDanhMuc)>
+    <Fact>
     Public Sub frmHocLaiThiLai_LietKe_Them()
         Dim d As New Du_lieu
         d.Lop()
@@ -345,4 +342,65 @@ Public Class AmountsDueTests
         Assert.Equal("R1" & d.Tag & ", R2" & d.Tag, Dong(ds, "ID_sv=" & sv1)("Ghi_chu"))
         Assert.Equal(600000L, CLng(Dong(ds, "ID_sv=" & sv2)("So_tien_phai_nop")))
     End Sub
+    <Fact>
+    Public Sub frmKhoanNopNienChe_Them_SoTienKhong()
+        Dim d As New Du_lieu
+        d.Lop()
+        Dim sv1 As Integer = d.SinhVien("Quang"), sv2 As Integer = d.SinhVien("Son")
+        Dim kt As Integer = d.KhoanThu(1200000)
+        d.MienGiam(sv2, kt, 0, 200000)
+        Using frm As New UniFees.frmLapDanhSachKhoanNopNienChe, box As New MsgBoxCloser()
+            Mo(frm, frm.HeKhoaKhoaLop1, d)
+            frm.cmbHoc_ky.SelectedValue = 1
+            frm.cmbNam_hoc.Text = d.Nam_hoc
+            frm.cmbDot.SelectedIndex = 1
+            frm.cmbKhoan_thu.SelectedValue = kt
+            frm.cmbDoi_tuong_hoc_phi.SelectedIndex = -1
+            Assert.Equal(1200000, CInt(frm.txtSo_tien.Text))
+            Dim chua As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Assert.Equal(2, chua.Count)
+            frm.chkAllSV.Checked = True
+            frm.txtSo_tien.Text = "0"
+            frm.cmdAdd.PerformClick()
+            Assert.Equal("Bạn phải nhập số tiền là số !", box.LastText)
+            frm.txtSo_tien.Text = "1,000,000"
+            frm.txtGhi_chu.Text = "kỳ 1"
+            frm.cmdAdd.PerformClick()
+            Assert.Contains("thành công", box.LastText)
+            Dim co As DataView = CType(frm.grdDanhSachKhoanNopSinhVien.DataSource, DataView)
+            Assert.Equal(2, co.Count)
+            Assert.Equal(0, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+        End Using
+        Dim ds As DataTable = New DanhSachKhoanNopNienChe_BLL().Load_DanhSachKhoanNopNienChe_List(1, d.Nam_hoc, 2, kt, d.ID_lop.ToString(), 0)
+        Assert.Equal("kỳ 1", Dong(ds, "ID_sv=" & sv1)("Ghi_chu"))
+        Assert.Equal(800000L, CLng(Dong(ds, "ID_sv=" & sv2)("So_tien_con_nop")))
+    End Sub
+
+    <Fact>
+    Public Sub frmKhoanThuNienCheNganh2_ThemNganh2()
+        Dim d As New Du_lieu
+        Dim ID_dt As Integer = 700000 + New Random().Next(99999)
+        d.Lop(ID_dt:=ID_dt)
+        Dim sv As Integer = d.SinhVien("Tam")
+        Dim kt As Integer = d.KhoanThu(900000)
+        TestLogin.SignInAdmin()
+        UniFees.mdlCommon.gID_he = d.ID_he
+        Using frm As New UniFees.frmLapDanhSachKhoanThuNienCheNganh2, box As New MsgBoxCloser()
+            frm.Show()
+            Assert.Contains(ID_dt.ToString(), frm.HeKhoaKhoaNganh21.ID_dt_list)
+            frm.cmbHoc_ky.SelectedValue = 1
+            frm.cmbNam_hoc.Text = d.Nam_hoc
+            frm.cmbKhoan_thu.SelectedValue = kt
+            frm.cmbDoi_tuong_hoc_phi.SelectedIndex = -1
+            frm.chkAllSV.Checked = True
+            frm.cmdAdd.PerformClick()
+            Assert.Contains("thành công", box.LastText)
+            Assert.Equal(1, CType(frm.grdDanhSachKhoanNopSinhVien.DataSource, DataView).Count)
+        End Using
+        Dim bll As New DanhSachKhoanNopNienChe_BLL
+        ' Saved as the second major's amount: the first major's list does not show it.
+        Assert.Empty(bll.Load_DanhSachKhoanNopNienChe_List(1, d.Nam_hoc, 1, kt, d.ID_lop.ToString(), 0).Rows)
+        Assert.Equal(900000L, CLng(Dong(bll.Load_DanhSachKhoanNopNienChe_List_Nganh2(1, d.Nam_hoc, 1, kt, ID_dt.ToString(), 1), "ID_sv=" & sv)("So_tien_con_nop")))
+    End Sub
+
 End Class
