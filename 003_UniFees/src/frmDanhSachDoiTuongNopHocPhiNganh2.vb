@@ -19,7 +19,7 @@ Public Class frmDanhSachDoiTuongNopHocPhiNganh2
 
     Public Sub New()
         Text = "Danh sách đối tượng nộp học phí ngành 2"
-        ClientSize = New Size(1000, 640)
+        ClientSize = New Size(1120, 640)
         KeyPreview = True
         Dim ts As New ToolStrip
         cmdList = New ToolStripButton("Liệt kê") : cmdAdd = New ToolStripButton("Gán đối tượng")
@@ -47,7 +47,7 @@ Public Class frmDanhSachDoiTuongNopHocPhiNganh2
 
     ''' <summary>A student grid with its designer-like columns; the right one also shows the category.</summary>
     Private Function Luoi(ByVal y As Integer, ByVal height As Integer, ByVal doi_tuong As Boolean) As DataGridView
-        Dim grd As New DataGridView With {.Location = New Point(8, y), .Size = New Size(984, height)}
+        Dim grd As New DataGridView With {.Location = New Point(8, y), .Size = New Size(1104, height)}
         grd.Columns.Add(New DataGridViewCheckBoxColumn With {.DataPropertyName = "Chon", .HeaderText = "Chọn", .Name = "Chon", .TrueValue = "1", .FalseValue = "0", .Width = 45})
         For Each c In {({"Ma_sv", "Mã SV"}), ({"Ho_ten", "Họ và tên"}), ({"Ngay_sinh", "Ngày sinh"}), ({"Gioi_tinh", "Giới tính"}), ({"Ten_lop", "Lớp"})}
             grd.Columns.Add(New DataGridViewTextBoxColumn With {.DataPropertyName = c(0), .HeaderText = c(1), .Name = c(0), .ReadOnly = True})
