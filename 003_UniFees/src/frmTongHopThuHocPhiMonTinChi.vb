@@ -237,27 +237,7 @@ Public Class frmTongHopThuHocPhiMonTinChi
 
             Dim dtTongHop As DataTable = HocPhi_Bo.TongHop_No_HocPhi_MonTinChi_TrongKy(fID_Lop, ID_Hoc_ky, Nam_hoc, Dot, 1, 2, Tu_ngay, Den_ngay, Tu_ngay_hoc, Den_ngay_hoc)
 
-            ' DefaultView(0) below would fail on an empty result, so the extra columns and flags
-            ' are only applied when there are rows.
-            If dtTongHop.Rows.Count > 0 Then
-
-                'Ko bắt buộc
-                If dtTongHop.Columns.Contains("Hoc_lai") = False Then dtTongHop.Columns.Add("Hoc_lai", GetType(Boolean))
-                If dtTongHop.Columns.Contains("Hoc_nganh2") = False Then dtTongHop.Columns.Add("Hoc_nganh2", GetType(Boolean))
-
-                If chkHoc_lai.Checked Then
-                    ' Only the first and last rows of the view get the flag.
-                    dtTongHop.DefaultView(0)("Hoc_lai") = True
-                    dtTongHop.DefaultView(dtTongHop.Rows.Count - 1)("Hoc_lai") = True
-                End If
-
-                If chkNganh2.Checked Then
-                    dtTongHop.DefaultView(0)("Hoc_nganh2") = True
-                    dtTongHop.DefaultView(dtTongHop.Rows.Count - 1)("Hoc_nganh2") = True
-                End If
-
-
-            End If
+            ' Each course line carries its own flags Hoc_lai, Nganh2 and Ngoai_gio, which LocSinhVien filters on.
             ' Binding a new view drops the previous RowFilter, so LocSinhVien runs again to
             ' reapply the current filter settings and recompute the totals.
             grdViewTongHop.DataSource = dtTongHop.DefaultView

@@ -38,7 +38,7 @@ Public Class frmTongHopThuHocPhiTinChi
                 ElseIf cmbHienThi.SelectedIndex = 1 Then
                     If radTheo_ky.Checked Then sFilter &= " AND Thoi_hoc Is Null AND (Thieu_thua<=0)"
                 ElseIf cmbHienThi.SelectedIndex = 2 Then
-                    If radTheo_ky.Checked Then sFilter &= " AND Thoi_hoc Is Null AND Thieu_thua>1"
+                    If radTheo_ky.Checked Then sFilter &= " AND Thoi_hoc Is Null AND Thieu_thua>0"
                 Else
                     sFilter = ""
                 End If
@@ -182,7 +182,8 @@ Public Class frmTongHopThuHocPhiTinChi
             hoc_lai = IIf(chkHoc_lai.Checked = True, 1, -1)
             loai_sv = IIf(chkNganh1.Checked = True, 0, -1)
             loai_sv = IIf(chkNganh2.Checked = True, 1, loai_sv)
-            ' dtFrom and dtTo are never assigned, so they go in as the default Date value.
+            ' The study dates have no pickers on this screen: no bound.
+            dtFrom = CDate("1/1/1990") : dtTo = CDate("1/1/9999")
             Dim dtTonghop As DataTable = tdl.TongHop_No_HocPhi_TinChi_TrongKy(ID_lop_list, _
                                                                                         hoc_ky, _
                                                                                         Nam_hoc, _
@@ -191,20 +192,7 @@ Public Class frmTongHopThuHocPhiTinChi
                                                                                         dtTu_ngay, dtDen_ngay, _
                                                                                         dtFrom, dtTo, hoc_lai, loai_sv)
 
-            ' The flag columns are added only when missing. Only the first and last rows are set
-            ' to True, and the rest stay null.
-            If dtTonghop.Rows.Count > 0 Then
-                If Not dtTonghop.Columns.Contains("Hoc_lai") Then dtTonghop.Columns.Add("Hoc_lai", GetType(Boolean))
-                If Not dtTonghop.Columns.Contains("Hoc_nganh2") Then dtTonghop.Columns.Add("Hoc_nganh2", GetType(Boolean))
-                If chkHoc_lai.Checked Then
-                    dtTonghop.DefaultView(0)("Hoc_lai") = True
-                    dtTonghop.DefaultView(dtTonghop.Rows.Count - 1)("Hoc_lai") = True
-                End If
-                If chkNganh2.Checked Then
-                    dtTonghop.DefaultView(0)("Hoc_nganh2") = True
-                    dtTonghop.DefaultView(dtTonghop.Rows.Count - 1)("Hoc_nganh2") = True
-                End If
-            End If
+            ' Retakes and majors are chosen in the query itself (hoc_lai, loai_sv).
             ' The new view replaces the old one, and LocSinhVien then reapplies the current
             ' display filter to it.
             grdViewTongHop.DataSource = dtTonghop.DefaultView

@@ -10,6 +10,12 @@ Public Class frmTongHopThuLePhi
     ''' </summary>
     Dim Loader As Boolean = False
     ''' <summary>
+    ''' The kind of the summary on the grid (True = one term), set when it is made. Filter, totals and prints
+    ''' read it rather than radTheo_ky, which the user may switch afterwards (a whole-course table has no
+    ''' Thieu_thua_cuoi_cung).
+    ''' </summary>
+    Dim mTheoKy As Boolean = True
+    ''' <summary>
     ''' Passed to ConvertToNumber to build the Hoten_Order key, so sorting by name depends on this
     ''' exact string. Changing its characters or their order changes that sort.
     ''' </summary>
@@ -422,9 +428,8 @@ Public Class frmTongHopThuLePhi
                 dtView.Table.Rows(i)("Hoten_Order") = ConvertToNumber(strUnicode, dtView.Table.Rows(i)("Ho_ten").ToString)
             Next
         End If
-        dtView.Sort = "Ma_sv"
-
-
+        ' Keeps the order that cmbOrder shows.
+        dtView.Sort = If(cmbOrder.SelectedIndex = 1, "Hoten_Order", "Ma_sv")
     End Sub
     ''' <summary>
     ''' Applies the display filter to the bound view and refreshes the total labels. It runs only
@@ -449,35 +454,35 @@ Public Class frmTongHopThuLePhi
                 If cmbHienThi.SelectedIndex = 0 Then
                     strFilter += " AND Thoi_hoc Is Null"
                 ElseIf cmbHienThi.SelectedIndex = 1 Then
-                    If radTheo_ky.Checked Then
+                    If mTheoKy Then
                         strFilter += " AND Thoi_hoc Is Null AND (Thieu_thua<=0 OR Thieu_thua_cuoi_cung<=0)"
                     End If
                 ElseIf cmbHienThi.SelectedIndex = 2 Then
-                    If radTheo_ky.Checked Then
+                    If mTheoKy Then
                         strFilter += " AND Thoi_hoc Is Null AND Thieu_thua>0"
                     End If
                 ElseIf cmbHienThi.SelectedIndex = 3 Then
-                    If radTheo_ky.Checked Then
+                    If mTheoKy Then
                         strFilter += " AND Thoi_hoc Is Null AND Thieu_thua_cuoi_cung<=0"
                     Else
                         strFilter += " AND Thoi_hoc Is Null AND Thieu_thua<=0"
                     End If
                 ElseIf cmbHienThi.SelectedIndex = 4 Then
-                    If radTheo_ky.Checked Then
+                    If mTheoKy Then
                         strFilter += " AND Thoi_hoc Is Null AND Thieu_thua_cuoi_cung>0"
                     Else
                         strFilter += " AND Thoi_hoc Is Null AND Thieu_thua>0"
                     End If
 
                 ElseIf cmbHienThi.SelectedIndex = 5 Then
-                    If radTheo_ky.Checked Then
+                    If mTheoKy Then
                         strFilter += " AND Thoi_hoc=1 AND Thieu_thua_cuoi_cung>0"
                     Else
                         strFilter += " AND Thoi_hoc=1 AND Thieu_thua>0"
                     End If
 
                 ElseIf cmbHienThi.SelectedIndex = 6 Then
-                    If radTheo_ky.Checked Then
+                    If mTheoKy Then
                         strFilter += " AND Thoi_hoc=1 AND Thieu_thua_cuoi_cung=0"
                     Else
                         strFilter += " AND Thoi_hoc=1 AND Thieu_thua=0"
@@ -512,7 +517,7 @@ Public Class frmTongHopThuLePhi
                     End If
                     ' Final-balance columns exist only in the per-term layout. In full-course mode
                     ' both final totals stay 0.
-                    If radTheo_ky.Checked Then
+                    If mTheoKy Then
                         If (IIf(dtView(i)("Thieu_thua_cuoi_cung").ToString = "", 0, dtView(i)("Thieu_thua_cuoi_cung")) > 0) Then
                             so_tien_con_lai_cuoi_cung += IIf(dtView(i)("Thieu_thua_cuoi_cung").ToString = "", 0, dtView(i)("Thieu_thua_cuoi_cung"))
                         Else
@@ -689,6 +694,7 @@ Public Class frmTongHopThuLePhi
                     dt = objData.TongHop_No_LePhi_ToanKhoa(ID_lop_list, lst, dtpTuNgay, dtpDenNgay)
                     FormatDataViewTheoToanKhoa()
                 End If
+                mTheoKy = radTheo_ky.Checked
 
                 ' This order matters. The view must be bound before ThemTruongSapXepTheoHoTen
                 ' reads it, and LocSinhVien needs the bound view and Loader to filter and total
@@ -722,7 +728,7 @@ Public Class frmTongHopThuLePhi
             frm.Tieu_de_mac_dinh = "Phòng Tài chính thông báo nợ học phí"
             ' [Thieu_thua] is left in the text for the SMS form. The deadline is five days from
             ' the moment the form opens.
-            frm.Noi_dung_mac_dinh = "Bạn đang còn nợi học phí với số tiền là [Thieu_thua], Bạn phải nộp trước ngày " & Now.AddDays(5).ToShortDateString
+            frm.Noi_dung_mac_dinh = "Bạn đang còn nợ học phí với số tiền là [Thieu_thua], Bạn phải nộp trước ngày " & Now.AddDays(5).ToShortDateString
             frm.UserName = gobjUser.UserName
             If dtView IsNot Nothing Then
                 ' The SMS form gets its own copy with the same filter, so nothing it does to that
@@ -879,11 +885,9 @@ Public Class frmTongHopThuLePhi
                 ReportCaption = Mid(ReportCaption, 1, ReportCaption.Length - 2)
             End If
             frm = New frmReportView
-            Dim dtView As DataView = grdViewTongHop.DataSource
-            ' This sorts the grid's own view, so the grid stays sorted by class after the report
-            ' closes.
-            dtView.Sort = "Ten_lop"
-            If radTheo_ky.Checked Then
+            ' A copy of the grid's view (same filter) sorted by class, so the grid keeps the order of cmbOrder.
+            Dim dtView As New DataView(CType(grdViewTongHop.DataSource, DataView).Table, CType(grdViewTongHop.DataSource, DataView).RowFilter, "Ten_lop", DataViewRowState.CurrentRows)
+            If mTheoKy Then
                 frm.ShowDialog("DanhSachTongHopHocPhiChiTietSinhVien", dtView, ReportName, ReportCaption, ReportTitleDonVi, "", False)
             Else
                 frm.ShowDialog("DanhSachTongHopHocPhiChiTietSinhVienToanKhoa", dtView, ReportName, ReportCaption, ReportTitleDonVi, "", False)
@@ -915,9 +919,9 @@ Public Class frmTongHopThuLePhi
                 ReportCaption = Mid(ReportCaption, 1, ReportCaption.Length - 2)
             End If
             frm = New frmReportView
-            Dim dtView As DataView = grdViewTongHop.DataSource
-            dtView.Sort = "Ten_lop"
-            If radTheo_ky.Checked Then
+            ' A copy of the grid's view (same filter) sorted by class, so the grid keeps the order of cmbOrder.
+            Dim dtView As New DataView(CType(grdViewTongHop.DataSource, DataView).Table, CType(grdViewTongHop.DataSource, DataView).RowFilter, "Ten_lop", DataViewRowState.CurrentRows)
+            If mTheoKy Then
                 frm.ShowDialog("DanhSachTongHopTheoLop", dtView, ReportName, ReportCaption, ReportTitleDonVi, "", False)
             Else
                 frm.ShowDialog("DanhSachTongHopTheoLopToanKhoa", dtView, ReportName, ReportCaption, ReportTitleDonVi, "", False)
@@ -943,7 +947,7 @@ Public Class frmTongHopThuLePhi
             If dtpTu_ngay.Checked Or dtpDen_ngay.Checked Then
                 ReportSubTitleDonVi = "Từ ngày " + dtpTu_ngay.Text + " đến ngày " + dtpDen_ngay.Text
             Else
-                If radTheo_ky.Checked Then
+                If mTheoKy Then
                     ReportSubTitleDonVi = "HỌC KỲ " + cmbHoc_ky.Text + " NĂM HỌC " + cmbNam_hoc.Text
                 Else
                     ReportSubTitleDonVi = "TOÀN KHÓA TÍNH ĐẾN NGÀY " & Now.ToShortDateString().ToString
@@ -976,7 +980,7 @@ Public Class frmTongHopThuLePhi
             If dtpTu_ngay.Checked Or dtpDen_ngay.Checked Then
                 ReportSubTitleDonVi = "Từ ngày " + dtpTu_ngay.Text + " đến ngày " + dtpDen_ngay.Text
             Else
-                If radTheo_ky.Checked Then
+                If mTheoKy Then
                     ReportSubTitleDonVi = "HỌC KỲ " + cmbHoc_ky.Text + " NĂM HỌC " + cmbNam_hoc.Text
                 Else
                     ReportSubTitleDonVi = "TOÀN KHÓA TÍNH ĐẾN NGÀY " & Now.ToShortDateString().ToString
