@@ -321,7 +321,8 @@ Public Class EInvoiceTests
         TestLogin.SignInAdmin(5216)
         EInvoiceData.Param("HoaDonDienTu_CongTy_TichHop", "ERP")
         Dim d As New EInvoiceData()
-        Dim a As Integer = d.Receipt(1500000, 0), b As Integer = d.Receipt(800000, 0)
+        ' The unticked receipt between the two (Chon 0, not NULL) must not stop the batch.
+        Dim a As Integer = d.Receipt(1500000, 0), skip As Integer = d.Receipt(500000, 0), b As Integer = d.Receipt(800000, 0)
         Using frm As New frmBienLaiThuHoaDonDienTuList, box As New MsgBoxCloser()
             d.List(frm, 0)
             EInvoiceData.Pick(frm, a)
@@ -335,6 +336,7 @@ Public Class EInvoiceTests
             Dim ra As DataRow = d.Stored(a)
             Assert.Equal({"Done", "Signed"}, {ra("InvoiceStatus"), ra("signStatus")})
             Assert.NotEqual(ra("invoiceNo"), d.Stored(b)("invoiceNo"))
+            Assert.Equal("", d.Stored(skip)("idTransaction"))
 
             d.List(frm, 1)
             EInvoiceData.Pick(frm, a, False)
