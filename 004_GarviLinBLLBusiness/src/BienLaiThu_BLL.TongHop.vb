@@ -35,4 +35,32 @@ Partial Public Class BienLaiThu_BLL
     Public Function Load_DanhMucLoaiThuChiLePhi_List() As DataTable
         Return New BienLaiThu_DAL().Load_DanhMucLoaiThuChiLePhi_List()
     End Function
+
+    ''' <summary>The term summary of every tuition item (Hoc_phi), all instalments, receipts of any date.</summary>
+    Public Function TongHop_No_HocPhi_TrongKy(ByVal ID_he As Integer, ByVal ID_lop_list As String, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String) As DataTable
+        Dim ids As String = "0"
+        For Each r As DataRow In Load_DanhMucLoaiThuChi_List().Select("Hoc_phi = True")
+            ids &= "," & r("ID_thu_chi").ToString()
+        Next
+        Return TongHop_No_LePhi_TrongKy(ID_he, ID_lop_list, Hoc_ky, Nam_hoc, 0, ids, New Date(1990, 1, 1), New Date(9999, 1, 1))
+    End Function
+
+    ''' <summary>
+    ''' Students whose tuition balance brought forward and balance of the term have opposite signs, with
+    ''' So_tien_doi_tru = the smaller of the two amounts (what the one settles of the other).
+    ''' </summary>
+    Public Function TongHop_DoiTru_HocPhi(ByVal ID_he As Integer, ByVal ID_lop_list As String, ByVal Hoc_ky As Integer, ByVal Nam_hoc As String) As DataTable
+        Dim dt As DataTable = TongHop_No_HocPhi_TrongKy(ID_he, ID_lop_list, Hoc_ky, Nam_hoc)
+        dt.Columns.Add("So_tien_doi_tru", GetType(Decimal))
+        For Each r As DataRow In dt.Select()
+            Dim truoc As Decimal = CDec(r("Thieu_thua_ky_truoc")), ky As Decimal = CDec(r("Thieu_thua"))
+            If Math.Sign(truoc) * Math.Sign(ky) < 0 Then
+                r("So_tien_doi_tru") = Math.Min(Math.Abs(truoc), Math.Abs(ky))
+            Else
+                r.Delete()
+            End If
+        Next
+        dt.AcceptChanges()
+        Return dt
+    End Function
 End Class

@@ -42,10 +42,11 @@ Public Class SummariesTests
                 DBHelper.P("@s", sv), DBHelper.P("@n", Nam_hoc), DBHelper.P("@t", tc), DBHelper.P("@p", phan_tram))
         End Sub
 
-        ''' <summary>A receipt (Thu_chi 1) or refund voucher (0) of term 1 with one line.</summary>
-        Public Sub Nop(ByVal sv As Integer, ByVal tc As Integer, ByVal so_tien As Long, Optional ByVal Thu_chi As Integer = 1, Optional ByVal ID_mon As Integer = 0)
-            Dim bl As Integer = DBHelper.ExecuteInsert("INSERT INTO svBienLaiThu (ID_sv, ID_lop, Hoc_ky, Nam_hoc, Ngay_thu, So_tien, Thu_chi) VALUES (@s, @l, 1, @n, NOW(), @m, @tc)",
-                DBHelper.P("@s", sv), DBHelper.P("@l", ID_lop), DBHelper.P("@n", Nam_hoc), DBHelper.P("@m", so_tien), DBHelper.P("@tc", Thu_chi))
+        ''' <summary>A receipt (Thu_chi 1) or refund voucher (0) with one line, of term 1 of this year unless told.</summary>
+        Public Sub Nop(ByVal sv As Integer, ByVal tc As Integer, ByVal so_tien As Long, Optional ByVal Thu_chi As Integer = 1, Optional ByVal ID_mon As Integer = 0,
+                       Optional ByVal ky As Integer = 1, Optional ByVal nh As String = Nothing)
+            Dim bl As Integer = DBHelper.ExecuteInsert("INSERT INTO svBienLaiThu (ID_sv, ID_lop, Hoc_ky, Nam_hoc, Ngay_thu, So_tien, Thu_chi) VALUES (@s, @l, @k, @n, NOW(), @m, @tc)",
+                DBHelper.P("@s", sv), DBHelper.P("@l", ID_lop), DBHelper.P("@k", ky), DBHelper.P("@n", If(nh, Nam_hoc)), DBHelper.P("@m", so_tien), DBHelper.P("@tc", Thu_chi))
             DBHelper.ExecuteNonQuery("INSERT INTO svBienLaiThuChiTiet (ID_bien_lai, ID_thu_chi, Dot, ID_mon, So_tien_thuc_nop) VALUES (@b, @t, 1, @mon, @m)",
                 DBHelper.P("@b", bl), DBHelper.P("@t", tc), DBHelper.P("@mon", ID_mon), DBHelper.P("@m", so_tien))
         End Sub
@@ -286,6 +287,38 @@ Public Class SummariesTests
             frm.chkHoc_lai.Checked = False
             frm.chkNganh2.Checked = True
             Assert.Equal("L" & d.Tag, dv.Cast(Of DataRowView).Single()("Ky_hieu"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HocPhi_TermSummaryAndOffsets()
+        Dim d As New Du_lieu
+        Dim hp As Integer = d.Khoan("Học phí NC", True)
+        Dim a As Integer = d.SinhVien("Hai", ""), b As Integer = d.SinhVien("Hoa", "")
+        ' Hai paid 300,000 too much last year and owes 500,000 this term, of which he paid 200,000.
+        d.PhaiNop(a, hp, 1000000, 2, d.Nam_truoc)
+        d.Nop(a, hp, 1300000, ky:=2, nh:=d.Nam_truoc)
+        d.PhaiNop(a, hp, 500000) : d.Nop(a, hp, 200000)
+        d.PhaiNop(b, hp, 500000) : d.Nop(b, hp, 500000)
+        Using frm As New frmTongHopThuHocPhi
+            d.Mo(frm, frm.HeKhoaKhoaLop1, frm.cmbHoc_ky, frm.cmbNam_hoc)
+            Using New MsgBoxCloser()
+                frm.cmdTongHop.PerformClick()
+            End Using
+            Dim dv As DataView = frm.grdViewTongHop.DataSource
+            Assert.Equal({-300000D, 500000D, 200000D, 300000D, 0D}, {"Thieu_thua_ky_truoc", "so_tien_nop", "So_tien_da_nop", "Thieu_thua", "Thieu_thua_cuoi_cung"}.Select(Function(c) CDec(Row(dv, "Hai" & d.Tag)(c))))
+            frm.cmbHienThi.SelectedIndex = 2
+            Assert.Equal({"Hai" & d.Tag, "Hoa" & d.Tag}, Ma(dv))
+            Assert.Contains("Phải nộp: 1,000,000", frm.lblTong.Text)
+        End Using
+        Using frm As New frmTongHopDoiTruHocPhi
+            d.Mo(frm, frm.HeKhoaKhoaLop1, frm.cmbHoc_ky, frm.cmbNam_hoc)
+            Using New MsgBoxCloser()
+                frm.cmdTongHop.PerformClick()
+            End Using
+            Dim dv As DataView = frm.grdViewTongHop.DataSource
+            Assert.Equal({"Hai" & d.Tag}, Ma(dv))
+            Assert.Equal(300000D, CDec(dv(0)("So_tien_doi_tru")))
         End Using
     End Sub
 End Class
