@@ -83,6 +83,7 @@ R = {
     "ThongTinTaiChinhSinhVienBienLai": ("Hoc_ky Nam_hoc So_phieu Ngay_thu Nguoi_thu Ten_thu_chi So_tien_thuc_nop ThuCheck ChiCheck", {"land": 1}),
     "ThongTinTaiChinhSinhVienHoTroHP": ("Hoc_ky Nam_hoc So_tin_chi_ho_tro Ten_thu_chi So_tien", {}),
     "ThongTinTaiChinhSinhVienHoTroSHP": ("Thang Hoc_ky Nam_hoc Ten_thu_chi So_tien", {}),
+    "TongHopThongTinHoTro": ("Ma_sv Ho_ten Ten_lop So_tin_chi_ho_tro So_tien_ho_tro_hoc_phi So_thang_ho_tro So_tien_ho_tro_sinh_hoat_phi So_tien_ho_tro", {"land": 1}),
 }
 
 LABEL = {

@@ -112,6 +112,9 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
         Add_Thang(cmbDen_thang)
         Load_danh_muc_loai_chi_tieu()
         Load_danh_muc_tinh()
+        ' No category or province chosen = every one (Delete clears a choice again).
+        cmbID_loai_chi_tieu.SelectedIndex = -1
+        cmbID_tinh_dau_thau.SelectedIndex = -1
         SetUpDataGridView(grdViewDanhSachHoTroSHP)
         cmbHienThi.SelectedIndex = 0
         ' Tuy bien theo don vi su dung
@@ -183,9 +186,10 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
     End Sub
 
     ''' <summary>
-    ''' There is no Handles clause here; the list loader calls it directly with Nothing arguments.
+    ''' Filters by status, category and province: run by the list loader and, joined here ([12/15]), by
+    ''' changes of those three combos (no combo cmbThang exists).
     ''' </summary>
-    Private Sub cmbThang_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbThang_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbHienThi.SelectedIndexChanged, cmbID_loai_chi_tieu.SelectedIndexChanged, cmbID_tinh_dau_thau.SelectedIndexChanged
         Try
             If Loader AndAlso grdViewDanhSachHoTroSHP.DataSource IsNot Nothing Then
                 Dim dvDanhSach As DataView = grdViewDanhSachHoTroSHP.DataSource
@@ -314,6 +318,12 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
             Dim dvDanhSach As DataView = grdViewDanhSachHoTroSHP.DataSource
             sSv = "Xóa hỗ trợ sinh hoạt phí gồm những sinh viên sau: "
             Temp = 0
+            ' As in cmdAdd: without a term, a year and a month range nothing would be removed.
+            If Not (cmbTu_thang.SelectedIndex >= 0 And cmbDen_thang.SelectedIndex >= 0 AndAlso cmbTu_thang.SelectedValue <= cmbDen_thang.SelectedValue _
+                    And cmbHoc_ky.SelectedIndex >= 0 And cmbNam_hoc.Text <> "") Then
+                Thongbao("Bạn phải chọn học kỳ, năm học, từ tháng, đến tháng để xóa hỗ trợ sinh hoạt phí !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
+            End If
             Cursor = Cursors.WaitCursor
             ' commit end edit
             grdViewDanhSachHoTroSHP.CommitEdit(DataGridViewDataErrorContexts.Commit)

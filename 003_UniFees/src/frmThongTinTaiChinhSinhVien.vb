@@ -65,8 +65,8 @@ Public Class frmThongTinTaiChinhSinhVien
             tbTongHopThuNop.RowFilter = "Khoan_thu_ktx=0"
         End If
 
-        ' Integer totals: a sum past Integer.MaxValue raises OverflowException.
-        Dim TongPhaiNop, TongMienGiam, TongHoTroHP, TongConPhaiNop, TongDaNop, TongHoanTra, TongThuaThieu As Integer
+        ' Decimal totals ([12/15]; they were Integer, which rounded and overflowed past Integer.MaxValue).
+        Dim TongPhaiNop, TongMienGiam, TongHoTroHP, TongConPhaiNop, TongDaNop, TongHoanTra, TongThuaThieu As Decimal
         ' Totals are summed over the filtered view, so for "PELVILIO" only rows with
         ' Khoan_thu_ktx=0 count, matching what the grids show. Blank cells (DBNull gives "" from
         ' ToString) are skipped rather than added.
@@ -221,9 +221,12 @@ Public Class frmThongTinTaiChinhSinhVien
             Noi_dung = "BÁO CÁO TỔNG HỢP TÀI CHÍNH SINH VIÊN"
             'Lấy dữ liệu để in báo cáo
 
+            ' Before any student is loaded the grids have no data ([12/15]: said plainly, not as a NullReference).
+            If grdViewTongHop.DataSource Is Nothing Then
+                Thongbao("Không có dữ liệu !", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
+            End If
             Dim frmRpPreview As frmReportView = New frmReportView
-            ' Before any student is loaded these are Nothing, and the first .Table access throws.
-            ' The Catch below shows that message.
             Dim tbChiTiet As DataView = CType(grdViewKhoanThu.DataSource, DataView)
             Dim tbBienLai As DataView = CType(grdViewBienLai.DataSource, DataView)
             Dim tbTongHop As DataView = CType(grdViewTongHop.DataSource, DataView)

@@ -573,3 +573,36 @@ CREATE TABLE svHoaDonDienTuViettelCauHinh (
   sellerBankAccount VARCHAR(50) NOT NULL DEFAULT '',
   Supplier VARCHAR(20) NOT NULL DEFAULT ''
 );
+
+-- [12/15] student finances and support: living-cost support categories (svLoaiChiTieu) and provinces (svTinh);
+-- the students approved for living-cost support per term (svDanhSachDuyetHoTroSinhHoatPhi, Trang_thai 1 = approved,
+-- ID_tinh_dau_thau = province); the amount given per student and month of a term (svDanhSachHoTroSinhHoatPhi).
+-- Tuition support is the top-up So_tien_bu_kinh_phi of svDanhSachKhoanNopTinChi.
+CREATE TABLE svLoaiChiTieu (
+  ID_loai_chi_tieu INT AUTO_INCREMENT PRIMARY KEY,
+  Ten_loai_chi_tieu VARCHAR(200) NOT NULL
+);
+CREATE TABLE svTinh (
+  ID_tinh INT AUTO_INCREMENT PRIMARY KEY,
+  Ten_tinh VARCHAR(100) NOT NULL
+);
+CREATE TABLE svDanhSachDuyetHoTroSinhHoatPhi (
+  ID_sv INT NOT NULL,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  ID_loai_chi_tieu INT NOT NULL DEFAULT 0,
+  ID_tinh_dau_thau INT NOT NULL DEFAULT 0,
+  So_tin_chi_dk DECIMAL(5,1) NOT NULL DEFAULT 0,
+  Trang_thai INT NOT NULL DEFAULT 0,
+  Nguoi_duyet VARCHAR(100) NOT NULL DEFAULT '',
+  Ngay_duyet DATETIME NULL,
+  PRIMARY KEY (ID_sv, Hoc_ky, Nam_hoc)
+);
+CREATE TABLE svDanhSachHoTroSinhHoatPhi (
+  ID_sv INT NOT NULL,
+  Hoc_ky INT NOT NULL,
+  Nam_hoc VARCHAR(20) NOT NULL,
+  Thang INT NOT NULL,
+  So_tien_sinh_hoat_phi BIGINT NOT NULL DEFAULT 0,
+  PRIMARY KEY (ID_sv, Hoc_ky, Nam_hoc, Thang)
+);
