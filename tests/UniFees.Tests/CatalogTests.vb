@@ -220,6 +220,8 @@ Public Class CatalogTests
     <Fact>
     Public Sub frmDMDoiTuongHocPhi_AddsEditsDeletes_AndKeepsACategoryInUse()
         TestLogin.SignInAdmin(543)
+        ' Other tests assign literal category ids (4, 7, 9) without a category row: keep the new id clear of them.
+        DBHelper.ExecuteNonQuery("ALTER TABLE svDoiTuongHocPhi AUTO_INCREMENT = 100000")
         Dim id As Integer
         Using frm As New GarviLin.Catalogue.frmDMDoiTuongHocPhi, box As New MsgBoxCloser()
             frm.Show()
