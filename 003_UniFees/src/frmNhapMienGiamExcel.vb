@@ -205,17 +205,20 @@ Public Class frmNhapMienGiamExcel
                 ods.Hoc_ky = cmbHoc_ky.SelectedValue
                 ods.Nam_hoc = cmbNam_hoc.Text
                 ods.ID_thu_chi = cmbKhoan_thu.SelectedValue
+                Dim bSo_tien As Boolean = False, bPhan_tram As Boolean = False
 
                 If cmbCot_sotien.SelectedIndex >= 0 Then
                     ' A value is taken only if it is numeric and its text is not "0". Otherwise
                     ' the property keeps its default.
                     If IsNumeric(dt.Rows(i)(cmbCot_sotien.SelectedIndex).ToString) And dt.Rows(i)(cmbCot_sotien.SelectedIndex).ToString <> "0" Then
                         ods.So_tien_mien_giam = dt.Rows(i)(cmbCot_sotien.SelectedIndex)
+                        bSo_tien = True
                     End If
                 End If
                 If cmbCot_phantram.SelectedIndex >= 0 Then
                     If IsNumeric(dt.Rows(i)(cmbCot_phantram.SelectedIndex).ToString) And dt.Rows(i)(cmbCot_phantram.SelectedIndex).ToString <> "0" Then
                         ods.Phan_tram_mien_giam = dt.Rows(i)(cmbCot_phantram.SelectedIndex)
+                        bPhan_tram = True
                     End If
                 End If
                 ' Rows with neither a positive amount nor a positive percentage are skipped. A
@@ -225,6 +228,15 @@ Public Class frmNhapMienGiamExcel
                     ' updates that record instead of adding a second one. Only newly inserted
                     ' codes are added to the log note.
                     If oDS_miengiam.CheckExist_svDanhSachMienGiamHocPhi(ods.ID_sv, ods.Hoc_ky, ods.Nam_hoc, ods.ID_thu_chi) = True Then
+                        ' What the sheet does not give (no column, blank or 0) keeps its stored value;
+                        ' the note is kept too.
+                        Dim dvDa_luu As DataView = oDS_miengiam.Load_DanhSachMienGiamHocPhi_List(ods.Hoc_ky, ods.Nam_hoc, ods.ID_thu_chi, ods.ID_lop.ToString).DefaultView
+                        dvDa_luu.RowFilter = "ID_sv=" & ods.ID_sv
+                        If dvDa_luu.Count > 0 Then
+                            If Not bSo_tien Then ods.So_tien_mien_giam = dvDa_luu(0)("So_tien_mien_giam")
+                            If Not bPhan_tram Then ods.Phan_tram_mien_giam = dvDa_luu(0)("Phan_tram_mien_giam")
+                            ods.Ghi_chu_mien_giam = dvDa_luu(0)("Ghi_chu_mien_giam").ToString
+                        End If
                         oDS_miengiam.Update_DanhSachMienGiamHocPhi(ods, ods.ID_sv, ods.Hoc_ky, ods.Nam_hoc, ods.ID_thu_chi)
                     Else
                         oDS_miengiam.Insert_DanhSachMienGiamHocPhi(ods)

@@ -143,6 +143,9 @@ Public Class ListsTests
         Try
             Using frm As New frmNhapMienGiamExcel, box As New MsgBoxCloser()
                 frm.Show()
+                ' A stored exemption keeps what the sheet does not give (its amount and note).
+                Call New DanhSachMienGiamHocPhi_BLL().Insert_DanhSachMienGiamHocPhi(New DanhSachMienGiamHocPhi With {.ID_sv = sv(1), .ID_lop = lop, .Hoc_ky = 1,
+                    .Nam_hoc = frm.cmbNam_hoc.Text, .ID_thu_chi = thu_chi, .So_tien_mien_giam = 200000, .Phan_tram_mien_giam = 10, .Ghi_chu_mien_giam = "Giữ"})
                 Mo_tep(frm, path, frm.cmbChonFile)
                 Assert.Equal("4", frm.txtSo_sv.Text)
                 frm.cmbCot_ma.SelectedIndex = 1 : frm.cmbCot_sotien.SelectedIndex = 2 : frm.cmbCot_phantram.SelectedIndex = 3
@@ -158,8 +161,9 @@ Public Class ListsTests
         End Try
         Dim dt As DataTable = New DanhSachMienGiamHocPhi_BLL().Load_DanhSachMienGiamHocPhi_List(1, nam, thu_chi, lop.ToString)
         Assert.Equal({sv(0), sv(1)}, Cot(dt))
-        Assert.Equal({1500000, 0}, Cot(dt, "So_tien_mien_giam"))
+        Assert.Equal({1500000, 200000}, Cot(dt, "So_tien_mien_giam"))
         Assert.Equal({0, 30}, Cot(dt, "Phan_tram_mien_giam"))
+        Assert.Equal("Giữ", dt.Rows(1)("Ghi_chu_mien_giam"))
         Assert.Equal(0L, CLng(DBHelper.ExecuteScalar("SELECT COUNT(*) FROM svDanhSachMienGiamHocPhi WHERE ID_sv=0 AND ID_thu_chi=@t", DBHelper.P("@t", thu_chi))))
     End Sub
 
