@@ -120,7 +120,7 @@ Partial Class frmMain
         '
         resources.ApplyResources(Me.mnuUniSoft, "mnuUniSoft")
         Me.mnuUniSoft.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.mnuUniSoft.Image = Global.UniFees.My.Resources.Resources.LogoUnisoft
+        Me.mnuUniSoft.Image = Global.UniFees.My.Resources.Resources.LogoEvrenia
         Me.mnuUniSoft.Name = "mnuUniSoft"
         Me.mnuUniSoft.Padding = New System.Windows.Forms.Padding(0)
         '
