@@ -99,7 +99,7 @@ Public Class frmMain
                 tvHocPhi.Nodes(k).Tag = gobjUser.Quyen.Quyen(i).ID_quyen
                 tvHocPhi.Nodes(k).ImageIndex = j
                 tvHocPhi.Nodes(k).SelectedImageIndex = j
-                mnuHocPhi.DropDownItems.Add(gobjUser.Quyen.Quyen(i).Ten_quyen, Me.imgFees.Images.Item(k), AddressOf mnuChuc_nang_Click)
+                mnuHocPhi.DropDownItems.Add(gobjUser.Quyen.Quyen(i).Ten_quyen, Me.imgFees.Images.Item(j), AddressOf mnuChuc_nang_Click)
                 mnuHocPhi.DropDownItems(k).Tag = gobjUser.Quyen.Quyen(i).ID_quyen
                 If j < imgFees.Images.Count - 1 Then j = j + 1
                 k = k + 1
