@@ -278,6 +278,7 @@ Public Class frmTongHopThuHocPhiMonTinChi
             frm.ShowDialog("DanhSachTongHopHocPhiChiTietSinhVienMonTinChi", dv_in, tieu_de, ten_bao_cao, ngay_thang, "", False)
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -305,6 +306,7 @@ Public Class frmTongHopThuHocPhiMonTinChi
             frm.ShowDialog("DanhSachTongHopHocPhiChiTietSinhVienMonTinChiChuyenNganh", dv_in, tieu_de, ten_bao_cao, ngay_thang, "", False)
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -331,6 +333,7 @@ Public Class frmTongHopThuHocPhiMonTinChi
             frm.ShowDialog("DanhSachTongHopTheoMonTinChi", dv_in, tieu_de, ten_bao_cao, ngay_thang, "", False)
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub

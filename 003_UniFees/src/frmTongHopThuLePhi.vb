@@ -945,7 +945,8 @@ Public Class frmTongHopThuLePhi
             ' If either date is checked the subtitle shows a date range, and it uses the Text of
             ' both pickers.
             If dtpTu_ngay.Checked Or dtpDen_ngay.Checked Then
-                ReportSubTitleDonVi = "Từ ngày " + dtpTu_ngay.Text + " đến ngày " + dtpDen_ngay.Text
+                ' Only the ticked dates are named.
+                ReportSubTitleDonVi = Trim(If(dtpTu_ngay.Checked, "Từ ngày " + dtpTu_ngay.Text, "") + If(dtpDen_ngay.Checked, " đến ngày " + dtpDen_ngay.Text, ""))
             Else
                 If mTheoKy Then
                     ReportSubTitleDonVi = "HỌC KỲ " + cmbHoc_ky.Text + " NĂM HỌC " + cmbNam_hoc.Text
@@ -978,7 +979,8 @@ Public Class frmTongHopThuLePhi
 
             ReportName = "BẢNG TỔNG HỢP TÌNH HÌNH THU NỘP LỆ PHÍ "
             If dtpTu_ngay.Checked Or dtpDen_ngay.Checked Then
-                ReportSubTitleDonVi = "Từ ngày " + dtpTu_ngay.Text + " đến ngày " + dtpDen_ngay.Text
+                ' Only the ticked dates are named.
+                ReportSubTitleDonVi = Trim(If(dtpTu_ngay.Checked, "Từ ngày " + dtpTu_ngay.Text, "") + If(dtpDen_ngay.Checked, " đến ngày " + dtpDen_ngay.Text, ""))
             Else
                 If mTheoKy Then
                     ReportSubTitleDonVi = "HỌC KỲ " + cmbHoc_ky.Text + " NĂM HỌC " + cmbNam_hoc.Text

@@ -197,6 +197,12 @@ Public Class SummariesTests
                 Dim second As String = CType(frm.grdViewTongHop.DataSource, DataView)(1)("Ho_ten").ToString()
                 Assert.Contains(second, pages(1))
                 Assert.Equal("Hoten_Order", CType(frm.grdViewTongHop.DataSource, DataView).Sort)
+                ' All shown, printed straight to the printer (no preview).
+                Using box As New MsgBoxCloser()
+                    frm.cmdPrintHoanThanhToanBo.PerformClick()
+                    Assert.Equal("Đã in giấy xác nhận cho 2 sinh viên thành công !", box.LastText)
+                    Assert.Empty(box.Dialogs)
+                End Using
             End Using
         Finally
             mdlCommon.gDon_vi_su_dung = saved
