@@ -128,6 +128,11 @@ Public Class SummariesTests
             Assert.Equal({700000D, 800000D, 100000D, 0D}, {"so_tien_nop", "So_tien_da_nop", "So_tien_tra_lai", "Thieu_thua"}.Select(Function(c) CDec(b(c))))
             Assert.Equal({"1,100,000", "1,100,000", "100,000", "2"}, {frm.lblSo_tien_phai_thu.Text, frm.lblSo_tien_da_thu.Text, frm.lblSo_tien_con_lai.Text, frm.lblSo_SV.Text})
             Assert.Equal("Hoten_Order", dv.Sort)   ' the order the combo shows
+            Using box As New MsgBoxCloser()
+                frm.cmdViewChiTiet.PerformClick()   ' the student's financial record
+                Assert.Equal({"frmThongTinTaiChinhSinhVien"}, box.Dialogs)
+                Assert.Equal(0, box.Count)
+            End Using
             frm.cmbHienThi.SelectedIndex = 2   ' still owing this term
             Assert.Equal({sv(0)}, Ma(dv))
             frm.cmbHienThi.SelectedIndex = 0
