@@ -127,10 +127,12 @@ Public Class frmHopDongDaoTaoChungTu
     End Sub
     Private Sub cmdPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
         Try
-
+            If mID_CT <= 0 Then
+                Call Thongbao("Bạn phải lưu chứng từ trước khi in !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+                Exit Sub
+            End If
             Dim myForm As New frmReportView
             Dim objBLL As New HopDongDaoTaoThanhToan_BLL
-            ' Loads by mID_CT, so a new voucher has nothing to print until it is saved.
             Dim tb As DataTable = objBLL.Load_HopDongDaoTaoThanhToanChungTu_List(mID_CT)
             'Ma số thuế
             Dim obj_ThamSo As New ThamSoHeThong_BLL

@@ -150,8 +150,10 @@ Public Class HopDongDaoTaoTests
                          c.txtSo_chung_tu.Text = "PT" & tien
                          c.txtNguoi_nop.Text = "Trần Thị Bình"
                          c.txtSo_tien.Text = tien
+                         c.cmdPrint.PerformClick()
                          c.cmdSave.PerformClick()
                      End Sub, box)
+                Assert.Equal({"Bạn phải lưu chứng từ trước khi in !", "Đã cập nhật thành công !"}, box.Texts.ToArray())
             Next
             frm.cmdLietKeHopDong.PerformClick()
             Chon_hop_dong(frm, soHD)
