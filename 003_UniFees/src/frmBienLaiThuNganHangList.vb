@@ -144,7 +144,7 @@ Public Class frmBienLaiThuNganHangList
     Private Function ConvertDateSearch(ByVal d As Date) As String
         Dim str As String
         ' Builds yyyyMMdd with zero padding. For example, 5 March 2024 gives "20240305".
-        str = Year(d).ToString & IIf(Month(d).ToString.Length = 1, "0" & Month(d).ToString, Month(d).ToString) & IIf(Day(d).ToString.Length = 1, "0" & Day(d).ToString, Day(d).ToString)
+        str = Year(d).ToString & IIf(Month(d).ToString.Length = 1, "0" & Month(d).ToString, Month(d).ToString) & IIf(DateAndTime.Day(d).ToString.Length = 1, "0" & DateAndTime.Day(d).ToString, DateAndTime.Day(d).ToString)
         Return str
     End Function
 
@@ -177,7 +177,7 @@ Public Class frmBienLaiThuNganHangList
         End If
     End Sub
 
-    Private Sub HeKhoaKhoaLop1_TreeNodeSelected_()
+    Private Sub HeKhoaKhoaLop1_TreeNodeSelected_() Handles HeKhoaKhoaLop1.HeKhoaKhoaChuyenNganhLop_Selected_
         Try
 
             If Loader = True Then
@@ -210,6 +210,8 @@ Public Class frmBienLaiThuNganHangList
                 Dim LyDo As String
                 ' Single quotes are doubled, and the reason is trimmed and cut to 100 characters.
                 LyDo = InputBox("Bạn hãy nhập lý do huỷ phiếu:", "Lý do huỷ phiếu", "").Replace("'", "''").Trim
+                ' No reason (the box dismissed) cancels nothing.
+                If LyDo = "" Then Exit Sub
                 If LyDo <> "" Then
                     If LyDo.Length > 100 Then
                         LyDo = Mid(LyDo, 1, 100)
@@ -226,6 +228,7 @@ Public Class frmBienLaiThuNganHangList
                 ' The log records the receipt's So_phieu, not its ID.
                 strLog = "Hủy biên lai, số phiếu: " + dv(grdViewBienLai.CurrentRow.Index)("So_phieu").ToString()
                 mdlCommon.SaveLog(mdlEnumNConst.LoaiSuKien.Xoa, strLog)
+                Load_BienLai()
             End If
 
         Catch ex As Exception
@@ -299,7 +302,9 @@ Public Class frmBienLaiThuNganHangList
             Dim ID_bien_lai As Integer = -1
             Dim dv As DataView = CType(grdViewBienLai.DataSource, DataView)
             Dim ID_sv As Integer
-            Dim Loai_thu, Thu_chi As Boolean
+            ' Loai_thu is the receipt kind (0..8), not a flag.
+            Dim Loai_thu As Integer
+            Dim Thu_chi As Boolean
             Dim Nhap_hoc As Boolean
             If grdViewBienLai.CurrentRow Is Nothing = False Then
                 ID_bien_lai = dv(grdViewBienLai.CurrentRow.Index)("ID_bien_lai")
@@ -361,7 +366,8 @@ Public Class frmBienLaiThuNganHangList
             ' Checked rows get consecutive numbers in view order. For example, a start of 120 with
             ' three rows checked gives 120, 121 and 122.
             For i As Integer = 0 To dv.Count - 1
-                If dv(i)("Chon") Then
+                ' Rows never ticked hold DBNull in Chon.
+                If Not IsDBNull(dv(i)("Chon")) AndAlso CBool(dv(i)("Chon")) Then
 
                     ' Each number is saved before its receipt prints. If a print throws, the loop
                     ' stops, but earlier rows keep their saved numbers.

@@ -1,4 +1,4 @@
-Imports GarviLin.UniLibrary
+﻿Imports GarviLin.UniLibrary
 Imports GarviLin.BLL.Business
 Imports GarviLin.Entity.Entity
 Public Class frmNhapBienLaiExcel
@@ -191,6 +191,8 @@ Public Class frmNhapBienLaiExcel
             Me.Cursor = Cursors.WaitCursor
 
             dtKhoanThu = CapNhatIDSinhVien(dtKhoanThu)
+            Dim khoan As DataRowView = CType(cmbKhoan_thu.SelectedItem, DataRowView)
+            Dim Loai_thu As Integer = If(CBool(khoan("Hoc_phi")), 1, If(CBool(khoan("Kinh_phi_DT")), 3, 2))
 
             ' Rows are walked from the end because a saved row is deleted inside the loop, and
             ' going backwards keeps the indexes of the rows still to visit valid.
@@ -277,6 +279,8 @@ Public Class frmNhapBienLaiExcel
                         objBienLai.Gian_thu = 1
                     End If
                     objBienLai.Username = mdlCommon.gobjUser.UserName
+                    ' The receipt kind follows the fee item: 1 tuition, 3 training fund, 2 other fees.
+                    objBienLai.Loai_thu = Loai_thu
                     'Ngay_thu tu Den
                     If (mTu_ngay > objBienLai.Ngay_thu) Then
                         mTu_ngay = objBienLai.Ngay_thu
@@ -285,8 +289,6 @@ Public Class frmNhapBienLaiExcel
                     If (mDen_ngay < objBienLai.Ngay_thu) Then
                         mDen_ngay = objBienLai.Ngay_thu
                     End If
-
-                    objBienLai.Username = mdlCommon.gobjUser.FullName
 
                     ' The receipt is matched on student, term, year, round, collection count,
                     ' receipt/refund type and Loai_thu. The fee line is then matched on receipt,
@@ -364,12 +366,12 @@ Public Class frmNhapBienLaiExcel
 
                         objBienLaiThuBLL.Insert_BienLaiThuChiTiet(obj)
 
-                        ' Only rows that were written are removed. After AcceptChanges the grid
-                        ' keeps the rows that were not imported: no student found, zero or
-                        ' non-numeric amount, or an existing fee line left alone because overwrite
-                        ' was off.
-                        If update Then dtKhoanThu.Rows(i).Delete()
                     End If
+                    ' Only rows that were written (overwritten ones too) are removed. After
+                    ' AcceptChanges the grid keeps the rows that were not imported: no student
+                    ' found, zero or non-numeric amount, or an existing fee line left alone
+                    ' because overwrite was off.
+                    If update Then dtKhoanThu.Rows(i).Delete()
                 End If
             Next
             dtKhoanThu.AcceptChanges()
@@ -479,8 +481,8 @@ Public Class frmNhapBienLaiExcel
 
     Private Sub Load_DanhMucLoaiThuChi_List()
         Try
-            Dim objDsMienGiamBLL As New DanhSachMienGiamHocPhi_BLL
-            Dim dt As DataTable = objDsMienGiamBLL.Load_DanhMucLoaiThuChi_List()
+            ' The receipts' own list: it carries the Hoc_phi / Kinh_phi_DT flags that set Loai_thu.
+            Dim dt As DataTable = New BienLaiThu_BLL().Load_DanhMucLoaiThuChi_List()
             FillCombo(cmbKhoan_thu, dt)
             If cmbKhoan_thu.Items.Count > 0 Then cmbKhoan_thu.SelectedIndex = 0
         Catch ex As Exception
