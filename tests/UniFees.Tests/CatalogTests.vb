@@ -248,4 +248,29 @@ Public Class CatalogTests
         End Using
         Assert.Null(Gia_tri("SELECT 1 FROM svNganHangThanhToanOnline WHERE ID_ngan_hang=@i", DBHelper.P("@i", id)))
     End Sub
+    <Fact>
+    Public Sub frmDMMucHocPhiTinChiHocPhan_SavesCourseRates_DeletesABlankOne_AndCopiesToTheNextTerm()
+        TestLogin.SignInAdmin(547)
+        Dim h As Integer = He(), dt As Integer = DoiTuong()
+        Dim mon As Integer = Them("INSERT INTO svMonHoc (Ky_hieu, Ten_mon, So_tin_chi) VALUES (@k, 'Giải tích', 3)", DBHelper.P("@k", "GT" & Tag))
+        Dim Dem As Func(Of Integer, Integer) = Function(hk) CInt(DBHelper.ExecuteScalar("SELECT COUNT(*) FROM svMucHocPhiTinChiHocPhan WHERE ID_he=@h AND ID_mon=@m AND Hoc_ky=@hk AND So_tien=420000",
+                                                    DBHelper.P("@h", h), DBHelper.P("@m", mon), DBHelper.P("@hk", hk)))
+        Using frm As New frmDMMucHocPhiTinChiHocPhan, box As New MsgBoxCloser()
+            frm.Show()
+            frm.cmbHoc_ky.SelectedValue = 1
+            frm.cmbID_he.SelectedValue = h
+            frm.cmbDoi_tuong_hoc_phi.SelectedValue = dt
+            Dim r As DataRowView = CType(frm.grdDonGiaHocPhan.DataSource, DataView).Cast(Of DataRowView).Single(Function(x) CInt(x("ID_mon")) = mon)
+            r("So_tien") = 420000
+            frm.cmdSave.PerformClick()
+            Assert.Contains("thành công", box.LastText)
+            Assert.Equal(1, Dem(1))
+            frm.cmdCopy.PerformClick()
+            Assert.Equal(1, Dem(2))
+            r = CType(frm.grdDonGiaHocPhan.DataSource, DataView).Cast(Of DataRowView).Single(Function(x) CInt(x("ID_mon")) = mon)
+            r("So_tien") = DBNull.Value
+            frm.cmdSave.PerformClick()
+            Assert.Equal(0, Dem(1))
+        End Using
+    End Sub
 End Class
