@@ -4,8 +4,6 @@ Imports GarviLin.Entity.Entity
 
 ''' <summary>A class, a student, fee items and amounts due made for one test.</summary>
 Friend Class ReceiptData
-    ''' <summary>Skip reason until [6/15] lands the fee items (svLoaiThuChi) and series start numbers (svBienLaiThuSoPhieu).</summary>
-    Public Const CanDanhMuc As String = "needs svLoaiThuChi and svBienLaiThuSoPhieu of [6/15]"
     Public ReadOnly Tag As String = Guid.NewGuid().ToString("N").Substring(0, 8)
     Public ReadOnly Nam_hoc As String = "2025-2026"
     Public ID_lop, ID_sv, HocPhi, LePhi, KinhPhi, HocLai, ID_mon As Integer
@@ -73,7 +71,7 @@ Friend Class ReceiptData
 End Class
 
 Public Class ReceiptsTests
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub TuitionReceipt_ForPartOfTheDues_IsListedWithItsTotalAndLeavesTheRest()
         Dim d As New ReceiptData
         d.Due(d.HocPhi, 5000000)
@@ -103,7 +101,7 @@ Public Class ReceiptsTests
         Assert.Equal(-2500000D, CDec(hp("So_tien_thieu_thua")))
     End Sub
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub CancelledReceipt_StaysWithItsReason_AndNoLongerCountsAsPaid()
         Dim d As New ReceiptData
         d.Due(d.LePhi, 300000)
@@ -120,7 +118,7 @@ Public Class ReceiptsTests
         Assert.False(bll.Check_khoan_thu(d.ID_sv, d.LePhi, 1, d.Nam_hoc, 1))
     End Sub
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub ReceiptKinds_ListOnlyTheirOwnDues()
         Dim d As New ReceiptData
         d.Due(d.HocPhi, 1000)
@@ -140,7 +138,7 @@ Public Class ReceiptsTests
         Assert.Contains("Toán " & d.Tag, hl.Rows(0)("Ten_thu_chi").ToString())
     End Sub
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub RefundVoucher_IsCountedAsRefunded()
         Dim d As New ReceiptData
         d.Due(d.HocPhi, 1000000)
@@ -154,7 +152,7 @@ Public Class ReceiptsTests
         Assert.False(CBool(d.ListRow(id)("Thu_chi")))
     End Sub
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub ApprovedReceipts_AreMarked()
         Dim d As New ReceiptData
         Dim id As Integer = d.Pay(2, 1, ReceiptData.Amt(d.LePhi, 100))
@@ -164,7 +162,7 @@ Public Class ReceiptsTests
         Assert.True(CBool(d.ListRow(id)("Duyet_phieu")))
     End Sub
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub ReceiptNumbers_FollowTheSeriesAndTheUsersStartNumber()
         Dim d As New ReceiptData
         Dim bll As New BienLaiThu_BLL
@@ -180,7 +178,7 @@ Public Class ReceiptsTests
         Assert.Equal("1", bll.getSo_phieu_thu("BL" & d.Tag, 0, 1, True, "", "other" & d.Tag))
     End Sub
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub Student_IsFoundByCode()
         Dim d As New ReceiptData
         Dim bll As New BienLaiThu_BLL
@@ -205,7 +203,7 @@ Public Class ReceiptFormTests
         Return frm
     End Function
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub NewTuitionReceipt_SavesTheTickedPartOfTheDues_AndOpensReadOnly()
         Dim d As New ReceiptData
         d.Due(d.HocPhi, 4000000)
@@ -237,7 +235,7 @@ Public Class ReceiptFormTests
         End Using
     End Sub
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub SavedReceipt_GetsItsEInvoice_WhenTheProviderIsEfy()
         Dim d As New ReceiptData
         d.Due(d.HocPhi, 120000)
@@ -257,7 +255,7 @@ Public Class ReceiptFormTests
         Assert.NotEqual("", r("idTransaction").ToString())
     End Sub
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub ReceiptWithoutTickedLine_IsRefused()
         Dim d As New ReceiptData
         d.Due(d.LePhi, 100000)
@@ -268,7 +266,7 @@ Public Class ReceiptFormTests
         Assert.Equal(0, New BienLaiThu_BLL().Load_BienLaiThu_List(d.ID_lop.ToString(), Date.Today, Date.Today).Rows.Count)
     End Sub
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub FeeItemAddedByHand_IsSaved_AndAPaidItemIsRefused()
         Dim d As New ReceiptData
         Using frm = NewReceipt(d, 2), box As New MsgBoxCloser()
@@ -287,7 +285,7 @@ Public Class ReceiptFormTests
         Assert.True(bll.Check_khoan_thu(d.ID_sv, d.LePhi, 1, d.Nam_hoc, 1))
     End Sub
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub RefundVoucher_PaysBackTheOverpaidPart()
         Dim d As New ReceiptData
         d.Due(d.HocPhi, 1000000)
@@ -312,7 +310,7 @@ Public Class ReceiptFormTests
         Assert.Equal(0D, CDec(th("So_tien_thieu_thua")))
     End Sub
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub PrintedReceipt_ShowsItsLinesAndTotalInWords()
         Dim d As New ReceiptData
         Dim id As Integer = d.Pay(0, 1, ReceiptData.Amt(d.HocPhi, 1200000), ReceiptData.Amt(d.LePhi, 50000))
@@ -360,7 +358,7 @@ Public Class ReceiptListTests
         Return i
     End Function
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub List_CountsAndTotals_UnderItsFilters()
         Dim d As New ReceiptData
         Dim sv2 As Integer = d.Student("SV2" & d.Tag)
@@ -390,7 +388,7 @@ Public Class ReceiptListTests
         End Using
     End Sub
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub Cancel_AsksAReason_AndKeepsTheReceiptAsCancelled()
         Dim d As New ReceiptData
         Dim id As Integer = d.Pay(2, 1, ReceiptData.Amt(d.LePhi, 150000))
@@ -412,7 +410,7 @@ Public Class ReceiptListTests
         Assert.Equal("Thu nhầm sinh viên", d.ListRow(id)("Ly_do_huy"))
     End Sub
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub Approve_SavesTheTicks()
         Dim d As New ReceiptData
         Dim id1 As Integer = d.Pay(2, 1, ReceiptData.Amt(d.LePhi, 100))
@@ -429,7 +427,7 @@ Public Class ReceiptListTests
         Assert.False(CBool(d.ListRow(id1)("Duyet_phieu")))
     End Sub
 
-    <Fact(Skip:=ReceiptData.CanDanhMuc)>
+    <Fact>
     Public Sub ReceiptsOfEachKind_AreWrittenFromTheMenu_AndViewed()
         Dim d As New ReceiptData
         d.CourseDue(700000, 0)
@@ -470,6 +468,28 @@ Public Class ReceiptListTests
             frm.grdViewBienLai.CurrentCell = frm.grdViewBienLai.Rows(0).Cells(0)
             frm.cmdXemBienLai.PerformClick()
             Assert.Equal(d.Ma_sv & "/1/False", seen)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PrintByFeeItem_HasAColumnPerTickedItem()
+        Dim d As New ReceiptData
+        d.Pay(0, 1, ReceiptData.Amt(d.HocPhi, 1100000), ReceiptData.Amt(d.LePhi, 33000))
+        Using frm = OpenList(d), box As New MsgBoxCloser()
+            For Each it As ListViewItem In frm.lvKhoanLePhi.Items
+                it.Checked = it.Name = d.HocPhi.ToString() OrElse it.Name = d.LePhi.ToString()
+            Next
+            Dim texts As New List(Of String)
+            box.OnDialog = Sub(f)
+                               For Each p As C1.C1Report.ReportPage In CType(f, frmReportView).Pages
+                                   texts.AddRange(p.Items.Select(Function(it) it.Text))
+                               Next
+                           End Sub
+            frm.cmdPrintChiTietKhoanThu.PerformClick()
+            Assert.Equal("", box.AllText)
+            Assert.Contains("Học phí " & d.Tag, texts)
+            Assert.Contains("1,100,000", texts)
+            Assert.Contains("33,000", texts)
         End Using
     End Sub
 End Class
