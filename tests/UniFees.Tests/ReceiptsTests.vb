@@ -342,6 +342,8 @@ Public Class ReceiptListTests
     ' The list of today's receipts, narrowed to the test's cashier.
     Private Shared Function OpenList(ByVal d As ReceiptData) As frmBienLaiThuChiList
         TestLogin.SignInAdmin(525)
+        ' No programme chosen in the class tree: every class.
+        mdlCommon.gID_he = 0 : mdlCommon.gID_khoa = 0 : mdlCommon.gKhoa_hoc = 0 : mdlCommon.gID_chuyen_nganh = 0 : mdlCommon.gID_lop = 0
         Dim frm As New frmBienLaiThuChiList
         frm.Show()
         frm.dtpTu_ngay.Value = Date.Today
