@@ -54,17 +54,9 @@ Public Class frmTimKiemDonGian
         End Try
     End Sub
 
-    ''' <summary>
-    ''' Opens the student's financial record the way its other callers do (New frmThongTinTaiChinhSinhVien().ShowDialog(ID_sv)).
-    ''' That form joins the build with [12/15]; until then it is looked up by name, and the user is told when it is missing.
-    ''' </summary>
+    ''' <summary>Opens the student's financial record (frmThongTinTaiChinhSinhVien).</summary>
     Private Sub Mo_thong_tin_tai_chinh(ByVal ID_sv As Integer)
-        Dim t As Type = GetType(frmTimKiemDonGian).Assembly.GetType("UniFees.frmThongTinTaiChinhSinhVien")
-        If t Is Nothing Then
-            Thongbao("Chưa có màn hình thông tin tài chính sinh viên !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
-            Exit Sub
-        End If
-        Dim frm As Object = Activator.CreateInstance(t)
+        Dim frm As New frmThongTinTaiChinhSinhVien
         frm.ShowDialog(ID_sv)
     End Sub
 

@@ -15,16 +15,14 @@ Public Class TimKiemTests
             DBHelper.P("@m", "SV" & tag), DBHelper.P("@t", "Nguyễn Thị Tìm " & tag), DBHelper.P("@d", #3/5/2004#), DBHelper.P("@l", ID_lop))
     End Function
 
-    ''' <summary>Opening the record: the financial record dialog once [12/15] builds it, else the message that it is missing.</summary>
-    Private Shared Sub Mo_ho_so(ByVal cmd As Button)
+    ''' <summary>Opening the record shows the financial record of the student with code Ma_sv.</summary>
+    Private Shared Sub Mo_ho_so(ByVal cmd As Button, ByVal Ma_sv As String)
+        Dim shown As String = Nothing
         Using box As New MsgBoxCloser()
+            box.OnDialog = Sub(f) shown = CType(f, frmThongTinTaiChinhSinhVien).txtMa_sv.Text
             cmd.PerformClick()
-            If GetType(frmTimKiemDonGian).Assembly.GetType("UniFees.frmThongTinTaiChinhSinhVien") Is Nothing Then
-                Assert.Equal("Chưa có màn hình thông tin tài chính sinh viên !", box.LastText)
-            Else
-                Assert.Contains("frmThongTinTaiChinhSinhVien", box.Dialogs)
-            End If
         End Using
+        Assert.Equal(Ma_sv, shown)
     End Sub
 
     <Fact>
@@ -39,7 +37,7 @@ Public Class TimKiemTests
             frm.cmdSearch.PerformClick()
             Assert.Equal(1, frm.grdDanhSachSinhVien.Rows.Count)
             Assert.Equal("Nguyễn Thị Tìm " & tag, frm.grdDanhSachSinhVien.Rows(0).Cells("Ho_ten").Value)
-            Mo_ho_so(frm.cmdThongTinTaiChinh)
+            Mo_ho_so(frm.cmdThongTinTaiChinh, "SV" & tag)
 
             frm.txtMa_sv.Text = ""
             frm.txtHo_ten.Text = "tim " & tag
@@ -95,7 +93,7 @@ Public Class TimKiemTests
             frm.cmbNo_hoc_phi.SelectedIndex = 1
             Assert.Equal({"SV" & tag}, Tim())
             Assert.Equal(1000000D, frm.grdDanhSachSinhVien.Rows(0).Cells("So_tien_no").Value)
-            Mo_ho_so(frm.cmdThongTinTaiChinh)
+            Mo_ho_so(frm.cmdThongTinTaiChinh, "SV" & tag)
             frm.cmbNo_hoc_phi.SelectedIndex = 2
             Assert.Equal({"SW" & tag}, Tim())
             frm.cmbNo_hoc_phi.SelectedIndex = 0
