@@ -62,26 +62,26 @@ Partial Class frmTongHopThongTinHoTro
         '
         Me.HeKhoaKhoaLop1.BackColor = System.Drawing.Color.Transparent
         Me.HeKhoaKhoaLop1.dtLop = Nothing
-        Me.HeKhoaKhoaLop1.Location = New System.Drawing.Point(4, 30)
+        Me.HeKhoaKhoaLop1.Location = New System.Drawing.Point(4, 28)
         Me.HeKhoaKhoaLop1.Name = "HeKhoaKhoaLop1"
-        Me.HeKhoaKhoaLop1.Size = New System.Drawing.Size(260, 540)
+        Me.HeKhoaKhoaLop1.Size = New System.Drawing.Size(1100, 28)
         '
         Me.lblHoc_ky.AutoSize = True
         Me.lblHoc_ky.BackColor = System.Drawing.Color.Transparent
-        Me.lblHoc_ky.Location = New System.Drawing.Point(270, 35)
+        Me.lblHoc_ky.Location = New System.Drawing.Point(4, 65)
         Me.lblHoc_ky.Name = "lblHoc_ky"
         Me.lblHoc_ky.Text = "Học kỳ"
         Me.cmbHoc_ky.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbHoc_ky.Location = New System.Drawing.Point(320, 32)
+        Me.cmbHoc_ky.Location = New System.Drawing.Point(54, 62)
         Me.cmbHoc_ky.Name = "cmbHoc_ky"
         Me.cmbHoc_ky.Size = New System.Drawing.Size(60, 21)
         Me.lblNam_hoc.AutoSize = True
         Me.lblNam_hoc.BackColor = System.Drawing.Color.Transparent
-        Me.lblNam_hoc.Location = New System.Drawing.Point(395, 35)
+        Me.lblNam_hoc.Location = New System.Drawing.Point(129, 65)
         Me.lblNam_hoc.Name = "lblNam_hoc"
         Me.lblNam_hoc.Text = "Năm học"
         Me.cmbNam_hoc.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmbNam_hoc.Location = New System.Drawing.Point(455, 32)
+        Me.cmbNam_hoc.Location = New System.Drawing.Point(189, 62)
         Me.cmbNam_hoc.Name = "cmbNam_hoc"
         Me.cmbNam_hoc.Size = New System.Drawing.Size(100, 21)
         '
@@ -92,10 +92,10 @@ Partial Class frmTongHopThongTinHoTro
         Me.grdViewTongHop.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.grdViewTongHop.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.STT, Me.Ma_sv, Me.Ho_ten, Me.Ten_lop, Me.So_tin_chi_ho_tro, Me.So_tien_ho_tro_hoc_phi, Me.So_thang_ho_tro, Me.So_tien_ho_tro_sinh_hoat_phi, Me.So_tien_ho_tro})
-        Me.grdViewTongHop.Location = New System.Drawing.Point(270, 62)
+        Me.grdViewTongHop.Location = New System.Drawing.Point(4, 92)
         Me.grdViewTongHop.Name = "grdViewTongHop"
         Me.grdViewTongHop.ReadOnly = True
-        Me.grdViewTongHop.Size = New System.Drawing.Size(726, 540)
+        Me.grdViewTongHop.Size = New System.Drawing.Size(1092, 512)
         Cot(Me.STT, "STT", "STT", 40, "")
         Cot(Me.Ma_sv, "Ma_sv", "Mã SV", 90, "")
         Cot(Me.Ho_ten, "Ho_ten", "Họ tên", 160, "")
@@ -110,12 +110,12 @@ Partial Class frmTongHopThongTinHoTro
         Me.lblTong.AutoSize = True
         Me.lblTong.BackColor = System.Drawing.Color.Transparent
         Me.lblTong.ForeColor = System.Drawing.Color.Maroon
-        Me.lblTong.Location = New System.Drawing.Point(270, 610)
+        Me.lblTong.Location = New System.Drawing.Point(4, 612)
         Me.lblTong.Name = "lblTong"
         '
         'frmTongHopThongTinHoTro
         '
-        Me.ClientSize = New System.Drawing.Size(1000, 640)
+        Me.ClientSize = New System.Drawing.Size(1100, 640)
         Me.Controls.Add(Me.lblTong)
         Me.Controls.Add(Me.grdViewTongHop)
         Me.Controls.Add(Me.cmbNam_hoc)
