@@ -7,13 +7,13 @@
 Public Class frmTongHopThuHocPhi
     Inherits Form
 
-    Friend WithEvents HeKhoaKhoaLop1 As New HeKhoaKhoaLop With {.Location = New Point(4, 34), .Size = New Size(260, 560), .Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left}
-    Friend WithEvents cmbHoc_ky As New ComboBox With {.Location = New Point(340, 36), .Width = 80, .DropDownStyle = ComboBoxStyle.DropDownList}
-    Friend WithEvents cmbNam_hoc As New ComboBox With {.Location = New Point(500, 36), .Width = 110, .DropDownStyle = ComboBoxStyle.DropDownList}
-    Friend WithEvents cmbHienThi As New ComboBox With {.Location = New Point(690, 36), .Width = 200, .DropDownStyle = ComboBoxStyle.DropDownList}
-    Friend WithEvents grdViewTongHop As New DataGridView With {.Location = New Point(270, 66), .Size = New Size(720, 500), .ReadOnly = True,
+    Friend WithEvents HeKhoaKhoaLop1 As New HeKhoaKhoaLop With {.Location = New Point(4, 30), .Size = New Size(1100, 28)}
+    Friend WithEvents cmbHoc_ky As New ComboBox With {.Location = New Point(70, 62), .Width = 80, .DropDownStyle = ComboBoxStyle.DropDownList}
+    Friend WithEvents cmbNam_hoc As New ComboBox With {.Location = New Point(230, 62), .Width = 110, .DropDownStyle = ComboBoxStyle.DropDownList}
+    Friend WithEvents cmbHienThi As New ComboBox With {.Location = New Point(420, 62), .Width = 200, .DropDownStyle = ComboBoxStyle.DropDownList}
+    Friend WithEvents grdViewTongHop As New DataGridView With {.Location = New Point(8, 92), .Size = New Size(1094, 510), .ReadOnly = True,
         .AllowUserToAddRows = False, .AllowUserToDeleteRows = False, .Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right}
-    Friend WithEvents lblTong As New Label With {.Location = New Point(270, 572), .Size = New Size(720, 20), .Anchor = AnchorStyles.Bottom Or AnchorStyles.Left}
+    Friend WithEvents lblTong As New Label With {.Location = New Point(8, 610), .Size = New Size(1094, 20), .Anchor = AnchorStyles.Bottom Or AnchorStyles.Left}
     Friend WithEvents cmdTongHop As New ToolStripButton("Tổng hợp", My.Resources.Resources.ThongKe)
     Friend WithEvents cmdPrint As New ToolStripButton("In báo cáo", My.Resources.Resources.Print)
     Friend WithEvents cmdExcel As New ToolStripButton("Xuất Excel", My.Resources.Resources.Excel)
@@ -31,13 +31,13 @@ Public Class frmTongHopThuHocPhi
 
     Public Sub New()
         Text = "Tổng hợp thu học phí"
-        ClientSize = New Size(1000, 600)
+        ClientSize = New Size(1110, 640)
         KeyPreview = True
         Dim ts As New ToolStrip
         ts.Items.AddRange({cmdTongHop, cmdPrint, cmdExcel, cmdClose})
-        Controls.Add(New Label With {.Text = "Học kỳ", .Location = New Point(280, 39), .AutoSize = True})
-        Controls.Add(New Label With {.Text = "Năm học", .Location = New Point(440, 39), .AutoSize = True})
-        Controls.Add(New Label With {.Text = "Hiển thị", .Location = New Point(630, 39), .AutoSize = True})
+        Controls.Add(New Label With {.Text = "Học kỳ", .Location = New Point(8, 65), .AutoSize = True})
+        Controls.Add(New Label With {.Text = "Năm học", .Location = New Point(165, 65), .AutoSize = True})
+        Controls.Add(New Label With {.Text = "Hiển thị", .Location = New Point(360, 65), .AutoSize = True})
         Controls.AddRange({grdViewTongHop, HeKhoaKhoaLop1, cmbHoc_ky, cmbNam_hoc, cmbHienThi, lblTong, ts})
         cmbHienThi.Items.AddRange({"Tất cả", "Còn nợ", "Đã nộp đủ hoặc thừa"})
         For i As Integer = 0 To Cot.GetLength(0) - 1
