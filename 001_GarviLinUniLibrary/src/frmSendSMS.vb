@@ -53,7 +53,7 @@ Public Class frmSendSMS
     End Function
 
     ''' <summary>The text with each [column] replaced by the row's value (unknown names stay as written).</summary>
-    Public Shared Function Dien_noi_dung(ByVal mau As String, ByVal row As DataRowView) As String
+    Private Shared Function Dien_noi_dung(ByVal mau As String, ByVal row As DataRowView) As String
         Return Regex.Replace(mau, "\[(\w+)\]", Function(m)
                                                     Dim col As String = m.Groups(1).Value
                                                     If Not row.DataView.Table.Columns.Contains(col) Then Return m.Value
