@@ -403,4 +403,49 @@ Public Class AmountsDueTests
         Assert.Equal(900000L, CLng(Dong(bll.Load_DanhSachKhoanNopNienChe_List_Nganh2(1, d.Nam_hoc, 1, kt, ID_dt.ToString(), 1), "ID_sv=" & sv)("So_tien_con_nop")))
     End Sub
 
+    <Fact>
+    Public Sub frmKhoanThuTinChi_TongHop_Them_Xoa()
+        Dim d As New Du_lieu
+        d.Lop()
+        Dim sv1 As Integer = d.SinhVien("Uyen"), sv2 As Integer = d.SinhVien("Vinh")
+        Dim kt As Integer = d.KhoanThu(0)
+        Dim chinh As Integer = d.DoiTuong("Chính quy")
+        d.XepDoiTuong(sv1, chinh, chinh) : d.XepDoiTuong(sv2, chinh)
+        Dim m1 As Integer = d.Mon("X", 3), m2 As Integer = d.Mon("Y", 2)
+        d.MucTinChi(chinh, False, False, 300000)
+        d.MucTinChi(chinh, True, True, 450000)
+        d.DangKy(sv1, m1, Hoc_lai:=True, Nganh2:=True) : d.DangKy(sv1, m2)
+        d.DangKy(sv2, m1) : d.DangKy(sv2, m2)
+        d.MienGiam(sv2, kt, 50, 0)
+        Using frm As New UniFees.frmLapDanhSachKhoanThuTinChi, box As New MsgBoxCloser()
+            Mo(frm, frm.HeKhoaKhoaLop1, d)
+            frm.cmbHoc_ky.SelectedValue = 1
+            frm.cmbNam_hoc.Text = d.Nam_hoc
+            frm.cmbKhoan_thu.SelectedValue = kt
+            frm.cmdTongHopDangKyTC.PerformClick()
+            Dim dk As DataView = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
+            Assert.Equal(2, dk.Count)
+            frm.chkAllHS.Checked = True
+            frm.cmdAdd.PerformClick()
+            frm.cmdAdd.PerformClick()
+            Assert.Contains("thành công", box.LastText)
+            Dim hp As DataView = CType(frm.grdDanhSachHocPhi.DataSource, DataView)
+            Assert.Equal(2, hp.Count)
+            ' Saved students with unchanged registrations leave the summary.
+            frm.cmdTongHopDangKyTC.PerformClick()
+            Assert.Equal(0, CType(frm.grdDanhSachSinhVien.DataSource, DataView).Count)
+            hp.RowFilter = "ID_sv=" & sv2
+            hp(0)("Chon") = True
+            frm.cmdRemove.PerformClick()
+        End Using
+        Dim bll As New DanhSachKhoanNopTinChi_BLL
+        Dim ds As DataTable = bll.Load_DanhSachKhoanNopTinChi_List(1, d.Nam_hoc, 1, d.ID_lop.ToString())
+        Dim uyen As DataRow = Dong(ds, "1=1")
+        Assert.Equal(1350000L + 600000L, CLng(uyen("So_tien_phai_nop")))
+        Assert.Equal(2.0, CDbl(uyen("So_tin_chi_hoc_di")))
+        Assert.Equal(1350000L, CLng(uyen("So_tien_hoc_lai_nganh2")))
+        ' Pressing Add twice keeps one line per course.
+        Assert.Equal(2, bll.Load_DanhSachKhoanNopTinChiMonThu(1, d.Nam_hoc, 1, sv1).Rows.Count)
+        Assert.Empty(bll.Load_DanhSachKhoanNopTinChiMonThu(1, d.Nam_hoc, 1, sv2).Rows)
+    End Sub
 End Class
