@@ -1,4 +1,4 @@
-Public Class frmBienLaiHoaDon
+﻿Public Class frmBienLaiHoaDon
     ''' <summary>
     ''' Stays False while the year list is being filled, so SelectedIndexChanged does not load rows
     ''' before the form is set up.
@@ -86,12 +86,17 @@ Public Class frmBienLaiHoaDon
                 Dim objBienLaiHoaDon As GarviLin.Entity.Entity.BienLaiHoaDon = Converting(drBienLaiHoaDon)
                 ' Rows are matched by the selected year and Ky_hieu_bien_lai. Two rows with the
                 ' same symbol both go to one record, and the later row overwrites the earlier one.
-                If (oBienLaiHoaDon_BLL.CheckExist_svBienLaiHoaDon(CInt(cmbNam.Text), objBienLaiHoaDon.Ky_hieu_bien_lai)) Then
-                    oBienLaiHoaDon_BLL.Update_BienLaiHoaDon(objBienLaiHoaDon, CInt(cmbNam.Text), objBienLaiHoaDon.Ky_hieu_bien_lai)
+                ' A series whose symbol was edited is found by the symbol it was loaded with, so the edit
+                ' renames it instead of adding a second series.
+                Dim sKy_hieu As String = objBienLaiHoaDon.Ky_hieu_bien_lai
+                If drBienLaiHoaDon.RowState = DataRowState.Modified Then sKy_hieu = drBienLaiHoaDon("Ky_hieu_bien_lai", DataRowVersion.Original).ToString
+                If (oBienLaiHoaDon_BLL.CheckExist_svBienLaiHoaDon(CInt(cmbNam.Text), sKy_hieu)) Then
+                    oBienLaiHoaDon_BLL.Update_BienLaiHoaDon(objBienLaiHoaDon, CInt(cmbNam.Text), sKy_hieu)
                 Else
                     oBienLaiHoaDon_BLL.Insert_BienLaiHoaDon(objBienLaiHoaDon)
                 End If
             Next
+            dvBienLaiHoaDon.Table.AcceptChanges()
             Call Thongbao("Đã cập nhật thành công !", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
             Call Thongbao(ex.Message, vbInformation, "Thông báo", ContentAlignment.MiddleCenter)

@@ -1,4 +1,4 @@
-Imports GarviLin.BLL.Business
+﻿Imports GarviLin.BLL.Business
 Imports GarviLin.BLL.Common
 Imports GarviLin.Entity.Entity
 Public Class frmDMKhoanThuNhapHoc
@@ -45,6 +45,8 @@ Public Class frmDMKhoanThuNhapHoc
             SetUpDataGridView(grdKhoanThuNhapHoc)
             SetQuyenTruyCap(cmdSave, cmdCopy, Nothing, Nothing)
             Loader = True
+            ' The combos were filled while Loader was False, so the grid stayed empty until a change: load it now.
+            cmbNam_hoc_SelectedIndexChanged(Nothing, Nothing)
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

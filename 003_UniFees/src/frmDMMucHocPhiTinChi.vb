@@ -1,4 +1,4 @@
-Imports GarviLin.Entity.Entity
+﻿Imports GarviLin.Entity.Entity
 Imports GarviLin.BLL.Business
 
 Public Class frmDMMucHocPhiTinChi
@@ -262,7 +262,8 @@ Public Class frmDMMucHocPhiTinChi
                     ' throws and is reported below.
                     nam_hoc2 = CInt(Mid(nam_hoc, 1, 4)) + 1 & "-" & CInt(Mid(nam_hoc, 1, 4)) + 2
 
-                    If Thongbao("Bạn có sao chép sang học kỳ 3 không?", MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
+                    ' Only from semester 2: semester 3 would be copied onto itself.
+                    If hoc_ky = 2 AndAlso Thongbao("Bạn có sao chép sang học kỳ 3 không?", MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
                         hoc_ky3 = 3
                         nam_hoc3 = nam_hoc
                     End If

@@ -161,6 +161,11 @@ Public Class CatalogTests
             r("Ky_hieu_bien_lai") = kh : r("Ten_loai_bien_lai") = "Biên lai thu học phí" : r("So_hoa_don_phat_hanh_tu") = 1 : r("So_hoa_don_phat_hanh_den") = 100
             frm.cmdSave.PerformClick()
             Assert.Contains("thành công", box.LastText)
+            r("Ky_hieu_bien_lai") = kh & "X"
+            frm.cmdSave.PerformClick()
+            r("Ky_hieu_bien_lai") = kh
+            frm.cmdSave.PerformClick()
+            Assert.Equal(1L, CLng(Gia_tri("SELECT COUNT(*) FROM svBienLaiHoaDon WHERE Ky_hieu_bien_lai LIKE @k", DBHelper.P("@k", kh & "%"))))
             Assert.True(New BienLaiHoaDon_BLL().CheckExist_svBienLaiHoaDon(nam, kh))
             For so As Integer = 1 To 3
                 DBHelper.ExecuteNonQuery("INSERT INTO svBienLaiThu (ID_sv, Ngay_thu, So_phieu_header, So_phieu, Huy_phieu) VALUES (0, @d, @h, @s, @huy)",
