@@ -1,4 +1,4 @@
-Imports System.Windows.Forms
+﻿Imports System.Windows.Forms
 Imports GarviLin.BLL.Business
 Imports System.Drawing.Printing
 Imports GarviLin.UniLibrary
@@ -99,9 +99,8 @@ Public Class frmBienLaiThuNganHangList
                         strFilter = strFilter & " AND Ma_sv='" & Me.txtMa_sv.Text & "'"
                     End If
                     If Me.txtMa_don_hang.Text <> "" Then
-                        ' The value is unquoted, so non-numeric text makes the filter fail, and
-                        ' the Catch below shows the error.
-                        strFilter = strFilter & " AND Ma_don_hang=" & Me.txtMa_don_hang.Text
+                        ' Order codes are text (banks' codes hold letters too): quoted.
+                        strFilter = strFilter & " AND Ma_don_hang='" & Me.txtMa_don_hang.Text.Replace("'", "''") & "'"
                     End If
                     dv.RowFilter = strFilter
                     grdViewBienLai.DataSource = dv

@@ -53,6 +53,10 @@ Public Class NganHangTests
             frm.cmdList.PerformClick()
             Assert.Equal("0", frm.lblSo_phieu.Text)
             frm.cmbNganHang.Text = "BIDV"
+            frm.txtMa_don_hang.Text = "B" & d.Tag
+            frm.cmdList.PerformClick()
+            Assert.Equal("1", frm.lblSo_phieu.Text)
+            frm.txtMa_don_hang.Text = ""
             frm.cmdList.PerformClick()
             ' Correct the term of the second one.
             Dim dv As DataView = CType(frm.grdViewBienLai.DataSource, DataView)
