@@ -68,7 +68,7 @@ Public Class frmHopDongDaoTaoAdd
             ' or cost per credit is empty or not a whole number, CInt throws and the catch shows
             ' the message. The form then stays open with the main record already saved.
             ' Blank credit boxes count as 0 (CInt("") threw after the contract was saved).
-            objbll.Update_HopDongDaoTao_DHCNDA(mID_hd, CInt(Val(txtSo_tin_chi.Text)), CInt(Val(txtChi_phi_tin_chi.Text)))
+            objbll.Update_HopDongDaoTao_DHCNDA(mID_hd, If(txtSo_tin_chi.Text.Trim = "", 0, CInt(txtSo_tin_chi.Text)), If(txtChi_phi_tin_chi.Text.Trim = "", 0, CInt(txtChi_phi_tin_chi.Text)))
             ' Thông báo
             Thongbao("Đã cập nhật thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             ' Đóng form
