@@ -113,19 +113,24 @@ Public Class TaiChinhSinhVienTests
     End Sub
 
     <Fact>
-    Public Sub ThongTinTaiChinh_PrintBeforeAStudent_SaysThereIsNoData_AndAnUnknownCodeIsRefused()
+    Public Sub ThongTinTaiChinh_PrintBeforeAStudent_SaysThereIsNoData_AndACodeIsLookedUpOnEnter()
         TestLogin.SignInAdmin(528)
+        Dim d As New Du_lieu
+        d.SinhVien("Vũ Mã Nhập")
+        Dim Enter = Sub(txt As TextBox) GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(txt, {New KeyEventArgs(Keys.Enter)})
         Using frm As New frmThongTinTaiChinhSinhVien, box As New MsgBoxCloser()
             frm.Show()
             frm.cmdPrint.PerformClick()
             Assert.Equal("Không có dữ liệu !", box.LastText)
-            frm.txtMa_sv.Text = "KHONG" & Guid.NewGuid().ToString("N").Substring(0, 8)
-            frm.cmdClose.Select()
-            frm.txtMa_sv.Focus()
-            frm.btnLoc_sv.Focus()
-            Application.DoEvents()
-            Assert.Contains("Không tìm thấy", box.AllText)
+            frm.txtMa_sv.Text = "KHONG" & d.Tag
+            Enter(frm.txtMa_sv)
+            Assert.Equal("Không tìm thấy học sinh này, nhập lại mã khác", box.LastText)
             Assert.Null(frm.grdViewTongHop.DataSource)
+            frm.txtMa_sv.Text = d.Ma_sv("Vũ Mã Nhập")
+            Enter(frm.txtMa_sv)
+            Assert.Equal("Vũ Mã Nhập", frm.labHo_ten.Text)
+            Assert.Equal("Lop" & d.Tag, frm.labTen_lop.Text)
+            Assert.Equal(0, CType(frm.grdViewTongHop.DataSource, DataView).Count)
         End Using
     End Sub
 
