@@ -170,7 +170,7 @@ Public Class HopDongDaoTao_BLL
 
             Return dt_temp
         Catch ex As Exception
-
+            Throw ex
         End Try
     End Function
 
