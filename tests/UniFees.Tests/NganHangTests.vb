@@ -86,6 +86,31 @@ Public Class NganHangTests
     End Sub
 
     <Fact>
+    Public Sub BankReceipt_IsCancelledOnlyWithAReason()
+        Dim d As New ReceiptData
+        d.Due(d.LePhi, 300000)
+        Dim id As Integer = New BienLaiThu_BLL().GachNo_NganHang(d.ID_sv, 1, d.Nam_hoc, 1, 300000, "H" & d.Tag, "ACB", Date.Today, "admin")
+        SignIn(5210)
+        Using frm As New frmBienLaiThuNganHangList, box As New MsgBoxCloser()
+            frm.Show()
+            frm.txtMa_sv.Text = d.Ma_sv
+            frm.cmdList.PerformClick()
+            ' The reason box dismissed: nothing is cancelled.
+            frm.cmdCancel.PerformClick()
+            Assert.False(CBool(d.ListRow(id)("Huy_phieu")))
+            box.OnDialog = Sub(f)
+                               f.Controls.OfType(Of TextBox)().Single().Text = "Chuyển nhầm"
+                               f.DialogResult = DialogResult.OK
+                               f.Hide()
+                           End Sub
+            frm.cmdCancel.PerformClick()
+            Assert.Equal("0", frm.lblSo_phieu.Text)
+        End Using
+        Assert.True(CBool(d.ListRow(id)("Huy_phieu")))
+        Assert.Equal("Chuyển nhầm", d.ListRow(id)("Ly_do_huy").ToString())
+    End Sub
+
+    <Fact>
     Public Sub BankList_ClearsDues_AndBecomesBankReceipts()
         Dim d As New ReceiptData
         d.Due(d.HocPhi, 2000000)
@@ -130,16 +155,9 @@ Public Class NganHangTests
         Return New BienLaiThu_BLL().Insert_BienLaiThu(bl, {New BienLaiThuChiTiet With {.ID_thu_chi = ID_thu_chi, .Dot = 1, .So_tien_thuc_nop = So_tien}})
     End Function
 
-    <Fact>
-    Public Sub ExcelImport_SkipsUnknownCodes_OverwritesATickedLine_AndCancelsWhatItShows()
-        Dim d As New ReceiptData
-        Dim sv2 As Integer = d.Student("SV2" & d.Tag)
-        Dim old As Integer = Receipt(d, 2, d.LePhi, 100000)
-        Dim path As String = ListsTests.Tep_excel({"STT", "Ma", "Tien", "Ghi_chu"},
-            New Object() {1, d.Ma_sv, 250000, "Sửa"}, New Object() {2, "KHONGCO" & d.Tag, 90000, ""}, New Object() {3, "SV2" & d.Tag, 300000, "Mới"})
-        SignIn(525)
-        Dim cn As Integer = ChonLop(d)
-        Dim texts As String = "", rest As Integer = -1, shown As Integer = -1
+    ' Runs the import of an .xlsx (code in column 2, amount in column 3) for term 1, with the ticks given, then "after"; returns the messages.
+    Private Shared Function Nhap(ByVal d As ReceiptData, ByVal cn As Integer, ByVal path As String, ByVal ID_thu_chi As Integer, ByVal ghiDe As Boolean, ByVal gop As Boolean,
+                                 ByVal after As Action(Of frmNhapBienLaiExcel)) As String
         Try
             Using frm As New frmNhapBienLaiExcel, box As New MsgBoxCloser()
                 AddHandler frm.Shown,
@@ -151,25 +169,57 @@ Public Class NganHangTests
                             Chon(frm.trvLop, cn, d.ID_lop)
                             frm.cmbCot_ma.SelectedIndex = 1
                             frm.cmbCot_sotien.SelectedIndex = 2
-                            frm.cmbKhoan_thu.SelectedValue = d.LePhi
-                            frm.chkGhiDeKhoanThu.Checked = True
-                            frm.chkGopKhoanThu.Checked = False
+                            frm.cmbKhoan_thu.SelectedValue = ID_thu_chi
+                            frm.chkGhiDeKhoanThu.Checked = ghiDe
+                            frm.chkGopKhoanThu.Checked = gop
                             frm.cmdSave.PerformClick()
-                            rest = CType(frm.grdViewBienLai.DataSource, DataTable).Rows.Count
-                            Dim dv As DataView = CType(frm.grdViewBienLaiImport.DataSource, DataView)
-                            dv.RowFilter &= " AND ID_sv=" & sv2
-                            shown = dv.Count
-                            frm.cmdDelete.PerformClick()
+                            If after IsNot Nothing Then after(frm)
                         Finally
                             frm.Close()
                         End Try
                     End Sub
                 frm.ShowDialog(1, d.Nam_hoc, 1)
-                texts = box.AllText
+                Return box.AllText
             End Using
         Finally
             IO.File.Delete(path)
         End Try
+    End Function
+
+    <Fact>
+    Public Sub ExcelImport_MergesIntoTheReceiptOfItsKind_WhenTicked()
+        Dim d As New ReceiptData
+        Dim old As Integer = Receipt(d, 2, d.LePhi, 100000)
+        Dim baoHiem As Integer = DBHelper.ExecuteInsert("INSERT INTO svLoaiThuChi (Ten_thu_chi, Thu_chi) VALUES (@t, 1)", DBHelper.P("@t", "Bảo hiểm " & d.Tag))
+        SignIn(525)
+        Dim cn As Integer = ChonLop(d)
+        Nhap(d, cn, ListsTests.Tep_excel({"STT", "Ma", "Tien"}, New Object() {1, d.Ma_sv, 80000}), baoHiem, False, True, Nothing)
+        ' Tuition goes on a receipt of its own kind even when merging.
+        Nhap(d, cn, ListsTests.Tep_excel({"STT", "Ma", "Tien"}, New Object() {1, d.Ma_sv, 500000}), d.HocPhi, False, True, Nothing)
+        Assert.Equal(180000D, CDec(d.ListRow(old)("So_tien")))
+        Assert.Equal(2, New BienLaiThu_BLL().Load_BienLaiThuChiChiTiet(old).Rows.Count)
+        Dim kinds = DBHelper.ExecuteDataTable("SELECT Loai_thu, So_tien FROM svBienLaiThu WHERE ID_sv=@s ORDER BY ID_bien_lai", DBHelper.P("@s", d.ID_sv)).Rows.Cast(Of DataRow)()
+        Assert.Equal({"2:180000", "1:500000"}, kinds.Select(Function(r) r("Loai_thu").ToString() & ":" & CLng(r("So_tien")).ToString()).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub ExcelImport_SkipsUnknownCodes_OverwritesATickedLine_AndCancelsWhatItShows()
+        Dim d As New ReceiptData
+        Dim sv2 As Integer = d.Student("SV2" & d.Tag)
+        Dim old As Integer = Receipt(d, 2, d.LePhi, 100000)
+        Dim path As String = ListsTests.Tep_excel({"STT", "Ma", "Tien", "Ghi_chu"},
+            New Object() {1, d.Ma_sv, 250000, "Sửa"}, New Object() {2, "KHONGCO" & d.Tag, 90000, ""}, New Object() {3, "SV2" & d.Tag, 300000, "Mới"})
+        SignIn(525)
+        Dim cn As Integer = ChonLop(d)
+        Dim rest As Integer = -1, shown As Integer = -1
+        Dim texts As String = Nhap(d, cn, path, d.LePhi, True, False,
+            Sub(frm)
+                rest = CType(frm.grdViewBienLai.DataSource, DataTable).Rows.Count
+                Dim dv As DataView = CType(frm.grdViewBienLaiImport.DataSource, DataView)
+                dv.RowFilter &= " AND ID_sv=" & sv2
+                shown = dv.Count
+                frm.cmdDelete.PerformClick()
+            End Sub)
         Assert.Contains("Đã nhập khẩu dữ liệu biên lai thành công !", texts)
         Assert.Contains("Đã hủy dữ liệu nhập khẩu thành công !", texts)
         Assert.Equal(1, rest)
