@@ -140,16 +140,24 @@ Namespace Janus.Windows.UI.Dock
             ArrangePanels()
         End Sub
 
-        ''' <summary>Panels in their order from the top; the selected one takes the room left.</summary>
+        ''' <summary>
+        ''' Panels in their order: those before the selected one docked at the top, those after it at the bottom,
+        ''' the selected one filling the room left. Docking takes controls from the back of the z-order, so each
+        ''' is brought to the front in the order it is to be docked.
+        ''' </summary>
         Private Sub ArrangePanels()
             SuspendLayout()
-            For Each p As UIPanel In mPanels
-                p.ShowInner(p Is mSelected)
+            Dim s As Integer = mPanels.IndexOf(mSelected)
+            For i As Integer = 0 To mPanels.Count - 1
+                mPanels(i).ShowInner(i = s, If(i < s, DockStyle.Top, DockStyle.Bottom))
             Next
-            ' Docking takes controls from the last in z-order: put them in reverse.
-            For i As Integer = mPanels.Count - 1 To 0 Step -1
+            For i As Integer = 0 To s - 1
                 mPanels(i).BringToFront()
             Next
+            For i As Integer = mPanels.Count - 1 To s + 1 Step -1
+                mPanels(i).BringToFront()
+            Next
+            If mSelected IsNot Nothing Then mSelected.BringToFront()
             ResumeLayout(True)
         End Sub
 
@@ -213,9 +221,9 @@ Namespace Janus.Windows.UI.Dock
             End Set
         End Property
 
-        Friend Sub ShowInner(ByVal selected As Boolean)
+        Friend Sub ShowInner(ByVal selected As Boolean, ByVal side As DockStyle)
             If mInner IsNot Nothing Then mInner.Visible = selected
-            Dock = If(selected, DockStyle.Fill, DockStyle.Top)
+            Dock = If(selected, DockStyle.Fill, side)
             If Not selected Then Height = mCaption.Height
         End Sub
 
