@@ -77,6 +77,19 @@ Public Class AmountsDueTests
         Assert.Equal(d.ID_lop.ToString(), sel.ID_lop_list.Split(","c).Last())
     End Sub
 
+    ''' <summary>Opens a course dialog of the credit screen for term 1, round 1 and reads how many rows its grid shows.</summary>
+    Private Shared Function SoDongHopThoai(Of T As Form)(ByVal frm As T, ByVal grid As Func(Of T, DataGridView), ByVal Nam_hoc As String, ByVal ID_sv As Integer) As Integer
+        Dim n As Integer = -1
+        Using frm
+            AddHandler frm.Shown, Sub()
+                                      n = grid(frm).Rows.Count
+                                      frm.Close()
+                                  End Sub
+            CallByName(frm, "ShowDialog", CallType.Method, 1, Nam_hoc, 1, ID_sv)
+        End Using
+        Return n
+    End Function
+
     Private Shared Function Dong(ByVal dt As DataTable, ByVal filter As String) As DataRow
         Dim rows() As DataRow = dt.Select(filter)
         Assert.Single(rows)
@@ -444,8 +457,10 @@ Public Class AmountsDueTests
         Assert.Equal(1350000L + 600000L, CLng(uyen("So_tien_phai_nop")))
         Assert.Equal(2.0, CDbl(uyen("So_tin_chi_hoc_di")))
         Assert.Equal(1350000L, CLng(uyen("So_tien_hoc_lai_nganh2")))
-        ' Pressing Add twice keeps one line per course.
+        ' Pressing Add twice keeps one line per course; both dialogs show the student's two courses.
         Assert.Equal(2, bll.Load_DanhSachKhoanNopTinChiMonThu(1, d.Nam_hoc, 1, sv1).Rows.Count)
+        Assert.Equal(2, SoDongHopThoai(New UniFees.frmLapDanhSachKhoanThuTinChiMonNop, Function(f) f.grdDanhSachMonDangKy, d.Nam_hoc, sv1))
+        Assert.Equal(2, SoDongHopThoai(New UniFees.frmLapDanhSachKhoanThuTinChiMonDangKy, Function(f) f.grdDanhSachMonDangKy, d.Nam_hoc, sv1))
         Assert.Empty(bll.Load_DanhSachKhoanNopTinChiMonThu(1, d.Nam_hoc, 1, sv2).Rows)
     End Sub
 End Class
