@@ -22,6 +22,7 @@ Public Class frmDMMucHocPhiTinChiHocPhan
     Private Loader As Boolean
 
     Public Sub New()
+        Name = "frmDMMucHocPhiTinChiHocPhan"
         Text = "Mức học phí tín chỉ theo học phần"
         ClientSize = New Size(900, 560)
         ToolStrip.Items.AddRange({cmdSave, cmdCopy, cmdClose})

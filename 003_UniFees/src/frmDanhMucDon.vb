@@ -33,6 +33,7 @@ Public MustInherit Class frmDanhMucDon
     End Function
 
     Protected Sub New(ByVal tieu_de As String)
+        Name = Me.GetType().Name
         Text = tieu_de
         ClientSize = New Size(800, 500)
         ToolStrip.Items.AddRange({cmdAdd, cmdEdit, cmdDelete, cmdSave, cmdCancel, cmdClose})

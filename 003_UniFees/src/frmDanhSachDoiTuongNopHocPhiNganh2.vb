@@ -18,6 +18,7 @@ Public Class frmDanhSachDoiTuongNopHocPhiNganh2
     Friend txtSo_sv, txtSo_sv_dt_hp As Label
 
     Public Sub New()
+        Name = "frmDanhSachDoiTuongNopHocPhiNganh2"
         Text = "Danh sách đối tượng nộp học phí ngành 2"
         ClientSize = New Size(1120, 640)
         KeyPreview = True

@@ -68,6 +68,7 @@ Partial Class frmLapDanhSachKhoanThuHocLaiThiLai
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.HeKhoaKhoaLop1, Me.chkAllDK, Me.txtSo_dk, Me.grdDangKy, Me.chkAllKN, Me.txtSo_sv_nop, Me.grdKhoanNop, Me.ToolStrip1})
         Me.ClientSize = New System.Drawing.Size(1000, 610)
         Me.KeyPreview = True
+        Me.Name = "frmLapDanhSachKhoanThuHocLaiThiLai"
         Me.Text = "Lập danh sách thu học lại, thi lại"
         Me.ToolStrip1.ResumeLayout(False)
         Me.ResumeLayout(False)

@@ -9,6 +9,7 @@ Public Class frmTongHopBaoCao
     Friend WithEvents cmdMo As New Button With {.Text = "Mở", .Dock = DockStyle.Bottom}
 
     Public Sub New()
+        Name = "frmTongHopBaoCao"
         Text = "Tổng hợp báo cáo"
         ClientSize = New Size(360, 220)
         lstBaoCao.Items.AddRange({"Tổng hợp thu học phí", "Tổng hợp thu lệ phí", "Tổng hợp học phí theo môn tín chỉ", "Tổng hợp học phí tín chỉ", "Tổng hợp đối trừ học phí"})

@@ -14,6 +14,7 @@ Public Class frmTongHopDoiTruHocPhi
     End Property
 
     Public Sub New()
+        Name = "frmTongHopDoiTruHocPhi"
         Text = "Tổng hợp đối trừ học phí"
         TieuDe = "BÁO CÁO TỔNG HỢP ĐỐI TRỪ HỌC PHÍ "
     End Sub

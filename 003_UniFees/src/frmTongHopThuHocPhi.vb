@@ -30,6 +30,7 @@ Public Class frmTongHopThuHocPhi
     End Property
 
     Public Sub New()
+        Name = "frmTongHopThuHocPhi"
         Text = "Tổng hợp thu học phí"
         ClientSize = New Size(1110, 640)
         KeyPreview = True
