@@ -242,6 +242,12 @@ Public Class TaiChinhSinhVienTests
             box.OnDialog = Sub(f) report = TrangIn(f)
             frm.cmdBaoCaoTongHopTheoLop.PerformClick()
             Assert.Contains("Bình Trần", report)
+            ' The detailed report is built in code (mdlBaoCaoTongHop) on its stored layout, one column per month.
+            report = Nothing
+            frm.cmdBaoCaoChiTietSinhVien.PerformClick()
+            Assert.Contains("Bình Trần", report)
+            Assert.Contains("Tháng 11", report)
+            Assert.Equal(5, report.Split({vbLf}, StringSplitOptions.None).Count(Function(l) l = "500,000"))
         End Using
     End Sub
 
