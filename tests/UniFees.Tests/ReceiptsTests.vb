@@ -256,6 +256,17 @@ Public Class ReceiptFormTests
     End Sub
 
     <Fact>
+    Public Sub StudentFinanceAndCreditLines_OpenForTheReceiptsStudent()
+        Dim d As New ReceiptData
+        d.Due(d.LePhi, 100000)
+        Using frm = NewReceipt(d, 2), box As New MsgBoxCloser()
+            frm.cmdViewChiTiet.PerformClick()
+            frm.cmdDangKyTinChi.PerformClick()
+            Assert.Equal({"frmThongTinTaiChinhSinhVien", "frmLapDanhSachKhoanThuTinChiMonNop"}, box.Dialogs.ToArray())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ReceiptWithoutTickedLine_IsRefused()
         Dim d As New ReceiptData
         d.Due(d.LePhi, 100000)
