@@ -22,7 +22,7 @@ CHUNGTU = "So_chung_tu Ngay_chung_tu Nguoi_nop Dia_chi Noi_dung So_tien"
 # mdlBaoCaoTongHop builder adds to the right of the fixed ones; by = group columns (summary rows per
 # group, detail hidden); groups = group columns whose headers the builder fills.
 R = {
-    "BaoCaoTinhHinhSuDungHoaDon": ("Ten_loai_bien_lai Ky_hieu_mau_bien_lai Ky_hieu_bien_lai So_hoa_don_ton_tu So_hoa_don_ton_den So_hoa_don_phat_hanh_tu So_hoa_don_phat_hanh_den So_hoa_don_xoa_bo Hoa_don_xoa_bo_so So_hoa_don_mat Hoa_don_mat", {"land": 1}),
+    "BaoCaoTinhHinhSuDungHoaDon": ("Ten_loai_bien_lai Ky_hieu_mau_bien_lai Ky_hieu_bien_lai So_hoa_don_ton_tu So_hoa_don_ton_den So_hoa_don_phat_hanh_tu So_hoa_don_phat_hanh_den So_da_su_dung So_hoa_don_huy Hoa_don_huy So_hoa_don_xoa_bo Hoa_don_xoa_bo_so So_hoa_don_mat Hoa_don_mat", {"land": 1}),
     "BienLaiThuDanhSachChiTiet": (RECEIPTS, {"land": 1}),
     "BienLaiThuDanhSachChiTietMau2": ("So_phieu Ngay_thu Ma_sv Ho_ten Ngay_sinh Ten_lop So_tien Noi_dung", {"land": 1}),
     "BienLaiThuDanhSachChiTietMau3": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Nguoi_thu", {}),
