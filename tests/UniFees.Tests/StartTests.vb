@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports System.IO
 Imports System.Reflection
 Imports GarviLin.DAL.DBManager
@@ -22,16 +21,6 @@ Public Class StartTests
 
     ''' <summary>Shows frmMain; its Load finds no auto-login in the test host's arguments, so frmLogin comes, signed in here.</summary>
     Private Shared LoginShown As Boolean
-
-    ''' <summary>Points the usage log (appSettings LogServiceUrl) of the tests' config at the local server stand-in.</summary>
-    Private Shared Sub SetLogServiceUrl(ByVal url As String)
-        Dim map As New ExeConfigurationFileMap With {.ExeConfigFilename = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile}
-        Dim cfg As System.Configuration.Configuration = ConfigurationManager.OpenMappedExeConfiguration(map, ConfigurationUserLevel.None)
-        cfg.AppSettings.Settings.Remove("LogServiceUrl")
-        cfg.AppSettings.Settings.Add("LogServiceUrl", url)
-        cfg.Save(ConfigurationSaveMode.Modified)
-        ConfigurationManager.RefreshSection("appSettings")
-    End Sub
 
 
     Private Shared Function OpenMain(ByVal box As MsgBoxCloser, ByVal user As String, ByVal pass As String) As frmMain
@@ -101,7 +90,6 @@ Public Class StartTests
     <Fact>
     Public Sub WrongAutoLogin_FallsBackToLogin_AndEachCaseOpensItsScreenOnce_WithOneUsageLog()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "unifees-log-" & Guid.NewGuid().ToString("N"))
-        SetLogServiceUrl("http://127.0.0.1:8767/log")
         Using server As New LocalServer.Recorder(8767, folder), box As New MsgBoxCloser()
             server.Start()
             Dim f As frmMain = OpenMain(box, TestLogin.AdminUser, TestLogin.AdminPassword)
