@@ -1,4 +1,4 @@
-Imports GarviLin.BLL
+﻿Imports GarviLin.BLL
 Imports GarviLin.BLL.Business
 Imports GarviLin.UniLibrary
 Imports GarviLin.Entity
@@ -11,7 +11,8 @@ Public Class frmLapChiPhiThanhToanTheoLopTinChi
         Try
             Dim HocKyDangKybll As New HocKyDangKy_BLL
             mdlCommon.FillCombo(Me.cmbKy_dang_ky, HocKyDangKybll.DanhMucHocKyDangKy())
-            Me.cmbKy_dang_ky.SelectedIndex = 0 'Chọn đăng ký chính
+            ' With no registration term yet there is nothing to choose (SelectedIndex 0 would throw).
+            If Me.cmbKy_dang_ky.Items.Count > 0 Then Me.cmbKy_dang_ky.SelectedIndex = 0 'Chọn đăng ký chính
 
 
         Catch ex As Exception

@@ -31,11 +31,11 @@ Partial Class frmLapDanhSachKhoanThuHocLaiThiLai
         Me.SuspendLayout()
         Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmdList, Me.cmdAdd, Me.cmdRemove, Me.cmdClose})
         Me.ToolStrip1.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.HeKhoaKhoaLop1.Location = New System.Drawing.Point(8, 8)
-        Me.HeKhoaKhoaLop1.Size = New System.Drawing.Size(260, 560)
+        Me.HeKhoaKhoaLop1.Location = New System.Drawing.Point(8, 4)
+        Me.HeKhoaKhoaLop1.Size = New System.Drawing.Size(1100, 28)
         Me.HeKhoaKhoaLop1.BackColor = System.Drawing.Color.Transparent
         Me.HeKhoaKhoaLop1.dtLop = Nothing
-        Dim y As Integer = 10, x As Integer = 280
+        Dim y As Integer = 36, x As Integer = 8
         For Each c As Object In {New Object() {"Học kỳ", Me.cmbHoc_ky, 60}, New Object() {"Năm học", Me.cmbNam_hoc, 100}, New Object() {"Đợt", Me.cmbDot, 70}, New Object() {"Khoản thu", Me.cmbKhoan_thu, 260}}
             Dim lbl As New System.Windows.Forms.Label With {.Text = CStr(c(0)), .AutoSize = True, .BackColor = System.Drawing.Color.Transparent, .Location = New System.Drawing.Point(x, y + 4)}
             Me.Controls.Add(lbl)
@@ -50,21 +50,21 @@ Partial Class frmLapDanhSachKhoanThuHocLaiThiLai
         Me.chkAllDK.Text = "Chọn tất cả các môn học lại, thi lại"
         Me.chkAllDK.AutoSize = True
         Me.chkAllDK.BackColor = System.Drawing.Color.Transparent
-        Me.chkAllDK.Location = New System.Drawing.Point(280, 42)
-        Me.txtSo_dk.Location = New System.Drawing.Point(620, 44)
+        Me.chkAllDK.Location = New System.Drawing.Point(8, 66)
+        Me.txtSo_dk.Location = New System.Drawing.Point(350, 68)
         Me.txtSo_dk.AutoSize = True
         Me.txtSo_dk.BackColor = System.Drawing.Color.Transparent
-        Me.grdDangKy.Location = New System.Drawing.Point(280, 66)
-        Me.grdDangKy.Size = New System.Drawing.Size(710, 240)
+        Me.grdDangKy.Location = New System.Drawing.Point(8, 90)
+        Me.grdDangKy.Size = New System.Drawing.Size(982, 220)
         Me.chkAllKN.Text = "Chọn tất cả khoản nộp"
         Me.chkAllKN.AutoSize = True
         Me.chkAllKN.BackColor = System.Drawing.Color.Transparent
-        Me.chkAllKN.Location = New System.Drawing.Point(280, 316)
-        Me.txtSo_sv_nop.Location = New System.Drawing.Point(620, 318)
+        Me.chkAllKN.Location = New System.Drawing.Point(8, 318)
+        Me.txtSo_sv_nop.Location = New System.Drawing.Point(350, 320)
         Me.txtSo_sv_nop.AutoSize = True
         Me.txtSo_sv_nop.BackColor = System.Drawing.Color.Transparent
-        Me.grdKhoanNop.Location = New System.Drawing.Point(280, 340)
-        Me.grdKhoanNop.Size = New System.Drawing.Size(710, 228)
+        Me.grdKhoanNop.Location = New System.Drawing.Point(8, 342)
+        Me.grdKhoanNop.Size = New System.Drawing.Size(982, 226)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.HeKhoaKhoaLop1, Me.chkAllDK, Me.txtSo_dk, Me.grdDangKy, Me.chkAllKN, Me.txtSo_sv_nop, Me.grdKhoanNop, Me.ToolStrip1})
         Me.ClientSize = New System.Drawing.Size(1000, 610)
         Me.KeyPreview = True
