@@ -187,6 +187,9 @@ Public Class CatalogTests
         mdlCommon.gFunctionID = 546
         Using frm As New frmDMMucBienLaiThuSoPhieu, box As New MsgBoxCloser()
             frm.Show()
+            ' The screen names its buttons and modes, and its grid lies below the modes.
+            Assert.Equal({"Lưu", "Đóng", "Trực thu", "Gián thu"}, {frm.cmdSave.Text, frm.cmdClose.Text, frm.radTruc_thu.Text, frm.radGian_thu.Text})
+            Assert.True(frm.grdViewSoPhieu.Top > frm.radTruc_thu.Bottom AndAlso frm.grdViewSoPhieu.Height > 300, frm.grdViewSoPhieu.Bounds.ToString())
             frm.radGian_thu.Checked = True
             Dim dv As DataView = frm.grdViewSoPhieu.DataSource
             Assert.Equal(9, dv.Count)
