@@ -168,6 +168,34 @@ Friend NotInheritable Class InvoiceRegister
         Return Convert.ToString(dr(name))
     End Function
 
+    ''' <summary>Why a provider configuration row cannot log in (no LinkAPI, UserName or PassWord), or "" when it can.</summary>
+    Public Shared Function LoginError(ByVal cfg As DataRow) As String
+        If Col(cfg, "LinkAPI") = "" Then Return "Chưa có địa chỉ API."
+        If Col(cfg, "UserName") = "" OrElse Col(cfg, "PassWord") = "" Then Return "Sai tên đăng nhập hoặc mật khẩu."
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' Issues a test invoice of a configuration row (templateCode, invoiceSeries, seller) into this register, numbered on
+    ''' per pattern and serial. Returns the error code ("" when issued); description says what was done or why not.
+    ''' </summary>
+    Public Function TestInvoice(ByVal cfg As DataRow, ByRef description As String) As String
+        Dim r As New IssuedInvoice With {.Key = Guid.NewGuid().ToString("N"), .Pattern = Col(cfg, "templateCode"),
+            .Serial = Col(cfg, "invoiceSeries"), .CusName = Col(cfg, "sellerLegalName"), .Buyer = "Khách hàng thử nghiệm",
+            .TaxCode = Col(cfg, "sellerTaxCode"), .Address = Col(cfg, "sellerAddressLine")}
+        If r.Pattern = "" OrElse r.Serial = "" Then
+            description = "Thiếu mẫu số hoặc ký hiệu hóa đơn."
+            Return "400"
+        End If
+        r.AddLine("Hóa đơn thử nghiệm", 0)
+        Change(Function(list)
+                   Issue(list, r)
+                   Return r
+               End Function)
+        description = "Đã tạo hóa đơn thử số " & r.Number & " (" & r.Pattern & " " & r.Serial & ")."
+        Return ""
+    End Function
+
     Public Function Find(ByVal key As String) As IssuedInvoice
         Return Change(Function(list) Latest(list, key))
     End Function

@@ -13,30 +13,17 @@ Namespace ServiceHoadonViettel
         Public Property pzAuthorization As String = ""
 
         Public Function Login(ByVal cfg As DataRow) As Boolean
-            Dim user As String = InvoiceRegister.Col(cfg, "UserName"), pass As String = InvoiceRegister.Col(cfg, "PassWord")
-            If InvoiceRegister.Col(cfg, "LinkAPI") = "" Then
-                pzAuthorization = "Chưa có địa chỉ API."
-            ElseIf user = "" OrElse pass = "" Then
-                pzAuthorization = "Sai tên đăng nhập hoặc mật khẩu."
-            Else
-                pzAuthorization = "Basic " & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(user & ":" & pass))
-                Return True
-            End If
-            Return False
+            pzAuthorization = InvoiceRegister.LoginError(cfg)
+            If pzAuthorization <> "" Then Return False
+            pzAuthorization = "Basic " & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(InvoiceRegister.Col(cfg, "UserName") & ":" & InvoiceRegister.Col(cfg, "PassWord")))
+            Return True
         End Function
 
         Public Function TestCreateInvoice(ByVal cfg As DataRow) As InvoiceResult
             If Not Login(cfg) Then Return New InvoiceResult With {.errorCode = "401", .description = pzAuthorization}
-            Dim r As New IssuedInvoice With {.Key = Guid.NewGuid().ToString("N"), .Pattern = InvoiceRegister.Col(cfg, "templateCode"),
-                .Serial = InvoiceRegister.Col(cfg, "invoiceSeries"), .CusName = InvoiceRegister.Col(cfg, "sellerLegalName"), .Buyer = "Khách hàng thử nghiệm",
-                .TaxCode = InvoiceRegister.Col(cfg, "sellerTaxCode"), .Address = InvoiceRegister.Col(cfg, "sellerAddressLine")}
-            If r.Pattern = "" OrElse r.Serial = "" Then Return New InvoiceResult With {.errorCode = "400", .description = "Thiếu mẫu số hoặc ký hiệu hóa đơn."}
-            r.AddLine("Hóa đơn thử nghiệm", 0)
-            Call New InvoiceRegister("Viettel").Change(Function(list)
-                                                          InvoiceRegister.Issue(list, r)
-                                                          Return r
-                                                      End Function)
-            Return New InvoiceResult With {.description = "Đã tạo hóa đơn thử số " & r.Number & " (" & r.Pattern & " " & r.Serial & ")."}
+            Dim description As String = ""
+            Dim code As String = New InvoiceRegister("Viettel").TestInvoice(cfg, description)
+            Return New InvoiceResult With {.errorCode = code, .description = description}
         End Function
     End Class
 End Namespace
