@@ -72,10 +72,13 @@ Partial Public Class frmBienLaiThuChiList
             Exit Sub
         End If
         clsBL = New BienLaiThu_BLL
-        ' Class 0 stands for receipts of students with no class; no programme chosen = every class.
+        ' A chosen class lists that class alone; else ("-1,..." of the programme, faculty and intake) class 0
+        ' stands for receipts of students with no class, and no programme chosen = every class.
         Dim strID_lop As String = trvLop.ID_lop_list
-        strID_lop = If(strID_lop <> "", strID_lop & ",0", "0")
-        If trvLop.ID_he = 0 And trvLop.ID_khoa = 0 And trvLop.Khoa_hoc = 0 Then strID_lop = ""
+        If strID_lop.StartsWith("-1") Then
+            strID_lop &= ",0"
+            If trvLop.ID_he = 0 And trvLop.ID_khoa = 0 And trvLop.Khoa_hoc = 0 Then strID_lop = ""
+        End If
         Dim dt As DataTable = clsBL.Load_BienLaiThu_List(strID_lop, dtpTu_ngay.Value, dtpDen_ngay.Value)
         grdViewBienLai.DataSource = dt.DefaultView
         Loc_BienLai()

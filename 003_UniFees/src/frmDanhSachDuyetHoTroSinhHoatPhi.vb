@@ -163,30 +163,12 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
     End Sub
 
     Private Sub txtHo_ten_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtHo_ten.TextChanged
-        Try
-            If grdViewDanhSachHoTroSHP.DataSource IsNot Nothing Then
-                Dim dv As DataView = grdViewDanhSachHoTroSHP.DataSource
-                Dim sFilter As String
-                sFilter = ""
-                If txtHo_ten.Text <> "" Then
-                    ' Doubling single quotes keeps names containing an apostrophe from breaking
-                    ' the filter expression.
-                    Dim sHo_ten As String = txtHo_ten.Text.Replace("'", "''")
-                    ' The student code must match exactly, while the name matches any substring.
-                    sFilter = "Ma_sv='" & sHo_ten & "' OR Ho_ten LIKE '%" & sHo_ten & "%'"
-                End If
-                ' This replaces the whole RowFilter, so the status, category and province
-                ' conditions no longer apply until cmbThang_SelectedIndexChanged runs again.
-                dv.RowFilter = sFilter
-                txtSo_sv_dt_hp.Text = dv.Count
-            End If
-        Catch ex As Exception
-            Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
-        End Try
+        ' The name condition is part of the screen's filter.
+        cmbThang_SelectedIndexChanged(sender, e)
     End Sub
 
     ''' <summary>
-    ''' Filters by status, category and province: run by the list loader and, joined here ([12/15]), by
+    ''' Filters by status, category, province and the name box: run by the list loader and, joined here ([12/15]), by
     ''' changes of those three combos (no combo cmbThang exists).
     ''' </summary>
     Private Sub cmbThang_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbHienThi.SelectedIndexChanged, cmbID_loai_chi_tieu.SelectedIndexChanged, cmbID_tinh_dau_thau.SelectedIndexChanged
@@ -217,7 +199,13 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
                 If cmbID_tinh_dau_thau.SelectedIndex >= 0 Then
                     sFilter = sFilter & " AND ID_tinh_dau_thau=" & cmbID_tinh_dau_thau.SelectedValue.ToString
                 End If
-                ' Likewise, this replaces any name filter typed into txtHo_ten.
+                If txtHo_ten.Text <> "" Then
+                    ' Doubling single quotes keeps names containing an apostrophe from breaking
+                    ' the filter expression.
+                    Dim sHo_ten As String = txtHo_ten.Text.Replace("'", "''")
+                    ' The student code must match exactly, while the name matches any substring.
+                    sFilter = sFilter & " AND (Ma_sv='" & sHo_ten & "' OR Ho_ten LIKE '%" & sHo_ten & "%')"
+                End If
                 dvDanhSach.RowFilter = sFilter
                 grdViewDanhSachHoTroSHP.DataSource = dvDanhSach
                 txtSo_sv_dt_hp.Text = dvDanhSach.Count

@@ -16,7 +16,7 @@ Public Class frmDanhsach_lop_add
 
     ''' <summary>ID_lop: the class chosen in the tree; a list of several classes adds to none.</summary>
     Public Sub New(ByVal ID_lop As String)
-        If IsNumeric(ID_lop) Then mID_lop = CInt(ID_lop)
+        Integer.TryParse(ID_lop, mID_lop)
         Text = "Thêm sinh viên vào lớp"
         StartPosition = FormStartPosition.CenterParent
         ClientSize = New Size(720, 480)

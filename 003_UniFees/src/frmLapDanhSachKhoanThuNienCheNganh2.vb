@@ -374,6 +374,9 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
         Dim objBLL = New DanhSachDoiTuongHocPhi_BLL
         Dim objData = objBLL.Load_DanhMucDoiTuongHocPhi_List
         mdlCommon.FillCombo(cmbDoi_tuong_hoc_phi, objData)
+        ' No category at open, so every student is listed.
+        cmbDoi_tuong_hoc_phi.SelectedIndex = -1
+        cmbDoi_tuong_hoc_phi.SelectedIndex = -1
     End Sub
 
     Private Sub Load_DanhMucLoaiThuChi_List()

@@ -443,11 +443,6 @@ Public Class frmTongHopThuLePhi
                 ' except the last adds to it.
                 Dim strFilter As String = "(So_tien_nop<>0 OR So_tien_mien_giam<>0 OR So_tien_da_nop<>0 OR So_tien_tra_lai<>0 OR Thieu_thua<>0) "
 
-                If txtHo_ten.Text <> "" Then
-                    ' Quotes are doubled so a name containing an apostrophe does not break the
-                    ' filter expression. The text matches a code exactly or any part of a name.
-                    strFilter = strFilter & " AND (Ma_sv='" & txtHo_ten.Text.Trim.Replace("'", "''") & "' OR Ho_ten LIKE '%" & txtHo_ten.Text.Trim.Replace("'", "''") & "%')"
-                End If
                 ' Index 0 shows students still enrolled (Thoi_hoc empty). Indexes 1 and 2 add
                 ' conditions only in term mode, so in full-course mode they act like 0. Indexes 3
                 ' to 6 use the final balance in term mode and Thieu_thua in full-course mode.
@@ -488,7 +483,12 @@ Public Class frmTongHopThuLePhi
                         strFilter += " AND Thoi_hoc=1 AND Thieu_thua=0"
                     End If
                 ElseIf gDon_vi_su_dung <> "PELVILIO" Then
-                    strFilter = ""
+                    strFilter = "1=1"
+                End If
+                If txtHo_ten.Text <> "" Then
+                    ' Quotes are doubled so a name containing an apostrophe does not break the
+                    ' filter expression. The text matches a code exactly or any part of a name.
+                    strFilter = strFilter & " AND (Ma_sv='" & txtHo_ten.Text.Trim.Replace("'", "''") & "' OR Ho_ten LIKE '%" & txtHo_ten.Text.Trim.Replace("'", "''") & "%')"
                 End If
 
 

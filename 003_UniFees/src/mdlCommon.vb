@@ -103,13 +103,14 @@ Partial Public Module mdlCommon
         errPro.SetError(ctl, msg)
     End Sub
 
-    ''' <summary>Delete in a form or filter clears the choice of the combo box that has the focus.</summary>
+    ''' <summary>Delete in a form or filter clears the choice of the combo box that has the focus (set twice: under Mono one -1 leaves a data-bound combo on its item).</summary>
     Public Sub HandleCombo_Delkey(ByVal ctl As Control)
         Dim active As Control = ctl
         While TypeOf active Is ContainerControl AndAlso CType(active, ContainerControl).ActiveControl IsNot Nothing
             active = CType(active, ContainerControl).ActiveControl
         End While
         If TypeOf active Is ComboBox Then
+            CType(active, ComboBox).SelectedIndex = -1
             CType(active, ComboBox).SelectedIndex = -1
         End If
     End Sub
@@ -178,13 +179,15 @@ Partial Public Module mdlCommon
 
     ''' <summary>
     ''' An amount of money in Vietnamese words, first letter capital (callers append " đồng"). Text
-    ''' amounts may carry thousands separators; an amount with a fraction is rounded to whole đồng.
+    ''' amounts may carry thousands separators, and their decimal part is dropped; a number with a
+    ''' fraction is rounded to whole đồng.
     ''' </summary>
     Public Function ChuyenChu(ByVal So_tien As Object) As String
         Dim n As Long
         If TypeOf So_tien Is String Then
             Dim digits As New System.Text.StringBuilder
             For Each c As Char In CStr(So_tien)
+                If c = Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator(0) Then Exit For
                 If Char.IsDigit(c) OrElse (c = "-"c AndAlso digits.Length = 0) Then digits.Append(c)
             Next
             If digits.Length = 0 OrElse digits.ToString() = "-" Then Return ""

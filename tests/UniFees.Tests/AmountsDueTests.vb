@@ -183,6 +183,24 @@ Public Class AmountsDueTests
     End Sub
 
     <Fact>
+    Public Sub TinChi_DinhGia_HeTatCa_TheoHeCuaLop()
+        Dim d As New Du_lieu
+        d.Lop()
+        Dim sv As Integer = d.SinhVien("Giang")
+        Dim kt As Integer = d.KhoanThu(0)
+        Dim chinh As Integer = d.DoiTuong("Chính quy")
+        d.XepDoiTuong(sv, chinh)
+        Dim m1 As Integer = d.Mon("G", 3), m2 As Integer = d.Mon("H", 2)
+        d.MucTinChi(chinh, False, False, 300000)
+        d.MucHocPhan(chinh, m2, 500000)
+        d.DangKy(sv, m1) : d.DangKy(sv, m2)
+        ' "Tất cả" programmes (ID_he 0): each student is priced by the programme of the class.
+        Dim gia As DataTable = New DanhSachKhoanNopTinChi_BLL().DanhSachKhoanNopTinChiMonDangKy_Load_List(0, 1, d.Nam_hoc, 1, d.ID_lop.ToString(), kt, False, False)
+        Assert.Equal(900000, CInt(Dong(gia, "ID_mon=" & m1)("So_tien_phai_nop")))
+        Assert.Equal(1000000, CInt(Dong(gia, "ID_mon=" & m2)("So_tien_phai_nop")))
+    End Sub
+
+    <Fact>
     Public Sub NoHocPhi_LietKe_Xoa()
         Dim d As New Du_lieu
         d.Lop()

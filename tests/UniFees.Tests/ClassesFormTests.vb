@@ -152,6 +152,19 @@ Partial Public Class ClassesTests
             End Using
             dv = CType(frm.grdDanhSachSinhVien.DataSource, DataView)
             Assert.Equal({"Hoàng Văn Em", "Phạm Thị Dung", "Trần Thị Bình"}, dv.Cast(Of DataRowView).Select(Function(r) r("Ho_ten").ToString).OrderBy(Function(x) x).ToArray())
+
+            ' A faculty node lists several classes ("3,1"): that is no class to add to.
+            Chon_nut(frm.trvLop, "H1" & d.Tag, "K1" & d.Tag)
+            Assert.Contains(",", frm.trvLop.ID_lop_list)
+            Using box As New MsgBoxCloser()
+                Dim them As Boolean = True
+                box.OnDialog = Sub(f)
+                                   them = CType(f, frmDanhsach_lop_add).cmdThem.Enabled
+                                   CType(f, frmDanhsach_lop_add).cmdClose.PerformClick()
+                               End Sub
+                frm.cmdAdd.PerformClick()
+                Assert.False(them)
+            End Using
         End Using
     End Sub
 End Class

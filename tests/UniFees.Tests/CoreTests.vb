@@ -40,6 +40,8 @@ Public Class CoreTests
         Assert.Equal("Một trăm mười lăm", mdlCommon.ChuyenChu(115.0))
         Assert.Equal("Ba tỷ không trăm hai mươi tư triệu", mdlCommon.ChuyenChu(3024000000L))
         Assert.Equal("Không", mdlCommon.ChuyenChu(0))
+        ' A text amount's decimal part is not read as digits (the contract voucher formats its amount "N1").
+        Assert.Equal("Mười triệu", mdlCommon.ChuyenChu("10,000,000.0"))
     End Sub
 
     <Fact>

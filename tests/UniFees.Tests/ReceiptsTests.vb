@@ -32,10 +32,10 @@ Friend Class ReceiptData
                                       If(flag Is Nothing, "", ", 1") & ")", DBHelper.P("@t", name & " " & Tag))
     End Function
 
-    ''' <summary>An annual-system amount due for term 1, instalment 1.</summary>
-    Public Sub Due(ByVal ID_thu_chi As Integer, ByVal So_tien As Long, Optional ByVal sv As Integer = 0)
-        DBHelper.ExecuteNonQuery("INSERT INTO svDanhSachKhoanNopNienChe (ID_sv, ID_lop, Hoc_ky, Nam_hoc, Dot, ID_thu_chi, So_tien) VALUES (@s, @l, 1, @n, 1, @t, @m)",
-                                 DBHelper.P("@s", If(sv = 0, ID_sv, sv)), DBHelper.P("@l", ID_lop), DBHelper.P("@n", Nam_hoc), DBHelper.P("@t", ID_thu_chi), DBHelper.P("@m", So_tien))
+    ''' <summary>An annual-system amount due for term 1, instalment 1 (Nganh2 1: of the second major).</summary>
+    Public Sub Due(ByVal ID_thu_chi As Integer, ByVal So_tien As Long, Optional ByVal sv As Integer = 0, Optional ByVal Nganh2 As Integer = 0)
+        DBHelper.ExecuteNonQuery("INSERT INTO svDanhSachKhoanNopNienChe (ID_sv, ID_lop, Hoc_ky, Nam_hoc, Dot, ID_thu_chi, Loai_khoan_nop, So_tien) VALUES (@s, @l, 1, @n, 1, @t, @n2, @m)",
+                                 DBHelper.P("@s", If(sv = 0, ID_sv, sv)), DBHelper.P("@l", ID_lop), DBHelper.P("@n", Nam_hoc), DBHelper.P("@t", ID_thu_chi), DBHelper.P("@n2", Nganh2), DBHelper.P("@m", So_tien))
     End Sub
 
     ''' <summary>A credit-system retake of one course: total row plus its course line, with an exemption.</summary>
@@ -136,6 +136,22 @@ Public Class ReceiptsTests
         Assert.Equal(d.ID_mon, CInt(hl.Rows.Cast(Of DataRow).Single()("ID_mon")))
         Assert.Equal(800000D, CDec(hl.Rows(0)("So_tien_thuc_nop")))
         Assert.Contains("Toán " & d.Tag, hl.Rows(0)("Ten_thu_chi").ToString())
+    End Sub
+
+    <Fact>
+    Public Sub EachMajorsLine_CountsTheReceiptsOfItsOwnMajor()
+        Dim d As New ReceiptData
+        d.Due(d.HocPhi, 5000000)
+        d.Due(d.HocPhi, 3000000, Nganh2:=1)
+        d.Pay(1, 1, ReceiptData.Amt(d.HocPhi, 2000000))
+        Dim bll As New BienLaiThu_BLL
+        Dim nganh2 As DataRow = bll.Load_KhoanNop_SinhVien(d.ID_sv, 1, d.Nam_hoc, 1, 6).Rows.Cast(Of DataRow).Single()
+        Assert.Equal(0D, CDec(nganh2("So_tien_da_nop")))
+        Assert.Equal(3000000D, CDec(nganh2("So_tien_thuc_nop")))
+        ' A second-major receipt (kind 6) is not taken off the first major's line.
+        d.Pay(6, 1, ReceiptData.Amt(d.HocPhi, 1000000))
+        Dim con As DataTable = bll.Load_KhoanNop_SinhVien(d.ID_sv, 1, d.Nam_hoc, 1, 1)
+        Assert.Equal({2000000D, 3000000D}, con.Rows.Cast(Of DataRow).Select(Function(x) CDec(x("So_tien_thuc_nop"))).OrderBy(Function(x) x).ToArray())
     End Sub
 
     <Fact>
@@ -398,6 +414,28 @@ Public Class ReceiptListTests
             frm.cmdList.PerformClick()
             Assert.Equal("0", frm.lblSo_phieu.Text)
             Assert.Equal(0, box.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OneClassChosen_ListsThatClassOnly()
+        Dim d As New ReceiptData
+        d.Pay(1, 1, ReceiptData.Amt(d.HocPhi, 2000000))
+        Dim khac As Integer = d.Pay(2, 1, ReceiptData.Amt(d.LePhi, 150000))
+        Dim lop2 As Integer = DBHelper.ExecuteInsert("INSERT INTO svLop (Ten_lop, ID_he, ID_khoa, Khoa_hoc, ID_chuyen_nganh) VALUES (@t, 0, 0, 1, 0)", DBHelper.P("@t", "L2" & d.Tag))
+        DBHelper.ExecuteNonQuery("UPDATE svBienLaiThu SET ID_lop=@l WHERE ID_bien_lai=@id", DBHelper.P("@l", lop2), DBHelper.P("@id", khac))
+        ' The class selector offers classes of a faculty and specialisation.
+        Dim nganh As Integer = DBHelper.ExecuteInsert("INSERT INTO svNganh (Ten_nganh) VALUES (@t)", DBHelper.P("@t", "N" & d.Tag))
+        DBHelper.ExecuteNonQuery("UPDATE svLop SET ID_khoa=@k, ID_chuyen_nganh=@cn WHERE ID_lop=@l", DBHelper.P("@l", d.ID_lop),
+            DBHelper.P("@k", DBHelper.ExecuteInsert("INSERT INTO svKhoa (Ten_khoa) VALUES (@t)", DBHelper.P("@t", "K" & d.Tag))),
+            DBHelper.P("@cn", DBHelper.ExecuteInsert("INSERT INTO svChuyenNganh (Chuyen_nganh, ID_nganh) VALUES (@t, @n)", DBHelper.P("@t", "CN" & d.Tag), DBHelper.P("@n", nganh))))
+        Using frm = OpenList(d), box As New MsgBoxCloser()
+            Assert.Equal("2", frm.lblSo_phieu.Text)
+            ' Programme, faculty and intake stay at "Tất cả".
+            frm.trvLop.cmbID_lop.SelectedValue = d.ID_lop
+            Assert.Equal(d.ID_lop.ToString(), frm.trvLop.ID_lop_list)
+            frm.cmdList.PerformClick()
+            Assert.Equal("2,000,000", frm.lblVND.Text)
         End Using
     End Sub
 

@@ -146,13 +146,13 @@ Namespace DBManager
         End Function
 
         ' What the student has paid (receipts) and been refunded (vouchers) per fee item, term, year,
-        ' instalment and course, on receipts that are not cancelled.
+        ' instalment, course and major (Nganh2 1: receipts of kind 6, second major), on receipts that are not cancelled.
         Private Const DaNop As String =
-            "SELECT b.ID_sv, b.Hoc_ky, b.Nam_hoc, c.Dot, c.ID_thu_chi, c.ID_mon, " &
+            "SELECT b.ID_sv, b.Hoc_ky, b.Nam_hoc, c.Dot, c.ID_thu_chi, c.ID_mon, IF(b.Loai_thu = 6, 1, 0) AS Nganh2, " &
             "SUM(CASE WHEN b.Thu_chi = 1 THEN c.So_tien_thuc_nop ELSE 0 END) AS Da_nop, " &
             "SUM(CASE WHEN b.Thu_chi = 0 THEN c.So_tien_thuc_nop ELSE 0 END) AS Hoan_tra " &
             "FROM svBienLaiThuChiTiet c INNER JOIN svBienLaiThu b ON b.ID_bien_lai = c.ID_bien_lai " &
-            "WHERE b.Huy_phieu = 0 AND b.ID_sv = @sv GROUP BY b.ID_sv, b.Hoc_ky, b.Nam_hoc, c.Dot, c.ID_thu_chi, c.ID_mon"
+            "WHERE b.Huy_phieu = 0 AND b.ID_sv = @sv GROUP BY b.ID_sv, b.Hoc_ky, b.Nam_hoc, c.Dot, c.ID_thu_chi, c.ID_mon, IF(b.Loai_thu = 6, 1, 0)"
 
         ' Amounts due of one student: annual items (less their exemptions), credit tuition, and per-course lines (ID_mon > 0).
         ' Column Nguon: 1 annual (Loai_khoan_nop 1 = second major), 2 credit total, 3 course line.
@@ -194,7 +194,7 @@ Namespace DBManager
                 "COALESCE(d.Da_nop,0) - COALESCE(d.Hoan_tra,0) AS So_tien_da_nop, " &
                 "k.Phai_nop - k.Mien_giam - COALESCE(d.Da_nop,0) + COALESCE(d.Hoan_tra,0) AS So_tien_thuc_nop, '' AS Ghi_chu " &
                 "FROM (" & KhoanNop & ") k LEFT JOIN svLoaiThuChi t ON t.ID_thu_chi = k.ID_thu_chi " &
-                "LEFT JOIN (" & DaNop & ") d ON d.Hoc_ky = k.Hoc_ky AND d.Nam_hoc = k.Nam_hoc AND d.Dot = k.Dot AND d.ID_thu_chi = k.ID_thu_chi AND d.ID_mon = k.ID_mon " &
+                "LEFT JOIN (" & DaNop & ") d ON d.Hoc_ky = k.Hoc_ky AND d.Nam_hoc = k.Nam_hoc AND d.Dot = k.Dot AND d.ID_thu_chi = k.ID_thu_chi AND d.ID_mon = k.ID_mon AND d.Nganh2 = k.Nganh2 " &
                 "WHERE k.Hoc_ky = @hk AND k.Nam_hoc = @nh AND k.Dot = @dot AND (" & kind & ") " &
                 "AND k.Phai_nop - k.Mien_giam - COALESCE(d.Da_nop,0) + COALESCE(d.Hoan_tra,0) > 0 ORDER BY k.Nguon, t.Ten_thu_chi, k.Ten_mon",
                 DBHelper.P("@sv", ID_sv), DBHelper.P("@hk", Hoc_ky), DBHelper.P("@nh", Nam_hoc), DBHelper.P("@dot", Dot))

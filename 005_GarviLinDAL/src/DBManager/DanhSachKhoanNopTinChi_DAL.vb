@@ -62,9 +62,9 @@ Namespace DBManager
                 " FROM svDangKyTinChi d INNER JOIN svMonHoc mh ON mh.ID_mon=d.ID_mon" &
                 " INNER JOIN svSinhVien s ON s.ID_sv=d.ID_sv INNER JOIN svLop l ON l.ID_lop=s.ID_lop" &
                 " LEFT JOIN svDanhSachDoiTuongHocPhi dt ON dt.ID_sv=s.ID_sv AND dt.Hoc_ky=d.Hoc_ky AND dt.Nam_hoc=d.Nam_hoc" &
-                " LEFT JOIN svMucHocPhiTinChiHocPhan hp ON hp.Hoc_ky=d.Hoc_ky AND hp.Nam_hoc=d.Nam_hoc AND hp.Dot=d.Dot AND hp.ID_he=@ID_he" &
+                " LEFT JOIN svMucHocPhiTinChiHocPhan hp ON hp.Hoc_ky=d.Hoc_ky AND hp.Nam_hoc=d.Nam_hoc AND hp.Dot=d.Dot AND hp.ID_he=IF(@ID_he=0, l.ID_he, @ID_he)" &
                 "   AND hp.ID_doi_tuong_hoc_phi=" & DOI_TUONG & " AND hp.ID_mon=d.ID_mon" &
-                " LEFT JOIN svMucHocPhiTinChi r ON r.Hoc_ky=d.Hoc_ky AND r.Nam_hoc=d.Nam_hoc AND r.Dot=d.Dot AND r.ID_he=@ID_he" &
+                " LEFT JOIN svMucHocPhiTinChi r ON r.Hoc_ky=d.Hoc_ky AND r.Nam_hoc=d.Nam_hoc AND r.Dot=d.Dot AND r.ID_he=IF(@ID_he=0, l.ID_he, @ID_he)" &
                 "   AND r.ID_doi_tuong_hoc_phi=" & DOI_TUONG & " AND r.Nganh2=d.Chuyen_nganh2 AND r.Hoc_lai=d.Hoc_lai" &
                 "   AND r.Ngoai_gio=IF(@NgoaiGio, d.Ngoai_gio, 0) AND r.Khoa_hoc=IF(@KhoaHoc, l.Khoa_hoc, 0)" &
                 " LEFT JOIN svDanhSachMienGiamHocPhi m ON m.ID_sv=d.ID_sv AND m.Hoc_ky=d.Hoc_ky AND m.Nam_hoc=d.Nam_hoc AND m.ID_thu_chi=@ID_thu_chi" &
