@@ -208,7 +208,7 @@ Partial Public Class frmBienLaiThu
         If mID_bien_lai = 0 Then TimSinhVienDanhSach()
     End Sub
 
-    ' Implemented with the student search of [4/15]: frmBienLaiThu.TimSinhVien.vb.
+    ' In frmBienLaiThu.TimSinhVien.vb.
     Partial Private Sub TimSinhVienDanhSach()
     End Sub
 
@@ -373,7 +373,7 @@ Partial Public Class frmBienLaiThu
             .Thu_chi = 1, .Nhap_hoc = mNhap_hoc, .Username = gobjUser.UserName}
     End Function
 
-    ' Implemented with the e-invoice providers ([11/15]): frmBienLaiThu.HoaDonDienTu.vb.
+    ' In frmBienLaiThu.HoaDonDienTu.vb.
     Partial Private Sub TaoHoaDonDienTuEFY(ByVal ID_bien_lai As Integer)
     End Sub
 
@@ -395,7 +395,7 @@ Partial Public Class frmBienLaiThu
         InBienLai("BienLaiThu", If(sender Is cmdPrintNhapHocHocPhi, "Hoc_phi=1", "Hoc_phi=0"))
     End Sub
 
-    ' Implemented with the report viewer ([5/15]): frmBienLaiThu.In.vb.
+    ' In frmBienLaiThu.In.vb.
     Partial Private Sub InBienLai(ByVal Ten_bao_cao As String, ByVal Loc As String)
     End Sub
 
@@ -403,7 +403,7 @@ Partial Public Class frmBienLaiThu
         If mID_sv > 0 Then XemTaiChinhSinhVien()
     End Sub
 
-    ' Implemented with the student finance screen ([12/15]): frmBienLaiThu.TaiChinh.vb.
+    ' In frmBienLaiThu.TaiChinh.vb.
     Partial Private Sub XemTaiChinhSinhVien()
     End Sub
 
@@ -411,7 +411,7 @@ Partial Public Class frmBienLaiThu
         If mID_sv > 0 Then XemDangKyTinChi()
     End Sub
 
-    ' Implemented with the credit-fee screens ([8/15]): frmBienLaiThu.TinChi.vb.
+    ' In frmBienLaiThu.TinChi.vb.
     Partial Private Sub XemDangKyTinChi()
     End Sub
 

@@ -1,4 +1,4 @@
-' Printing of a receipt through its stored layout; joins the build with frmReportView ([5/15]).
+' Printing of a receipt through its stored layout in frmReportView.
 Partial Public Class frmBienLaiThu
     ''' <summary>Prints the lines that pass Loc ("" = all): straight to the printer when chkPrint is ticked, else a preview.</summary>
     Private Sub InBienLai(ByVal Ten_bao_cao As String, ByVal Loc As String)

@@ -1,4 +1,4 @@
-' The student's finance screen from a receipt; joins the build with frmThongTinTaiChinhSinhVien ([12/15]).
+' The student's finance screen (frmThongTinTaiChinhSinhVien) from a receipt.
 Partial Public Class frmBienLaiThu
     Private Sub XemTaiChinhSinhVien()
         Dim frm As New frmThongTinTaiChinhSinhVien

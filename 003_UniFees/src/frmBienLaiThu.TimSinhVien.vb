@@ -1,4 +1,4 @@
-' Picks the student of a new receipt from the student search; joins the build with frmSearchSinhVienNhapHoc ([4/15]).
+' Picks the student of a new receipt from the student search (frmSearchSinhVienNhapHoc).
 Partial Public Class frmBienLaiThu
     Private Sub TimSinhVienDanhSach()
         Dim frm As New frmSearchSinhVienNhapHoc

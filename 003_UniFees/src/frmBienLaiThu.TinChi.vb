@@ -1,4 +1,4 @@
-' The student's credit-course fee lines from a receipt; joins the build with frmLapDanhSachKhoanThuTinChiMonNop ([8/15]).
+' The student's credit-course fee lines (frmLapDanhSachKhoanThuTinChiMonNop) from a receipt.
 Partial Public Class frmBienLaiThu
     Private Sub XemDangKyTinChi()
         Dim frm As New frmLapDanhSachKhoanThuTinChiMonNop

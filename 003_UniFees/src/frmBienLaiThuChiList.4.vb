@@ -1,6 +1,6 @@
 Imports GarviLin.BLL.Business
 
-' The receipt list's own handlers (the part missing from the first four files): filters, listing,
+' The receipt list's own handlers: filters, listing,
 ' viewing, cancelling, approving and writing receipts and vouchers.
 Partial Public Class frmBienLaiThuChiList
     Inherits System.Windows.Forms.Form
@@ -47,7 +47,7 @@ Partial Public Class frmBienLaiThuChiList
         End Try
     End Sub
 
-    ' Term, year, fee item and category filters: frmBienLaiThuChiList.DoiTuong.vb, with [6/15].
+    ' Term, year, fee item and category filters: frmBienLaiThuChiList.DoiTuong.vb.
     Partial Private Sub LoadComboBox()
     End Sub
 

@@ -1,7 +1,6 @@
 Imports GarviLin.BLL.Business
 
-' The filter combos with the fee and policy categories (moved here from frmBienLaiThuChiList.2.vb unchanged);
-' joins the build with DanhSachDoiTuongHocPhi_BLL ([6/15]) and implements the partial method of frmBienLaiThuChiList.4.vb.
+' The filter combos with the fee and policy categories; implements the partial method of frmBienLaiThuChiList.4.vb.
 Partial Public Class frmBienLaiThuChiList
     ''' <summary>
     ''' Fills the term, academic-year and payer-group filters and the charge list. Any exception

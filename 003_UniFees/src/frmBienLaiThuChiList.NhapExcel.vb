@@ -1,5 +1,4 @@
-' Receipts imported from Excel (moved here from frmBienLaiThuChiList.3.vb unchanged); joins the build with
-' frmNhapBienLaiExcel ([10/15]).
+' Receipts imported from Excel (frmNhapBienLaiExcel).
 Partial Public Class frmBienLaiThuChiList
     Private Sub cmdImportExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImportExcel.Click
         Try

@@ -168,7 +168,7 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
     End Sub
 
     ''' <summary>
-    ''' Filters by status, category, province and the name box: run by the list loader and, joined here ([12/15]), by
+    ''' Filters by status, category, province and the name box: run by the list loader and by
     ''' changes of those three combos (no combo cmbThang exists).
     ''' </summary>
     Private Sub cmbThang_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbHienThi.SelectedIndexChanged, cmbID_loai_chi_tieu.SelectedIndexChanged, cmbID_tinh_dau_thau.SelectedIndexChanged

@@ -65,7 +65,7 @@ Public Class frmThongTinTaiChinhSinhVien
             tbTongHopThuNop.RowFilter = "Khoan_thu_ktx=0"
         End If
 
-        ' Decimal totals ([12/15]; they were Integer, which rounded and overflowed past Integer.MaxValue).
+        ' Decimal totals (Integer would round and overflow past Integer.MaxValue).
         Dim TongPhaiNop, TongMienGiam, TongHoTroHP, TongConPhaiNop, TongDaNop, TongHoanTra, TongThuaThieu As Decimal
         ' Totals are summed over the filtered view, so for "PELVILIO" only rows with
         ' Khoan_thu_ktx=0 count, matching what the grids show. Blank cells (DBNull gives "" from
@@ -221,7 +221,7 @@ Public Class frmThongTinTaiChinhSinhVien
             Noi_dung = "BÁO CÁO TỔNG HỢP TÀI CHÍNH SINH VIÊN"
             'Lấy dữ liệu để in báo cáo
 
-            ' Before any student is loaded the grids have no data ([12/15]: said plainly, not as a NullReference).
+            ' Before any student is loaded the grids have no data (said plainly, not as a NullReference).
             If grdViewTongHop.DataSource Is Nothing Then
                 Thongbao("Không có dữ liệu !", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub

@@ -2,7 +2,7 @@ Imports GarviLin.BLL.Business
 Imports GarviLin.UniLibrary
 
 ''' <summary>
-''' Summary of the support given (Show_form 5221; [12/15]): per student of the chosen classes and term, the
+''' Summary of the support given (Show_form 5221): per student of the chosen classes and term, the
 ''' tuition support (top-up of the credit amounts due) and the living-cost support (months and amount of
 ''' frmDanhSachDuyetHoTroSinhHoatPhi), with totals; print and export.
 ''' </summary>

@@ -4,8 +4,8 @@ Imports GarviLin.BLL.Business
 Imports GarviLin.Entity.Entity
 
 ''' <summary>
-''' Globals and helpers that the forms use unqualified or as mdlCommon.X. Partial: other issues add
-''' their helpers (ThietLapHienThiBaoCao ...) in their own files.
+''' Globals and helpers that the forms use unqualified or as mdlCommon.X. Partial: further helpers
+''' (ThietLapHienThiBaoCao ...) are in their own files.
 ''' </summary>
 Partial Public Module mdlCommon
     ''' <summary>The signed-in user; filled by frmLogin / AutoLogin.</summary>

@@ -3,7 +3,7 @@ Imports GarviLin.Entity.Entity
 
 ''' <summary>
 ''' Bank receipts (frmBienLaiThuNganHangList, frmBienLaiThuNganHangGachNo), the Excel receipt import
-''' (frmNhapBienLaiExcel) and the income/expense summary (frmTongHopBaoCaoThuChi) ([10/15]).
+''' (frmNhapBienLaiExcel) and the income/expense summary (frmTongHopBaoCaoThuChi).
 ''' </summary>
 Partial Public Class BienLaiThu_BLL
     Public Function Update_BienLaiThu_NganHang(ByVal obj As BienLaiThu, ByVal ID_bien_lai As Integer) As Integer

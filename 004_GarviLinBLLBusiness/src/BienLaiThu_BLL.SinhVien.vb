@@ -1,6 +1,6 @@
 Imports GarviLin.DAL.DBManager
 
-''' <summary>The student search of the receipt screens (frmSearchSinhVienNhapHoc, frmSearchSinhVien); [4/15].</summary>
+''' <summary>The student search of the receipt screens (frmSearchSinhVienNhapHoc, frmSearchSinhVien).</summary>
 Partial Public Class BienLaiThu_BLL
     ''' <summary>Students of the classes "0,12" (0 = not yet in a class) by name part, code and exam number (empty = any).</summary>
     Public Function Search_ThongTin_SinhVien(ByVal ID_lops As String, ByVal Ho_ten As String, ByVal Ma_sv As String, ByVal SBD As String) As DataTable

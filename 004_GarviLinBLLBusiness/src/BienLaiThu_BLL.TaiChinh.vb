@@ -1,6 +1,6 @@
 Imports GarviLin.DAL.DBManager
 
-''' <summary>A student's financial record and the support given ([12/15]).</summary>
+''' <summary>A student's financial record and the support given.</summary>
 Partial Public Class BienLaiThu_BLL
     ''' <summary>Amounts due per fee item and term, numbered (STT).</summary>
     Public Function Load_DanhsachKhoanThu_All(ByVal ID_sv As Integer) As DataTable

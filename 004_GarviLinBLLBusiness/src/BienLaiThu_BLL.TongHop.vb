@@ -1,7 +1,7 @@
 Imports GarviLin.DAL.DBManager
 
 ''' <summary>
-''' Fee summaries ([13/15]) of frmTongHopThuLePhi, frmTongHopThuHocPhiTinChi, frmTongHopThuHocPhiMonTinChi,
+''' Fee summaries of frmTongHopThuLePhi, frmTongHopThuHocPhiTinChi, frmTongHopThuHocPhiMonTinChi,
 ''' frmTongHopThuHocPhi and frmTongHopDoiTruHocPhi. Per student: So_tien_phai_nop (due), So_tien_mien_giam
 ''' (exempt), so_tien_nop (due less exempt), So_tien_da_nop (paid), So_tien_tra_lai (refunded), Thieu_thua
 ''' (still owed; below 0 = paid too much); per term also Thieu_thua_ky_truoc (balance of the earlier terms)

@@ -2,7 +2,7 @@ Imports GarviLin.DAL.DBManager
 Imports GarviLin.Entity.Entity
 
 ''' <summary>
-''' Receipts and payment vouchers. Other issues add their members to this class in
+''' Receipts and payment vouchers. Further members of this class are in the
 ''' BienLaiThu_BLL.*.vb files (Partial).
 ''' </summary>
 Partial Public Class BienLaiThu_BLL

@@ -1,6 +1,6 @@
 Imports GarviLin.DAL.DBManager
 
-''' <summary>[4/15] The given SQL of frmLopList (class decision number): run and read.</summary>
+''' <summary>The given SQL of frmLopList (class decision number): run and read.</summary>
 Partial Public Class DanhMuc_BLL
     Public Function Execute(ByVal sql As String) As Integer
         Return New DanhMuc_DAL().Execute(sql)

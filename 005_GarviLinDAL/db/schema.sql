@@ -2,7 +2,7 @@
 -- Loaded into a fresh database by the README's test and start commands.
 SET NAMES utf8mb4;
 
--- [14/15] training contracts
+-- training contracts
 CREATE TABLE HopDongDaoTao (
     ID_hd INT AUTO_INCREMENT PRIMARY KEY,
     So_HD VARCHAR(50) NOT NULL DEFAULT '',
@@ -61,8 +61,8 @@ CREATE TABLE HopDongDaoTaoThanhToan (
     KEY IX_HopDongDaoTaoThanhToan_ID_hd (ID_hd),
     CONSTRAINT FK_HopDongDaoTaoThanhToan_HopDongDaoTao FOREIGN KEY (ID_hd) REFERENCES HopDongDaoTao (ID_hd)
 ) ENGINE=InnoDB;
--- [4/15] classes and students: programmes (svHe), faculties (svKhoa), majors (svNganh), specialisations
--- (svChuyenNganh), classes (svLop), students (svSinhVien). Other issues join these; they hold every
+-- classes and students: programmes (svHe), faculties (svKhoa), majors (svNganh), specialisations
+-- (svChuyenNganh), classes (svLop), students (svSinhVien). Other tables join these; they hold every
 -- column the screens read from a student or class. svChuyenNganh has no ID_lop/ID_he/ID_khoa/Khoa_hoc,
 -- so access conditions on svLop stay unambiguous in "svLop a INNER JOIN svChuyenNganh b".
 CREATE TABLE svHe (
@@ -139,7 +139,7 @@ CREATE TABLE svSinhVien (
   KEY IX_svSinhVien_Lop (ID_lop)
 );
 
--- [9/15] receipts: receipt/payment voucher header and its fee lines
+-- receipts: receipt/payment voucher header and its fee lines
 CREATE TABLE svBienLaiThu (
   ID_bien_lai INT AUTO_INCREMENT PRIMARY KEY,
   ID_sv INT NOT NULL,
@@ -204,7 +204,7 @@ CREATE TABLE svBienLaiThuChiTiet (
   KEY ix_svBienLaiThuChiTiet_bl (ID_bien_lai),
   KEY ix_svBienLaiThuChiTiet_tc (ID_thu_chi)
 );
--- [2/15] core: users, functions and rights, class access, system parameters, user event log
+-- core: users, functions and rights, class access, system parameters, user event log
 CREATE TABLE htQuyen (
   ID_quyen INT NOT NULL PRIMARY KEY,
   Ten_quyen VARCHAR(200) NOT NULL,
@@ -258,7 +258,7 @@ CREATE TABLE htThamSoHeThong (
   Mo_ta VARCHAR(500) NOT NULL DEFAULT '',
   UNIQUE KEY UQ_ThamSo (ID_phan_he, Ten_tham_so)
 );
--- [5/15] reports: stored report layouts (C1Report XML by report name), titles and signers, print-menu settings
+-- reports: stored report layouts (C1Report XML by report name), titles and signers, print-menu settings
 CREATE TABLE htBaoCao (
   ID_bao_cao INT AUTO_INCREMENT PRIMARY KEY,
   ReportName VARCHAR(200) NOT NULL UNIQUE,
@@ -292,7 +292,7 @@ CREATE TABLE htThietLapHienThiBaoCao (
   UNIQUE KEY UQ_ThietLap (Form_name, Item_name)
 );
 
--- [8/15] amounts due: credit registrations and classes, annual and credit amounts due, retake fees, debts
+-- amounts due: credit registrations and classes, annual and credit amounts due, retake fees, debts
 -- Registration rounds of the credit system (HocKyDangKy_BLL).
 CREATE TABLE svHocKyDangKy (
   Ky_dang_ky INT AUTO_INCREMENT PRIMARY KEY,
@@ -418,8 +418,8 @@ CREATE TABLE svDanhSachNoHocPhiNienChe (
   UserName VARCHAR(50) NOT NULL DEFAULT '',
   PRIMARY KEY (ID_sv, Hoc_ky, Nam_hoc)
 );
--- [7/15] lists: fee category of each student per term, of the first and of the second major (0 = none)
--- (svDanhSachDoiTuongHocPhi; the category catalogue svDoiTuongHocPhi is [6/15]'s), exemptions per student, term and fee item (svDanhSachMienGiamHocPhi: a
+-- lists: fee category of each student per term, of the first and of the second major (0 = none)
+-- (svDanhSachDoiTuongHocPhi; the category catalogue svDoiTuongHocPhi is with the catalogues), exemptions per student, term and fee item (svDanhSachMienGiamHocPhi: a
 -- percentage and/or a fixed amount, both applied by the amounts-due lists), and the catalogue of policy
 -- groups (svDoiTuong; svSinhVien.ID_dt, shown as Ten_dt and filtered as ID_doi_tuong_TS).
 CREATE TABLE svDanhSachDoiTuongHocPhi (
@@ -448,7 +448,7 @@ CREATE TABLE svDoiTuong (
   Ten_dt VARCHAR(200) NOT NULL
 );
 
--- [6/15] catalogues: fee items (svLoaiThuChi; flags Hoc_phi, Kinh_phi_DT, Hoc_lai, Thi_lai pick the receipt kinds,
+-- catalogues: fee items (svLoaiThuChi; flags Hoc_phi, Kinh_phi_DT, Hoc_lai, Thi_lai pick the receipt kinds,
 -- Khoan_thu_ktx = dormitory item), per-credit rates (svMucHocPhiTinChi) and per-course credit rates
 -- (svMucHocPhiTinChiHocPhan), fee categories (svDoiTuongHocPhi), admission fees per year/programme/major
 -- (svKhoanThuNhapHoc), receipt series per year (svBienLaiHoaDon), receipt kinds (svLoaiThu, Loai_thu of
@@ -543,8 +543,8 @@ CREATE TABLE svNganHangThanhToanOnline (
   Chi_nhanh VARCHAR(200) NOT NULL DEFAULT '',
   Su_dung TINYINT(1) NOT NULL DEFAULT 1
 );
--- [11/15] e-invoices: the VNPT account of each user (one row per UserID, written by frmCapNhatThongTinHoaDon),
--- and the Viettel/BKAV connection settings. The invoice columns of a receipt are in svBienLaiThu ([9/15]).
+-- e-invoices: the VNPT account of each user (one row per UserID, written by frmCapNhatThongTinHoaDon),
+-- and the Viettel/BKAV connection settings. The invoice columns of a receipt are in svBienLaiThu.
 CREATE TABLE htHoaDonDienTu (
   UserID INT NOT NULL PRIMARY KEY,
   Ten_dang_nhap_hoa_don VARCHAR(100) NOT NULL DEFAULT '',
@@ -574,7 +574,7 @@ CREATE TABLE svHoaDonDienTuViettelCauHinh (
   Supplier VARCHAR(20) NOT NULL DEFAULT ''
 );
 
--- [12/15] student finances and support: living-cost support categories (svLoaiChiTieu) and provinces (svTinh);
+-- student finances and support: living-cost support categories (svLoaiChiTieu) and provinces (svTinh);
 -- the students approved for living-cost support per term (svDanhSachDuyetHoTroSinhHoatPhi, Trang_thai 1 = approved,
 -- ID_tinh_dau_thau = province); the amount given per student and month of a term (svDanhSachHoTroSinhHoatPhi).
 -- Tuition support is the top-up So_tien_bu_kinh_phi of svDanhSachKhoanNopTinChi.

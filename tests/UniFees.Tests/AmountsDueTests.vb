@@ -2,7 +2,7 @@ Imports GarviLin.BLL.Business
 Imports GarviLin.DAL.DBManager
 Imports GarviLin.Entity.Entity
 
-''' <summary>[8/15] Amounts due: annual and credit fee lists, course pricing, retake fees, credit-class costs, debts.</summary>
+''' <summary>Amounts due: annual and credit fee lists, course pricing, retake fees, credit-class costs, debts.</summary>
 Public Class AmountsDueTests
     ''' <summary>A class with students, fee items and the rest a test needs, all with unique names.</summary>
     Private Class Du_lieu

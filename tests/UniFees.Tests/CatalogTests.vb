@@ -2,7 +2,7 @@ Imports GarviLin.BLL.Business
 Imports GarviLin.DAL.DBManager
 Imports UniFees
 
-''' <summary>[6/15] Catalogues through their screens: fee items, rates, admission fees, receipt series and numbers, fee categories, banks.</summary>
+''' <summary>Catalogues through their screens: fee items, rates, admission fees, receipt series and numbers, fee categories, banks.</summary>
 Public Class CatalogTests
     Private ReadOnly Tag As String = Guid.NewGuid().ToString("N").Substring(0, 8)
 

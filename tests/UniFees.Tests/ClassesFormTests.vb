@@ -1,7 +1,7 @@
 Imports GarviLin.DAL.DBManager
 Imports UniFees
 
-''' <summary>[4/15] The class and student screens through form, BLL, DAL and MariaDB.</summary>
+''' <summary>The class and student screens through form, BLL, DAL and MariaDB.</summary>
 Partial Public Class ClassesTests
     ''' <summary>Chooses the node of a class tree reached by the texts below the root ("all classes").</summary>
     Private Sub Chon_nut(ByVal ctl As TreeViewLop, ByVal ParamArray path() As String)

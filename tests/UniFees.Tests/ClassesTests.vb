@@ -1,7 +1,7 @@
 Imports GarviLin.DAL.DBManager
 Imports UniFees
 
-''' <summary>[4/15] Class selectors, class list, student list and student pickers, with data each test inserts.</summary>
+''' <summary>Class selectors, class list, student list and student pickers, with data each test inserts.</summary>
 Partial Public Class ClassesTests
     ''' <summary>Programmes, faculties, majors, specialisations and classes with unique names; ids by short name.</summary>
     Private Class Du_lieu

@@ -7,7 +7,7 @@ Imports GarviLin.Entity.Entity
 Imports GarviLin.UniLibrary
 Imports UniFees
 
-''' <summary>[7/15] Fee categories of students per term and exemptions per term and fee item.</summary>
+''' <summary>Fee categories of students per term and exemptions per term and fee item.</summary>
 Public Class ListsTests
     Private Const Nam_hoc As String = "2025-2026"
 

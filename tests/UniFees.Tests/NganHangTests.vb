@@ -2,7 +2,7 @@ Imports GarviLin.BLL.Business
 Imports GarviLin.DAL.DBManager
 Imports GarviLin.Entity.Entity
 
-''' <summary>Bank receipts, clearing dues from a bank list, the Excel receipt import and the income/expense summary ([10/15]).</summary>
+''' <summary>Bank receipts, clearing dues from a bank list, the Excel receipt import and the income/expense summary.</summary>
 Public Class NganHangTests
     Private Shared Sub SignIn(ByVal FunctionID As Integer)
         TestLogin.SignInAdmin(FunctionID)

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports GarviLin.DAL.DBManager
 Imports UniFees
 
-''' <summary>[15/15] The program's start, frmMain's menus and screens, and the usage log.</summary>
+''' <summary>The program's start, frmMain's menus and screens, and the usage log.</summary>
 Public Class StartTests
     ' Every Case id of frmMain.Show_form with the screen it opens (5214 twice in the code: the first wins).
     Private Shared ReadOnly Screens As New Dictionary(Of Integer, String) From {

@@ -3,7 +3,7 @@ Imports System.Net
 Imports GarviLin.DAL.DBManager
 Imports UniFees
 
-''' <summary>[13/15] Fee summaries (frmTongHopThuLePhi, ...TinChi, ...MonTinChi) and frmSendSMS.</summary>
+''' <summary>Fee summaries (frmTongHopThuLePhi, ...TinChi, ...MonTinChi) and frmSendSMS.</summary>
 Public Class SummariesTests
     ''' <summary>A programme and class of their own, students, fee items, dues, exemptions and receipts.</summary>
     Private Class Du_lieu

@@ -1,7 +1,7 @@
 Imports GarviLin.DAL.DBManager
 Imports UniFees
 
-''' <summary>[12/15] A student's financial record, support dialog, living-cost support list and the support summary.</summary>
+''' <summary>A student's financial record, support dialog, living-cost support list and the support summary.</summary>
 Public Class TaiChinhSinhVienTests
     ''' <summary>A class of its own (programme, faculty, specialisation) and its students, fee items and support rows.</summary>
     Private Class Du_lieu

@@ -1,7 +1,7 @@
 Imports GarviLin.DAL.DBManager
 Imports UniFees
 
-''' <summary>[14/15] The simple and advanced student searches.</summary>
+''' <summary>The simple and advanced student searches.</summary>
 Public Class TimKiemTests
     ''' <summary>A programme, faculty, major, specialisation, class (intake 21) and one student of it; returns ID_sv.</summary>
     Private Shared Function Sinh_vien(ByVal tag As String, ByRef ID_he As Integer, ByRef ID_lop As Integer) As Integer

@@ -2,7 +2,7 @@ Imports MySqlConnector
 Imports GarviLin.Entity.Entity
 
 Namespace DBManager
-    ''' <summary>Bank receipts, the Excel receipt import and the income/expense summary ([10/15]).</summary>
+    ''' <summary>Bank receipts, the Excel receipt import and the income/expense summary.</summary>
     Partial Public Class BienLaiThu_DAL
         ''' <summary>Stores the printed series and number of a bank receipt and its Printed mark.</summary>
         Public Function Update_BienLaiThu_NganHang(ByVal obj As BienLaiThu, ByVal ID_bien_lai As Integer) As Integer

@@ -1,5 +1,5 @@
 Namespace DBManager
-    ''' <summary>A student's financial record and the support given ([12/15]; frmThongTinTaiChinhSinhVien and its support dialog).</summary>
+    ''' <summary>A student's financial record and the support given (frmThongTinTaiChinhSinhVien and its support dialog).</summary>
     Partial Public Class BienLaiThu_DAL
         ''' <summary>Amounts due of the student per fee item and term (annual items and credit totals), with exemptions and tuition support.</summary>
         Public Function Load_DanhsachKhoanThu_All(ByVal ID_sv As Integer) As DataTable

@@ -2,7 +2,7 @@ Imports MySqlConnector
 
 Namespace DBManager
     ''' <summary>
-    ''' Fee summaries ([13/15]): per student, what is due, exempted, paid and refunded, and the balance
+    ''' Fee summaries: per student, what is due, exempted, paid and refunded, and the balance
     ''' (Thieu_thua &gt; 0 = still owed, &lt; 0 = paid too much). Payments are receipt lines (Thu_chi = 1),
     ''' refunds voucher lines (Thu_chi = 0), both of receipts not cancelled and dated in the range.
     ''' </summary>

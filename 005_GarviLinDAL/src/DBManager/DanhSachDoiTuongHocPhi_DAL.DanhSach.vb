@@ -3,14 +3,14 @@ Imports MySqlConnector
 Namespace DBManager
     ''' <summary>
     ''' Fee category of each student per term (svDanhSachDoiTuongHocPhi), keyed by ID_sv, Hoc_ky and Nam_hoc:
-    ''' the lists of frmDanhSachDoiTuongNopHocPhi and its import ([7/15]). The catalogue members are [6/15]'s.
+    ''' the lists of frmDanhSachDoiTuongNopHocPhi and its import. The catalogue members are in DanhSachDoiTuongHocPhi_DAL.vb.
     ''' </summary>
     Partial Public Class DanhSachDoiTuongHocPhi_DAL
         ' Student columns of both lists; Chon is a writable 0/1. Class lists are comma lists of ids ("-1,12,7").
         Private Const SinhVienCols As String = "0 AS Chon, s.ID_sv, s.ID_lop, s.Ma_sv, s.Ho_ten, s.Ngay_sinh, s.Gioi_tinh, s.Que_quan, s.Ho_khau_tt," &
             " s.Xep_loai_tot_nghiep, IFNULL(l.Ten_lop,'') AS Ten_lop, '' AS Ten_loai_chi_tieu, '' AS Ten_loai_chi_tieu1"
         Private Const CondLop As String = " FIND_IN_SET(s.ID_lop, @ds) > 0"
-        ' Second-major students: those of the classes of the training programmes (svLop.ID_dt, as [8/15] reads them).
+        ' Second-major students: those of the classes of the training programmes (svLop.ID_dt, as the amounts-due lists read them).
         Private Const CondNganh2 As String = " FIND_IN_SET(l.ID_dt, @ds) > 0"
 
         Private Shared Function Params(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal ds As String) As MySqlParameter()

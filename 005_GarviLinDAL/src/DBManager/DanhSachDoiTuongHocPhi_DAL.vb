@@ -1,7 +1,7 @@
 Namespace DBManager
     ''' <summary>
     ''' Catalogue of fee categories (svDoiTuongHocPhi) and of policy groups (svDoiTuong). The per-student
-    ''' members are in DanhSachDoiTuongHocPhi_DAL.DanhSach.vb ([7/15]).
+    ''' members are in DanhSachDoiTuongHocPhi_DAL.DanhSach.vb.
     ''' </summary>
     Partial Public Class DanhSachDoiTuongHocPhi_DAL
         ''' <summary>ID_doi_tuong_hoc_phi first: the 2-argument FillCombo takes it as the value.</summary>

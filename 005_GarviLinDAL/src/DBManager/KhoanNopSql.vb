@@ -1,5 +1,5 @@
 Namespace DBManager
-    ''' <summary>SQL pieces shared by the amounts-due DAL classes ([8/15]).</summary>
+    ''' <summary>SQL pieces shared by the amounts-due DAL classes.</summary>
     Friend Module KhoanNopSql
         ''' <summary>
         ''' A comma list of ids (the "-1,12,7" of the class and programme selectors) rebuilt from its integers,
