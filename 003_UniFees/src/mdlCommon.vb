@@ -41,7 +41,29 @@ Partial Public Module mdlCommon
             .ColumnHeadersDefaultCellStyle.Font = New Font(.Font, FontStyle.Bold)
             .BackgroundColor = Color.White
         End With
+        For Each col As DataGridViewColumn In grd.Columns
+            TichTheoSo(col)
+        Next
+        AddHandler grd.ColumnAdded, Sub(sender, e) TichTheoSo(e.Column)
     End Sub
+
+    ''' <summary>
+    ''' Mono's check box cell ticks only a Boolean value and shows an Integer (the DAL's 0 AS Chon) as empty;
+    ''' a check box column gets a cell that hands it a number as Boolean. The data keeps its numbers.
+    ''' </summary>
+    Private Sub TichTheoSo(ByVal col As DataGridViewColumn)
+        Dim c As DataGridViewCheckBoxCell = TryCast(col.CellTemplate, DataGridViewCheckBoxCell)
+        If c Is Nothing OrElse TypeOf c Is OTichTheoSo Then Exit Sub
+        col.CellTemplate = New OTichTheoSo With {.TrueValue = c.TrueValue, .FalseValue = c.FalseValue, .ThreeState = c.ThreeState}
+    End Sub
+
+    Private Class OTichTheoSo
+        Inherits DataGridViewCheckBoxCell
+        Protected Overrides Function GetValue(ByVal rowIndex As Integer) As Object
+            Dim v As Object = MyBase.GetValue(rowIndex)
+            Return If(IsNumeric(v) AndAlso Not TypeOf v Is [Enum], CBool(v), v)
+        End Function
+    End Class
 
     ''' <summary>
     ''' Binds a combo to a DataTable or DataView. Without member names the first column is the value and

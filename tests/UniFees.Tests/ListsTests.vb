@@ -233,6 +233,26 @@ Public Class ListsTests
     End Sub
 
     <Fact>
+    Public Sub DanhSachDoiTuongNopHocPhi_ATickedRowShowsCheckedAfterTheRowIsLeft()
+        Dim sv As List(Of Integer) = Nothing, ma As List(Of String) = Nothing
+        Dim lop As Integer = Lop_moi(2, sv, ma)
+        Dang_nhap(521)
+        Using frm As New frmDanhSachDoiTuongNopHocPhi
+            frm.Show()
+            frm.HeKhoaKhoaLop1.cmbID_lop.SelectedValue = lop
+            frm.cmdList.PerformClick()
+            Dim grd As DataGridView = frm.grdDanhSachSinhVien
+            grd.CurrentCell = grd(0, 0)
+            GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grd, {New DataGridViewCellEventArgs(0, 0)})
+            grd.CurrentCell = grd(0, 1)
+            Assert.Equal(1, CInt(CType(grd.DataSource, DataView)(0)("Chon")))
+            Assert.Equal({True, False}, {grd(0, 0).FormattedValue, grd(0, 1).FormattedValue})
+            frm.chkAllSV.Checked = True
+            Assert.Equal({True, True}, {grd(0, 0).FormattedValue, grd(0, 1).FormattedValue})
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub DanhSachMienGiamHocPhi_SavesByAmountAndByPercentageListsAndPrintsThem()
         Dim sv As List(Of Integer) = Nothing, ma As List(Of String) = Nothing
         Dim lop As Integer = Lop_moi(3, sv, ma)
