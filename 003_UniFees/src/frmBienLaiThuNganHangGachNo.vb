@@ -19,7 +19,7 @@ Public Class frmBienLaiThuNganHangGachNo
     Friend WithEvents cmdGachNo As New Button With {.Location = New Point(160, 40), .Width = 100, .Text = "Gạch nợ"}
     Friend WithEvents cmdClose As New Button With {.Location = New Point(270, 40), .Width = 80, .Text = "Đóng"}
     Friend WithEvents lblKet_qua As New Label With {.Location = New Point(360, 44), .AutoSize = True}
-    Friend WithEvents grdViewGiaoDich As New DataGridView With {.Location = New Point(10, 75), .Size = New Size(860, 400), .AllowUserToAddRows = False,
+    Friend WithEvents grdViewGiaoDich As New DataGridView With {.Location = New Point(10, 75), .Size = New Size(860, 400), .AllowUserToAddRows = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill,
         .Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right}
     Private ReadOnly dlgOpenFile As New OpenFileDialog With {.Filter = "Tệp file Excel|*.xlsx;*.XLSX"}
     Private ReadOnly NganHang() As String = {"Vietcombank", "BIDV", "VietinBank", "Agribank", "Techcombank", "MB Bank", "ACB", "Sacombank", "VPBank", "TPBank", "SHB"}
@@ -43,6 +43,7 @@ Public Class frmBienLaiThuNganHangGachNo
         cmbNganHang.SelectedIndex = 0
         dtpNgay_thu.Value = Today
         SetUpDataGridView(grdViewGiaoDich)
+        grdViewGiaoDich.AutoGenerateColumns = True
         SetQuyenTruyCap(Nothing, cmdGachNo, Nothing, Nothing)
     End Sub
 

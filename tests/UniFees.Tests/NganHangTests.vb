@@ -148,6 +148,25 @@ Public Class NganHangTests
         Assert.Equal(200000D, CDec(left.Rows(0)("So_tien_thuc_nop")))
     End Sub
 
+    <Fact>
+    Public Sub BankList_ShowsItsRowsAndTheirResults()
+        Dim tag As String = Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim path As String = ListsTests.Tep_excel({"Ma_sv", "So_tien", "Ma_don_hang"}, New Object() {"X1" & tag, 50000, "G1" & tag}, New Object() {"X2" & tag, 70000, "G2" & tag})
+        SignIn(5210)
+        Try
+            Using frm As New frmBienLaiThuNganHangGachNo, box As New MsgBoxCloser()
+                frm.Show()
+                frm.NapTep(path)
+                Dim grd As DataGridView = frm.grdViewGiaoDich
+                Assert.Equal({"X1" & tag, "X2" & tag}, grd.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells("Ma_sv").FormattedValue.ToString()).ToArray())
+                frm.cmdGachNo.PerformClick()
+                Assert.Equal("Không có sinh viên", grd.Rows(1).Cells("Ket_qua").FormattedValue)
+            End Using
+        Finally
+            IO.File.Delete(path)
+        End Try
+    End Sub
+
     ' A receipt of term 1 with one fee line, as the import keys it (instalment 1, first collection).
     Private Shared Function Receipt(ByVal d As ReceiptData, ByVal Loai_thu As Integer, ByVal ID_thu_chi As Integer, ByVal So_tien As Double) As Integer
         Dim bl As New BienLaiThu With {.ID_sv = d.ID_sv, .ID_lop = d.ID_lop, .Hoc_ky = 1, .Nam_hoc = d.Nam_hoc, .Dot_thu = 1, .Lan_thu = 1, .Ngay_thu = Date.Today,
