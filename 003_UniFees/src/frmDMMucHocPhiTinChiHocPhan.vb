@@ -26,7 +26,7 @@ Public Class frmDMMucHocPhiTinChiHocPhan
         Text = "Mức học phí tín chỉ theo học phần"
         ClientSize = New Size(900, 560)
         ToolStrip.Items.AddRange({cmdSave, cmdCopy, cmdClose})
-        Dim pnl As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 36, .Padding = New Padding(6)}
+        Dim pnl As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .Padding = New Padding(6)}
         For Each p As Object() In {New Object() {"Học kỳ", cmbHoc_ky}, New Object() {"Năm học", cmbNam_hoc}, New Object() {"Đợt", cmbDot}, New Object() {"Hệ", cmbID_he}, New Object() {"Đối tượng học phí", cmbDoi_tuong_hoc_phi}}
             pnl.Controls.Add(New Label With {.Text = CStr(p(0)), .AutoSize = True, .Margin = New Padding(3, 6, 3, 3)})
             pnl.Controls.Add(CType(p(1), Control))
