@@ -78,7 +78,8 @@ Public Class ExportToExcel
         Try
             Process.Start(New ProcessStartInfo(_FileName) With {.UseShellExecute = True})
         Catch ex As Win32Exception
-            ' No program is associated with .xlsx here: the workbook stays in the temp folder.
+            ' No program is associated with .xlsx here: the workbook stays in the temp folder, and the user is told where.
+            MessageBox.Show("Không có chương trình nào mở được tệp Excel. Tệp đã được ghi tại:" & vbCrLf & _FileName, "Thông báo", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 

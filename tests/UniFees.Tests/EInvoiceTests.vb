@@ -306,7 +306,8 @@ Public Class EInvoiceTests
 
             Dim n As Integer = box.Count
             frm.ToolStripButton1.PerformClick()
-            Assert.Equal(n, box.Count)
+            Assert.Equal(n + 1, box.Count)
+            Assert.StartsWith("Không có chương trình nào mở được tệp Excel", box.LastText)
             frm.cmdLuuNguoidung.PerformClick()
             Assert.Contains("frmCapNhatThongTinHoaDon", box.Dialogs)
         End Using

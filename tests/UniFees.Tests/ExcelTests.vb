@@ -26,8 +26,10 @@ Public Class ExcelTests
                 New Xls_title("A1", "C1", "DANH SÁCH BIÊN LAI THU", New Font("Times New Roman", 14, FontStyle.Bold), Color.Red),
                 New Xls_title("A2", "A2", "HỌC KỲ : 1", New Font("Arial", 13, FontStyle.Italic), Color.Black)}
             Dim xls As New ExportToExcel()
-            xls.ExportFromDataGridViewToExcel(grid, titles, 3, 1, "Times New Roman", 12)
-            path = xls.FileName
+            Using box As New MsgBoxCloser()
+                xls.ExportFromDataGridViewToExcel(grid, titles, 3, 1, "Times New Roman", 12)
+                path = xls.FileName
+            End Using
         End Using
         Try
             Using wb As New XLWorkbook(path)
