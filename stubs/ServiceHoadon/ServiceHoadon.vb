@@ -41,7 +41,7 @@ Namespace ServiceHoadon
                                      Return r
                                  End Function)
                 Return New ResultInvoice With {.succeeded = True, .message = "OK", .data = New InvoiceData With {
-                    .idTransaction = "ERP" & r.Pattern.Replace("/", "") & r.Number, .invoiceNo = r.Number, .InvoiceStatus = "Done", .signStatus = "Signed"}}
+                    .idTransaction = "ERP" & r.Pattern.Replace("/", "") & "-" & r.Serial.Replace("/", "") & r.Number, .invoiceNo = r.Number, .InvoiceStatus = "Done", .signStatus = "Signed"}}
             Catch ex As InvalidOperationException
                 Return New ResultInvoice With {.succeeded = False, .message = ex.Message}
             End Try
