@@ -6,7 +6,7 @@ Imports GarviLin.UniLibrary
 ''' first sheet; columns Ma_sv, So_tien, Ma_don_hang and optionally Ngay_thu) is read into the grid,
 ''' and each payment becomes an unprinted bank receipt (Gian_thu 1, the bank in Nguoi_thu) of the
 ''' chosen term and year, which frmBienLaiThuNganHangList lists. Ket_qua tells what became of each row.
-''' (Missing from the first commit; written plain, without a designer.)
+''' (Written plain, without a designer.)
 ''' </summary>
 Public Class frmBienLaiThuNganHangGachNo
     Inherits System.Windows.Forms.Form
