@@ -94,15 +94,18 @@ Public Class frmReportView
         Dim doc As New PrintDocument
         doc.DocumentName = If(Reports.Count > 0, Reports(0).ReportName, "")
         doc.DefaultPageSettings.Margins = New Margins(0, 0, 0, 0)
-        If mPages.Count > 0 Then doc.DefaultPageSettings.Landscape = mPages(0).Landscape
+        ' Mono previews each page on a page of its PaperSize alone, all shown at the first one's size: the preview's
+        ' paper is turned when all pages are landscape, else a landscape page is turned on the portrait paper.
+        doc.DefaultPageSettings.Landscape = mPages.Count > 0 AndAlso mPages.TrueForAll(Function(p) p.Landscape)
         AddHandler doc.BeginPrint, Sub() mPrinted = 0
         AddHandler doc.QueryPageSettings, Sub(s As Object, e As QueryPageSettingsEventArgs)
-                                              If mPrinted < mPages.Count Then e.PageSettings.Landscape = mPages(mPrinted).Landscape
+                                              Dim ps As PaperSize = e.PageSettings.PaperSize
+                                              If e.PageSettings.Landscape Then e.PageSettings.PaperSize = New PaperSize(ps.PaperName, ps.Height, ps.Width)
                                           End Sub
         AddHandler doc.PrintPage, Sub(s As Object, e As PrintPageEventArgs)
                                       If mPrinted < mPages.Count Then
                                           Dim page As C1.C1Report.ReportPage = mPages(mPrinted)
-                                          C1.C1Report.C1Report.DrawPage(e.Graphics, page, page.Landscape AndAlso e.PageBounds.Width < e.PageBounds.Height, mPrinting)
+                                          C1.C1Report.C1Report.DrawPage(e.Graphics, page, page.Landscape AndAlso Not e.PageSettings.Landscape, mPrinting)
                                       End If
                                       mPrinted += 1
                                       e.HasMorePages = mPrinted < mPages.Count
@@ -114,6 +117,8 @@ Public Class frmReportView
     Friend Sub Print(ByVal settings As PrinterSettings)
         Dim doc As PrintDocument = NewDocument()
         doc.PrinterSettings = settings
+        ' A landscape job comes out of cups-pdf turned or cut page by page: the paper stays portrait, landscape pages turned.
+        doc.DefaultPageSettings.Landscape = False
         mPrinting = True
         Try
             doc.Print()

@@ -242,9 +242,11 @@ Namespace C1.C1Report
             Return Sections.Find(Function(s) String.Equals(s.Name, key, StringComparison.OrdinalIgnoreCase))
         End Function
 
-        ''' <summary>The element at path, or else the attribute named like it without slashes (Font/Size: FontSize).</summary>
+        ''' <summary>The element at path, or else its last step as an attribute (Layout/Orientation: &lt;Layout Orientation="2"/&gt;),
+        ''' or else the attribute named like it without slashes (Font/Size: FontSize).</summary>
         Private Shared Function Val1(ByVal n As XmlNode, ByVal path As String) As String
             Dim x As XmlNode = n.SelectSingleNode(path)
+            If x Is Nothing Then x = n.SelectSingleNode(Regex.Replace(path, "[^/]+$", "@$0"))
             If x Is Nothing AndAlso n.Attributes IsNot Nothing Then x = n.Attributes(path.Replace("/", ""))
             Return If(x Is Nothing, "", x.InnerText)
         End Function
@@ -431,6 +433,7 @@ Namespace C1.C1Report
             g.PageUnit = If(toPrinter, GraphicsUnit.Point, GraphicsUnit.Pixel)
             Dim k As Single = If(toPrinter, 20.0F, 1440.0F / g.DpiX)   ' twips per unit
             Dim fontScale As Single = If(toPrinter, 1.0F, g.DpiY / 72.0F)
+            g.ResetTransform()   ' Mono prints all pages on one Graphics
             If rotate Then   ' a landscape page on portrait paper (Mono prints every page portrait)
                 g.TranslateTransform(11907 / k, 0)
                 g.RotateTransform(90)

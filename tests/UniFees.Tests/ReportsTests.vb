@@ -165,6 +165,38 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub LandscapeLayout_RightMostColumnIsOnThePrintedPage()
+        TestLogin.SignInAdmin()
+        ' 527's total list (landscape), on two pages; its right-most column is Thieu_thua_cuoi_cung.
+        Dim dt As DataTable = Students(30)
+        For Each c As String In {"Thieu_thua_ky_truoc", "so_tien_nop", "So_tien_mien_giam", "So_tien_da_nop", "So_tien_tra_lai", "Thieu_thua", "Thieu_thua_cuoi_cung"}
+            dt.Columns.Add(c, GetType(Decimal))
+        Next
+        dt.Rows(29)("Thieu_thua_cuoi_cung") = 9876543D
+        Dim start As Date = Now.AddSeconds(-1)
+        Using box As New MsgBoxCloser()
+            Call New frmReportView().ShowDialog("DanhSachTongHopTheoNopLePhiLapThu", dt, "TỔNG HỢP", "", "", "", True)
+            Assert.Equal(0, box.Count)
+        End Using
+        ' The words of the PDF that cups-pdf writes for this print (pdftotext comes with cups).
+        Dim pdfDir As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim bbox As String = ""
+        For i As Integer = 1 To 150
+            For Each f As String In If(IO.Directory.Exists(pdfDir), IO.Directory.GetFiles(pdfDir, "*.pdf"), {})
+                If IO.File.GetLastWriteTime(f) < start Then Continue For
+                Using p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-bbox """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                    Dim words As String = p.StandardOutput.ReadToEnd()
+                    If words.Contains(">" & dt.Rows(0)("Ma_sv").ToString() & "<") Then bbox = words
+                End Using
+            Next
+            If bbox <> "" Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+        ' pdftotext leaves out the text that lies off the page: the last row's and the Cộng row's amount are on it.
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(bbox, ">9,876,543<").Count)
+    End Sub
+
+    <Fact>
     Public Sub ReportWithoutStoredLayout_IsRefusedWithAMessage()
         TestLogin.SignInAdmin()
         Dim box As MsgBoxCloser = Nothing
