@@ -15,11 +15,12 @@ Partial Class frmReportView
         Me.cmdPrev = New System.Windows.Forms.ToolStripButton
         Me.labPage = New System.Windows.Forms.ToolStripLabel
         Me.cmdNext = New System.Windows.Forms.ToolStripButton
+        Me.cmdZoom = New System.Windows.Forms.ToolStripButton
         Me.cmdClose = New System.Windows.Forms.ToolStripButton
         Me.ppvReport = New System.Windows.Forms.PrintPreviewControl
         Me.ToolStrip1.SuspendLayout()
         Me.SuspendLayout()
-        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmdPrint, Me.cmdPrev, Me.labPage, Me.cmdNext, Me.cmdClose})
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.cmdPrint, Me.cmdPrev, Me.labPage, Me.cmdNext, Me.cmdZoom, Me.cmdClose})
         Me.ToolStrip1.Name = "ToolStrip1"
         Me.cmdPrint.Image = Global.UniFees.My.Resources.Resources.Print
         Me.cmdPrint.Name = "cmdPrint"
@@ -30,6 +31,9 @@ Partial Class frmReportView
         Me.labPage.Text = ""
         Me.cmdNext.Name = "cmdNext"
         Me.cmdNext.Text = ">"
+        Me.cmdZoom.CheckOnClick = True
+        Me.cmdZoom.Name = "cmdZoom"
+        Me.cmdZoom.Text = "Cả trang"
         Me.cmdClose.Image = Global.UniFees.My.Resources.Resources.Close
         Me.cmdClose.Name = "cmdClose"
         Me.cmdClose.Text = "Đóng"
@@ -53,6 +57,7 @@ Partial Class frmReportView
     Friend WithEvents cmdPrev As System.Windows.Forms.ToolStripButton
     Friend WithEvents labPage As System.Windows.Forms.ToolStripLabel
     Friend WithEvents cmdNext As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdZoom As System.Windows.Forms.ToolStripButton
     Friend WithEvents cmdClose As System.Windows.Forms.ToolStripButton
     Friend WithEvents ppvReport As System.Windows.Forms.PrintPreviewControl
 End Class

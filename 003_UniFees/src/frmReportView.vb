@@ -142,6 +142,14 @@ Public Class frmReportView
         ShowPage(ppvReport.StartPage + 1)
     End Sub
 
+    ''' <summary>The whole page in the window (Mono's AutoZoom gives half of it), or back to 100%.</summary>
+    Private Sub cmdZoom_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdZoom.Click
+        With ppvReport.Document.DefaultPageSettings
+            Dim w As Integer = If(.Landscape, .PaperSize.Height, .PaperSize.Width), h As Integer = If(.Landscape, .PaperSize.Width, .PaperSize.Height)
+            ppvReport.Zoom = If(cmdZoom.Checked, Math.Min((ppvReport.Width - 40) / w, (ppvReport.Height - 40) / h), 1.0R)
+        End With
+    End Sub
+
     Private Sub cmdPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdPrint.Click
         Try
             Using dlg As New PrintDialog
