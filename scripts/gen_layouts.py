@@ -28,8 +28,8 @@ R = {
     "BienLaiThuDanhSachChiTietMau3": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Nguoi_thu", {}),
     "BienLaiThuDanhSachTongHopTheoHe": ("Ten_lop So_tien", {"by": ["Ten_lop"]}),
     "BienLaiThuDanhSachTongHop": (RECEIPTS, {"land": 1}),
-    "BienLaiThuDanhSachTongHopKhoanThu": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Noi_dung So_tien_bang_chu", {"land": 1}),
-    "BienLaiThuDanhSachTongHopKhoanChi": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Noi_dung So_tien_bang_chu", {"land": 1}),
+    "BienLaiThuDanhSachTongHopKhoanThu": ("Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", {"land": 1}),
+    "BienLaiThuDanhSachTongHopKhoanChi": ("Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", {"land": 1}),
     "BienLaiThuDanhSachChiTietKhoanThu": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 9015}),
     "BienLaiThuDanhSachChiTietKhoanThuNhapHoc": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 9015}),
     "BienLaiThuDanhSachChiTietKhoanThuTheoLop": ("Ten_lop", {"land": 1, "left": 2850, "groups": ["Ten_he", "Ten_khoa", "Ten_lop"]}),
@@ -97,6 +97,7 @@ LABEL = {
     "Ten_doi_tuong_hoc_phi": "Đối tượng học phí", "Ten_loai_chi_tieu": "Loại chỉ tiêu", "Ten_dt": "Đối tượng", "Hoc_ky": "Học kỳ",
     "Nam_hoc": "Năm học", "Ky_hieu": "Ký hiệu", "Ten_mon": "Học phần", "So_tin_chi": "Số TC", "Thang": "Tháng",
     "Ten_khoa": "Khoa", "Chuyen_nganh": "Chuyên ngành", "So_sv": "Số SV", "Nien_khoa": "Niên khóa", "So_tien_bang_chu": "Bằng chữ",
+    "Ten_he": "Hệ", "So_tien1": "Số tiền",
 }
 
 

@@ -196,6 +196,31 @@ Public Class ReportsTests
         Assert.Equal(2, Text.RegularExpressions.Regex.Matches(bbox, ">9,876,543<").Count)
     End Sub
 
+    <Theory>
+    <InlineData("BienLaiThuDanhSachTongHopKhoanThu", "Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", "308")>
+    <InlineData("BienLaiThuDanhSachTongHopKhoanChi", "Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", "308")>
+    Public Sub StoredLayout_PrintsEveryColumnItsHandlerPasses(ByVal name As String, ByVal columns As String, ByVal expected As String)
+        TestLogin.SignInAdmin()
+        ' Two rows of the handler's columns; a cell holds 100 (200 in the second row) plus its column's index.
+        Dim dt As New DataTable
+        For Each c As String In columns.Split(" "c)
+            dt.Columns.Add(c)
+        Next
+        For i As Integer = 1 To 2
+            dt.Rows.Add(dt.Columns.Cast(Of DataColumn).Select(Function(c) CObj(i * 100 + c.Ordinal)).ToArray())
+        Next
+        Dim box As MsgBoxCloser = Nothing
+        Dim lines As String() = Preview(Sub(frm) frm.ShowDialog(name, dt, "", "", "", "", False), box).Split(CChar(vbLf))
+        For Each r As DataRow In dt.Rows
+            For Each v As Object In r.ItemArray
+                Assert.Contains(v.ToString(), lines)
+            Next
+        Next
+        For Each s As String In expected.Split("|"c)   ' the Cộng row's total, titles and headers
+            Assert.Contains(s, lines)
+        Next
+    End Sub
+
     <Fact>
     Public Sub ReportWithoutStoredLayout_IsRefusedWithAMessage()
         TestLogin.SignInAdmin()
