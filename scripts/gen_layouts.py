@@ -20,7 +20,8 @@ CHUNGTU = "So_chung_tu Ngay_chung_tu Nguoi_nop Dia_chi Noi_dung So_tien"
 
 # name: (columns, options). Options: land = landscape; left = width kept for the fee columns that a
 # mdlBaoCaoTongHop builder adds to the right of the fixed ones; by = group columns (summary rows per
-# group, detail hidden); groups = group columns whose headers the builder fills.
+# group, detail hidden); groups = group columns whose headers the builder fills; sum = the columns the footer
+# adds up (else the amount columns).
 R = {
     "BaoCaoTinhHinhSuDungHoaDon": ("Ten_loai_bien_lai Ky_hieu_mau_bien_lai Ky_hieu_bien_lai So_hoa_don_ton_tu So_hoa_don_ton_den So_hoa_don_phat_hanh_tu So_hoa_don_phat_hanh_den So_da_su_dung So_hoa_don_huy Hoa_don_huy So_hoa_don_xoa_bo Hoa_don_xoa_bo_so So_hoa_don_mat Hoa_don_mat", {"land": 1}),
     "BienLaiThuDanhSachChiTiet": (RECEIPTS, {"land": 1}),
@@ -54,7 +55,7 @@ R = {
     "DanhSachHopDongDaoTaoChungTu": (CHUNGTU + " Thu Chi", {"land": 1}),
     "DanhSachHopDongDaoTao": ("So_HD Ngay_ky_hd Ma_lop Ten_lop Ngay_khai_giang So_hoc_vien Muc_hoc_phi Thanh_tien Tong_thu Da_thanh_toan So_tien_con_lai", {"land": 1}),
     "BangTongHopCongNoPhaiThuCuaHocVien": ("So_HD Ngay_ky_hd Ten_lop Tong_thu Da_thanh_toan So_tien_con_lai Dot_thanh_toan So_tien_den_han Thoi_gian_den_han_thanh_toan", {"land": 1}),
-    "DanhSachSoTienMoLopTinChi": ("Ky_hieu Ten_mon So_tin_chi Ten_lop_tc So_sv_dang_ky Don_gia_tiet So_tien_lop_tin_chi Don_gia_nop_sv Ly_do", {"land": 1}),
+    "DanhSachSoTienMoLopTinChi": ("Ky_hieu Ten_mon So_tin_chi Ten_lop_tc So_sv_dang_ky Don_gia_tiet So_tien_lop_tin_chi Don_gia_nop_sv Ly_do", {"land": 1, "sum": ["So_tien_lop_tin_chi"]}),
     "DanhSachKhoanThuChiTiet": (NIENCHE, {"land": 1}),
     "DanhSachKhoanThuTongHop": ("Ten_lop So_tien_phai_nop So_tien_mien_giam So_tien_con_nop", {"by": ["Ten_lop"]}),
     "DanhSachKhoanThuChiTietMienGiam": (NIENCHE, {"land": 1}),
@@ -97,7 +98,8 @@ LABEL = {
     "Ten_doi_tuong_hoc_phi": "Đối tượng học phí", "Ten_loai_chi_tieu": "Loại chỉ tiêu", "Ten_dt": "Đối tượng", "Hoc_ky": "Học kỳ",
     "Nam_hoc": "Năm học", "Ky_hieu": "Ký hiệu", "Ten_mon": "Học phần", "So_tin_chi": "Số TC", "Thang": "Tháng",
     "Ten_khoa": "Khoa", "Chuyen_nganh": "Chuyên ngành", "So_sv": "Số SV", "Nien_khoa": "Niên khóa", "So_tien_bang_chu": "Bằng chữ",
-    "Ten_he": "Hệ", "So_tien1": "Số tiền",
+    "Ten_he": "Hệ", "So_tien1": "Số tiền", "Ten_lop_tc": "Lớp tín chỉ", "So_sv_dang_ky": "SV đăng ký", "Don_gia_tiet": "Đơn giá tiết",
+    "So_tien_lop_tin_chi": "Số tiền lớp TC", "Don_gia_nop_sv": "Đơn giá nộp SV", "Ly_do": "Ghi chú",
 }
 
 
@@ -180,7 +182,7 @@ def layout(name, cols, o):
         text = "SUM(%s)" % c if summed else c
         fs.append(fld(c, row_sec, text, x, 0, w, 320, calc=True, align=5 if money(c) else 3,
                       fmt="#,##0" if money(c) else "", size=size, border=True))
-        if money(c):
+        if c in o.get("sum", [c] if money(c) else []):
             fs.append(fld("Tong_" + c, 2, "SUM(%s)" % c, x, 0, w, 320, calc=True, align=5, fmt="#,##0", size=size, bold=True, border=True))
         elif i == 0:
             fs.append(fld("Cong", 2, "Cộng", x, 0, w, 320, align=4, size=size, bold=True, border=True))
