@@ -21,7 +21,7 @@ CHUNGTU = "So_chung_tu Ngay_chung_tu Nguoi_nop Dia_chi Noi_dung So_tien"
 # name: (columns, options). Options: land = landscape; left = width kept for the fee columns that a
 # mdlBaoCaoTongHop builder adds to the right of the fixed ones; by = group columns (summary rows per
 # group, detail hidden); groups = group columns whose headers the builder fills; sum = the columns the footer
-# adds up (else the amount columns).
+# adds up (else the amount columns); title = the report's title, when its handler passes none.
 R = {
     "BaoCaoTinhHinhSuDungHoaDon": ("Ten_loai_bien_lai Ky_hieu_mau_bien_lai Ky_hieu_bien_lai So_hoa_don_ton_tu So_hoa_don_ton_den So_hoa_don_phat_hanh_tu So_hoa_don_phat_hanh_den So_da_su_dung So_hoa_don_huy Hoa_don_huy So_hoa_don_xoa_bo Hoa_don_xoa_bo_so So_hoa_don_mat Hoa_don_mat", {"land": 1}),
     "BienLaiThuDanhSachChiTiet": (RECEIPTS, {"land": 1}),
@@ -54,7 +54,7 @@ R = {
     "PhieuChiHopDongDaoTao": (CHUNGTU, {}),
     "DanhSachHopDongDaoTaoChungTu": (CHUNGTU + " Thu Chi", {"land": 1}),
     "DanhSachHopDongDaoTao": ("So_HD Ngay_ky_hd Ma_lop Ten_lop Ngay_khai_giang So_hoc_vien Muc_hoc_phi Thanh_tien Tong_thu Da_thanh_toan So_tien_con_lai", {"land": 1}),
-    "BangTongHopCongNoPhaiThuCuaHocVien": ("So_HD Ngay_ky_hd Ten_lop Tong_thu Da_thanh_toan So_tien_con_lai Dot_thanh_toan So_tien_den_han Thoi_gian_den_han_thanh_toan", {"land": 1}),
+    "BangTongHopCongNoPhaiThuCuaHocVien": ("So_HD Ngay_ky_hd Ten_lop Tong_thu Da_thanh_toan So_tien_con_lai Dot_thanh_toan So_tien_den_han Thoi_gian_den_han_thanh_toan", {"land": 1, "title": "BẢNG TỔNG HỢP CÔNG NỢ PHẢI THU CỦA HỌC VIỆN"}),
     "DanhSachSoTienMoLopTinChi": ("Ky_hieu Ten_mon So_tin_chi Ten_lop_tc So_sv_dang_ky Don_gia_tiet So_tien_lop_tin_chi Don_gia_nop_sv Ly_do", {"land": 1, "sum": ["So_tien_lop_tin_chi"]}),
     "DanhSachKhoanThuChiTiet": (NIENCHE, {"land": 1}),
     "DanhSachKhoanThuTongHop": ("Ten_lop So_tien_phai_nop So_tien_mien_giam So_tien_con_nop", {"by": ["Ten_lop"]}),
@@ -134,7 +134,8 @@ def layout(name, cols, o):
     fs.append(fld("Tieu_de_ten_bo", 1, "", 0, 0, width // 2, 300, align=4))
     fs.append(fld("Tieu_de_Ten_truong", 1, "", 0, 300, width // 2, 300, align=4, bold=True))
     for i, (y, size) in enumerate([(800, 14), (1200, 12), (1550, 11), (1900, 11)], 1):
-        fs.append(fld("Tieu_de%d" % i, 1, "", 0, y, width, 350, align=4, size=size, bold=(i == 1)))
+        title = o.get("title") if i == 1 else None
+        fs.append(fld("Ten_bao_cao" if title else "Tieu_de%d" % i, 1, title, 0, y, width, 350, align=4, size=size, bold=(i == 1)))
     # signature block
     q = width // 4
     fs.append(fld("Tieu_de_noi_ky", 2, "", 2 * q, 700, 2 * q, 300, align=4))
