@@ -21,7 +21,8 @@ CHUNGTU = "So_chung_tu Ngay_chung_tu Nguoi_nop Dia_chi Noi_dung So_tien"
 # name: (columns, options). Options: land = landscape; left = width kept for the fee columns that a
 # mdlBaoCaoTongHop builder adds to the right of the fixed ones; by = group columns (summary rows per
 # group, detail hidden); groups = group columns whose headers the builder fills; sum = the columns the footer
-# adds up (else the amount columns); title = the report's title, when its handler passes none.
+# adds up (else the amount columns); count = the column under which the footer counts the students;
+# title = the report's title, when its handler passes none.
 R = {
     "BaoCaoTinhHinhSuDungHoaDon": ("Ten_loai_bien_lai Ky_hieu_mau_bien_lai Ky_hieu_bien_lai So_hoa_don_ton_tu So_hoa_don_ton_den So_hoa_don_phat_hanh_tu So_hoa_don_phat_hanh_den So_da_su_dung So_hoa_don_huy Hoa_don_huy So_hoa_don_xoa_bo Hoa_don_xoa_bo_so So_hoa_don_mat Hoa_don_mat", {"land": 1}),
     "BienLaiThuDanhSachChiTiet": (RECEIPTS, {"land": 1}),
@@ -40,14 +41,14 @@ R = {
     "DanhSachHoTroTienSinhHoatPhiChiTiet": ("Ma_sv Ho_ten Ten_lop", {"left": 6034}),
     "DanhSachHoTroTienSinhHoatPhiChiTietMau2": ("Ma_sv Ho_ten Ngay_sinh", {"left": 6034}),
     "DanhSachHoTroTienSinhHoatPhiTongHop": ("Ma_sv Ho_ten Ten_lop Ten_loai_chi_tieu So_tin_chi_dk " + " ".join("So_tien_thang%d" % m for m in range(1, 13)), {"land": 1}),
-    "Danhsachsinhviennoisinh": (STUDENT + " Noi_sinh", {}),
-    "DanhsachsinhviennoisinhNhieuLop": (STUDENT + " Noi_sinh", {}),
-    "DanhsachSinhVienSBD": ("SBD Ma_sv Ho_ten Ngay_sinh Ten_lop", {}),
-    "DanhsachsinhvienSBDNhieuLop": ("SBD Ma_sv Ho_ten Ngay_sinh Ten_lop", {}),
-    "DanhSachSinhVien": (STUDENT, {}),
-    "DanhSachSinhVienNhieuLop": (STUDENT, {}),
-    "DanhsachSinhVienTongDiem": ("Ma_sv Ho_ten Ngay_sinh Ten_lop Tong_diem", {}),
-    "DanhsachSinhVienTongDiemNhieuLop": ("Ma_sv Ho_ten Ngay_sinh Ten_lop Tong_diem", {}),
+    "Danhsachsinhviennoisinh": (STUDENT + " Noi_sinh", {"count": "Ho_ten"}),
+    "DanhsachsinhviennoisinhNhieuLop": (STUDENT + " Noi_sinh", {"count": "Ho_ten"}),
+    "DanhsachSinhVienSBD": ("SBD Ma_sv Ho_ten Ngay_sinh Ten_lop", {"count": "Ho_ten"}),
+    "DanhsachsinhvienSBDNhieuLop": ("SBD Ma_sv Ho_ten Ngay_sinh Ten_lop", {"count": "Ho_ten"}),
+    "DanhSachSinhVien": (STUDENT, {"count": "Ho_ten"}),
+    "DanhSachSinhVienNhieuLop": (STUDENT, {"count": "Ho_ten"}),
+    "DanhsachSinhVienTongDiem": ("Ma_sv Ho_ten Ngay_sinh Ten_lop Tong_diem", {"count": "Ho_ten"}),
+    "DanhsachSinhVienTongDiemNhieuLop": ("Ma_sv Ho_ten Ngay_sinh Ten_lop Tong_diem", {"count": "Ho_ten"}),
     "DanhSachMienGiamChiTiet": (STUDENT + " Ten_dt Phan_tram_mien_giam So_tien_mien_giam Ghi_chu_mien_giam", {"land": 1}),
     "DanhSachMienGiamTongHop": ("Ten_lop Ten_dt So_tien_mien_giam", {"by": ["Ten_lop", "Ten_dt"]}),
     "PhieuThuHopDongDaoTao": (CHUNGTU, {}),
@@ -68,7 +69,7 @@ R = {
     "DanhSachKhoanThuChiTietTinChiMienGiam": (STUDENT + " Ten_doi_tuong_hoc_phi So_tien_phai_nop Phan_tram_mien_giam So_tien_mien_giam", {"land": 1}),
     "DanhSachKhoanThuChiTietTinChiHoTroHocPhi": (STUDENT + " So_tien_phai_nop So_tien_bu_kinh_phi So_tien_con_nop", {"land": 1}),
     "DanhSachKhoanThuChiTietTinChiHoTroHocPhiMau2": ("Ma_sv Ho_ten Ten_lop So_tin_chi_hoc_di So_tien_bu_kinh_phi", {}),
-    "QuyetDinhThanhLapLop": ("Ten_lop So_sv Nien_khoa Ten_khoa Chuyen_nganh", {}),
+    "QuyetDinhThanhLapLop": ("Ten_lop So_sv Nien_khoa Ten_khoa Chuyen_nganh", {"sum": ["So_sv"]}),
     "DanhSachTongHopHocPhiChiTietSinhVienMonTinChi": (MONTINCHI, {"land": 1}),
     "DanhSachTongHopHocPhiChiTietSinhVienMonTinChiChuyenNganh": (MONTINCHI, {"land": 1}),
     "DanhSachTongHopTheoMonTinChi": ("Ky_hieu Ten_mon So_tien_phai_nop So_tien_mien_giam So_tien_con_nop So_tien_bu_kinh_phi So_tien_da_nop Thieu_thua", {"land": 1, "by": ["Ky_hieu", "Ten_mon"]}),
@@ -185,6 +186,8 @@ def layout(name, cols, o):
                       fmt="#,##0" if money(c) else "", size=size, border=True))
         if c in o.get("sum", [c] if money(c) else []):
             fs.append(fld("Tong_" + c, 2, "SUM(%s)" % c, x, 0, w, 320, calc=True, align=5, fmt="#,##0", size=size, bold=True, border=True))
+        elif c == o.get("count"):
+            fs.append(fld("Tong_" + c, 2, 'COUNT(%s) & " sinh viên"' % c, x, 0, w, 320, calc=True, align=4, size=size, bold=True, border=True))
         elif i == 0:
             fs.append(fld("Cong", 2, "Cộng", x, 0, w, 320, align=4, size=size, bold=True, border=True))
     return xml(name, land, margin, groups, secs, fs)

@@ -201,6 +201,8 @@ Public Class ReportsTests
     <InlineData("BienLaiThuDanhSachTongHopKhoanChi", "Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", "308")>
     <InlineData("DanhSachSoTienMoLopTinChi", "Ky_hieu Ten_mon So_tin_chi Ten_lop_tc So_sv_dang_ky Don_gia_tiet So_tien_lop_tin_chi Don_gia_nop_sv Ly_do", "312|Lớp tín chỉ|SV đăng ký")>
     <InlineData("BangTongHopCongNoPhaiThuCuaHocVien", "So_HD Ngay_ky_hd Ten_lop Tong_thu Da_thanh_toan So_tien_con_lai Dot_thanh_toan So_tien_den_han Thoi_gian_den_han_thanh_toan", "BẢNG TỔNG HỢP CÔNG NỢ PHẢI THU CỦA HỌC VIỆN")>
+    <InlineData("QuyetDinhThanhLapLop", "Ten_lop So_sv Nien_khoa Ten_khoa Chuyen_nganh", "302")>
+    <InlineData("DanhSachSinhVien", "Ma_sv Ho_ten Ngay_sinh Gioi_tinh Ten_lop", "2 sinh viên")>
     Public Sub StoredLayout_PrintsEveryColumnItsHandlerPasses(ByVal name As String, ByVal columns As String, ByVal expected As String)
         TestLogin.SignInAdmin()
         ' Two rows of the handler's columns; a cell holds 100 (200 in the second row) plus its column's index.
