@@ -20,7 +20,9 @@ CHUNGTU = "So_chung_tu Ngay_chung_tu Nguoi_nop Dia_chi Noi_dung So_tien"
 
 # name: (columns, options). Options: land = landscape; left = width kept for the fee columns that a
 # mdlBaoCaoTongHop builder adds to the right of the fixed ones; by = group columns (summary rows per
-# group, detail hidden); groups = group columns whose headers the builder fills.
+# group, detail hidden); groups = group columns whose headers the builder fills; sum = the columns the footer
+# adds up (else the amount columns); count = the column under which the footer counts the students;
+# title = the report's title, when its handler passes none.
 R = {
     "BaoCaoTinhHinhSuDungHoaDon": ("Ten_loai_bien_lai Ky_hieu_mau_bien_lai Ky_hieu_bien_lai So_hoa_don_ton_tu So_hoa_don_ton_den So_hoa_don_phat_hanh_tu So_hoa_don_phat_hanh_den So_da_su_dung So_hoa_don_huy Hoa_don_huy So_hoa_don_xoa_bo Hoa_don_xoa_bo_so So_hoa_don_mat Hoa_don_mat", {"land": 1}),
     "BienLaiThuDanhSachChiTiet": (RECEIPTS, {"land": 1}),
@@ -28,8 +30,8 @@ R = {
     "BienLaiThuDanhSachChiTietMau3": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Nguoi_thu", {}),
     "BienLaiThuDanhSachTongHopTheoHe": ("Ten_lop So_tien", {"by": ["Ten_lop"]}),
     "BienLaiThuDanhSachTongHop": (RECEIPTS, {"land": 1}),
-    "BienLaiThuDanhSachTongHopKhoanThu": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Noi_dung So_tien_bang_chu", {"land": 1}),
-    "BienLaiThuDanhSachTongHopKhoanChi": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Noi_dung So_tien_bang_chu", {"land": 1}),
+    "BienLaiThuDanhSachTongHopKhoanThu": ("Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", {"land": 1}),
+    "BienLaiThuDanhSachTongHopKhoanChi": ("Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", {"land": 1}),
     "BienLaiThuDanhSachChiTietKhoanThu": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 9015}),
     "BienLaiThuDanhSachChiTietKhoanThuNhapHoc": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 9015}),
     "BienLaiThuDanhSachChiTietKhoanThuTheoLop": ("Ten_lop", {"land": 1, "left": 2850, "groups": ["Ten_he", "Ten_khoa", "Ten_lop"]}),
@@ -39,22 +41,22 @@ R = {
     "DanhSachHoTroTienSinhHoatPhiChiTiet": ("Ma_sv Ho_ten Ten_lop", {"left": 6034}),
     "DanhSachHoTroTienSinhHoatPhiChiTietMau2": ("Ma_sv Ho_ten Ngay_sinh", {"left": 6034}),
     "DanhSachHoTroTienSinhHoatPhiTongHop": ("Ma_sv Ho_ten Ten_lop Ten_loai_chi_tieu So_tin_chi_dk " + " ".join("So_tien_thang%d" % m for m in range(1, 13)), {"land": 1}),
-    "Danhsachsinhviennoisinh": (STUDENT + " Noi_sinh", {}),
-    "DanhsachsinhviennoisinhNhieuLop": (STUDENT + " Noi_sinh", {}),
-    "DanhsachSinhVienSBD": ("SBD Ma_sv Ho_ten Ngay_sinh Ten_lop", {}),
-    "DanhsachsinhvienSBDNhieuLop": ("SBD Ma_sv Ho_ten Ngay_sinh Ten_lop", {}),
-    "DanhSachSinhVien": (STUDENT, {}),
-    "DanhSachSinhVienNhieuLop": (STUDENT, {}),
-    "DanhsachSinhVienTongDiem": ("Ma_sv Ho_ten Ngay_sinh Ten_lop Tong_diem", {}),
-    "DanhsachSinhVienTongDiemNhieuLop": ("Ma_sv Ho_ten Ngay_sinh Ten_lop Tong_diem", {}),
+    "Danhsachsinhviennoisinh": (STUDENT + " Noi_sinh", {"count": "Ho_ten"}),
+    "DanhsachsinhviennoisinhNhieuLop": (STUDENT + " Noi_sinh", {"count": "Ho_ten"}),
+    "DanhsachSinhVienSBD": ("SBD Ma_sv Ho_ten Ngay_sinh Ten_lop", {"count": "Ho_ten"}),
+    "DanhsachsinhvienSBDNhieuLop": ("SBD Ma_sv Ho_ten Ngay_sinh Ten_lop", {"count": "Ho_ten"}),
+    "DanhSachSinhVien": (STUDENT, {"count": "Ho_ten"}),
+    "DanhSachSinhVienNhieuLop": (STUDENT, {"count": "Ho_ten"}),
+    "DanhsachSinhVienTongDiem": ("Ma_sv Ho_ten Ngay_sinh Ten_lop Tong_diem", {"count": "Ho_ten"}),
+    "DanhsachSinhVienTongDiemNhieuLop": ("Ma_sv Ho_ten Ngay_sinh Ten_lop Tong_diem", {"count": "Ho_ten"}),
     "DanhSachMienGiamChiTiet": (STUDENT + " Ten_dt Phan_tram_mien_giam So_tien_mien_giam Ghi_chu_mien_giam", {"land": 1}),
     "DanhSachMienGiamTongHop": ("Ten_lop Ten_dt So_tien_mien_giam", {"by": ["Ten_lop", "Ten_dt"]}),
     "PhieuThuHopDongDaoTao": (CHUNGTU, {}),
     "PhieuChiHopDongDaoTao": (CHUNGTU, {}),
     "DanhSachHopDongDaoTaoChungTu": (CHUNGTU + " Thu Chi", {"land": 1}),
     "DanhSachHopDongDaoTao": ("So_HD Ngay_ky_hd Ma_lop Ten_lop Ngay_khai_giang So_hoc_vien Muc_hoc_phi Thanh_tien Tong_thu Da_thanh_toan So_tien_con_lai", {"land": 1}),
-    "BangTongHopCongNoPhaiThuCuaHocVien": ("So_HD Ngay_ky_hd Ten_lop Tong_thu Da_thanh_toan So_tien_con_lai Dot_thanh_toan So_tien_den_han Thoi_gian_den_han_thanh_toan", {"land": 1}),
-    "DanhSachSoTienMoLopTinChi": ("Ky_hieu Ten_mon So_tin_chi Ten_lop_tc So_sv_dang_ky Don_gia_tiet So_tien_lop_tin_chi Don_gia_nop_sv Ly_do", {"land": 1}),
+    "BangTongHopCongNoPhaiThuCuaHocVien": ("So_HD Ngay_ky_hd Ten_lop Tong_thu Da_thanh_toan So_tien_con_lai Dot_thanh_toan So_tien_den_han Thoi_gian_den_han_thanh_toan", {"land": 1, "title": "BẢNG TỔNG HỢP CÔNG NỢ PHẢI THU CỦA HỌC VIỆN"}),
+    "DanhSachSoTienMoLopTinChi": ("Ky_hieu Ten_mon So_tin_chi Ten_lop_tc So_sv_dang_ky Don_gia_tiet So_tien_lop_tin_chi Don_gia_nop_sv Ly_do", {"land": 1, "sum": ["So_tien_lop_tin_chi"]}),
     "DanhSachKhoanThuChiTiet": (NIENCHE, {"land": 1}),
     "DanhSachKhoanThuTongHop": ("Ten_lop So_tien_phai_nop So_tien_mien_giam So_tien_con_nop", {"by": ["Ten_lop"]}),
     "DanhSachKhoanThuChiTietMienGiam": (NIENCHE, {"land": 1}),
@@ -67,7 +69,7 @@ R = {
     "DanhSachKhoanThuChiTietTinChiMienGiam": (STUDENT + " Ten_doi_tuong_hoc_phi So_tien_phai_nop Phan_tram_mien_giam So_tien_mien_giam", {"land": 1}),
     "DanhSachKhoanThuChiTietTinChiHoTroHocPhi": (STUDENT + " So_tien_phai_nop So_tien_bu_kinh_phi So_tien_con_nop", {"land": 1}),
     "DanhSachKhoanThuChiTietTinChiHoTroHocPhiMau2": ("Ma_sv Ho_ten Ten_lop So_tin_chi_hoc_di So_tien_bu_kinh_phi", {}),
-    "QuyetDinhThanhLapLop": ("Ten_lop So_sv Nien_khoa Ten_khoa Chuyen_nganh", {}),
+    "QuyetDinhThanhLapLop": ("Ten_lop So_sv Nien_khoa Ten_khoa Chuyen_nganh", {"sum": ["So_sv"]}),
     "DanhSachTongHopHocPhiChiTietSinhVienMonTinChi": (MONTINCHI, {"land": 1}),
     "DanhSachTongHopHocPhiChiTietSinhVienMonTinChiChuyenNganh": (MONTINCHI, {"land": 1}),
     "DanhSachTongHopTheoMonTinChi": ("Ky_hieu Ten_mon So_tien_phai_nop So_tien_mien_giam So_tien_con_nop So_tien_bu_kinh_phi So_tien_da_nop Thieu_thua", {"land": 1, "by": ["Ky_hieu", "Ten_mon"]}),
@@ -97,6 +99,8 @@ LABEL = {
     "Ten_doi_tuong_hoc_phi": "Đối tượng học phí", "Ten_loai_chi_tieu": "Loại chỉ tiêu", "Ten_dt": "Đối tượng", "Hoc_ky": "Học kỳ",
     "Nam_hoc": "Năm học", "Ky_hieu": "Ký hiệu", "Ten_mon": "Học phần", "So_tin_chi": "Số TC", "Thang": "Tháng",
     "Ten_khoa": "Khoa", "Chuyen_nganh": "Chuyên ngành", "So_sv": "Số SV", "Nien_khoa": "Niên khóa", "So_tien_bang_chu": "Bằng chữ",
+    "Ten_he": "Hệ", "So_tien1": "Số tiền", "Ten_lop_tc": "Lớp tín chỉ", "So_sv_dang_ky": "SV đăng ký", "Don_gia_tiet": "Đơn giá tiết",
+    "So_tien_lop_tin_chi": "Số tiền lớp TC", "Don_gia_nop_sv": "Đơn giá nộp SV", "Ly_do": "Ghi chú",
 }
 
 
@@ -131,7 +135,8 @@ def layout(name, cols, o):
     fs.append(fld("Tieu_de_ten_bo", 1, "", 0, 0, width // 2, 300, align=4))
     fs.append(fld("Tieu_de_Ten_truong", 1, "", 0, 300, width // 2, 300, align=4, bold=True))
     for i, (y, size) in enumerate([(800, 14), (1200, 12), (1550, 11), (1900, 11)], 1):
-        fs.append(fld("Tieu_de%d" % i, 1, "", 0, y, width, 350, align=4, size=size, bold=(i == 1)))
+        title = o.get("title") if i == 1 else None
+        fs.append(fld("Ten_bao_cao" if title else "Tieu_de%d" % i, 1, title, 0, y, width, 350, align=4, size=size, bold=(i == 1)))
     # signature block
     q = width // 4
     fs.append(fld("Tieu_de_noi_ky", 2, "", 2 * q, 700, 2 * q, 300, align=4))
@@ -179,8 +184,10 @@ def layout(name, cols, o):
         text = "SUM(%s)" % c if summed else c
         fs.append(fld(c, row_sec, text, x, 0, w, 320, calc=True, align=5 if money(c) else 3,
                       fmt="#,##0" if money(c) else "", size=size, border=True))
-        if money(c):
+        if c in o.get("sum", [c] if money(c) else []):
             fs.append(fld("Tong_" + c, 2, "SUM(%s)" % c, x, 0, w, 320, calc=True, align=5, fmt="#,##0", size=size, bold=True, border=True))
+        elif c == o.get("count"):
+            fs.append(fld("Tong_" + c, 2, 'COUNT(%s) & " sinh viên"' % c, x, 0, w, 320, calc=True, align=4, size=size, bold=True, border=True))
         elif i == 0:
             fs.append(fld("Cong", 2, "Cộng", x, 0, w, 320, align=4, size=size, bold=True, border=True))
     return xml(name, land, margin, groups, secs, fs)

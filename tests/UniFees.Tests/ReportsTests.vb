@@ -165,6 +165,67 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub LandscapeLayout_RightMostColumnIsOnThePrintedPage()
+        TestLogin.SignInAdmin()
+        ' 527's total list (landscape), on two pages; its right-most column is Thieu_thua_cuoi_cung.
+        Dim dt As DataTable = Students(30)
+        For Each c As String In {"Thieu_thua_ky_truoc", "so_tien_nop", "So_tien_mien_giam", "So_tien_da_nop", "So_tien_tra_lai", "Thieu_thua", "Thieu_thua_cuoi_cung"}
+            dt.Columns.Add(c, GetType(Decimal))
+        Next
+        dt.Rows(29)("Thieu_thua_cuoi_cung") = 9876543D
+        Dim start As Date = Now.AddSeconds(-1)
+        Using box As New MsgBoxCloser()
+            Call New frmReportView().ShowDialog("DanhSachTongHopTheoNopLePhiLapThu", dt, "TỔNG HỢP", "", "", "", True)
+            Assert.Equal(0, box.Count)
+        End Using
+        ' The words of the PDF that cups-pdf writes for this print (pdftotext comes with cups).
+        Dim pdfDir As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim bbox As String = ""
+        For i As Integer = 1 To 150
+            For Each f As String In If(IO.Directory.Exists(pdfDir), IO.Directory.GetFiles(pdfDir, "*.pdf"), {})
+                If IO.File.GetLastWriteTime(f) < start Then Continue For
+                Using p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-bbox """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                    Dim words As String = p.StandardOutput.ReadToEnd()
+                    If words.Contains(">" & dt.Rows(0)("Ma_sv").ToString() & "<") Then bbox = words
+                End Using
+            Next
+            If bbox <> "" Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+        ' pdftotext leaves out the text that lies off the page: the last row's and the Cộng row's amount are on it.
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(bbox, ">9,876,543<").Count)
+    End Sub
+
+    <Theory>
+    <InlineData("BienLaiThuDanhSachTongHopKhoanThu", "Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", "308")>
+    <InlineData("BienLaiThuDanhSachTongHopKhoanChi", "Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", "308")>
+    <InlineData("DanhSachSoTienMoLopTinChi", "Ky_hieu Ten_mon So_tin_chi Ten_lop_tc So_sv_dang_ky Don_gia_tiet So_tien_lop_tin_chi Don_gia_nop_sv Ly_do", "312|Lớp tín chỉ|SV đăng ký")>
+    <InlineData("BangTongHopCongNoPhaiThuCuaHocVien", "So_HD Ngay_ky_hd Ten_lop Tong_thu Da_thanh_toan So_tien_con_lai Dot_thanh_toan So_tien_den_han Thoi_gian_den_han_thanh_toan", "BẢNG TỔNG HỢP CÔNG NỢ PHẢI THU CỦA HỌC VIỆN")>
+    <InlineData("QuyetDinhThanhLapLop", "Ten_lop So_sv Nien_khoa Ten_khoa Chuyen_nganh", "302")>
+    <InlineData("DanhSachSinhVien", "Ma_sv Ho_ten Ngay_sinh Gioi_tinh Ten_lop", "2 sinh viên")>
+    Public Sub StoredLayout_PrintsEveryColumnItsHandlerPasses(ByVal name As String, ByVal columns As String, ByVal expected As String)
+        TestLogin.SignInAdmin()
+        ' Two rows of the handler's columns; a cell holds 100 (200 in the second row) plus its column's index.
+        Dim dt As New DataTable
+        For Each c As String In columns.Split(" "c)
+            dt.Columns.Add(c)
+        Next
+        For i As Integer = 1 To 2
+            dt.Rows.Add(dt.Columns.Cast(Of DataColumn).Select(Function(c) CObj(i * 100 + c.Ordinal)).ToArray())
+        Next
+        Dim box As MsgBoxCloser = Nothing
+        Dim lines As String() = Preview(Sub(frm) frm.ShowDialog(name, dt, "", "", "", "", False), box).Split(CChar(vbLf))
+        For Each r As DataRow In dt.Rows
+            For Each v As Object In r.ItemArray
+                Assert.Contains(v.ToString(), lines)
+            Next
+        Next
+        For Each s As String In expected.Split("|"c)   ' the Cộng row's total, titles and headers
+            Assert.Contains(s, lines)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ReportWithoutStoredLayout_IsRefusedWithAMessage()
         TestLogin.SignInAdmin()
         Dim box As MsgBoxCloser = Nothing
