@@ -1,5 +1,5 @@
 #!/usr/bin/env python3
-"""Writes the stored report layouts (htBaoCao rows of db/seed.sql, block "[5/15] reports: layouts").
+"""Writes the stored report layouts (htBaoCao rows of db/seed.sql, block "reports: layouts").
 
 Each layout is the plainest working C1Report XML (see stubs/C1/C1Report.vb): a report header with the
 title fields that TaoBaoCaoMau fills, a page header of column labels, one detail field per column of the
@@ -205,11 +205,11 @@ def xml(name, land, margin, groups, secs, fs):
 def main():
     root = os.path.join(os.path.dirname(os.path.abspath(__file__)), "..")
     path = os.path.join(root, "005_GarviLinDAL", "db", "seed.sql")
-    head = "-- [5/15] reports: layouts (written by scripts/gen_layouts.py)\n"
+    head = "-- reports: layouts (written by scripts/gen_layouts.py)\n"
     rows = ",\n".join("('%s', '%s')" % (n, layout(n, c, o).replace("'", "''")) for n, (c, o) in sorted(R.items()))
-    block = head + "INSERT INTO htBaoCao (ReportName, ReportNote) VALUES\n" + rows + ";\n-- [5/15] reports: layouts end\n"
+    block = head + "INSERT INTO htBaoCao (ReportName, ReportNote) VALUES\n" + rows + ";\n-- reports: layouts end\n"
     s = open(path, encoding="utf-8").read()
-    m = re.search(re.escape(head) + r".*?-- \[5/15\] reports: layouts end\n", s, re.S)
+    m = re.search(re.escape(head) + r".*?-- reports: layouts end\n", s, re.S)
     s = s[:m.start()] + block + s[m.end():] if m else s.rstrip("\n") + "\n\n" + block
     open(path, "w", encoding="utf-8").write(s)
     print(len(R), "layouts")
