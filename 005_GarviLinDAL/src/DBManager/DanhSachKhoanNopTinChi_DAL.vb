@@ -9,6 +9,8 @@ Namespace DBManager
         Private Const CHARGED As String = "d.Da_duyet=1 AND d.Thi_lai=0"
         ''' <summary>The student's fee category for the registration: that of the second major for a second-major course.</summary>
         Private Const DOI_TUONG As String = "IFNULL(IF(d.Chuyen_nganh2=1, dt.ID_doi_tuong_hoc_phi_nganh2, dt.ID_doi_tuong_hoc_phi),0)"
+        ''' <summary>The programme of the rates: the one chosen, else (0, "Tất cả") that of the student's class.</summary>
+        Private Const HE As String = "IF(@ID_he=0, l.ID_he, @ID_he)"
 
         Private Shared Function KeyParams(ByVal Hoc_ky As Integer, ByVal Nam_hoc As String, ByVal Dot As Integer, ByVal ID_sv As Integer) As MySqlConnector.MySqlParameter()
             Return {DBHelper.P("@Hoc_ky", Hoc_ky), DBHelper.P("@Nam_hoc", Nam_hoc), DBHelper.P("@Dot", Dot), DBHelper.P("@ID_sv", ID_sv)}
@@ -62,9 +64,9 @@ Namespace DBManager
                 " FROM svDangKyTinChi d INNER JOIN svMonHoc mh ON mh.ID_mon=d.ID_mon" &
                 " INNER JOIN svSinhVien s ON s.ID_sv=d.ID_sv INNER JOIN svLop l ON l.ID_lop=s.ID_lop" &
                 " LEFT JOIN svDanhSachDoiTuongHocPhi dt ON dt.ID_sv=s.ID_sv AND dt.Hoc_ky=d.Hoc_ky AND dt.Nam_hoc=d.Nam_hoc" &
-                " LEFT JOIN svMucHocPhiTinChiHocPhan hp ON hp.Hoc_ky=d.Hoc_ky AND hp.Nam_hoc=d.Nam_hoc AND hp.Dot=d.Dot AND hp.ID_he=IF(@ID_he=0, l.ID_he, @ID_he)" &
+                " LEFT JOIN svMucHocPhiTinChiHocPhan hp ON hp.Hoc_ky=d.Hoc_ky AND hp.Nam_hoc=d.Nam_hoc AND hp.Dot=d.Dot AND hp.ID_he=" & HE &
                 "   AND hp.ID_doi_tuong_hoc_phi=" & DOI_TUONG & " AND hp.ID_mon=d.ID_mon" &
-                " LEFT JOIN svMucHocPhiTinChi r ON r.Hoc_ky=d.Hoc_ky AND r.Nam_hoc=d.Nam_hoc AND r.Dot=d.Dot AND r.ID_he=IF(@ID_he=0, l.ID_he, @ID_he)" &
+                " LEFT JOIN svMucHocPhiTinChi r ON r.Hoc_ky=d.Hoc_ky AND r.Nam_hoc=d.Nam_hoc AND r.Dot=d.Dot AND r.ID_he=" & HE &
                 "   AND r.ID_doi_tuong_hoc_phi=" & DOI_TUONG & " AND r.Nganh2=d.Chuyen_nganh2 AND r.Hoc_lai=d.Hoc_lai" &
                 "   AND r.Ngoai_gio=IF(@NgoaiGio, d.Ngoai_gio, 0) AND r.Khoa_hoc=IF(@KhoaHoc, l.Khoa_hoc, 0)" &
                 " LEFT JOIN svDanhSachMienGiamHocPhi m ON m.ID_sv=d.ID_sv AND m.Hoc_ky=d.Hoc_ky AND m.Nam_hoc=d.Nam_hoc AND m.ID_thu_chi=@ID_thu_chi" &
