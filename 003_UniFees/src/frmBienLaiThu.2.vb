@@ -344,7 +344,7 @@ Partial Public Class frmBienLaiThu
             For i As Integer = 0 To dv.Count - 1
                 If CBool(dv(i)("Chon")) Then
                     lines.Add(New BienLaiThuChiTiet With {.ID_thu_chi = CInt(dv(i)("ID_thu_chi")), .Dot = CInt(dv(i)("Dot")), .ID_mon = CInt(dv(i)("ID_mon")),
-                        .Ten_mon = dv(i)("Ten_mon").ToString(), .Ghi_chu = dv(i)("Ghi_chu").ToString(),
+                        .Ten_mon = dv(i)("Ten_mon").ToString(), .Ghi_chu = dv(i)("Ghi_chu").ToString(), .Loai_khoan_nop = Val(dv(i)("Loai_khoan_nop").ToString()),
                         .Thieu_thua_ky_truoc = Val(dv(i)("Thieu_thua_ky_truoc").ToString()), .So_tien_phai_nop = Val(dv(i)("So_tien_phai_nop").ToString()),
                         .So_tien_mien_giam = Val(dv(i)("So_tien_mien_giam").ToString()), .So_tien_nop_ky = Val(dv(i)("So_tien_nop_ky").ToString()),
                         .So_tien_da_nop = Val(dv(i)("So_tien_da_nop").ToString()), .So_tien_thuc_nop = Val(dv(i)("So_tien_thuc_nop").ToString())})

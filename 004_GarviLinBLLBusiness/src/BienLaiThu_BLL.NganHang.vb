@@ -33,7 +33,7 @@ Partial Public Class BienLaiThu_BLL
             Dim tra As Double = If(i = dt.Rows.Count - 1, con_lai, Math.Min(con_lai, CDbl(r("So_tien_thuc_nop"))))
             If tra <= 0 Then Exit For
             lines.Add(New BienLaiThuChiTiet With {.ID_thu_chi = CInt(r("ID_thu_chi")), .Dot = Dot, .ID_mon = CInt(r("ID_mon")), .Ten_mon = r("Ten_mon").ToString(),
-                .So_tien_phai_nop = CDbl(r("So_tien_phai_nop")), .So_tien_mien_giam = CDbl(r("So_tien_mien_giam")), .So_tien_nop_ky = CDbl(r("So_tien_nop_ky")),
+                .Loai_khoan_nop = CInt(r("Loai_khoan_nop")), .So_tien_phai_nop = CDbl(r("So_tien_phai_nop")), .So_tien_mien_giam = CDbl(r("So_tien_mien_giam")), .So_tien_nop_ky = CDbl(r("So_tien_nop_ky")),
                 .So_tien_da_nop = CDbl(r("So_tien_da_nop")), .So_tien_thuc_nop = tra})
             con_lai -= tra
         Next

@@ -194,6 +194,7 @@ CREATE TABLE svBienLaiThuChiTiet (
   Dot INT NOT NULL DEFAULT 1,
   ID_mon INT NOT NULL DEFAULT 0,
   Ten_mon VARCHAR(200) NOT NULL DEFAULT '',
+  Loai_khoan_nop INT NOT NULL DEFAULT 0,
   Thieu_thua_ky_truoc DECIMAL(18,0) NOT NULL DEFAULT 0,
   So_tien_phai_nop DECIMAL(18,0) NOT NULL DEFAULT 0,
   So_tien_mien_giam DECIMAL(18,0) NOT NULL DEFAULT 0,

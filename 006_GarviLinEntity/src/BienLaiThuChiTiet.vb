@@ -6,6 +6,8 @@ Namespace Entity
         Public Property Dot As Integer = 1
         Public Property ID_mon As Integer
         Public Property Ten_mon As String = ""
+        ''' <summary>Major of the due line the line pays (its Loai_khoan_nop, of a course its Chuyen_nganh2): 0 = first major, 1 = second.</summary>
+        Public Property Loai_khoan_nop As Integer
         Public Property Thieu_thua_ky_truoc As Double
         Public Property So_tien_phai_nop As Double
         Public Property So_tien_mien_giam As Double

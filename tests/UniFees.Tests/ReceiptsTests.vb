@@ -139,22 +139,6 @@ Public Class ReceiptsTests
     End Sub
 
     <Fact>
-    Public Sub EachMajorsLine_CountsTheReceiptsOfItsOwnMajor()
-        Dim d As New ReceiptData
-        d.Due(d.HocPhi, 5000000)
-        d.Due(d.HocPhi, 3000000, Nganh2:=1)
-        d.Pay(1, 1, ReceiptData.Amt(d.HocPhi, 2000000))
-        Dim bll As New BienLaiThu_BLL
-        Dim nganh2 As DataRow = bll.Load_KhoanNop_SinhVien(d.ID_sv, 1, d.Nam_hoc, 1, 6).Rows.Cast(Of DataRow).Single()
-        Assert.Equal(0D, CDec(nganh2("So_tien_da_nop")))
-        Assert.Equal(3000000D, CDec(nganh2("So_tien_thuc_nop")))
-        ' A second-major receipt (kind 6) is not taken off the first major's line.
-        d.Pay(6, 1, ReceiptData.Amt(d.HocPhi, 1000000))
-        Dim con As DataTable = bll.Load_KhoanNop_SinhVien(d.ID_sv, 1, d.Nam_hoc, 1, 1)
-        Assert.Equal({2000000D, 3000000D}, con.Rows.Cast(Of DataRow).Select(Function(x) CDec(x("So_tien_thuc_nop"))).OrderBy(Function(x) x).ToArray())
-    End Sub
-
-    <Fact>
     Public Sub RefundVoucher_IsCountedAsRefunded()
         Dim d As New ReceiptData
         d.Due(d.HocPhi, 1000000)
@@ -249,6 +233,23 @@ Public Class ReceiptFormTests
             Assert.Equal(d.Ma_sv, frm.txtMa_sv.Text)
             Assert.Equal("04/03/2005", frm.labNgay_sinh.Text)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub SecondMajorLine_PaidOnATuitionReceipt_CountsAgainstThatLineOnly()
+        Dim d As New ReceiptData
+        d.Due(d.HocPhi, 5000000)
+        d.Due(d.HocPhi, 3000000, Nganh2:=1)
+        Using frm = NewReceipt(d, 1), box As New MsgBoxCloser()
+            Dim n2 As DataRowView = CType(frm.grdViewBienLaiSub.DataSource, DataView).Cast(Of DataRowView).Single(Function(x) CDec(x("So_tien_phai_nop")) = 3000000D)
+            n2("Chon") = True
+            n2("So_tien_thuc_nop") = 500000
+            frm.cmdSave.PerformClick()
+            Assert.Equal(0, box.Count)
+        End Using
+        Dim dues As DataTable = New BienLaiThu_BLL().Load_KhoanNop_SinhVien(d.ID_sv, 1, d.Nam_hoc, 1, 1)
+        Assert.Equal({"Học phí " & d.Tag & " ngành 2: 500000", "Học phí " & d.Tag & ": 0"},
+                     dues.Rows.Cast(Of DataRow).OrderBy(Function(x) CDec(x("So_tien_phai_nop"))).Select(Function(x) x("Ten_thu_chi").ToString() & ": " & CLng(x("So_tien_da_nop"))).ToArray())
     End Sub
 
     <Fact>

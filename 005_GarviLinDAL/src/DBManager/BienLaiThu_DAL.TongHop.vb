@@ -97,10 +97,10 @@ Namespace DBManager
                 "COALESCE((SELECT MAX(g.Ngoai_gio + 0) FROM svDangKyTinChi g WHERE g.ID_sv = m.ID_sv AND g.Hoc_ky = m.Hoc_ky AND g.Nam_hoc = m.Nam_hoc " &
                 "AND g.Dot = m.Dot AND g.ID_mon = m.ID_mon), 0) AS Ngoai_gio " &
                 "FROM svDanhSachKhoanNopTinChiMon m INNER JOIN svSinhVien s ON s.ID_sv = m.ID_sv LEFT JOIN svLop l ON l.ID_lop = s.ID_lop " &
-                "LEFT JOIN svMonHoc mh ON mh.ID_mon = m.ID_mon LEFT JOIN (SELECT b.ID_sv, c.ID_mon, " &
+                "LEFT JOIN svMonHoc mh ON mh.ID_mon = m.ID_mon LEFT JOIN (SELECT b.ID_sv, c.ID_mon, c.Loai_khoan_nop, " &
                 "SUM(CASE WHEN b.Thu_chi = 1 THEN c.So_tien_thuc_nop ELSE -c.So_tien_thuc_nop END) AS Da_nop FROM svBienLaiThuChiTiet c " &
                 "INNER JOIN svBienLaiThu b ON b.ID_bien_lai = c.ID_bien_lai WHERE b.Huy_phieu = 0 AND c.ID_mon > 0 AND b.Hoc_ky = @hk AND b.Nam_hoc = @nh " &
-                "AND c.Dot = @dot AND b.Ngay_thu >= @tu AND b.Ngay_thu < @den GROUP BY b.ID_sv, c.ID_mon) p ON p.ID_sv = m.ID_sv AND p.ID_mon = m.ID_mon " &
+                "AND c.Dot = @dot AND b.Ngay_thu >= @tu AND b.Ngay_thu < @den GROUP BY b.ID_sv, c.ID_mon, c.Loai_khoan_nop) p ON p.ID_sv = m.ID_sv AND p.ID_mon = m.ID_mon AND p.Loai_khoan_nop = m.Chuyen_nganh2 " &
                 "WHERE m.Hoc_ky = @hk AND m.Nam_hoc = @nh AND m.Dot = @dot AND FIND_IN_SET(s.ID_lop, @lops) > 0 ORDER BY l.Ten_lop, s.Ma_sv, mh.Ky_hieu",
                 Lops(ID_lop_list), DBHelper.P("@hk", Hoc_ky), DBHelper.P("@nh", Nam_hoc), DBHelper.P("@dot", Dot), d(0), d(1))
         End Function

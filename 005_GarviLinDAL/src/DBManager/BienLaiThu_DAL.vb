@@ -48,7 +48,7 @@ Namespace DBManager
 
         Public Function Load_BienLaiThuChiChiTiet(ByVal ID_bien_lai As Integer) As DataTable
             Return DBHelper.ExecuteDataTable("SELECT c.ID_bien_lai_sub, c.ID_bien_lai, c.ID_thu_chi, c.Dot, c.ID_mon, c.Ten_mon, " &
-                "COALESCE(t.Ten_thu_chi,'') AS Ten_thu_chi, c.Thieu_thua_ky_truoc, c.So_tien_phai_nop, c.So_tien_mien_giam, c.So_tien_nop_ky, " &
+                "CONCAT(COALESCE(t.Ten_thu_chi,''), IF(c.Loai_khoan_nop = 1, N' ngành 2', '')) AS Ten_thu_chi, c.Thieu_thua_ky_truoc, c.So_tien_phai_nop, c.So_tien_mien_giam, c.So_tien_nop_ky, " &
                 "c.So_tien_da_nop, c.So_tien_thuc_nop, c.Ghi_chu " &
                 "FROM svBienLaiThuChiTiet c LEFT JOIN svLoaiThuChi t ON t.ID_thu_chi = c.ID_thu_chi " &
                 "WHERE c.ID_bien_lai = @id ORDER BY c.ID_bien_lai_sub", DBHelper.P("@id", ID_bien_lai))
@@ -83,14 +83,14 @@ Namespace DBManager
 
         Private Shared Function ChiTietParams(ByVal obj As BienLaiThuChiTiet) As List(Of MySqlParameter)
             Return New List(Of MySqlParameter) From {DBHelper.P("@ID_bien_lai", obj.ID_bien_lai), DBHelper.P("@ID_thu_chi", obj.ID_thu_chi),
-                DBHelper.P("@Dot", obj.Dot), DBHelper.P("@ID_mon", obj.ID_mon), DBHelper.P("@Ten_mon", If(obj.Ten_mon, "")), DBHelper.P("@Thieu_thua_ky_truoc", obj.Thieu_thua_ky_truoc), DBHelper.P("@So_tien_phai_nop", obj.So_tien_phai_nop),
+                DBHelper.P("@Dot", obj.Dot), DBHelper.P("@ID_mon", obj.ID_mon), DBHelper.P("@Ten_mon", If(obj.Ten_mon, "")), DBHelper.P("@Loai_khoan_nop", obj.Loai_khoan_nop), DBHelper.P("@Thieu_thua_ky_truoc", obj.Thieu_thua_ky_truoc), DBHelper.P("@So_tien_phai_nop", obj.So_tien_phai_nop),
                 DBHelper.P("@So_tien_mien_giam", obj.So_tien_mien_giam), DBHelper.P("@So_tien_nop_ky", obj.So_tien_nop_ky),
                 DBHelper.P("@So_tien_da_nop", obj.So_tien_da_nop), DBHelper.P("@So_tien_thuc_nop", obj.So_tien_thuc_nop), DBHelper.P("@Ghi_chu", If(obj.Ghi_chu, ""))}
         End Function
 
         Public Function Insert_BienLaiThuChiTiet(ByVal obj As BienLaiThuChiTiet) As Integer
-            Return DBHelper.ExecuteInsert("INSERT INTO svBienLaiThuChiTiet (ID_bien_lai, ID_thu_chi, Dot, ID_mon, Ten_mon, Thieu_thua_ky_truoc, So_tien_phai_nop, " &
-                "So_tien_mien_giam, So_tien_nop_ky, So_tien_da_nop, So_tien_thuc_nop, Ghi_chu) VALUES (@ID_bien_lai, @ID_thu_chi, @Dot, @ID_mon, @Ten_mon, " &
+            Return DBHelper.ExecuteInsert("INSERT INTO svBienLaiThuChiTiet (ID_bien_lai, ID_thu_chi, Dot, ID_mon, Ten_mon, Loai_khoan_nop, Thieu_thua_ky_truoc, So_tien_phai_nop, " &
+                "So_tien_mien_giam, So_tien_nop_ky, So_tien_da_nop, So_tien_thuc_nop, Ghi_chu) VALUES (@ID_bien_lai, @ID_thu_chi, @Dot, @ID_mon, @Ten_mon, @Loai_khoan_nop, " &
                 "@Thieu_thua_ky_truoc, @So_tien_phai_nop, @So_tien_mien_giam, @So_tien_nop_ky, @So_tien_da_nop, @So_tien_thuc_nop, @Ghi_chu)",
                 ChiTietParams(obj).ToArray())
         End Function
@@ -146,13 +146,13 @@ Namespace DBManager
         End Function
 
         ' What the student has paid (receipts) and been refunded (vouchers) per fee item, term, year,
-        ' instalment, course and major (Nganh2 1: receipts of kind 6, second major), on receipts that are not cancelled.
+        ' instalment, course and major (Nganh2 1: lines paying a second-major due), on receipts that are not cancelled.
         Private Const DaNop As String =
-            "SELECT b.ID_sv, b.Hoc_ky, b.Nam_hoc, c.Dot, c.ID_thu_chi, c.ID_mon, IF(b.Loai_thu = 6, 1, 0) AS Nganh2, " &
+            "SELECT b.ID_sv, b.Hoc_ky, b.Nam_hoc, c.Dot, c.ID_thu_chi, c.ID_mon, c.Loai_khoan_nop AS Nganh2, " &
             "SUM(CASE WHEN b.Thu_chi = 1 THEN c.So_tien_thuc_nop ELSE 0 END) AS Da_nop, " &
             "SUM(CASE WHEN b.Thu_chi = 0 THEN c.So_tien_thuc_nop ELSE 0 END) AS Hoan_tra " &
             "FROM svBienLaiThuChiTiet c INNER JOIN svBienLaiThu b ON b.ID_bien_lai = c.ID_bien_lai " &
-            "WHERE b.Huy_phieu = 0 AND b.ID_sv = @sv GROUP BY b.ID_sv, b.Hoc_ky, b.Nam_hoc, c.Dot, c.ID_thu_chi, c.ID_mon, IF(b.Loai_thu = 6, 1, 0)"
+            "WHERE b.Huy_phieu = 0 AND b.ID_sv = @sv GROUP BY b.ID_sv, b.Hoc_ky, b.Nam_hoc, c.Dot, c.ID_thu_chi, c.ID_mon, c.Loai_khoan_nop"
 
         ' Amounts due of one student: annual items (less their exemptions), credit tuition, and per-course lines (ID_mon > 0).
         ' Column Nguon: 1 annual (Loai_khoan_nop 1 = second major), 2 credit total, 3 course line.
@@ -188,8 +188,8 @@ Namespace DBManager
                     "WHERE x.ID_sv = @sv AND x.Hoc_ky = k.Hoc_ky AND x.Nam_hoc = k.Nam_hoc AND x.Dot = k.Dot AND x.ID_mon = k.ID_mon AND x.Hoc_lai = 1))"
                 Case Else : kind = "k.Nguon IN (1,2)"
             End Select
-            Return DBHelper.ExecuteDataTable("SELECT k.ID_thu_chi, CASE WHEN k.ID_mon > 0 THEN CONCAT(COALESCE(t.Ten_thu_chi,''), ' - ', k.Ten_mon) " &
-                "ELSE COALESCE(t.Ten_thu_chi,'') END AS Ten_thu_chi, k.Dot, k.ID_mon, k.Ten_mon, 0 AS Thieu_thua_ky_truoc, " &
+            Return DBHelper.ExecuteDataTable("SELECT k.ID_thu_chi, CONCAT(COALESCE(t.Ten_thu_chi,''), IF(k.Nganh2 = 1, N' ngành 2', ''), IF(k.ID_mon > 0, CONCAT(' - ', k.Ten_mon), '')) " &
+                "AS Ten_thu_chi, k.Dot, k.ID_mon, k.Ten_mon, k.Nganh2 AS Loai_khoan_nop, 0 AS Thieu_thua_ky_truoc, " &
                 "k.Phai_nop AS So_tien_phai_nop, k.Mien_giam AS So_tien_mien_giam, k.Phai_nop - k.Mien_giam AS So_tien_nop_ky, " &
                 "COALESCE(d.Da_nop,0) - COALESCE(d.Hoan_tra,0) AS So_tien_da_nop, " &
                 "k.Phai_nop - k.Mien_giam - COALESCE(d.Da_nop,0) + COALESCE(d.Hoan_tra,0) AS So_tien_thuc_nop, '' AS Ghi_chu " &
