@@ -57,12 +57,20 @@ Partial Public Module mdlCommon
         col.CellTemplate = New OTichTheoSo With {.TrueValue = c.TrueValue, .FalseValue = c.FalseValue, .ThreeState = c.ThreeState}
     End Sub
 
+    ''' <summary>
+    ''' A click (or Space) on Mono's check box only marks it as edited and writes the tick to the data when the
+    ''' cell is left, raising no CurrentCellDirtyStateChanged: here each toggle is written at once.
+    ''' </summary>
     Private Class OTichTheoSo
         Inherits DataGridViewCheckBoxCell
         Protected Overrides Function GetValue(ByVal rowIndex As Integer) As Object
             Dim v As Object = MyBase.GetValue(rowIndex)
             Return If(IsNumeric(v) AndAlso Not TypeOf v Is [Enum], CBool(v), v)
         End Function
+        Protected Overrides Sub OnContentClick(ByVal e As DataGridViewCellEventArgs)
+            MyBase.OnContentClick(e)
+            If IsInEditMode Then DataGridView.CommitEdit(DataGridViewDataErrorContexts.Commit)
+        End Sub
     End Class
 
     ''' <summary>

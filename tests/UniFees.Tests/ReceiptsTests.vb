@@ -338,6 +338,29 @@ Public Class ReceiptFormTests
     End Sub
 
     <Fact>
+    Public Sub RefundVoucher_EachClickOnATickCountsAtOnce()
+        Dim d As New ReceiptData
+        d.Due(d.HocPhi, 1000000)
+        d.Pay(1, 1, ReceiptData.Amt(d.HocPhi, 1300000))
+        TestLogin.SignInAdmin()
+        Using frm As New frmBienLaiChi, box As New MsgBoxCloser()
+            frm.Show()
+            frm.cmbNam_hoc.Text = d.Nam_hoc
+            frm.txtMa_sv.Text = d.Ma_sv
+            frm.TimSinhVien()
+            Dim grd As DataGridView = frm.grdViewBienLaiSub
+            grd.CurrentCell = grd(0, 0)
+            For Each tong As String In {"300,000", "0", "300,000"}
+                GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grd, {New DataGridViewCellEventArgs(0, 0)})
+                Assert.StartsWith("Tổng tiền chi: " & tong, frm.labTong_so_tien.Text)
+            Next
+            frm.cmdSave.PerformClick()
+            Assert.Equal(0, box.Count)
+            Assert.False(frm.cmdSave.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PrintedReceipt_ShowsItsLinesAndTotalInWords()
         Dim d As New ReceiptData
         Dim id As Integer = d.Pay(0, 1, ReceiptData.Amt(d.HocPhi, 1200000), ReceiptData.Amt(d.LePhi, 50000))
