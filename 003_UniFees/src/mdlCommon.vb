@@ -50,8 +50,10 @@ Partial Public Module mdlCommon
     ''' <summary>
     ''' Mono's check box cell ticks only a Boolean value and shows an Integer (the DAL's 0 AS Chon) as empty;
     ''' a check box column gets a cell that hands it a number as Boolean. The data keeps its numbers.
+    ''' Mono's text box cell cannot parse an emptied cell: a text box column gets a cell that gives it as null.
     ''' </summary>
     Private Sub TichTheoSo(ByVal col As DataGridViewColumn)
+        If col.CellTemplate IsNot Nothing AndAlso col.CellTemplate.GetType() Is GetType(DataGridViewTextBoxCell) Then col.CellTemplate = New ORongLaNull
         Dim c As DataGridViewCheckBoxCell = TryCast(col.CellTemplate, DataGridViewCheckBoxCell)
         If c Is Nothing OrElse TypeOf c Is OTichTheoSo Then Exit Sub
         col.CellTemplate = New OTichTheoSo With {.TrueValue = c.TrueValue, .FalseValue = c.FalseValue, .ThreeState = c.ThreeState}
@@ -71,6 +73,15 @@ Partial Public Module mdlCommon
             MyBase.OnContentClick(e)
             If IsInEditMode Then DataGridView.CommitEdit(DataGridViewDataErrorContexts.Commit)
         End Sub
+    End Class
+
+    ''' <summary>An emptied cell gives the style's DataSourceNullValue (DBNull), as on Windows.</summary>
+    Private Class ORongLaNull
+        Inherits DataGridViewTextBoxCell
+        Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As System.ComponentModel.TypeConverter, ByVal valueTypeConverter As System.ComponentModel.TypeConverter) As Object
+            If Equals(formattedValue, cellStyle.NullValue) Then Return cellStyle.DataSourceNullValue
+            Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
+        End Function
     End Class
 
     ''' <summary>

@@ -148,6 +148,28 @@ Public Class CatalogTests
     End Sub
 
     <Fact>
+    Public Sub frmDMKhoanThuNhapHoc_AnAmountEmptiedInTheGridDeletesTheAdmissionFee()
+        TestLogin.SignInAdmin(545)
+        Dim h As Integer = He(), n As Integer = Nganh(), tc As Integer = KhoanThu("Phí nhập học ")
+        Using frm As New frmDMKhoanThuNhapHoc, box As New MsgBoxCloser()
+            frm.Show()
+            frm.cmbID_he.SelectedValue = h
+            frm.cmbID_nganh.SelectedValue = n
+            Dim grd As DataGridView = frm.grdKhoanThuNhapHoc
+            CType(grd.DataSource, DataView).Cast(Of DataRowView).Single(Function(x) CInt(x("ID_thu_chi")) = tc)("So_tien") = 1200000
+            frm.cmdSave.PerformClick()
+            Chon_dong(grd, "ID_thu_chi", tc)
+            grd.CurrentCell = grd.CurrentRow.Cells("So_tien")
+            grd.BeginEdit(True)
+            grd.EditingControl.Text = ""
+            grd.CurrentCell = grd.CurrentRow.Cells("Ten_thu_chi")
+            frm.cmdSave.PerformClick()
+            Assert.Equal({"Đã cập nhật thành công !", "Đã cập nhật thành công !"}, box.Texts)
+        End Using
+        Assert.Null(Gia_tri("SELECT 1 FROM svKhoanThuNhapHoc WHERE ID_he=@h AND ID_nganh=@n AND ID_thu_chi=@t", DBHelper.P("@h", h), DBHelper.P("@n", n), DBHelper.P("@t", tc)))
+    End Sub
+
+    <Fact>
     Public Sub frmBienLaiHoaDon_SavesASeries_AndItsUsageReportCountsTheCancelledNumbers()
         TestLogin.SignInAdmin(544)
         Dim kh As String = "KH" & Tag
