@@ -39,6 +39,9 @@ Partial Public Module mdlCommon
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
             .AlternatingRowsDefaultCellStyle.BackColor = Color.FromArgb(240, 246, 252)
             .ColumnHeadersDefaultCellStyle.Font = New Font(.Font, FontStyle.Bold)
+            ' Windows draws visual-style headers light whatever BackColor the designer gave them (AppWorkspace
+            ' grey behind CadetBlue text); Mono draws that BackColor.
+            If .EnableHeadersVisualStyles Then .ColumnHeadersDefaultCellStyle.BackColor = Color.White
             .BackgroundColor = Color.White
         End With
         For Each col As DataGridViewColumn In grd.Columns
