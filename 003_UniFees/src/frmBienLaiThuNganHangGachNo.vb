@@ -15,10 +15,10 @@ Public Class frmBienLaiThuNganHangGachNo
     Friend WithEvents cmbHoc_ky As New ComboBox With {.Location = New Point(350, 10), .Width = 60, .DropDownStyle = ComboBoxStyle.DropDownList}
     Friend WithEvents cmbNam_hoc As New ComboBox With {.Location = New Point(480, 10), .Width = 100, .DropDownStyle = ComboBoxStyle.DropDownList}
     Friend WithEvents dtpNgay_thu As New DateTimePicker With {.Location = New Point(670, 10), .Width = 110, .Format = DateTimePickerFormat.Custom, .CustomFormat = "dd/MM/yyyy"}
-    Friend WithEvents cmdOpen As New Button With {.Location = New Point(10, 40), .Width = 140, .Text = "Mở danh sách ngân hàng"}
-    Friend WithEvents cmdGachNo As New Button With {.Location = New Point(160, 40), .Width = 100, .Text = "Gạch nợ"}
-    Friend WithEvents cmdClose As New Button With {.Location = New Point(270, 40), .Width = 80, .Text = "Đóng"}
-    Friend WithEvents lblKet_qua As New Label With {.Location = New Point(360, 44), .AutoSize = True}
+    Friend WithEvents cmdOpen As New Button With {.Location = New Point(10, 40), .Width = 180, .Text = "Mở danh sách ngân hàng"}
+    Friend WithEvents cmdGachNo As New Button With {.Location = New Point(200, 40), .Width = 100, .Text = "Gạch nợ"}
+    Friend WithEvents cmdClose As New Button With {.Location = New Point(310, 40), .Width = 80, .Text = "Đóng"}
+    Friend WithEvents lblKet_qua As New Label With {.Location = New Point(400, 44), .AutoSize = True}
     Friend WithEvents grdViewGiaoDich As New DataGridView With {.Location = New Point(10, 75), .Size = New Size(860, 400), .AllowUserToAddRows = False, .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill,
         .Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right}
     Private ReadOnly dlgOpenFile As New OpenFileDialog With {.Filter = "Tệp file Excel|*.xlsx;*.XLSX"}
@@ -68,6 +68,11 @@ Public Class frmBienLaiThuNganHangGachNo
                 c.ReadOnly = False
             Next
             grdViewGiaoDich.DataSource = dt
+            Dim ten As New Dictionary(Of String, String) From {{"Ma_sv", "Mã SV"}, {"So_tien", "Số tiền"}, {"Ma_don_hang", "Mã đơn hàng"}, {"Ngay_thu", "Ngày thu"}, {"Ket_qua", "Kết quả"}}
+            For Each c As DataGridViewColumn In grdViewGiaoDich.Columns
+                If ten.ContainsKey(c.DataPropertyName) Then c.HeaderText = ten(c.DataPropertyName)
+            Next
+            grdViewGiaoDich.Columns("So_tien").DefaultCellStyle = New DataGridViewCellStyle With {.Format = "N0", .Alignment = DataGridViewContentAlignment.MiddleRight}
             lblKet_qua.Text = dt.Rows.Count & " giao dịch"
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
