@@ -39,6 +39,9 @@ Partial Public Module mdlCommon
             .SelectionMode = DataGridViewSelectionMode.FullRowSelect
             .AlternatingRowsDefaultCellStyle.BackColor = Color.FromArgb(240, 246, 252)
             .ColumnHeadersDefaultCellStyle.Font = New Font(.Font, FontStyle.Bold)
+            ' Windows draws visual-style headers light whatever BackColor the designer gave them (AppWorkspace
+            ' grey behind CadetBlue text); Mono draws that BackColor.
+            If .EnableHeadersVisualStyles Then .ColumnHeadersDefaultCellStyle.BackColor = Color.White
             .BackgroundColor = Color.White
         End With
         For Each col As DataGridViewColumn In grd.Columns
@@ -50,18 +53,37 @@ Partial Public Module mdlCommon
     ''' <summary>
     ''' Mono's check box cell ticks only a Boolean value and shows an Integer (the DAL's 0 AS Chon) as empty;
     ''' a check box column gets a cell that hands it a number as Boolean. The data keeps its numbers.
+    ''' Mono's text box cell cannot parse an emptied cell: a text box column gets a cell that gives it as null.
     ''' </summary>
     Private Sub TichTheoSo(ByVal col As DataGridViewColumn)
+        If col.CellTemplate IsNot Nothing AndAlso col.CellTemplate.GetType() Is GetType(DataGridViewTextBoxCell) Then col.CellTemplate = New ORongLaNull
         Dim c As DataGridViewCheckBoxCell = TryCast(col.CellTemplate, DataGridViewCheckBoxCell)
         If c Is Nothing OrElse TypeOf c Is OTichTheoSo Then Exit Sub
         col.CellTemplate = New OTichTheoSo With {.TrueValue = c.TrueValue, .FalseValue = c.FalseValue, .ThreeState = c.ThreeState}
     End Sub
 
+    ''' <summary>
+    ''' A click (or Space) on Mono's check box only marks it as edited and writes the tick to the data when the
+    ''' cell is left, raising no CurrentCellDirtyStateChanged: here each toggle is written at once.
+    ''' </summary>
     Private Class OTichTheoSo
         Inherits DataGridViewCheckBoxCell
         Protected Overrides Function GetValue(ByVal rowIndex As Integer) As Object
             Dim v As Object = MyBase.GetValue(rowIndex)
             Return If(IsNumeric(v) AndAlso Not TypeOf v Is [Enum], CBool(v), v)
+        End Function
+        Protected Overrides Sub OnContentClick(ByVal e As DataGridViewCellEventArgs)
+            MyBase.OnContentClick(e)
+            If IsInEditMode Then DataGridView.CommitEdit(DataGridViewDataErrorContexts.Commit)
+        End Sub
+    End Class
+
+    ''' <summary>An emptied cell gives the style's DataSourceNullValue (DBNull), as on Windows.</summary>
+    Private Class ORongLaNull
+        Inherits DataGridViewTextBoxCell
+        Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As System.ComponentModel.TypeConverter, ByVal valueTypeConverter As System.ComponentModel.TypeConverter) As Object
+            If Equals(formattedValue, cellStyle.NullValue) Then Return cellStyle.DataSourceNullValue
+            Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
         End Function
     End Class
 
