@@ -429,10 +429,11 @@ Namespace C1.C1Report
 
         ''' <summary>Draws a rendered page (twips) on a printer page (toPrinter) or a preview page.</summary>
         Public Shared Sub DrawPage(ByVal g As Graphics, ByVal page As ReportPage, Optional ByVal rotate As Boolean = False, Optional ByVal toPrinter As Boolean = True)
-            ' Mono's printer graphics take text and lines alike in points, its preview bitmaps only in pixels.
+            ' Mono's printer graphics take text and lines alike in points, its preview bitmaps only in pixels. Fonts are
+            ' sized in those same units: libgdiplus turns a size in points into 96 dpi pixels, which the printer takes as points.
             g.PageUnit = If(toPrinter, GraphicsUnit.Point, GraphicsUnit.Pixel)
             Dim k As Single = If(toPrinter, 20.0F, 1440.0F / g.DpiX)   ' twips per unit
-            Dim fontScale As Single = If(toPrinter, 1.0F, g.DpiY / 72.0F)
+            Dim fontScale As Single = 20.0F / k   ' units per point
             g.ResetTransform()   ' Mono prints all pages on one Graphics
             If rotate Then   ' a landscape page on portrait paper (Mono prints every page portrait)
                 g.TranslateTransform(11907 / k, 0)
@@ -448,7 +449,7 @@ Namespace C1.C1Report
                 End Using
                 If it.Text = "" Then Continue For
                 Dim st As FontStyle = If(f.Font.Bold, FontStyle.Bold, FontStyle.Regular) Or If(f.Font.Italic, FontStyle.Italic, FontStyle.Regular)
-                Using fnt As New Font(f.Font.Name, Math.Max(f.Font.Size, 1) * fontScale, st, If(toPrinter, GraphicsUnit.Point, GraphicsUnit.Pixel)), sf As New StringFormat(StringFormatFlags.NoClip)
+                Using fnt As New Font(f.Font.Name, Math.Max(f.Font.Size, 1) * fontScale, st, GraphicsUnit.Pixel), sf As New StringFormat(StringFormatFlags.NoClip)
                     sf.Alignment = CType(f.Align Mod 3, StringAlignment)
                     sf.LineAlignment = CType(Math.Min(f.Align \ 3, 2), StringAlignment)
                     g.DrawString(it.Text, fnt, Brushes.Black, r, sf)

@@ -164,6 +164,41 @@ Public Class ReportsTests
         Assert.NotNull(pdf)
     End Sub
 
+    ''' <summary>Prints the report at once and returns the words of the PDF that cups-pdf writes for it (pdftotext -bbox), found by its first Ma_sv.</summary>
+    Private Shared Function PrintedWords(ByVal name As String, ByVal dt As DataTable) As String
+        Dim start As Date = Now.AddSeconds(-1)
+        Using box As New MsgBoxCloser()
+            Call New frmReportView().ShowDialog(name, dt, "TỔNG HỢP", "", "", "", True)
+            Assert.Equal(0, box.Count)
+        End Using
+        Dim pdfDir As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        For i As Integer = 1 To 150
+            For Each f As String In If(IO.Directory.Exists(pdfDir), IO.Directory.GetFiles(pdfDir, "*.pdf"), {})
+                If IO.File.GetLastWriteTime(f) < start Then Continue For
+                Using p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-bbox """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                    Dim words As String = p.StandardOutput.ReadToEnd()
+                    If words.Contains(">" & dt.Rows(0)("Ma_sv").ToString() & "<") Then Return words
+                End Using
+            Next
+            Threading.Thread.Sleep(200)
+        Next
+        Return ""
+    End Function
+
+    <Fact>
+    Public Sub PrintedText_HasItsLayoutsSize()
+        TestLogin.SignInAdmin()
+        ' DanhSachSinhVien's cells are 10 pt: a word of ten Times digits (half an em each) is 50 pt wide and, from the font's
+        ' ascent to its descent (about 1.1 em), some 11 pt high; printed a third too large, it measured 70 by 15.
+        Dim dt As DataTable = Students(1)
+        dt.Rows(0)("Ma_sv") = Now.Ticks.ToString().Substring(8, 10)
+        Dim m As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(PrintedWords("DanhSachSinhVien", dt),
+            "xMin=""([\d.]+)"" yMin=""([\d.]+)"" xMax=""([\d.]+)"" yMax=""([\d.]+)"">" & dt.Rows(0)("Ma_sv").ToString() & "<")
+        Dim n = Function(i As Integer) Double.Parse(m.Groups(i).Value, Globalization.CultureInfo.InvariantCulture)
+        Assert.InRange(n(3) - n(1), 45, 55)
+        Assert.InRange(n(4) - n(2), 0, 12)
+    End Sub
+
     <Fact>
     Public Sub LandscapeLayout_RightMostColumnIsOnThePrintedPage()
         TestLogin.SignInAdmin()
@@ -173,25 +208,7 @@ Public Class ReportsTests
             dt.Columns.Add(c, GetType(Decimal))
         Next
         dt.Rows(29)("Thieu_thua_cuoi_cung") = 9876543D
-        Dim start As Date = Now.AddSeconds(-1)
-        Using box As New MsgBoxCloser()
-            Call New frmReportView().ShowDialog("DanhSachTongHopTheoNopLePhiLapThu", dt, "TỔNG HỢP", "", "", "", True)
-            Assert.Equal(0, box.Count)
-        End Using
-        ' The words of the PDF that cups-pdf writes for this print (pdftotext comes with cups).
-        Dim pdfDir As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim bbox As String = ""
-        For i As Integer = 1 To 150
-            For Each f As String In If(IO.Directory.Exists(pdfDir), IO.Directory.GetFiles(pdfDir, "*.pdf"), {})
-                If IO.File.GetLastWriteTime(f) < start Then Continue For
-                Using p As Process = Process.Start(New ProcessStartInfo("pdftotext", "-bbox """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                    Dim words As String = p.StandardOutput.ReadToEnd()
-                    If words.Contains(">" & dt.Rows(0)("Ma_sv").ToString() & "<") Then bbox = words
-                End Using
-            Next
-            If bbox <> "" Then Exit For
-            Threading.Thread.Sleep(200)
-        Next
+        Dim bbox As String = PrintedWords("DanhSachTongHopTheoNopLePhiLapThu", dt)
         ' pdftotext leaves out the text that lies off the page: the last row's and the Cộng row's amount are on it.
         Assert.Equal(2, Text.RegularExpressions.Regex.Matches(bbox, ">9,876,543<").Count)
     End Sub
