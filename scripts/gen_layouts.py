@@ -17,21 +17,24 @@ MONTINCHI = "Ma_sv Ho_ten Ten_lop Ky_hieu Ten_mon So_tien_phai_nop So_tien_mien_
 NIENCHE = STUDENT + " So_tien_phai_nop Phan_tram_mien_giam So_tien_mien_giam So_tien_con_nop Ghi_chu"
 HOCPHITC = STUDENT + " Ten_doi_tuong_hoc_phi So_tin_chi_hoc_di So_tin_chi_hoc_lai So_tien_phai_nop Phan_tram_mien_giam So_tien_mien_giam So_tien_bu_kinh_phi So_tien_con_nop"
 CHUNGTU = "So_chung_tu Ngay_chung_tu Nguoi_nop Dia_chi Noi_dung So_tien"
+PHIEU = "Mau_so So_phieu_header So_chung_tu Ngay_chung_tu Ma_so_thue Nguoi_nop Dia_chi Noi_dung So_tien So_tien_chu Nguoi_thu"
 
 # name: (columns, options). Options: land = landscape; left = width kept for the fee columns that a
 # mdlBaoCaoTongHop builder adds to the right of the fixed ones; by = group columns (summary rows per
 # group, detail hidden); groups = group columns whose headers the builder fills; sum = the columns the footer
 # adds up (else the amount columns); count = the column under which the footer counts the students;
-# title = the report's title, when its handler passes none.
+# title = the report's title, when its handler passes none; head = columns printed once under the titles ("Label: value");
+# wide = column widths in shares (beside WIDE); header = the page header's height; letter = one "Label: value" line
+# per column instead of a table.
 R = {
-    "BaoCaoTinhHinhSuDungHoaDon": ("Ten_loai_bien_lai Ky_hieu_mau_bien_lai Ky_hieu_bien_lai So_hoa_don_ton_tu So_hoa_don_ton_den So_hoa_don_phat_hanh_tu So_hoa_don_phat_hanh_den So_da_su_dung So_hoa_don_huy Hoa_don_huy So_hoa_don_xoa_bo Hoa_don_xoa_bo_so So_hoa_don_mat Hoa_don_mat", {"land": 1}),
+    "BaoCaoTinhHinhSuDungHoaDon": ("STT Ten_loai_bien_lai Ky_hieu_mau_bien_lai Ky_hieu_bien_lai So_hoa_don_ton_tu So_hoa_don_ton_den So_hoa_don_phat_hanh_tu So_hoa_don_phat_hanh_den So_su_dung_tu So_su_dung_den So_da_su_dung So_hoa_don_xoa_bo Hoa_don_xoa_bo_so So_hoa_don_mat Hoa_don_mat So_hoa_don_huy Hoa_don_huy So_ton_cuoi_tu So_ton_cuoi_den So_ton_cuoi", {"land": 1, "margin": 360, "title": "BÁO CÁO TÌNH HÌNH SỬ DỤNG HÓA ĐƠN", "head": ["Ma_so_thue", "Dia_chi"], "header": 700, "wide": {"STT": 0.8, "Ten_loai_bien_lai": 3, "Ky_hieu_mau_bien_lai": 1.3, "Hoa_don_xoa_bo_so": 2, "Hoa_don_mat": 2, "Hoa_don_huy": 2}}),
     "BienLaiThuDanhSachChiTiet": (RECEIPTS, {"land": 1}),
     "BienLaiThuDanhSachChiTietMau2": ("So_phieu Ngay_thu Ma_sv Ho_ten Ngay_sinh Ten_lop So_tien Noi_dung", {"land": 1}),
     "BienLaiThuDanhSachChiTietMau3": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Nguoi_thu", {}),
     "BienLaiThuDanhSachTongHopTheoHe": ("Ten_lop So_tien", {"by": ["Ten_lop"]}),
     "BienLaiThuDanhSachTongHop": (RECEIPTS, {"land": 1}),
-    "BienLaiThuDanhSachTongHopKhoanThu": ("Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", {"land": 1}),
-    "BienLaiThuDanhSachTongHopKhoanChi": ("Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", {"land": 1}),
+    "BienLaiThuDanhSachTongHopKhoanThu": ("Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", {"land": 1, "title": "TỔNG HỢP THEO KHOẢN THU"}),
+    "BienLaiThuDanhSachTongHopKhoanChi": ("Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", {"land": 1, "title": "TỔNG HỢP KHOẢN CHI"}),
     "BienLaiThuDanhSachChiTietKhoanThu": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 9015}),
     "BienLaiThuDanhSachChiTietKhoanThuNhapHoc": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 9015}),
     "BienLaiThuDanhSachChiTietKhoanThuTheoLop": ("Ten_lop", {"land": 1, "left": 2850, "groups": ["Ten_he", "Ten_khoa", "Ten_lop"]}),
@@ -40,7 +43,7 @@ R = {
     "DanhSachDoiTuongHocPhiTongHop": ("Ten_lop Ten_doi_tuong_hoc_phi", {"by": ["Ten_lop", "Ten_doi_tuong_hoc_phi"]}),
     "DanhSachHoTroTienSinhHoatPhiChiTiet": ("Ma_sv Ho_ten Ten_lop", {"left": 6034}),
     "DanhSachHoTroTienSinhHoatPhiChiTietMau2": ("Ma_sv Ho_ten Ngay_sinh", {"left": 6034}),
-    "DanhSachHoTroTienSinhHoatPhiTongHop": ("Ma_sv Ho_ten Ten_lop Ten_loai_chi_tieu So_tin_chi_dk " + " ".join("So_tien_thang%d" % m for m in range(1, 13)), {"land": 1}),
+    "DanhSachHoTroTienSinhHoatPhiTongHop": ("Ma_sv Ho_ten Ten_lop Ten_loai_chi_tieu So_tin_chi_dk " + " ".join("So_tien_thang%d" % m for m in range(1, 13)) + " So_tien_sinh_hoat_phi", {"land": 1, "margin": 360, "wide": {"Ho_ten": 2.6, "Ten_lop": 1.2, "Ten_loai_chi_tieu": 1.8, "So_tin_chi_dk": 0.8, "So_tien_sinh_hoat_phi": 1.3}}),
     "Danhsachsinhviennoisinh": (STUDENT + " Noi_sinh", {"count": "Ho_ten"}),
     "DanhsachsinhviennoisinhNhieuLop": (STUDENT + " Noi_sinh", {"count": "Ho_ten"}),
     "DanhsachSinhVienSBD": ("SBD Ma_sv Ho_ten Ngay_sinh Ten_lop", {"count": "Ho_ten"}),
@@ -51,16 +54,16 @@ R = {
     "DanhsachSinhVienTongDiemNhieuLop": ("Ma_sv Ho_ten Ngay_sinh Ten_lop Tong_diem", {"count": "Ho_ten"}),
     "DanhSachMienGiamChiTiet": (STUDENT + " Ten_dt Phan_tram_mien_giam So_tien_mien_giam Ghi_chu_mien_giam", {"land": 1}),
     "DanhSachMienGiamTongHop": ("Ten_lop Ten_dt So_tien_mien_giam", {"by": ["Ten_lop", "Ten_dt"]}),
-    "PhieuThuHopDongDaoTao": (CHUNGTU, {}),
-    "PhieuChiHopDongDaoTao": (CHUNGTU, {}),
+    "PhieuThuHopDongDaoTao": (PHIEU, {"letter": 1, "title": "PHIẾU THU"}),
+    "PhieuChiHopDongDaoTao": (PHIEU, {"letter": 1, "title": "PHIẾU CHI"}),
     "DanhSachHopDongDaoTaoChungTu": (CHUNGTU + " Thu Chi", {"land": 1}),
-    "DanhSachHopDongDaoTao": ("So_HD Ngay_ky_hd Ma_lop Ten_lop Ngay_khai_giang So_hoc_vien Muc_hoc_phi Thanh_tien Tong_thu Da_thanh_toan So_tien_con_lai", {"land": 1}),
-    "BangTongHopCongNoPhaiThuCuaHocVien": ("So_HD Ngay_ky_hd Ten_lop Tong_thu Da_thanh_toan So_tien_con_lai Dot_thanh_toan So_tien_den_han Thoi_gian_den_han_thanh_toan", {"land": 1, "title": "BẢNG TỔNG HỢP CÔNG NỢ PHẢI THU CỦA HỌC VIỆN"}),
+    "DanhSachHopDongDaoTao": ("So_HD Ngay_ky_hd Ma_lop Ten_lop Ngay_khai_giang So_hoc_vien Muc_hoc_phi Thanh_tien Tong_thu Da_thanh_toan So_tien_con_lai", {"land": 1, "title": "DANH SÁCH THU HỢP ĐỒNG", "wide": {"So_HD": 1.5, "Ten_lop": 2}}),
+    "BangTongHopCongNoPhaiThuCuaHocVien": ("So_HD Ngay_ky_hd Ten_lop Tong_thu Da_thanh_toan So_tien_con_lai Dot_thanh_toan So_tien_den_han Thoi_gian_den_han_thanh_toan", {"land": 1, "title": "BẢNG TỔNG HỢP CÔNG NỢ PHẢI THU CỦA HỌC VIỆN", "wide": {"So_HD": 1.5, "Ten_lop": 2, "Dot_thanh_toan": 0.6}}),
     "DanhSachSoTienMoLopTinChi": ("Ky_hieu Ten_mon So_tin_chi Ten_lop_tc So_sv_dang_ky Don_gia_tiet So_tien_lop_tin_chi Don_gia_nop_sv Ly_do", {"land": 1, "sum": ["So_tien_lop_tin_chi"]}),
     "DanhSachKhoanThuChiTiet": (NIENCHE, {"land": 1}),
     "DanhSachKhoanThuTongHop": ("Ten_lop So_tien_phai_nop So_tien_mien_giam So_tien_con_nop", {"by": ["Ten_lop"]}),
     "DanhSachKhoanThuChiTietMienGiam": (NIENCHE, {"land": 1}),
-    "DanhSachKhoanThuChiTietNhieuKhoan": ("Ma_sv Ho_ten Ngay_sinh Ten_lop", {"land": 1, "left": 10084, "margin": 360}),
+    "DanhSachKhoanThuChiTietNhieuKhoan": ("Ma_sv Ho_ten Ngay_sinh Ten_lop", {"land": 1, "left": 10084, "margin": 360, "header": 830}),
     "DanhSachKhoanThuTongHopNhieuKhoanTheoLop": ("Ten_lop So_tien_phai_nop So_tien_mien_giam So_tien_con_nop", {"by": ["Ten_lop"]}),
     "DanhSachKhoanThuTongHopNhieuKhoan": ("Ma_sv Ho_ten Ten_lop So_tien_phai_nop So_tien_mien_giam So_tien_con_nop", {}),
     "DanhSachKhoanThuChiTietTinChi": (HOCPHITC, {"land": 1}),
@@ -80,7 +83,7 @@ R = {
     "DanhSachTongHopTheoNopHocPhi": (LEPHI, {"land": 1}),
     "DanhSachTongHopTheoNopLePhiLapThu": (LEPHI, {"land": 1}),
     "GiayXacNhanHoanThanhNghiaVuTaiChinh": (None, {"letter": 1}),
-    "ThongTinTaiChinhSinhVien": ("Ten_thu_chi So_tien_phai_nop So_tien_mien_giam So_tien_bu_kinh_phi So_tien_con_nop So_tien_da_nop So_tien_hoan_tra So_tien_thieu_thua", {"land": 1, "student": 1}),
+    "ThongTinTaiChinhSinhVien": ("Ten_thu_chi So_tien_phai_nop So_tien_mien_giam So_tien_bu_kinh_phi So_tien_con_nop So_tien_da_nop So_tien_hoan_tra So_tien_thieu_thua", {"land": 1, "head": ["Ma_sv", "Ho_ten", "Ten_lop"]}),
     "ThongTinTaiChinhSinhVienPhaiNop": ("Hoc_ky Nam_hoc Ten_thu_chi So_tien_phai_nop So_tien_mien_giam So_tien_bu_kinh_phi So_tien_con_nop", {"land": 1}),
     "ThongTinTaiChinhSinhVienBienLai": ("Hoc_ky Nam_hoc So_phieu Ngay_thu Nguoi_thu Ten_thu_chi So_tien_thuc_nop ThuCheck ChiCheck", {"land": 1}),
     "ThongTinTaiChinhSinhVienHoTroHP": ("Hoc_ky Nam_hoc So_tin_chi_ho_tro Ten_thu_chi So_tien", {}),
@@ -100,18 +103,29 @@ LABEL = {
     "Nam_hoc": "Năm học", "Ky_hieu": "Ký hiệu", "Ten_mon": "Học phần", "So_tin_chi": "Số TC", "Thang": "Tháng",
     "Ten_khoa": "Khoa", "Chuyen_nganh": "Chuyên ngành", "So_sv": "Số SV", "Nien_khoa": "Niên khóa", "So_tien_bang_chu": "Bằng chữ",
     "Ten_he": "Hệ", "So_tien1": "Số tiền", "Ten_lop_tc": "Lớp tín chỉ", "So_sv_dang_ky": "SV đăng ký", "Don_gia_tiet": "Đơn giá tiết",
-    "So_tien_lop_tin_chi": "Số tiền lớp TC", "Don_gia_nop_sv": "Đơn giá nộp SV", "Ly_do": "Ghi chú",
+    "So_tien_lop_tin_chi": "Số tiền lớp TC", "Don_gia_nop_sv": "Đơn giá nộp SV", "Ly_do": "Ghi chú", "STT": "STT",
+    "Ten_loai_bien_lai": "Tên loại hóa đơn", "Ky_hieu_mau_bien_lai": "Ký hiệu mẫu", "Ky_hieu_bien_lai": "Ký hiệu",
+    "So_hoa_don_ton_tu": "Tồn đầu kỳ từ số", "So_hoa_don_ton_den": "Tồn đầu kỳ đến số", "So_hoa_don_phat_hanh_tu": "Phát hành từ số",
+    "So_hoa_don_phat_hanh_den": "Phát hành đến số", "So_su_dung_tu": "Sử dụng từ số", "So_su_dung_den": "Sử dụng đến số",
+    "So_da_su_dung": "Số đã sử dụng", "So_hoa_don_xoa_bo": "Số xóa bỏ", "Hoa_don_xoa_bo_so": "Xóa bỏ các số", "So_hoa_don_mat": "Số mất",
+    "Hoa_don_mat": "Mất các số", "So_hoa_don_huy": "Số hủy", "Hoa_don_huy": "Hủy các số", "So_ton_cuoi_tu": "Tồn cuối kỳ từ số",
+    "So_ton_cuoi_den": "Tồn cuối kỳ đến số", "So_ton_cuoi": "Số tồn cuối kỳ", "Ma_so_thue": "Mã số thuế", "Dia_chi": "Địa chỉ",
+    "So_HD": "Số HĐ", "Ngay_ky_hd": "Ngày ký", "Ma_lop": "Mã lớp", "Ngay_khai_giang": "Ngày khai giảng", "So_hoc_vien": "Số học viên",
+    "Muc_hoc_phi": "Mức học phí", "Thanh_tien": "Thành tiền", "Tong_thu": "Tổng thu", "Da_thanh_toan": "Đã thanh toán",
+    "So_tien_con_lai": "Còn lại", "Dot_thanh_toan": "Đợt", "So_tien_den_han": "Số tiền đến hạn", "Thoi_gian_den_han_thanh_toan": "Hạn thanh toán",
+    "So_chung_tu": "Số chứng từ", "Ngay_chung_tu": "Ngày chứng từ", "Nguoi_nop": "Người nộp", "Thu": "Thu", "Chi": "Chi",
+    "Mau_so": "Mẫu số", "So_phieu_header": "Ký hiệu", "So_tien_chu": "Bằng chữ", "So_tin_chi_hoc_di": "Số TC học",
+    "So_tin_chi_hoc_lai": "Số TC học lại", "So_tin_chi_dk": "Số TC đăng ký", "So_tien_sinh_hoat_phi": "Tổng tiền",
+    "Ghi_chu_mien_giam": "Ghi chú", "So_tien_thuc_nop": "Thực nộp", "ThuCheck": "Thu", "ChiCheck": "Chi",
+    "So_tin_chi_ho_tro": "Số TC hỗ trợ", "So_tien_ho_tro_hoc_phi": "Hỗ trợ học phí", "So_thang_ho_tro": "Số tháng hỗ trợ",
+    "So_tien_ho_tro_sinh_hoat_phi": "Hỗ trợ sinh hoạt phí", "So_tien_ho_tro": "Tổng hỗ trợ",
 }
+WIDE = {"Ho_ten": 2, "Noi_dung": 2, "Ten_thu_chi": 2, "Ten_mon": 2, "Ten_loai_bien_lai": 2, "So_tien_bang_chu": 3, "Ten_dt": 2, "Ghi_chu_mien_giam": 2}
 
 
 def label(c):
-    if c in LABEL:
-        return LABEL[c]
     m = re.match(r"So_tien_thang(\d+)", c)
-    if m:
-        return "Tháng " + m.group(1)
-    s = c.replace("_", " ")
-    return s[:1].upper() + s[1:]
+    return "Tháng " + m.group(1) if m else LABEL[c]
 
 
 def money(c):
@@ -130,13 +144,18 @@ def layout(name, cols, o):
     land, margin = o.get("land"), o.get("margin", 720)
     width = (16840 if land else 11907) - 2 * margin
     groups = o.get("groups") or o.get("by") or []
-    fs, secs = [], {0: 320, 1: 2300, 2: 3000, 3: 520, 4: 300}
+    fs, secs = [], {0: 320, 1: 2400, 2: 3000, 3: o.get("header", 520), 4: 300}
     # report header: unit, school, titles
     fs.append(fld("Tieu_de_ten_bo", 1, "", 0, 0, width // 2, 300, align=4))
     fs.append(fld("Tieu_de_Ten_truong", 1, "", 0, 300, width // 2, 300, align=4, bold=True))
-    for i, (y, size) in enumerate([(800, 14), (1200, 12), (1550, 11), (1900, 11)], 1):
+    for i, (y, size) in enumerate([(650, 14), (1350, 12), (1700, 11), (2050, 11)], 1):   # the title may take two lines
         title = o.get("title") if i == 1 else None
-        fs.append(fld("Ten_bao_cao" if title else "Tieu_de%d" % i, 1, title, 0, y, width, 350, align=4, size=size, bold=(i == 1)))
+        fs.append(fld("Ten_bao_cao" if title else "Tieu_de%d" % i, 1, title, 0, y, width, 700 if i == 1 else 350, align=4, size=size, bold=(i == 1)))
+    head = o.get("head", [])
+    if head:
+        secs[1] = 2800
+        for i, c in enumerate(head):
+            fs.append(fld("SV_" + c, 1, '"%s: " & %s' % (label(c), c), i * (width // len(head)), 2400, width // len(head), 350, calc=True))
     # signature block
     q = width // 4
     fs.append(fld("Tieu_de_noi_ky", 2, "", 2 * q, 700, 2 * q, 300, align=4))
@@ -145,20 +164,21 @@ def layout(name, cols, o):
         fs.append(fld("Tieu_de_nguoi_ky%d" % (i + 1), 2, "", i * q, 2400, q, 300, align=4, bold=True))
     fs.append(fld("Trang", 4, '"Trang " & Page & "/" & Pages', 0, 0, width, 300, calc=True, align=5, size=9))
     if o.get("letter"):
-        secs.update({0: 3200, 3: 0, 2: 3000})
         lines = [('"Họ và tên: " & Ho_ten', ""), ('"Mã sinh viên: " & Ma_sv', ""), ('"Lớp: " & Ten_lop', ""),
                  ('"Số tiền đã nộp: " & So_tien_da_nop', "#,##0"), ('"Thiếu/thừa: " & Thieu_thua_cuoi_cung', "#,##0"),
-                 ('"Đã hoàn thành nghĩa vụ tài chính với nhà trường."', "")]
+                 ('"Đã hoàn thành nghĩa vụ tài chính với nhà trường."', "")] if cols is None else [
+                 ('"%s: " & %s' % (label(c), c), "#,##0" if money(c) else "") for c in cols.split()]
+        secs.update({0: 500 + len(lines) * 450, 3: 0})
         for i, (t, fmt) in enumerate(lines):
             fs.append(fld("Dong%d" % (i + 1), 0, t, 600, 200 + i * 450, width - 1200, 400, calc=True, fmt=fmt, size=12))
         return xml(name, land, margin, [], secs, fs)
     cols = cols.split()
     left = o.get("left")
     avail = (left if left else width)
-    wide = {"Ho_ten": 2, "Noi_dung": 2, "Ten_thu_chi": 2, "Ten_mon": 2, "Ten_loai_bien_lai": 2, "So_tien_bang_chu": 3}
-    unit = avail // sum(wide.get(c, 1) for c in cols)
+    wide = dict(WIDE, **o.get("wide", {}))
+    unit = avail / sum(wide.get(c, 1) for c in cols)
     w = avail // len(cols)
-    size = 9 if len(cols) > 9 or w < 1100 else 10
+    size = 8 if len(cols) > 14 else 9 if len(cols) > 9 or w < 1100 else 10
     by = o.get("by")
     row_sec = 0
     if by:   # one summary row per group (its footer), no detail rows
@@ -172,14 +192,10 @@ def layout(name, cols, o):
         secs[9] = 320
         secs[0] = 0
         row_sec = 9
-    if o.get("student"):
-        secs[1] = 3000
-        for i, c in enumerate(["Ma_sv", "Ho_ten", "Ten_lop"]):
-            fs.append(fld("SV_" + c, 1, '"%s: " & %s' % (label(c), c), i * (width // 3), 2350, width // 3, 350, calc=True))
     x = 0
     for i, c in enumerate(cols):
-        x, w = x + (w if i else 0), unit * wide.get(c, 1)
-        fs.append(fld("H_" + c, 3, label(c), x, 0, w, 520, align=4, size=size, bold=True, border=True))
+        x, w = x + (w if i else 0), int(unit * wide.get(c, 1))
+        fs.append(fld("H_" + c, 3, label(c), x, 0, w, secs[3], align=4, size=size, bold=True, border=True))
         summed = money(c) and (by or o.get("groups"))
         text = "SUM(%s)" % c if summed else c
         fs.append(fld(c, row_sec, text, x, 0, w, 320, calc=True, align=5 if money(c) else 3,

@@ -76,6 +76,8 @@ Public Class frmThongTinTaiChinhSinhVienHoTroHP
             Dim footerItem1 As String = ""
             Dim footerItem2 As String = ""
             TieuDe = "BÁO CÁO TỔNG HỢP TÀI CHÍNH SINH VIÊN"
+            Dim sv As DataTable = mclsBL.Load_ThongTin_SinhVien(mID_sv)
+            If sv.Rows.Count > 0 Then TieuDePhu = "Mã SV: " & sv.Rows(0)("Ma_sv").ToString & "   Họ tên: " & sv.Rows(0)("Ho_ten").ToString
             Dim frm As New frmReportView()
 
 

@@ -115,6 +115,37 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub FeeItemHeaders_LieAboveTheFirstStudent()
+        TestLogin.SignInAdmin()
+        ' 523 and 5217 place their fee items' headers 330 twips down the page header, 500 high.
+        Dim dv As DataView = Students(1).DefaultView
+        dv.Table.Columns.Add("KT5", GetType(Decimal))
+        Dim dtKhoanThu As New DataTable
+        dtKhoanThu.Columns.Add("ID_thu_chi")
+        dtKhoanThu.Columns.Add("Ten_thu_chi")
+        dtKhoanThu.Rows.Add("5", "Học phí")
+        Dim c1r As New C1.C1Report.C1Report
+        TaoBaoCaoChiTietCacKhoanThu(c1r, 5925, 10084, 330, 500, "DanhSachKhoanThuChiTietNhieuKhoan", dv, "", "", "", dtKhoanThu)
+        Dim items As List(Of C1.C1Report.PageItem) = c1r.Pages(0).Items
+        Assert.True(items.Single(Function(i) i.Text = "Học phí").Bounds.Bottom <= items.Single(Function(i) i.Text = dv(0)("Ma_sv").ToString()).Bounds.Top)
+    End Sub
+
+    <Theory>
+    <InlineData("DanhSachDoiTuongHocPhiTongHop", "TỔNG HỢP CÁC ĐỐI TƯỢNG NỘP HỌC PHÍ HỌC KỲ 1 NĂM HỌC 2026-2027")>
+    <InlineData("DanhSachMienGiamTongHop", "TỔNG HỢP ĐỐI TƯỢNG MIỄN GIẢM HỌC PHÍ HỌC KỲ 1 NĂM HỌC 2026-2027")>
+    Public Sub LongTitle_FitsItsBox(ByVal name As String, ByVal title As String)
+        TestLogin.SignInAdmin()
+        Dim c1r As New C1.C1Report.C1Report
+        TaoBaoCaoMau(c1r, name, Students(1).DefaultView, title, "Khoa", "", "")
+        Dim f As C1.C1Report.Field = c1r.Fields("Tieu_de1")
+        ' Wrapped to the box's width (twips: 15 to a pixel at 96 dpi), the title needs no more than its height, above the next title.
+        Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp), fnt As New Font(f.Font.Name, f.Font.Size, FontStyle.Bold)
+            Assert.InRange(g.MeasureString(title, fnt, CInt(f.Width / 15)).Height * 15, 0, f.Height)
+        End Using
+        Assert.True(f.Top + f.Height <= c1r.Fields("Tieu_de2").Top)
+    End Sub
+
+    <Fact>
     Public Sub FeeItemReportByClass_SumsEachFeeItemPerClass()
         TestLogin.SignInAdmin()
         Dim dv As DataView = Students(3).DefaultView
@@ -214,27 +245,38 @@ Public Class ReportsTests
     End Sub
 
     <Theory>
-    <InlineData("BienLaiThuDanhSachTongHopKhoanThu", "Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", "308")>
-    <InlineData("BienLaiThuDanhSachTongHopKhoanChi", "Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", "308")>
+    <InlineData("BienLaiThuDanhSachTongHopKhoanThu", "Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", "308|TỔNG HỢP THEO KHOẢN THU")>
+    <InlineData("BienLaiThuDanhSachTongHopKhoanChi", "Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", "308|TỔNG HỢP KHOẢN CHI")>
     <InlineData("DanhSachSoTienMoLopTinChi", "Ky_hieu Ten_mon So_tin_chi Ten_lop_tc So_sv_dang_ky Don_gia_tiet So_tien_lop_tin_chi Don_gia_nop_sv Ly_do", "312|Lớp tín chỉ|SV đăng ký")>
-    <InlineData("BangTongHopCongNoPhaiThuCuaHocVien", "So_HD Ngay_ky_hd Ten_lop Tong_thu Da_thanh_toan So_tien_con_lai Dot_thanh_toan So_tien_den_han Thoi_gian_den_han_thanh_toan", "BẢNG TỔNG HỢP CÔNG NỢ PHẢI THU CỦA HỌC VIỆN")>
+    <InlineData("BangTongHopCongNoPhaiThuCuaHocVien", "So_HD Ngay_ky_hd Ten_lop Tong_thu Da_thanh_toan So_tien_con_lai Dot_thanh_toan So_tien_den_han Thoi_gian_den_han_thanh_toan", "BẢNG TỔNG HỢP CÔNG NỢ PHẢI THU CỦA HỌC VIỆN|Số HĐ|Tổng thu|Hạn thanh toán")>
     <InlineData("QuyetDinhThanhLapLop", "Ten_lop So_sv Nien_khoa Ten_khoa Chuyen_nganh", "302")>
     <InlineData("DanhSachSinhVien", "Ma_sv Ho_ten Ngay_sinh Gioi_tinh Ten_lop", "2 sinh viên")>
+    <InlineData("BaoCaoTinhHinhSuDungHoaDon", "STT Ten_loai_bien_lai Ky_hieu_mau_bien_lai Ky_hieu_bien_lai So_hoa_don_ton_tu So_hoa_don_ton_den So_hoa_don_phat_hanh_tu So_hoa_don_phat_hanh_den So_su_dung_tu So_su_dung_den So_da_su_dung So_hoa_don_xoa_bo Hoa_don_xoa_bo_so So_hoa_don_mat Hoa_don_mat So_hoa_don_huy Hoa_don_huy So_ton_cuoi_tu So_ton_cuoi_den So_ton_cuoi|Ma_so_thue Dia_chi", "BÁO CÁO TÌNH HÌNH SỬ DỤNG HÓA ĐƠN|Tên loại hóa đơn|Hủy các số")>
+    <InlineData("DanhSachMienGiamChiTiet", "Ma_sv Ho_ten Ngay_sinh Gioi_tinh Ten_lop Ten_dt Phan_tram_mien_giam So_tien_mien_giam Ghi_chu_mien_giam", "Ghi chú|314")>
+    <InlineData("DanhSachHoTroTienSinhHoatPhiTongHop", "Ma_sv Ho_ten Ten_lop Ten_loai_chi_tieu So_tin_chi_dk So_tien_thang9 So_tien_thang10 So_tien_sinh_hoat_phi", "Số TC đăng ký|Tháng 9|Tổng tiền|312")>
+    <InlineData("TongHopThongTinHoTro", "Ma_sv Ho_ten Ten_lop So_tin_chi_ho_tro So_tien_ho_tro_hoc_phi So_thang_ho_tro So_tien_ho_tro_sinh_hoat_phi So_tien_ho_tro", "Số TC hỗ trợ|Hỗ trợ học phí|Số tháng hỗ trợ|Hỗ trợ sinh hoạt phí|Tổng hỗ trợ")>
+    <InlineData("ThongTinTaiChinhSinhVienBienLai", "Hoc_ky Nam_hoc So_phieu Ngay_thu Nguoi_thu Ten_thu_chi So_tien_thuc_nop ThuCheck ChiCheck", "Thực nộp|Thu|Chi")>
+    <InlineData("ThongTinTaiChinhSinhVienHoTroHP", "Hoc_ky Nam_hoc So_tin_chi_ho_tro Ten_thu_chi So_tien", "Số TC hỗ trợ")>
+    <InlineData("DanhSachHopDongDaoTao", "So_HD Ngay_ky_hd Ma_lop Ten_lop Ngay_khai_giang So_hoc_vien Muc_hoc_phi Thanh_tien Tong_thu Da_thanh_toan So_tien_con_lai", "DANH SÁCH THU HỢP ĐỒNG|Số HĐ|Tổng thu")>
+    <InlineData("PhieuThuHopDongDaoTao", "Mau_so So_phieu_header So_chung_tu Ngay_chung_tu Ma_so_thue Nguoi_nop Dia_chi Noi_dung So_tien So_tien_chu Nguoi_thu", "PHIẾU THU|Bằng chữ: 109")>
+    <InlineData("PhieuChiHopDongDaoTao", "Mau_so So_phieu_header So_chung_tu Ngay_chung_tu Ma_so_thue Nguoi_nop Dia_chi Noi_dung So_tien So_tien_chu Nguoi_thu", "PHIẾU CHI|Người thu: 110")>
     Public Sub StoredLayout_PrintsEveryColumnItsHandlerPasses(ByVal name As String, ByVal columns As String, ByVal expected As String)
         TestLogin.SignInAdmin()
-        ' Two rows of the handler's columns; a cell holds 100 (200 in the second row) plus its column's index.
+        ' Two rows of the handler's columns; a cell holds 100 (200 in the second row) plus its column's index; the columns
+        ' after "|" hold the same in every row, as the handler fills them (printed once, under the titles).
+        Dim once As String() = If(columns.Contains("|"), columns.Split("|"c)(1).Split(" "c), {})
         Dim dt As New DataTable
-        For Each c As String In columns.Split(" "c)
+        For Each c As String In columns.Replace("|", " ").Split(" "c)
             dt.Columns.Add(c)
         Next
         For i As Integer = 1 To 2
-            dt.Rows.Add(dt.Columns.Cast(Of DataColumn).Select(Function(c) CObj(i * 100 + c.Ordinal)).ToArray())
+            dt.Rows.Add(dt.Columns.Cast(Of DataColumn).Select(Function(c) CObj(If(once.Contains(c.ColumnName), 100, i * 100) + c.Ordinal)).ToArray())
         Next
         Dim box As MsgBoxCloser = Nothing
         Dim lines As String() = Preview(Sub(frm) frm.ShowDialog(name, dt, "", "", "", "", False), box).Split(CChar(vbLf))
         For Each r As DataRow In dt.Rows
-            For Each v As Object In r.ItemArray
-                Assert.Contains(v.ToString(), lines)
+            For Each v As Object In r.ItemArray   ' a cell, or a line "Label: value"
+                Assert.Contains(lines, Function(l) l = v.ToString() OrElse l.EndsWith(": " & v.ToString()))
             Next
         Next
         For Each s As String In expected.Split("|"c)   ' the Cộng row's total, titles and headers

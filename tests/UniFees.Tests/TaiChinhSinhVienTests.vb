@@ -175,6 +175,7 @@ Public Class TaiChinhSinhVienTests
         Assert.Equal(950000D, shp.Cast(Of DataRowView)().Sum(Function(r) CDec(r("So_tien"))))
         Assert.Contains("800,000", report)
         Assert.Contains("450,000", report)
+        Assert.Contains("Mã SV: " & d.Ma_sv("Phạm Thị Hỗ") & "   Họ tên: Phạm Thị Hỗ", report)
     End Sub
 
     <Fact>
