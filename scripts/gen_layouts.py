@@ -80,6 +80,7 @@ R = {
     "DanhSachTongHopHocPhiChiTietSinhVienToanKhoa": (LEPHI, {"land": 1}),
     "DanhSachTongHopTheoLop": ("Ten_lop Thieu_thua_ky_truoc So_tien_phai_nop So_tien_mien_giam so_tien_nop So_tien_da_nop So_tien_tra_lai Thieu_thua Thieu_thua_cuoi_cung", {"land": 1, "by": ["Ten_lop"]}),
     "DanhSachTongHopTheoLopToanKhoa": ("Ten_lop Thieu_thua_ky_truoc so_tien_nop So_tien_mien_giam So_tien_da_nop So_tien_tra_lai Thieu_thua Thieu_thua_cuoi_cung", {"land": 1, "by": ["Ten_lop"]}),
+    "DanhSachTongHopDoiTruHocPhi": ("Ma_sv Ho_ten Ten_lop Thieu_thua_ky_truoc so_tien_nop So_tien_da_nop Thieu_thua So_tien_doi_tru Thieu_thua_cuoi_cung", {"land": 1}),
     "DanhSachTongHopTheoNopHocPhi": (LEPHI, {"land": 1}),
     "DanhSachTongHopTheoNopLePhiLapThu": (LEPHI, {"land": 1}),
     "GiayXacNhanHoanThanhNghiaVuTaiChinh": (None, {"letter": 1}),
@@ -118,7 +119,7 @@ LABEL = {
     "So_tin_chi_hoc_lai": "Số TC học lại", "So_tin_chi_dk": "Số TC đăng ký", "So_tien_sinh_hoat_phi": "Tổng tiền",
     "Ghi_chu_mien_giam": "Ghi chú", "So_tien_thuc_nop": "Thực nộp", "ThuCheck": "Thu", "ChiCheck": "Chi",
     "So_tin_chi_ho_tro": "Số TC hỗ trợ", "So_tien_ho_tro_hoc_phi": "Hỗ trợ học phí", "So_thang_ho_tro": "Số tháng hỗ trợ",
-    "So_tien_ho_tro_sinh_hoat_phi": "Hỗ trợ sinh hoạt phí", "So_tien_ho_tro": "Tổng hỗ trợ",
+    "So_tien_ho_tro_sinh_hoat_phi": "Hỗ trợ sinh hoạt phí", "So_tien_ho_tro": "Tổng hỗ trợ", "So_tien_doi_tru": "Số tiền đối trừ",
 }
 WIDE = {"Ho_ten": 2, "Noi_dung": 2, "Ten_thu_chi": 2, "Ten_mon": 2, "Ten_loai_bien_lai": 2, "So_tien_bang_chu": 3, "Ten_dt": 2, "Ghi_chu_mien_giam": 2}
 

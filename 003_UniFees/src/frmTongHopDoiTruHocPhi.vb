@@ -17,6 +17,7 @@ Public Class frmTongHopDoiTruHocPhi
         Name = "frmTongHopDoiTruHocPhi"
         Text = "Tổng hợp đối trừ học phí"
         TieuDe = "BÁO CÁO TỔNG HỢP ĐỐI TRỪ HỌC PHÍ "
+        BaoCao = "DanhSachTongHopDoiTruHocPhi"
     End Sub
 
     Protected Overrides Function TongHop() As DataTable

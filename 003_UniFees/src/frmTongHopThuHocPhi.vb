@@ -19,6 +19,7 @@ Public Class frmTongHopThuHocPhi
     Friend WithEvents cmdExcel As New ToolStripButton("Xuất Excel", My.Resources.Resources.Excel)
     Friend WithEvents cmdClose As New ToolStripButton("Đóng", My.Resources.Resources.Close)
     Protected TieuDe As String = "BÁO CÁO TỔNG HỢP HỌC PHÍ "
+    Protected BaoCao As String = "DanhSachTongHopTheoLop"
 
     ''' <summary>Columns of the grid: data column and header.</summary>
     Protected Overridable ReadOnly Property Cot As String(,)
@@ -99,7 +100,7 @@ Public Class frmTongHopThuHocPhi
             Return
         End If
         Dim rpt As New DataView(dv.Table, dv.RowFilter, "Ten_lop, Ma_sv", DataViewRowState.CurrentRows)
-        Call New frmReportView().ShowDialog("DanhSachTongHopTheoLop", rpt, TieuDe & cmbHienThi.Text.ToUpper,
+        Call New frmReportView().ShowDialog(BaoCao, rpt, TieuDe & cmbHienThi.Text.ToUpper,
             "HỌC KỲ " & cmbHoc_ky.Text & " NĂM HỌC " & cmbNam_hoc.Text, HeKhoaKhoaLop1.Tieu_de, "", False)
     End Sub
 

@@ -260,6 +260,7 @@ Public Class ReportsTests
     <InlineData("DanhSachHopDongDaoTao", "So_HD Ngay_ky_hd Ma_lop Ten_lop Ngay_khai_giang So_hoc_vien Muc_hoc_phi Thanh_tien Tong_thu Da_thanh_toan So_tien_con_lai", "DANH SÁCH THU HỢP ĐỒNG|Số HĐ|Tổng thu")>
     <InlineData("PhieuThuHopDongDaoTao", "Mau_so So_phieu_header So_chung_tu Ngay_chung_tu Ma_so_thue Nguoi_nop Dia_chi Noi_dung So_tien So_tien_chu Nguoi_thu", "PHIẾU THU|Bằng chữ: 109")>
     <InlineData("PhieuChiHopDongDaoTao", "Mau_so So_phieu_header So_chung_tu Ngay_chung_tu Ma_so_thue Nguoi_nop Dia_chi Noi_dung So_tien So_tien_chu Nguoi_thu", "PHIẾU CHI|Người thu: 110")>
+    <InlineData("DanhSachTongHopDoiTruHocPhi", "Ma_sv Ho_ten Ten_lop Thieu_thua_ky_truoc so_tien_nop So_tien_da_nop Thieu_thua So_tien_doi_tru Thieu_thua_cuoi_cung", "Số tiền đối trừ|314")>
     Public Sub StoredLayout_PrintsEveryColumnItsHandlerPasses(ByVal name As String, ByVal columns As String, ByVal expected As String)
         TestLogin.SignInAdmin()
         ' Two rows of the handler's columns; a cell holds 100 (200 in the second row) plus its column's index; the columns
