@@ -328,27 +328,7 @@ Public Class ReceiptFormTests
             Assert.Equal(300000.0, CDbl(dv(0)("So_tien_thuc_nop")))
             frm.cmdSave.PerformClick()
             Assert.Equal("Bạn phải chọn khoản chi !", box.LastText)
-            dv(0)("Chon") = True
-            frm.cmdSave.PerformClick()
-            Assert.Equal(1, box.Count)
-            Assert.False(frm.cmdSave.Enabled)
-        End Using
-        Dim th As DataRow = New BienLaiThu_BLL().Load_TongHopKhoanThuNop(d.ID_sv).Rows(0)
-        Assert.Equal(300000D, CDec(th("So_tien_hoan_tra")))
-        Assert.Equal(0D, CDec(th("So_tien_thieu_thua")))
-    End Sub
-
-    <Fact>
-    Public Sub RefundVoucher_EachClickOnATickCountsAtOnce()
-        Dim d As New ReceiptData
-        d.Due(d.HocPhi, 1000000)
-        d.Pay(1, 1, ReceiptData.Amt(d.HocPhi, 1300000))
-        TestLogin.SignInAdmin()
-        Using frm As New frmBienLaiChi, box As New MsgBoxCloser()
-            frm.Show()
-            frm.cmbNam_hoc.Text = d.Nam_hoc
-            frm.txtMa_sv.Text = d.Ma_sv
-            frm.TimSinhVien()
+            ' Each click on the tick counts at once, without leaving the cell.
             Dim grd As DataGridView = frm.grdViewBienLaiSub
             grd.CurrentCell = grd(0, 0)
             For Each tong As String In {"300,000", "0", "300,000"}
@@ -356,9 +336,12 @@ Public Class ReceiptFormTests
                 Assert.StartsWith("Tổng tiền chi: " & tong, frm.labTong_so_tien.Text)
             Next
             frm.cmdSave.PerformClick()
-            Assert.Equal(0, box.Count)
+            Assert.Equal(1, box.Count)
             Assert.False(frm.cmdSave.Enabled)
         End Using
+        Dim th As DataRow = New BienLaiThu_BLL().Load_TongHopKhoanThuNop(d.ID_sv).Rows(0)
+        Assert.Equal(300000D, CDec(th("So_tien_hoan_tra")))
+        Assert.Equal(0D, CDec(th("So_tien_thieu_thua")))
     End Sub
 
     <Fact>
