@@ -40,8 +40,8 @@ Partial Public Module mdlCommon
             .AlternatingRowsDefaultCellStyle.BackColor = Color.FromArgb(240, 246, 252)
             .ColumnHeadersDefaultCellStyle.Font = New Font(.Font, FontStyle.Bold)
             ' Windows draws visual-style headers light whatever BackColor the designer gave them (AppWorkspace
-            ' grey behind CadetBlue text); Mono draws that BackColor.
-            If .EnableHeadersVisualStyles Then .ColumnHeadersDefaultCellStyle.BackColor = Color.White
+            ' grey behind CadetBlue text, red row headers); Mono draws that BackColor.
+            If .EnableHeadersVisualStyles Then .ColumnHeadersDefaultCellStyle.BackColor = Color.White : .RowHeadersDefaultCellStyle.BackColor = Color.White
             .BackgroundColor = Color.White
         End With
         For Each col As DataGridViewColumn In grd.Columns
@@ -64,7 +64,8 @@ Partial Public Module mdlCommon
 
     ''' <summary>
     ''' A click (or Space) on Mono's check box only marks it as edited and writes the tick to the data when the
-    ''' cell is left, raising no CurrentCellDirtyStateChanged: here each toggle is written at once.
+    ''' cell is left, raising no CurrentCellDirtyStateChanged: here each toggle is written at once and the edit
+    ''' ended, so that the grid can be rebound straight after.
     ''' </summary>
     Private Class OTichTheoSo
         Inherits DataGridViewCheckBoxCell
@@ -74,7 +75,7 @@ Partial Public Module mdlCommon
         End Function
         Protected Overrides Sub OnContentClick(ByVal e As DataGridViewCellEventArgs)
             MyBase.OnContentClick(e)
-            If IsInEditMode Then DataGridView.CommitEdit(DataGridViewDataErrorContexts.Commit)
+            If IsInEditMode Then DataGridView.EndEdit()
         End Sub
     End Class
 

@@ -408,6 +408,34 @@ Public Class AmountsDueTests
     End Sub
 
     <Fact>
+    Public Sub frmKhoanNopNienChe_TichBangChuot_Xoa()
+        Dim d As New Du_lieu
+        d.Lop()
+        Dim kt As Integer = d.KhoanThu(500000)
+        For Each sv As Integer In {d.SinhVien("Tuan"), d.SinhVien("Uy")}
+            Call New DanhSachKhoanNopNienChe_BLL().Insert_DanhSachKhoanNopNienChe(New DanhSachKhoanNopNienChe With {.ID_sv = sv, .ID_lop = d.ID_lop, .Hoc_ky = 1, .Nam_hoc = d.Nam_hoc, .Dot = 1, .ID_thu_chi = kt, .So_tien = 500000})
+        Next
+        Using frm As New UniFees.frmLapDanhSachKhoanNopNienChe, box As New MsgBoxCloser()
+            Mo(frm, frm.HeKhoaKhoaLop1, d)
+            frm.cmbHoc_ky.SelectedValue = 1
+            frm.cmbNam_hoc.Text = d.Nam_hoc
+            frm.cmbDot.SelectedIndex = 0
+            frm.cmbKhoan_thu.SelectedValue = kt
+            Dim grd As DataGridView = frm.grdDanhSachKhoanNopSinhVien
+            Dim con As Object = grd.Rows(1).Cells("Ma_sv").Value
+            ' A mouse click on the first row's tick, then Xóa straight away.
+            Dim r As Rectangle = grd.GetCellDisplayRectangle(0, 0, False)
+            Dim click As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+            For Each m As String In {"OnMouseDown", "OnMouseClick", "OnMouseUp"}
+                GetType(DataGridView).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grd, {click})
+            Next
+            frm.cmdRemove.PerformClick()
+            Assert.Equal({"Đã xóa danh sách khoản nộp thành công !"}, box.Texts)
+            Assert.Equal(con, grd.Rows.Cast(Of DataGridViewRow).Single().Cells("Ma_sv").Value)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub frmKhoanThuNienCheNganh2_ThemNganh2()
         Dim d As New Du_lieu
         Dim ID_dt As Integer = 700000 + New Random().Next(99999)
