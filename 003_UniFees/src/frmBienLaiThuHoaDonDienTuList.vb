@@ -85,9 +85,9 @@ Public Class frmBienLaiThuHoaDonDienTuList
                     If Not Dv.Table.Columns.Contains("Chon") Then
                         Dv.Table.Columns.Add("Chon", GetType(Boolean))
                     End If
-                    ' Only receipts that are not cancelled and have Thu_chi=1 are ever listed,
-                    ' whatever else is chosen.
-                    Dim RowFilter As String = "1=1" + " AND Huy_phieu=0" + " AND Thu_chi=1"
+                    ' Only receipts that are not cancelled, have Thu_chi=1 and a tuition line (the
+                    ' lines the invoice takes) are ever listed, whatever else is chosen.
+                    Dim RowFilter As String = "1=1" + " AND Huy_phieu=0" + " AND Thu_chi=1" + " AND Hoc_phi=1"
                     If cmbHoc_ky.SelectedValue > 0 Then
                         RowFilter = RowFilter + " AND Hoc_ky=" + cmbHoc_ky.SelectedValue.ToString
                     End If

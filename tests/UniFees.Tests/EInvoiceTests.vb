@@ -355,13 +355,17 @@ Public Class EInvoiceTests
         TestLogin.SignInAdmin(5216)
         EInvoiceData.Param("HoaDonDienTu_CongTy_TichHop", "efy")
         Dim d As New EInvoiceData()
-        Dim a As Integer = d.Receipt(1500000, 0), b As Integer = d.Receipt(800000, 0)
+        Dim a As Integer = d.Receipt(1500000, 0), bhyt As Integer = d.Receipt(0, 300000), b As Integer = d.Receipt(800000, 0)
         Using frm As New frmBienLaiThuHoaDonDienTuList, box As New MsgBoxCloser()
             d.List(frm, 0)
-            EInvoiceData.Pick(frm, a)
-            EInvoiceData.Pick(frm, b)
+            ' The receipt without a tuition line has no invoice here: it is not listed, and Chọn tất cả issues the others once.
+            frm.chkAll.Checked = True
             frm.cmdCreateHoaDon.PerformClick()
-            Assert.Equal("Đã tạo 2 hóa đơn điện tử thành công !", box.LastText)
+            Assert.Equal({"Đã tạo 2 hóa đơn điện tử thành công !"}, box.Texts)
+            Dim so As Object = d.Stored(a)("invoiceNo")
+            frm.cmdCreateHoaDon.PerformClick()
+            Assert.Equal("Bạn phải chọn biên lai thu để tạo hóa đơn !", box.LastText)
+            Assert.Equal(so, d.Stored(a)("invoiceNo"))
             Assert.Equal({"Done", "01GTKT0/001"}, {d.Stored(a)("InvoiceStatus"), d.Stored(a)("number_form")})
             Assert.NotEqual(d.Stored(a)("invoiceNo"), d.Stored(b)("invoiceNo"))
 

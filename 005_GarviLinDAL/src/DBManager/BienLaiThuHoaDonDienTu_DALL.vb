@@ -34,7 +34,7 @@ Namespace DBManager
         ''' <summary>
         ''' Receipts of the classes in dsID_lop ("" = all; class 0 = no class) collected in the date range, with the
         ''' student, class and invoice columns both lists filter on. Chon comes back as the integer 0 (the VNPT grid
-        ''' ticks with 1/0); tax codes are NULL when empty.
+        ''' ticks with 1/0); tax codes are NULL when empty; Hoc_phi is 1 when a line is tuition (Load_BienLaiThu has a row).
         ''' </summary>
         Public Function Load_BienLaiThu_List(ByVal dsID_lop As String, ByVal Tu_ngay As Date, ByVal Den_ngay As Date) As DataTable
             Return DBHelper.ExecuteDataTable("SELECT 0 AS Chon, b.ID_bien_lai, b.ID_sv, b.ID_lop, b.So_phieu_header, b.So_phieu, b.Ngay_thu, " &
@@ -44,7 +44,8 @@ Namespace DBManager
                 "b.invoice_code, b.number_form, b.symbol, b.invoice_date, b.invoice_date AS NgayHoaDon, b.TenHeThongVNPT, " &
                 "COALESCE(s.Ten_co_quan,'') AS Ten_co_quan, COALESCE(s.Dia_chi_co_quan,'') AS Dia_chi_co_quan, COALESCE(s.Email,'') AS Email, " &
                 "COALESCE(s.Dienthoai_canhan,'') AS Dienthoai_canhan, NULLIF(s.Ma_so_thue,'') AS Ma_so_thue_sv, NULLIF(s.Ma_so_thue,'') AS Ma_so_thue, " &
-                "COALESCE(c.Chuyen_nganh,'') AS Chuyen_nganh, COALESCE(l.Nien_khoa,'') AS Nien_khoa, COALESCE(s.Ten_to,'') AS Ten_to " &
+                "COALESCE(c.Chuyen_nganh,'') AS Chuyen_nganh, COALESCE(l.Nien_khoa,'') AS Nien_khoa, COALESCE(s.Ten_to,'') AS Ten_to, " &
+                "EXISTS(SELECT 1 FROM svBienLaiThuChiTiet d INNER JOIN svLoaiThuChi t ON t.ID_thu_chi = d.ID_thu_chi WHERE d.ID_bien_lai = b.ID_bien_lai AND t.Hoc_phi = 1) AS Hoc_phi " &
                 "FROM svBienLaiThu b LEFT JOIN svSinhVien s ON s.ID_sv = b.ID_sv LEFT JOIN svLop l ON l.ID_lop = b.ID_lop " &
                 "LEFT JOIN svChuyenNganh c ON c.ID_chuyen_nganh = l.ID_chuyen_nganh " &
                 "WHERE (@lops = '' OR FIND_IN_SET(b.ID_lop, @lops) > 0) AND b.Ngay_thu >= @tu AND b.Ngay_thu < @den " &
