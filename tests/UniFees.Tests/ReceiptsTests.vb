@@ -250,6 +250,10 @@ Public Class ReceiptFormTests
         Dim dues As DataTable = New BienLaiThu_BLL().Load_KhoanNop_SinhVien(d.ID_sv, 1, d.Nam_hoc, 1, 1)
         Assert.Equal({"Học phí " & d.Tag & " ngành 2: 500000", "Học phí " & d.Tag & ": 0"},
                      dues.Rows.Cast(Of DataRow).OrderBy(Function(x) CDec(x("So_tien_phai_nop"))).Select(Function(x) x("Ten_thu_chi").ToString() & ": " & CLng(x("So_tien_da_nop"))).ToArray())
+        ' The printed receipt and the e-invoice name the line as the screen does.
+        Dim id As Integer = CInt(New BienLaiThu_BLL().Load_BienLaiThu_List(d.ID_lop.ToString(), Date.Today, Date.Today).Rows(0)("ID_bien_lai"))
+        Assert.Equal("Học phí " & d.Tag & " ngành 2", New BienLaiThu_BLL().Load_BienLaiThu_In(id, "")(0)("Ten_thu_chi"))
+        Assert.Equal("Học phí " & d.Tag & " ngành 2", New BienLaiThuHoaDonDienTu_BLL().Load_BienLaiThu_ChiTiet(id).Rows(0)("Ten_thu_chi"))
     End Sub
 
     <Fact>

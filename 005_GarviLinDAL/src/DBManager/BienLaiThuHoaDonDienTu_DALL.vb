@@ -67,8 +67,8 @@ Namespace DBManager
         End Function
 
         Private Shared Function Lines(ByVal ID_bien_lai As Integer, ByVal hocPhi As Boolean) As DataTable
-            Return DBHelper.ExecuteDataTable("SELECT d.ID_bien_lai_sub, d.ID_thu_chi, CASE WHEN d.ID_mon > 0 THEN CONCAT(COALESCE(t.Ten_thu_chi,''), ' - ', d.Ten_mon) " &
-                "ELSE COALESCE(t.Ten_thu_chi,'') END AS Ten_thu_chi, d.So_tien_thuc_nop, b.Hoc_ky, b.Nam_hoc " &
+            Return DBHelper.ExecuteDataTable("SELECT d.ID_bien_lai_sub, d.ID_thu_chi, CONCAT(COALESCE(t.Ten_thu_chi,''), IF(d.Loai_khoan_nop = 1, N' ngành 2', ''), " &
+                "IF(d.ID_mon > 0, CONCAT(' - ', d.Ten_mon), '')) AS Ten_thu_chi, d.So_tien_thuc_nop, b.Hoc_ky, b.Nam_hoc " &
                 "FROM svBienLaiThuChiTiet d INNER JOIN svBienLaiThu b ON b.ID_bien_lai = d.ID_bien_lai LEFT JOIN svLoaiThuChi t ON t.ID_thu_chi = d.ID_thu_chi " &
                 "WHERE d.ID_bien_lai = @id" & If(hocPhi, " AND t.Hoc_phi = 1", "") & " ORDER BY d.ID_bien_lai_sub", DBHelper.P("@id", ID_bien_lai))
         End Function

@@ -247,7 +247,7 @@ Namespace DBManager
             Return DBHelper.ExecuteDataTable("SELECT b.ID_bien_lai, b.So_phieu_header, b.So_phieu, CONCAT(b.So_phieu_header, b.So_phieu) AS Ky_hieu_so_phieu, " &
                 "DATE_FORMAT(b.Ngay_thu, '%d/%m/%Y') AS Ngay_thu, b.Noi_dung, b.Nguoi_thu, b.Hoc_ky, b.Nam_hoc, b.Ngoai_te, b.Thu_chi, " &
                 "COALESCE(s.Ma_sv,'') AS Ma_sv, COALESCE(s.Ho_ten,'') AS Ho_ten, COALESCE(l.Ten_lop,'') AS Ten_lop, " &
-                "CASE WHEN c.Ten_mon <> '' THEN CONCAT(COALESCE(t.Ten_thu_chi,''), ' - ', c.Ten_mon) ELSE COALESCE(t.Ten_thu_chi,'') END AS Ten_thu_chi, " &
+                "CONCAT(COALESCE(t.Ten_thu_chi,''), IF(c.Loai_khoan_nop = 1, N' ngành 2', ''), IF(c.Ten_mon <> '', CONCAT(' - ', c.Ten_mon), '')) AS Ten_thu_chi, " &
                 "c.So_tien_thuc_nop, COALESCE(t.Hoc_phi,0) AS Hoc_phi " &
                 "FROM svBienLaiThuChiTiet c INNER JOIN svBienLaiThu b ON b.ID_bien_lai = c.ID_bien_lai LEFT JOIN svSinhVien s ON s.ID_sv = b.ID_sv " &
                 "LEFT JOIN svLop l ON l.ID_lop = b.ID_lop LEFT JOIN svLoaiThuChi t ON t.ID_thu_chi = c.ID_thu_chi " &
