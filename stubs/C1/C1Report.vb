@@ -3,6 +3,8 @@
 ' (<Reports><Report><Name/><Layout/><Groups/><Sections/><Fields/></Report></Reports>, measures in twips; a part may
 ' also be an attribute: <Field Name=".." FontSize="9"/>),
 ' binds a DataView, and renders the sections for the bound rows into pages (Pages) that DrawPage draws for printing.
+' A field's text wraps within its width less a small margin each side; when it needs more lines than its height, the field,
+' the fields beside it and its section grow to hold them (as the engine's CanGrow), and the fields below move down.
 ' A calculated field's Text is an expression: a column name, "quoted text", Page, Pages, SUM/COUNT/AVG/MIN/MAX(column),
 ' joined with &; other fields print their Text as it is.
 Imports System.Drawing
@@ -358,26 +360,60 @@ Namespace C1.C1Report
         End Sub
 
         Private Sub Emit(ByVal sec As Section, ByVal row As DataRowView, ByVal scope As List(Of DataRowView))
-            If Not sec.Visible OrElse sec.Height <= 0 Then Return
-            Dim pageBody As Boolean = sec.Type <> SectionTypeEnum.PageHeader AndAlso sec.Type <> SectionTypeEnum.Header
-            If pageBody AndAlso mY + sec.Height > Bottom AndAlso mY > mMargin(1) Then
-                EndPage()
-                NewPage(False)
-            End If
-            Place(sec, row, scope)
+            Place(sec, row, scope, sec.Type <> SectionTypeEnum.PageHeader AndAlso sec.Type <> SectionTypeEnum.Header)
         End Sub
 
-        Private Sub Place(ByVal sec As Section, ByVal row As DataRowView, ByVal scope As List(Of DataRowView))
+        Private Sub Place(ByVal sec As Section, ByVal row As DataRowView, ByVal scope As List(Of DataRowView), Optional ByVal pageBody As Boolean = False)
             If Not sec.Visible OrElse sec.Height <= 0 Then Return
-            Dim page As ReportPage = mPages(mPages.Count - 1)
+            Dim items As New List(Of PageItem)
             For Each f As Field In sec.Fields
                 If Not f.Visible Then Continue For
                 Dim text As String = If(f.Calculated, Evaluate(f, row, scope), If(f.Text, ""))
-                page.Items.Add(New PageItem With {.Text = text, .Field = f,
-                    .Bounds = New RectangleF(CSng(mMargin(0) + f.Left), CSng(mY + f.Top), CSng(f.Width), CSng(f.Height))})
+                items.Add(New PageItem With {.Text = text, .Field = f,
+                    .Bounds = New RectangleF(CSng(mMargin(0) + f.Left), CSng(f.Top), CSng(f.Width), CSng(f.Height))})
             Next
-            mY += sec.Height
+            ' A field whose wrapped text needs more height grows (the engine's CanGrow), and so do the fields beside it; those below move down.
+            Dim grow As Single = 0
+            For Each g As PageItem In items.OrderBy(Function(i) i.Bounds.Top).ToList()
+                Dim d As Single = Needed(g) - g.Bounds.Height
+                If d <= 0 Then Continue For
+                Dim top As Single = g.Bounds.Top, bottom As Single = g.Bounds.Bottom
+                For Each it As PageItem In items
+                    If it.Bounds.Top >= bottom Then
+                        it.Bounds.Y += d
+                    ElseIf it.Bounds.Bottom > top Then
+                        it.Bounds.Height += d
+                    End If
+                Next
+                grow += d
+            Next
+            If pageBody AndAlso mY + sec.Height + grow > Bottom AndAlso mY > mMargin(1) Then
+                EndPage()
+                NewPage(False)
+            End If
+            For Each it As PageItem In items
+                it.Bounds.Y += CSng(mY)
+            Next
+            mPages(mPages.Count - 1).Items.AddRange(items)
+            mY += sec.Height + grow
         End Sub
+
+        ''' <summary>Space (twips) that DrawPage keeps between a field's text and its left and right borders.</summary>
+        Private Const Pad As Single = 40
+
+        ''' <summary>The height (twips) of a field's text wrapped to its width inside the margins, measured at 96 dpi as the preview draws it.</summary>
+        Private Shared Function Needed(ByVal it As PageItem) As Single
+            If it.Text = "" OrElse it.Field.LineSlant <> 0 Then Return 0
+            Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp), fnt As Font = NewFont(it.Field, 1440.0F / g.DpiX)
+                Return g.MeasureString(it.Text, fnt, New SizeF((it.Bounds.Width - 2 * Pad) * g.DpiX / 1440, 100000)).Height * 1440 / g.DpiX
+            End Using
+        End Function
+
+        ''' <summary>The field's font, sized in units of k twips.</summary>
+        Private Shared Function NewFont(ByVal f As Field, ByVal k As Single) As Font
+            Dim st As FontStyle = If(f.Font.Bold, FontStyle.Bold, FontStyle.Regular) Or If(f.Font.Italic, FontStyle.Italic, FontStyle.Regular)
+            Return New Font(f.Font.Name, Math.Max(f.Font.Size, 1) * 20.0F / k, st, GraphicsUnit.Pixel)
+        End Function
 
         Private Shared ReadOnly rxAgg As New Regex("^(SUM|COUNT|AVG|MIN|MAX)\s*\((.*)\)$", RegexOptions.IgnoreCase)
 
@@ -433,7 +469,6 @@ Namespace C1.C1Report
             ' sized in those same units: libgdiplus turns a size in points into 96 dpi pixels, which the printer takes as points.
             g.PageUnit = If(toPrinter, GraphicsUnit.Point, GraphicsUnit.Pixel)
             Dim k As Single = If(toPrinter, 20.0F, 1440.0F / g.DpiX)   ' twips per unit
-            Dim fontScale As Single = 20.0F / k   ' units per point
             g.ResetTransform()   ' Mono prints all pages on one Graphics
             If rotate Then   ' a landscape page on portrait paper (Mono prints every page portrait)
                 g.TranslateTransform(11907 / k, 0)
@@ -448,10 +483,10 @@ Namespace C1.C1Report
                     If f.BorderStyle = BorderStyleEnum.Single Then g.DrawRectangle(pen, r.X, r.Y, r.Width, r.Height)
                 End Using
                 If it.Text = "" Then Continue For
-                Dim st As FontStyle = If(f.Font.Bold, FontStyle.Bold, FontStyle.Regular) Or If(f.Font.Italic, FontStyle.Italic, FontStyle.Regular)
-                Using fnt As New Font(f.Font.Name, Math.Max(f.Font.Size, 1) * fontScale, st, GraphicsUnit.Pixel), sf As New StringFormat(StringFormatFlags.NoClip)
+                Using fnt As Font = NewFont(f, k), sf As New StringFormat(StringFormatFlags.NoClip)
                     sf.Alignment = CType(f.Align Mod 3, StringAlignment)
                     sf.LineAlignment = CType(Math.Min(f.Align \ 3, 2), StringAlignment)
+                    r.Inflate(-Pad / k, 0)
                     g.DrawString(it.Text, fnt, Brushes.Black, r, sf)
                 End Using
             Next

@@ -146,6 +146,29 @@ Public Class ReportsTests
     End Sub
 
     <Fact>
+    Public Sub LongName_ItsRowGrowsToHoldIt()
+        TestLogin.SignInAdmin()
+        ' 527's list per student prints names at 9 pt in a column narrower than this one.
+        Dim dt As DataTable = Students(2)
+        Dim name As String = "Tôn Nữ Thị Phương Thảo Nguyên"
+        dt.Rows(0)("Ho_ten") = name
+        Dim box As MsgBoxCloser = Nothing
+        Dim shown As frmReportView = Nothing
+        Preview(Sub(frm)
+                    shown = frm
+                    frm.ShowDialog("DanhSachTongHopHocPhiChiTietSinhVien", dt, "", "", "", "", False)
+                End Sub, box)
+        Dim items As List(Of C1.C1Report.PageItem) = shown.Pages(0).Items
+        Dim cell As C1.C1Report.PageItem = items.Single(Function(i) i.Text = name)
+        Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp), fnt As New Font(cell.Field.Font.Name, cell.Field.Font.Size)
+            Assert.InRange(g.MeasureString(name, fnt, CInt(cell.Bounds.Width / 15)).Height * 15, 0, cell.Bounds.Height)
+        End Using
+        ' The row's other cells take its height, and the next student's row starts below it.
+        Assert.Equal(cell.Bounds.Height, items.Single(Function(i) i.Text = dt.Rows(0)("Ma_sv").ToString()).Bounds.Height)
+        Assert.True(items.Single(Function(i) i.Text = dt.Rows(1)("Ma_sv").ToString()).Bounds.Top >= cell.Bounds.Bottom)
+    End Sub
+
+    <Fact>
     Public Sub FeeItemReportByClass_SumsEachFeeItemPerClass()
         TestLogin.SignInAdmin()
         Dim dv As DataView = Students(3).DefaultView
