@@ -19,10 +19,14 @@ HOCPHITC = STUDENT + " Ten_doi_tuong_hoc_phi So_tin_chi_hoc_di So_tin_chi_hoc_la
 CHUNGTU = "So_chung_tu Ngay_chung_tu Nguoi_nop Dia_chi Noi_dung So_tien"
 PHIEU = "Mau_so So_phieu_header So_chung_tu Ngay_chung_tu Ma_so_thue Nguoi_nop Dia_chi Noi_dung So_tien So_tien_chu Nguoi_thu"
 
-# name: (columns, options). Options: land = landscape; left = width kept for the fee columns that a
-# mdlBaoCaoTongHop builder adds to the right of the fixed ones; by = group columns (summary rows per
-# group, detail hidden); groups = group columns whose headers the builder fills; sum = the columns the footer
-# adds up (else the amount columns); count = the column under which the footer counts the students;
+# name: (columns, options). Options: land = landscape; left = width of the fixed columns: to their right, to the right
+# margin, the block of the columns that a mdlBaoCaoTongHop builder adds, framed in the page header, the rows and the footer
+# (Le_trai places the builder's headers: left edge, and height below top; Do_rong gives their width; months: the month
+# builder, whose headers stand below Do_rong's top, inside Le_trai; totals = 0: the builder adds no totals to the footer);
+# band = a label over the block above top;
+# by = group columns (summary rows per group, detail hidden); groups = group columns whose headers the builder fills;
+# sum = the columns the footer adds up (else the amount columns); count = the column under which the footer counts the
+# students (with by: each summary row counts its own); names = labels that differ from LABEL's;
 # title = the report's title, when its handler passes none; head = columns printed once under the titles ("Label: value");
 # wide = column widths in shares (beside WIDE); header = the page header's height; letter = one "Label: value" line
 # per column instead of a table.
@@ -35,14 +39,14 @@ R = {
     "BienLaiThuDanhSachTongHop": (RECEIPTS, {"land": 1}),
     "BienLaiThuDanhSachTongHopKhoanThu": ("Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", {"land": 1, "title": "TỔNG HỢP THEO KHOẢN THU"}),
     "BienLaiThuDanhSachTongHopKhoanChi": ("Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", {"land": 1, "title": "TỔNG HỢP KHOẢN CHI"}),
-    "BienLaiThuDanhSachChiTietKhoanThu": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 9015}),
-    "BienLaiThuDanhSachChiTietKhoanThuNhapHoc": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 9015}),
+    "BienLaiThuDanhSachChiTietKhoanThu": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 7000}),
+    "BienLaiThuDanhSachChiTietKhoanThuNhapHoc": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 7000}),
     "BienLaiThuDanhSachChiTietKhoanThuTheoLop": ("Ten_lop", {"land": 1, "left": 2850, "groups": ["Ten_he", "Ten_khoa", "Ten_lop"]}),
     "DanhSachTongHopBaoCaoThuChi": ("Ten_thu_chi So_tien_phai_nop So_tien_da_nop So_tien_hoan_tra So_tien_thieu", {}),
     "DanhSachDoiTuongHocPhiChiTiet": (STUDENT + " Que_quan Ten_doi_tuong_hoc_phi Ten_loai_chi_tieu", {"land": 1}),
-    "DanhSachDoiTuongHocPhiTongHop": ("Ten_lop Ten_doi_tuong_hoc_phi", {"by": ["Ten_lop", "Ten_doi_tuong_hoc_phi"]}),
-    "DanhSachHoTroTienSinhHoatPhiChiTiet": ("Ma_sv Ho_ten Ten_lop", {"left": 6034}),
-    "DanhSachHoTroTienSinhHoatPhiChiTietMau2": ("Ma_sv Ho_ten Ngay_sinh", {"left": 6034}),
+    "DanhSachDoiTuongHocPhiTongHop": ("Ten_lop Ten_doi_tuong_hoc_phi So_sv", {"by": ["Ten_lop", "Ten_doi_tuong_hoc_phi"], "count": "So_sv"}),
+    "DanhSachHoTroTienSinhHoatPhiChiTiet": ("Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 5000, "header": 640, "top": 320, "band": "Hỗ trợ sinh hoạt phí theo tháng", "months": 1}),
+    "DanhSachHoTroTienSinhHoatPhiChiTietMau2": ("Ma_sv Ho_ten Ngay_sinh", {"land": 1, "left": 5000, "header": 640, "top": 320, "band": "Hỗ trợ sinh hoạt phí theo tháng", "months": 1}),
     "DanhSachHoTroTienSinhHoatPhiTongHop": ("Ma_sv Ho_ten Ten_lop Ten_loai_chi_tieu So_tin_chi_dk " + " ".join("So_tien_thang%d" % m for m in range(1, 13)) + " So_tien_sinh_hoat_phi", {"land": 1, "margin": 360, "wide": {"Ho_ten": 2.6, "Ten_lop": 1.2, "Ten_loai_chi_tieu": 1.8, "So_tin_chi_dk": 0.8, "So_tien_sinh_hoat_phi": 1.3}}),
     "Danhsachsinhviennoisinh": (STUDENT + " Noi_sinh", {"count": "Ho_ten"}),
     "DanhsachsinhviennoisinhNhieuLop": (STUDENT + " Noi_sinh", {"count": "Ho_ten"}),
@@ -55,7 +59,7 @@ R = {
     "DanhSachMienGiamChiTiet": (STUDENT + " Ten_dt Phan_tram_mien_giam So_tien_mien_giam Ghi_chu_mien_giam", {"land": 1}),
     "DanhSachMienGiamTongHop": ("Ten_lop Ten_dt So_tien_mien_giam", {"by": ["Ten_lop", "Ten_dt"]}),
     "PhieuThuHopDongDaoTao": (PHIEU, {"letter": 1, "title": "PHIẾU THU"}),
-    "PhieuChiHopDongDaoTao": (PHIEU, {"letter": 1, "title": "PHIẾU CHI"}),
+    "PhieuChiHopDongDaoTao": (PHIEU, {"letter": 1, "title": "PHIẾU CHI", "names": {"Nguoi_nop": "Người nhận", "Nguoi_thu": "Người chi"}}),
     "DanhSachHopDongDaoTaoChungTu": (CHUNGTU + " Thu Chi", {"land": 1}),
     "DanhSachHopDongDaoTao": ("So_HD Ngay_ky_hd Ma_lop Ten_lop Ngay_khai_giang So_hoc_vien Muc_hoc_phi Thanh_tien Tong_thu Da_thanh_toan So_tien_con_lai", {"land": 1, "title": "DANH SÁCH THU HỢP ĐỒNG", "wide": {"So_HD": 1.5, "Ten_lop": 2}}),
     "BangTongHopCongNoPhaiThuCuaHocVien": ("So_HD Ngay_ky_hd Ten_lop Tong_thu Da_thanh_toan So_tien_con_lai Dot_thanh_toan So_tien_den_han Thoi_gian_den_han_thanh_toan", {"land": 1, "title": "BẢNG TỔNG HỢP CÔNG NỢ PHẢI THU CỦA HỌC VIỆN", "wide": {"So_HD": 1.5, "Ten_lop": 2, "Dot_thanh_toan": 0.6}}),
@@ -63,7 +67,7 @@ R = {
     "DanhSachKhoanThuChiTiet": (NIENCHE, {"land": 1}),
     "DanhSachKhoanThuTongHop": ("Ten_lop So_tien_phai_nop So_tien_mien_giam So_tien_con_nop", {"by": ["Ten_lop"]}),
     "DanhSachKhoanThuChiTietMienGiam": (NIENCHE, {"land": 1}),
-    "DanhSachKhoanThuChiTietNhieuKhoan": ("Ma_sv Ho_ten Ngay_sinh Ten_lop", {"land": 1, "left": 10084, "margin": 360, "header": 830}),
+    "DanhSachKhoanThuChiTietNhieuKhoan": ("Ma_sv Ho_ten Ngay_sinh Ten_lop", {"land": 1, "left": 7000, "margin": 360, "header": 830, "top": 330, "band": "Các khoản phải nộp", "totals": 0}),
     "DanhSachKhoanThuTongHopNhieuKhoanTheoLop": ("Ten_lop So_tien_phai_nop So_tien_mien_giam So_tien_con_nop", {"by": ["Ten_lop"]}),
     "DanhSachKhoanThuTongHopNhieuKhoan": ("Ma_sv Ho_ten Ten_lop So_tien_phai_nop So_tien_mien_giam So_tien_con_nop", {}),
     "DanhSachKhoanThuChiTietTinChi": (HOCPHITC, {"land": 1}),
@@ -72,7 +76,7 @@ R = {
     "DanhSachKhoanThuChiTietTinChiMienGiam": (STUDENT + " Ten_doi_tuong_hoc_phi So_tien_phai_nop Phan_tram_mien_giam So_tien_mien_giam", {"land": 1}),
     "DanhSachKhoanThuChiTietTinChiHoTroHocPhi": (STUDENT + " So_tien_phai_nop So_tien_bu_kinh_phi So_tien_con_nop", {"land": 1}),
     "DanhSachKhoanThuChiTietTinChiHoTroHocPhiMau2": ("Ma_sv Ho_ten Ten_lop So_tin_chi_hoc_di So_tien_bu_kinh_phi", {}),
-    "QuyetDinhThanhLapLop": ("Ten_lop So_sv Nien_khoa Ten_khoa Chuyen_nganh", {"sum": ["So_sv"]}),
+    "QuyetDinhThanhLapLop": ("Ten_lop So_sv Nien_khoa Ten_khoa Chuyen_nganh", {"sum": ["So_sv"], "wide": {"Ten_khoa": 2, "Chuyen_nganh": 2}}),
     "DanhSachTongHopHocPhiChiTietSinhVienMonTinChi": (MONTINCHI, {"land": 1}),
     "DanhSachTongHopHocPhiChiTietSinhVienMonTinChiChuyenNganh": (MONTINCHI, {"land": 1}),
     "DanhSachTongHopTheoMonTinChi": ("Ky_hieu Ten_mon So_tien_phai_nop So_tien_mien_giam So_tien_con_nop So_tien_bu_kinh_phi So_tien_da_nop Thieu_thua", {"land": 1, "by": ["Ky_hieu", "Ten_mon"]}),
@@ -133,6 +137,10 @@ def money(c):
     return bool(re.match(r"(?i)(so_tien|thieu_thua|tong_thu|thanh_tien|muc_hoc_phi|da_thanh_toan|don_gia)", c))
 
 
+def number(c):   # amounts and counts (students, credits, months), printed right-aligned
+    return money(c) or bool(re.match(r"So_(sv|tin_chi|thang|hoc_vien)", c))
+
+
 def fld(name, sec, text, x, y, w, h, calc=False, align=3, fmt="", size=11, bold=False, border=False):
     a = [("Name", name), ("Section", sec)] + ([("Text", text)] if text else []) + ([("Calculated", -1)] if calc else [])
     a += ([("Left", x)] if x else []) + ([("Top", y)] if y else []) + [("Width", w), ("Height", h)]
@@ -168,7 +176,7 @@ def layout(name, cols, o):
         lines = [('"Họ và tên: " & Ho_ten', ""), ('"Mã sinh viên: " & Ma_sv', ""), ('"Lớp: " & Ten_lop', ""),
                  ('"Số tiền đã nộp: " & So_tien_da_nop', "#,##0"), ('"Thiếu/thừa: " & Thieu_thua_cuoi_cung', "#,##0"),
                  ('"Đã hoàn thành nghĩa vụ tài chính với nhà trường."', "")] if cols is None else [
-                 ('"%s: " & %s' % (label(c), c), "#,##0" if money(c) else "") for c in cols.split()]
+                 ('"%s: " & %s' % (o.get("names", {}).get(c) or label(c), c), "#,##0" if money(c) else "") for c in cols.split()]
         secs.update({0: 500 + len(lines) * 450, 3: 0})
         for i, (t, fmt) in enumerate(lines):
             fs.append(fld("Dong%d" % (i + 1), 0, t, 600, 200 + i * 450, width - 1200, 400, calc=True, fmt=fmt, size=12))
@@ -198,8 +206,8 @@ def layout(name, cols, o):
         x, w = x + (w if i else 0), int(unit * wide.get(c, 1))
         fs.append(fld("H_" + c, 3, label(c), x, 0, w, secs[3], align=4, size=size, bold=True, border=True))
         summed = money(c) and (by or o.get("groups"))
-        text = "SUM(%s)" % c if summed else c
-        fs.append(fld(c, row_sec, text, x, 0, w, 320, calc=True, align=5 if money(c) else 3,
+        text = "SUM(%s)" % c if summed else "COUNT(%s)" % c if by and c == o.get("count") else c
+        fs.append(fld(c, row_sec, text, x, 0, w, 320, calc=True, align=5 if number(c) else 3,
                       fmt="#,##0" if money(c) else "", size=size, border=True))
         if c in o.get("sum", [c] if money(c) else []):
             fs.append(fld("Tong_" + c, 2, "SUM(%s)" % c, x, 0, w, 320, calc=True, align=5, fmt="#,##0", size=size, bold=True, border=True))
@@ -207,6 +215,12 @@ def layout(name, cols, o):
             fs.append(fld("Tong_" + c, 2, 'COUNT(%s) & " sinh viên"' % c, x, 0, w, 320, calc=True, align=4, size=size, bold=True, border=True))
         elif i == 0:
             fs.append(fld("Cong", 2, "Cộng", x, 0, w, 320, align=4, size=size, bold=True, border=True))
+    if left:
+        top, names = o.get("top", 0), ("Le_trai", "Do_rong") if o.get("months") else ("Do_rong", "Le_trai")
+        fs.append(fld(names[0], 3, o.get("band", ""), left, 0, width - left, secs[3], align=1, size=10, bold=True, border=True))
+        fs.append(fld(names[1], 3, "", left, top, width - left, secs[3] - top, border=True))
+        for s in (row_sec, 2) if o.get("totals", 1) else (row_sec,):
+            fs.append(fld("Khung%d" % s, s, "", left, 0, width - left, 320, border=True))
     return xml(name, land, margin, groups, secs, fs)
 
 

@@ -497,8 +497,8 @@ Module mdlBaoCaoTongHop
 
 
     ''' <summary>
-    ''' This adds one column per month from Tu_thang to Den_thang inclusive. If Den_thang is before
-    ''' Tu_thang nothing is added beyond the template.
+    ''' This adds one column per month from Tu_thang to Den_thang inclusive, with its total in the
+    ''' report footer. If Den_thang is before Tu_thang nothing is added beyond the template.
     ''' </summary>
     Public Sub TaoBaoCaoDanhSachDuyetHoTroSinhHoatPhi(ByVal c1r As C1.C1Report.C1Report, ByVal FieldWidth As Double, ByVal FieldLeft As Integer, ByVal FieldTop As Integer, ByVal FieldHeight As Integer, ByVal ReportName As String, ByVal DataReport As Object, ByVal Tieu_de1 As String, ByVal Tieu_de2 As String, ByVal Tieu_de3 As String, ByVal Tu_thang As Integer, ByVal Den_thang As Integer)
         Dim fl As C1.C1Report.Field
@@ -558,6 +558,20 @@ Module mdlBaoCaoTongHop
                     fl.Font.Name = "Times New Roman"
                     fl.Font.Size = 10
                     fl = .Fields.Add("LineThang1" & i.ToString, "", FieldLeft + FieldWidth, 0, 5, .Height)
+                    fl.LineSlant = 1
+                    fl.BorderStyle = C1.C1Report.BorderStyleEnum.Single
+                    fl.BorderColor = Color.Black
+                End With
+
+                With c1r.Sections(C1.C1Report.SectionTypeEnum.Footer)
+                    fl = .Fields.Add("2So_tien_thang" & i.ToString, "=SUM(So_tien_thang" & i.ToString & ")", FieldLeft + 15, 0, FieldWidth, c1r.Sections(C1.C1Report.SectionTypeEnum.Detail).Height)
+                    fl.Format = "#,##0"
+                    fl.Calculated = True
+                    fl.Align = 7
+                    fl.Font.Name = "Times New Roman"
+                    fl.Font.Size = 10
+                    fl.Font.Bold = True
+                    fl = .Fields.Add("LineThang2" & i.ToString, "", FieldLeft + FieldWidth, 0, 5, c1r.Sections(C1.C1Report.SectionTypeEnum.Detail).Height)
                     fl.LineSlant = 1
                     fl.BorderStyle = C1.C1Report.BorderStyleEnum.Single
                     fl.BorderColor = Color.Black

@@ -114,20 +114,42 @@ Public Class ReportsTests
         Assert.Equal(2, c1r.Sections(C1.C1Report.SectionTypeEnum.Detail).Fields.Where(Function(f) f.Name.StartsWith("1KT")).Count())
     End Sub
 
-    <Fact>
-    Public Sub FeeItemHeaders_LieAboveTheFirstStudent()
+    <Theory>
+    <InlineData("DanhSachKhoanThuChiTietNhieuKhoan", 0)>
+    <InlineData("BienLaiThuDanhSachChiTietKhoanThu", 7)>
+    <InlineData("DanhSachHoTroTienSinhHoatPhiChiTiet", 3)>
+    Public Sub FeeItemHeaders_LieAboveTheFirstStudent(ByVal name As String, ByVal totals As Integer)
         TestLogin.SignInAdmin()
-        ' 523 and 5217 place their fee items' headers 330 twips down the page header, 500 high.
-        Dim dv As DataView = Students(1).DefaultView
-        dv.Table.Columns.Add("KT5", GetType(Decimal))
+        ' As their handlers build them: 523 and 5217 with all seven fee items, 525's list by fee item, 5219's months 9 to 11;
+        ' each cell holds 7,100,000, a column's total 14,200,000.
+        Dim months As Boolean = name.StartsWith("DanhSachHoTro")
+        Dim dv As DataView = Students(2).DefaultView
         Dim dtKhoanThu As New DataTable
         dtKhoanThu.Columns.Add("ID_thu_chi")
         dtKhoanThu.Columns.Add("Ten_thu_chi")
-        dtKhoanThu.Rows.Add("5", "Học phí")
+        For i As Integer = 1 To If(months, 3, 7)
+            dtKhoanThu.Rows.Add(i.ToString(), If(months, "Tháng " & (i + 8), "Quỹ hoạt động Đoàn " & i))
+            dv.Table.Columns.Add(If(months, "So_tien_thang" & (i + 8), "KT" & i), GetType(Decimal), "7100000")
+        Next
         Dim c1r As New C1.C1Report.C1Report
-        TaoBaoCaoChiTietCacKhoanThu(c1r, 5925, 10084, 330, 500, "DanhSachKhoanThuChiTietNhieuKhoan", dv, "", "", "", dtKhoanThu)
+        If months Then TaoBaoCaoDanhSachDuyetHoTroSinhHoatPhi(c1r, 2220, 6034, 360, 360, name, dv, "", "", "", 9, 11)
+        If name.EndsWith("NhieuKhoan") Then TaoBaoCaoChiTietCacKhoanThu(c1r, 5925, 10084, 330, 500, name, dv, "", "", "", dtKhoanThu)
+        If name.StartsWith("BienLai") Then TaoBaoCaoBienLaiThuDanhSachChiTietKhoanThu(c1r, 5640, 9015, 0, 590, name, dv, "", "", "", dtKhoanThu)
         Dim items As List(Of C1.C1Report.PageItem) = c1r.Pages(0).Items
-        Assert.True(items.Single(Function(i) i.Text = "Học phí").Bounds.Bottom <= items.Single(Function(i) i.Text = dv(0)("Ma_sv").ToString()).Bounds.Top)
+        Dim first As C1.C1Report.PageItem = items.Single(Function(i) i.Text = dv(0)("Ma_sv").ToString())
+        ' Headers in the header row; the amounts whole in their columns (twips: 15 to a pixel at 96 dpi), each framed in its row.
+        For Each r As DataRow In dtKhoanThu.Rows
+            Dim h As C1.C1Report.PageItem = items.Single(Function(i) i.Text = r("Ten_thu_chi").ToString())
+            Assert.InRange(h.Bounds.Top, items.Single(Function(i) i.Text = "Mã SV").Bounds.Top, first.Bounds.Top - h.Bounds.Height)
+        Next
+        Dim amounts As List(Of C1.C1Report.PageItem) = items.Where(Function(i) i.Text = "7,100,000" AndAlso i.Bounds.Top = first.Bounds.Top).ToList()
+        Assert.Equal(dtKhoanThu.Rows.Count, amounts.Count)
+        Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp), fnt As New Font(amounts(0).Field.Font.Name, amounts(0).Field.Font.Size)
+            Assert.InRange(g.MeasureString("7,100,000", fnt).Width * 15, 0, amounts(0).Bounds.Width - 80)
+        End Using
+        Assert.All(amounts, Sub(a) Assert.Contains(items, Function(b) b.Field.BorderStyle = C1.C1Report.BorderStyleEnum.Single AndAlso b.Field.LineSlant = 0 AndAlso
+            b.Bounds.Top = a.Bounds.Top AndAlso b.Bounds.Bottom >= a.Bounds.Bottom AndAlso b.Bounds.Left < a.Bounds.Left AndAlso b.Bounds.Right > a.Bounds.X + a.Bounds.Width / 2))
+        Assert.Equal(totals, items.Where(Function(i) i.Text = "14,200,000").Count())
     End Sub
 
     <Theory>
@@ -282,7 +304,8 @@ Public Class ReportsTests
     <InlineData("ThongTinTaiChinhSinhVienHoTroHP", "Hoc_ky Nam_hoc So_tin_chi_ho_tro Ten_thu_chi So_tien", "Số TC hỗ trợ")>
     <InlineData("DanhSachHopDongDaoTao", "So_HD Ngay_ky_hd Ma_lop Ten_lop Ngay_khai_giang So_hoc_vien Muc_hoc_phi Thanh_tien Tong_thu Da_thanh_toan So_tien_con_lai", "DANH SÁCH THU HỢP ĐỒNG|Số HĐ|Tổng thu")>
     <InlineData("PhieuThuHopDongDaoTao", "Mau_so So_phieu_header So_chung_tu Ngay_chung_tu Ma_so_thue Nguoi_nop Dia_chi Noi_dung So_tien So_tien_chu Nguoi_thu", "PHIẾU THU|Bằng chữ: 109")>
-    <InlineData("PhieuChiHopDongDaoTao", "Mau_so So_phieu_header So_chung_tu Ngay_chung_tu Ma_so_thue Nguoi_nop Dia_chi Noi_dung So_tien So_tien_chu Nguoi_thu", "PHIẾU CHI|Người thu: 110")>
+    <InlineData("PhieuChiHopDongDaoTao", "Mau_so So_phieu_header So_chung_tu Ngay_chung_tu Ma_so_thue Nguoi_nop Dia_chi Noi_dung So_tien So_tien_chu Nguoi_thu", "PHIẾU CHI|Người nhận: 105|Người chi: 110")>
+    <InlineData("DanhSachDoiTuongHocPhiTongHop", "Ten_lop Ten_doi_tuong_hoc_phi", "Số SV|1|2 sinh viên")>
     <InlineData("DanhSachTongHopDoiTruHocPhi", "Ma_sv Ho_ten Ten_lop Thieu_thua_ky_truoc so_tien_nop So_tien_da_nop Thieu_thua So_tien_doi_tru Thieu_thua_cuoi_cung", "Số tiền đối trừ|314")>
     Public Sub StoredLayout_PrintsEveryColumnItsHandlerPasses(ByVal name As String, ByVal columns As String, ByVal expected As String)
         TestLogin.SignInAdmin()

@@ -248,7 +248,8 @@ Public Class TaiChinhSinhVienTests
             frm.cmdBaoCaoChiTietSinhVien.PerformClick()
             Assert.Contains("Bình Trần", report)
             Assert.Contains("Tháng 11", report)
-            Assert.Equal(5, report.Split({vbLf}, StringSplitOptions.None).Count(Function(l) l = "500,000"))
+            ' Five cells, and month 10's total (Bình's alone) in the footer.
+            Assert.Equal(6, report.Split({vbLf}, StringSplitOptions.None).Count(Function(l) l = "500,000"))
         End Using
     End Sub
 
