@@ -404,10 +404,14 @@ Namespace C1.C1Report
         ''' <summary>The height (twips) of a field's text wrapped to its width inside the margins, measured at 96 dpi as the preview draws it.</summary>
         Private Shared Function Needed(ByVal it As PageItem) As Single
             If it.Text = "" OrElse it.Field.LineSlant <> 0 Then Return 0
-            Using bmp As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(bmp), fnt As Font = NewFont(it.Field, 1440.0F / g.DpiX)
+            Dim g As Graphics = mMeasure
+            Using fnt As Font = NewFont(it.Field, 1440.0F / g.DpiX)
                 Return g.MeasureString(it.Text, fnt, New SizeF((it.Bounds.Width - 2 * Pad) * g.DpiX / 1440, 100000)).Height * 1440 / g.DpiX
             End Using
         End Function
+
+        ''' <summary>One graphics for all measuring, made once.</summary>
+        Private Shared ReadOnly mMeasure As Graphics = Graphics.FromImage(New Bitmap(1, 1))
 
         ''' <summary>The field's font, sized in units of k twips.</summary>
         Private Shared Function NewFont(ByVal f As Field, ByVal k As Single) As Font
