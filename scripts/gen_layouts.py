@@ -29,19 +29,21 @@ PHIEU = "Mau_so So_phieu_header So_chung_tu Ngay_chung_tu Ma_so_thue Nguoi_nop D
 # students (with by: each summary row counts its own); names = labels that differ from LABEL's;
 # title = the report's title, when its handler passes none; head = columns printed once under the titles ("Label: value");
 # wide = column widths in shares (beside WIDE); header = the page header's height; letter = one "Label: value" line
-# per column instead of a table.
+# per column instead of a table; words = the column of the total in words, printed under the Cộng row; sign = "page": the
+# date and signatures at the foot of each page, so that the footer is the Cộng row alone (its builder gives the footer's
+# totals the footer's height).
 R = {
-    "BaoCaoTinhHinhSuDungHoaDon": ("STT Ten_loai_bien_lai Ky_hieu_mau_bien_lai Ky_hieu_bien_lai So_hoa_don_ton_tu So_hoa_don_ton_den So_hoa_don_phat_hanh_tu So_hoa_don_phat_hanh_den So_su_dung_tu So_su_dung_den So_da_su_dung So_hoa_don_xoa_bo Hoa_don_xoa_bo_so So_hoa_don_mat Hoa_don_mat So_hoa_don_huy Hoa_don_huy So_ton_cuoi_tu So_ton_cuoi_den So_ton_cuoi", {"land": 1, "margin": 360, "title": "BÁO CÁO TÌNH HÌNH SỬ DỤNG HÓA ĐƠN", "head": ["Ma_so_thue", "Dia_chi"], "header": 700, "wide": {"STT": 0.8, "Ten_loai_bien_lai": 3, "Ky_hieu_mau_bien_lai": 1.3, "Hoa_don_xoa_bo_so": 2, "Hoa_don_mat": 2, "Hoa_don_huy": 2}}),
+    "BaoCaoTinhHinhSuDungHoaDon": ("STT Ten_loai_bien_lai Ky_hieu_mau_bien_lai Ky_hieu_bien_lai So_hoa_don_ton_tu So_hoa_don_ton_den So_hoa_don_phat_hanh_tu So_hoa_don_phat_hanh_den So_su_dung_tu So_su_dung_den So_da_su_dung So_hoa_don_xoa_bo Hoa_don_xoa_bo_so So_hoa_don_mat Hoa_don_mat So_hoa_don_huy Hoa_don_huy So_ton_cuoi_tu So_ton_cuoi_den So_ton_cuoi", {"land": 1, "margin": 360, "title": "BÁO CÁO TÌNH HÌNH SỬ DỤNG HÓA ĐƠN", "head": ["Ma_so_thue", "Dia_chi"], "header": 700, "wide": {"STT": 0.8, "Ten_loai_bien_lai": 3, "Ky_hieu_mau_bien_lai": 1.6, "Hoa_don_xoa_bo_so": 2, "Hoa_don_mat": 2, "Hoa_don_huy": 2}}),
     "BienLaiThuDanhSachChiTiet": (RECEIPTS, {"land": 1}),
     "BienLaiThuDanhSachChiTietMau2": ("So_phieu Ngay_thu Ma_sv Ho_ten Ngay_sinh Ten_lop So_tien Noi_dung", {"land": 1}),
     "BienLaiThuDanhSachChiTietMau3": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop So_tien Nguoi_thu", {}),
     "BienLaiThuDanhSachTongHopTheoHe": ("Ten_lop So_tien", {"by": ["Ten_lop"]}),
-    "BienLaiThuDanhSachTongHop": (RECEIPTS, {"land": 1}),
+    "BienLaiThuDanhSachTongHop": ("Ngay_thu So_tien", {"by": ["Ngay_thu"], "words": "So_tien_bang_chu"}),
     "BienLaiThuDanhSachTongHopKhoanThu": ("Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", {"land": 1, "title": "TỔNG HỢP THEO KHOẢN THU"}),
     "BienLaiThuDanhSachTongHopKhoanChi": ("Ten_he Ten_thu_chi Nguoi_thu So_phieu So_tien1", {"land": 1, "title": "TỔNG HỢP KHOẢN CHI"}),
     "BienLaiThuDanhSachChiTietKhoanThu": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 7000}),
     "BienLaiThuDanhSachChiTietKhoanThuNhapHoc": ("So_phieu Ngay_thu Ma_sv Ho_ten Ten_lop", {"land": 1, "left": 7000}),
-    "BienLaiThuDanhSachChiTietKhoanThuTheoLop": ("Ten_lop", {"land": 1, "left": 2850, "groups": ["Ten_he", "Ten_khoa", "Ten_lop"]}),
+    "BienLaiThuDanhSachChiTietKhoanThuTheoLop": ("Ten_lop", {"land": 1, "left": 2850, "groups": ["Ten_he", "Ten_khoa", "Ten_lop"], "sign": "page"}),
     "DanhSachTongHopBaoCaoThuChi": ("Ten_thu_chi So_tien_phai_nop So_tien_da_nop So_tien_hoan_tra So_tien_thieu", {}),
     "DanhSachDoiTuongHocPhiChiTiet": (STUDENT + " Que_quan Ten_doi_tuong_hoc_phi Ten_loai_chi_tieu", {"land": 1}),
     "DanhSachDoiTuongHocPhiTongHop": ("Ten_lop Ten_doi_tuong_hoc_phi So_sv", {"by": ["Ten_lop", "Ten_doi_tuong_hoc_phi"], "count": "So_sv"}),
@@ -138,7 +140,7 @@ def money(c):
 
 
 def number(c):   # amounts and counts (students, credits, months), printed right-aligned
-    return money(c) or bool(re.match(r"So_(sv|tin_chi|thang|hoc_vien)", c))
+    return money(c) or bool(re.match(r"(So_(sv|tin_chi|thang|hoc_vien|da_su_dung|hoa_don_(xoa_bo|mat|huy)$|ton_cuoi$)|Phan_tram)", c))
 
 
 def fld(name, sec, text, x, y, w, h, calc=False, align=3, fmt="", size=11, bold=False, border=False):
@@ -166,12 +168,14 @@ def layout(name, cols, o):
         for i, c in enumerate(head):
             fs.append(fld("SV_" + c, 1, '"%s: " & %s' % (label(c), c), i * (width // len(head)), 2400, width // len(head), 350, calc=True))
     # signature block
-    q = width // 4
-    fs.append(fld("Tieu_de_noi_ky", 2, "", 2 * q, 700, 2 * q, 300, align=4))
+    q, (sec, dy) = width // 4, (4, -500) if o.get("sign") else (2, 0)
+    fs.append(fld("Tieu_de_noi_ky", sec, "", 2 * q, 700 + dy, 2 * q, 300, align=4))
     for i in range(4):
-        fs.append(fld("Tieu_de_chuc_danh%d" % (i + 1), 2, "", i * q, 1050, q, 300, align=4, size=10, bold=True))
-        fs.append(fld("Tieu_de_nguoi_ky%d" % (i + 1), 2, "", i * q, 2400, q, 300, align=4, bold=True))
-    fs.append(fld("Trang", 4, '"Trang " & Page & "/" & Pages', 0, 0, width, 300, calc=True, align=5, size=9))
+        fs.append(fld("Tieu_de_chuc_danh%d" % (i + 1), sec, "", i * q, 1050 + dy, q, 300, align=4, size=10, bold=True))
+        fs.append(fld("Tieu_de_nguoi_ky%d" % (i + 1), sec, "", i * q, 2400 + dy, q, 300, align=4, bold=True))
+    if o.get("sign"):
+        secs.update({2: 320, 4: 2600})
+    fs.append(fld("Trang", 4, '"Trang " & Page & "/" & Pages', 0, 2300 if o.get("sign") else 0, width, 300, calc=True, align=5, size=9))
     if o.get("letter"):
         lines = [('"Họ và tên: " & Ho_ten', ""), ('"Mã sinh viên: " & Ma_sv', ""), ('"Lớp: " & Ten_lop', ""),
                  ('"Số tiền đã nộp: " & So_tien_da_nop', "#,##0"), ('"Thiếu/thừa: " & Thieu_thua_cuoi_cung', "#,##0"),
@@ -215,6 +219,8 @@ def layout(name, cols, o):
             fs.append(fld("Tong_" + c, 2, 'COUNT(%s) & " sinh viên"' % c, x, 0, w, 320, calc=True, align=4, size=size, bold=True, border=True))
         elif i == 0:
             fs.append(fld("Cong", 2, "Cộng", x, 0, w, 320, align=4, size=size, bold=True, border=True))
+    if o.get("words"):
+        fs.append(fld("Bang_chu", 2, '"%s: " & %s & " đồng"' % (label(o["words"]), o["words"]), 0, 350, width, 300, calc=True, size=size))
     if left:
         top, names = o.get("top", 0), ("Le_trai", "Do_rong") if o.get("months") else ("Do_rong", "Le_trai")
         fs.append(fld(names[0], 3, o.get("band", ""), left, 0, width - left, secs[3], align=1, size=10, bold=True, border=True))

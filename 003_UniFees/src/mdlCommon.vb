@@ -43,11 +43,28 @@ Partial Public Module mdlCommon
             ' grey behind CadetBlue text, red row headers); Mono draws that BackColor.
             If .EnableHeadersVisualStyles Then .ColumnHeadersDefaultCellStyle.BackColor = Color.White : .RowHeadersDefaultCellStyle.BackColor = Color.White
             .BackgroundColor = Color.White
+            ' Mono wraps the header words of a WrapMode True style but keeps the header row one line high: it grows to hold them.
+            If .ColumnHeadersDefaultCellStyle.WrapMode = DataGridViewTriState.True Then
+                Dim base As Integer = .ColumnHeadersHeight
+                AddHandler .ColumnWidthChanged, Sub(sender, e) TieuDeDuCao(grd, base)
+                TieuDeDuCao(grd, base)
+            End If
         End With
         For Each col As DataGridViewColumn In grd.Columns
             TichTheoSo(col)
         Next
         AddHandler grd.ColumnAdded, Sub(sender, e) TichTheoSo(e.Column)
+    End Sub
+
+    ''' <summary>The header row as high as the highest header's words wrapped to its column's width, not below base.</summary>
+    Private Sub TieuDeDuCao(ByVal grd As DataGridView, ByVal base As Integer)
+        Dim h As Integer = base
+        For Each col As DataGridViewColumn In grd.Columns
+            If col.Visible Then h = Math.Max(h, TextRenderer.MeasureText(col.HeaderText, grd.ColumnHeadersDefaultCellStyle.Font, New Size(col.Width - 12, 0), TextFormatFlags.WordBreak).Height + 10)
+        Next
+        If h = grd.ColumnHeadersHeight Then Exit Sub
+        grd.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.EnableResizing
+        grd.ColumnHeadersHeight = h
     End Sub
 
     ''' <summary>

@@ -3,8 +3,9 @@
 ' (<Reports><Report><Name/><Layout/><Groups/><Sections/><Fields/></Report></Reports>, measures in twips; a part may
 ' also be an attribute: <Field Name=".." FontSize="9"/>),
 ' binds a DataView, and renders the sections for the bound rows into pages (Pages) that DrawPage draws for printing.
-' A field's text wraps within its width less a small margin each side; when it needs more lines than its height, the field,
-' the fields beside it and its section grow to hold them (as the engine's CanGrow), and the fields below move down.
+' A field's text wraps within its width less a small margin each side, its lines at the font's line spacing; when it needs
+' more lines than its height (with that margin above and below), the field, the fields beside it and its section grow to
+' hold them (as the engine's CanGrow), and the fields below move down.
 ' A calculated field's Text is an expression: a column name, "quoted text", Page, Pages, SUM/COUNT/AVG/MIN/MAX(column),
 ' joined with &; other fields print their Text as it is.
 Imports System.Drawing
@@ -286,10 +287,13 @@ Namespace C1.C1Report
             Dim rows As New List(Of DataRowView)
             If dv IsNot Nothing Then rows.AddRange(dv.Cast(Of DataRowView)())
             If mGroupBy.Count > 0 Then
-                ' Stable sort by the group keys, as the engine groups the rows.
-                rows = rows.Select(Function(r, i) New With {r, i}).
-                    OrderBy(Function(x) GroupKey(x.r, mGroupBy.Count - 1), StringComparer.CurrentCulture).ThenBy(Function(x) x.i).
-                    Select(Function(x) x.r).ToList()
+                ' Stable sort by the group values (dates and numbers by value, text by the culture), as the engine groups the rows.
+                Dim order = rows.Select(Function(r, i) New With {r, i}).OrderBy(Function(x) 0)
+                For k As Integer = 0 To mGroupBy.Count - 1
+                    Dim level As Integer = k
+                    order = order.ThenBy(Function(x) Column(x.r, mGroupBy(level)), GroupOrder)
+                Next
+                rows = order.ThenBy(Function(x) x.i).Select(Function(x) x.r).ToList()
             End If
             mAll = rows
             NewPage(True)
@@ -330,6 +334,10 @@ Namespace C1.C1Report
         Private Function FirstRow() As DataRowView
             Return If(mAll.Count > 0, mAll(0), Nothing)
         End Function
+
+        Private Shared ReadOnly GroupOrder As IComparer(Of Object) = Comparer(Of Object).Create(
+            Function(a, b) If(a IsNot Nothing AndAlso b IsNot Nothing AndAlso a.GetType() Is b.GetType() AndAlso TypeOf a Is IComparable AndAlso Not TypeOf a Is String,
+                              CType(a, IComparable).CompareTo(b), String.Compare(If(a, "").ToString(), If(b, "").ToString(), StringComparison.CurrentCulture)))
 
         Private Function GroupKey(ByVal r As DataRowView, ByVal level As Integer) As String
             Dim s As String = ""
@@ -398,16 +406,45 @@ Namespace C1.C1Report
             mY += sec.Height + grow
         End Sub
 
-        ''' <summary>Space (twips) that DrawPage keeps between a field's text and its left and right borders.</summary>
+        ''' <summary>Space (twips) that DrawPage keeps between a field's text and its left and right borders, and above and below wrapped text.</summary>
         Private Const Pad As Single = 40
 
-        ''' <summary>The height (twips) of a field's text wrapped to its width inside the margins, measured at 96 dpi as the preview draws it.</summary>
+        ''' <summary>The height (twips) of a field's text in its lines, with the margins above and below when it wraps.</summary>
         Private Shared Function Needed(ByVal it As PageItem) As Single
             If it.Text = "" OrElse it.Field.LineSlant <> 0 Then Return 0
+            Dim lineHeight As Single
+            Dim n As Integer = Lines(it, lineHeight).Count
+            Return n * lineHeight + If(n > 1, 2 * Pad, 0)
+        End Function
+
+        ''' <summary>The field's text in lines, broken between words (and inside a word too long for a line) to its width inside the
+        ''' margins, measured at 96 dpi as the preview draws it; lineHeight gets the font's line spacing in twips.</summary>
+        Private Shared Function Lines(ByVal it As PageItem, ByRef lineHeight As Single) As List(Of String)
             Dim g As Graphics = mMeasure
+            Dim result As New List(Of String)
             Using fnt As Font = NewFont(it.Field, 1440.0F / g.DpiX)
-                Return g.MeasureString(it.Text, fnt, New SizeF((it.Bounds.Width - 2 * Pad) * g.DpiX / 1440, 100000)).Height * 1440 / g.DpiX
+                lineHeight = fnt.Size * fnt.FontFamily.GetLineSpacing(fnt.Style) / fnt.FontFamily.GetEmHeight(fnt.Style) * 1440 / g.DpiX
+                Dim w As Single = (it.Bounds.Width - 2 * Pad) * g.DpiX / 1440
+                Dim fits = Function(s As String) g.MeasureString(s, fnt).Width <= w
+                For Each para As String In it.Text.Replace(vbCr, "").Split(ChrW(10))
+                    Dim line As String = ""
+                    For Each word As String In para.Split(" "c)
+                        Dim s As String = If(line = "", word, line & " " & word)
+                        If line <> "" AndAlso Not fits(s) Then result.Add(line) : s = word
+                        While s.Length > 1 AndAlso Not fits(s)
+                            Dim n As Integer = s.Length - 1
+                            While n > 1 AndAlso Not fits(s.Substring(0, n))
+                                n -= 1
+                            End While
+                            result.Add(s.Substring(0, n))
+                            s = s.Substring(n)
+                        End While
+                        line = s
+                    Next
+                    result.Add(line)
+                Next
             End Using
+            Return result
         End Function
 
         ''' <summary>One graphics for all measuring, made once.</summary>
@@ -487,11 +524,17 @@ Namespace C1.C1Report
                     If f.BorderStyle = BorderStyleEnum.Single Then g.DrawRectangle(pen, r.X, r.Y, r.Width, r.Height)
                 End Using
                 If it.Text = "" Then Continue For
-                Using fnt As Font = NewFont(f, k), sf As New StringFormat(StringFormatFlags.NoClip)
+                Dim lineHeight As Single
+                Dim ls As List(Of String) = Lines(it, lineHeight)
+                lineHeight /= k
+                Using fnt As Font = NewFont(f, k), sf As New StringFormat(StringFormatFlags.NoClip Or StringFormatFlags.NoWrap)
                     sf.Alignment = CType(f.Align Mod 3, StringAlignment)
-                    sf.LineAlignment = CType(Math.Min(f.Align \ 3, 2), StringAlignment)
-                    r.Inflate(-Pad / k, 0)
-                    g.DrawString(it.Text, fnt, Brushes.Black, r, sf)
+                    r.Inflate(-Pad / k, If(ls.Count > 1, -Pad / k, 0))
+                    Dim y As Single = r.Top + (r.Height - ls.Count * lineHeight) * Math.Min(f.Align \ 3, 2) / 2
+                    For Each l As String In ls
+                        g.DrawString(l, fnt, Brushes.Black, New RectangleF(r.X, y, r.Width, lineHeight), sf)
+                        y += lineHeight
+                    Next
                 End Using
             Next
         End Sub

@@ -554,4 +554,24 @@ Public Class ReceiptListTests
             Assert.Contains("33,000", texts)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub PrintSummaryByDay_HasOneRowPerDayWithItsTotal_AndTheTotalInWords()
+        Dim d As New ReceiptData
+        Dim truoc As Integer = d.Pay(2, 1, ReceiptData.Amt(d.LePhi, 100000))
+        d.Pay(2, 1, ReceiptData.Amt(d.LePhi, 200000))
+        d.Pay(2, 1, ReceiptData.Amt(d.LePhi, 300000))
+        ' The first receipt is of the month before's last day: its row comes before today's.
+        Dim ngay As Date = New Date(Date.Today.Year, Date.Today.Month, 1).AddDays(-1)
+        DBHelper.ExecuteNonQuery("UPDATE svBienLaiThu SET Ngay_thu=@n WHERE ID_bien_lai=@id", DBHelper.P("@n", ngay), DBHelper.P("@id", truoc))
+        Using frm = OpenList(d), box As New MsgBoxCloser()
+            frm.dtpTu_ngay.Value = ngay
+            frm.cmdList.PerformClick()
+            Dim lines As New List(Of String)
+            box.OnDialog = Sub(f) lines.AddRange(CType(f, frmReportView).Pages(0).Text.Split(CChar(vbLf)))
+            frm.cmdPrintTongHopNgay.PerformClick()
+            Assert.Equal({ngay.ToString("dd/MM/yyyy"), "100,000", Date.Today.ToString("dd/MM/yyyy"), "500,000", "Cộng", "600,000", "Bằng chữ: Sáu trăm nghìn đồng"},
+                         lines.Skip(lines.IndexOf(ngay.ToString("dd/MM/yyyy"))).Take(7).ToArray())
+        End Using
+    End Sub
 End Class

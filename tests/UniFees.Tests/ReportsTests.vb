@@ -207,11 +207,17 @@ Public Class ReportsTests
         TaoBaoCaoBienLaiThuDanhSachChiTietKhoanThuTheoLop(c1r, 11880, 2850, 0, 590, "BienLaiThuDanhSachChiTietKhoanThuTheoLop", dv, "TỔNG HỢP THEO LỚP", "", "", dtKhoanThu)
         Dim box As MsgBoxCloser = Nothing
         Dim lines As String() = Preview(Sub(frm) frm.ShowDialog(c1r), box).Split(CChar(vbLf))
-        ' K1 has the 2nd and 3rd rows (500,000), K2 the first (100,000); the footer sums all (600,000).
+        ' K1 has the 2nd and 3rd rows (500,000), K2 the first (100,000); the footer sums all (600,000) on its Cộng row.
         Assert.Equal("500,000", lines(Array.IndexOf(lines, "K1") + 1))
         Assert.Equal("100,000", lines(Array.IndexOf(lines, "K2") + 1))
-        Assert.Contains("600,000", lines)
+        Assert.Equal("600,000", lines(Array.IndexOf(lines, "Cộng") + 1))
         Assert.Contains("Lệ phí thi", lines)
+        ' The footer's cells and frames are one row high, above the date and signatures.
+        Dim items As List(Of C1.C1Report.PageItem) = c1r.Pages(0).Items
+        Dim cong As C1.C1Report.PageItem = items.Single(Function(i) i.Text = "Cộng")
+        Dim footer As List(Of C1.C1Report.Field) = c1r.Sections(C1.C1Report.SectionTypeEnum.Footer).Fields
+        Assert.All(items.Where(Function(i) footer.Contains(i.Field)), Sub(i) Assert.Equal(cong.Bounds.Bottom, i.Bounds.Bottom))
+        Assert.True(cong.Bounds.Bottom <= items.Single(Function(i) i.Field.Name = "Tieu_de_noi_ky").Bounds.Top)
     End Sub
 
     <Fact>

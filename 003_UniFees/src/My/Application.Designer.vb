@@ -12,5 +12,13 @@ Namespace My
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.UniFees.frmMain
         End Sub
+
+        ''' <summary>Thoát at login closes frmMain in its Load; Mono then shows the disposed form: the program ends quietly, as on Windows.</summary>
+        Protected Overrides Sub OnRun()
+            Try
+                MyBase.OnRun()
+            Catch ex As ObjectDisposedException When ex.ObjectName = GetType(Global.UniFees.frmMain).FullName
+            End Try
+        End Sub
     End Class
 End Namespace
