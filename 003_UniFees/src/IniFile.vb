@@ -40,24 +40,29 @@ Public Class IniFile
 
         Dim FileNumber As System.IO.FileStream = New System.IO.FileStream(path_old, IO.FileMode.Open)
 
-        ' Create overwrites any existing file at the new path.
-        Dim FileNumber1 As System.IO.FileStream = New System.IO.FileStream(path_new, IO.FileMode.Create)
+        Dim FileNumber1 As System.IO.FileStream = Nothing
+        Try
 
-        Dim number1 As Integer = 0
+            ' Create overwrites any existing file at the new path.
+            FileNumber1 = New System.IO.FileStream(path_new, IO.FileMode.Create)
 
-        Dim number As Integer = 1048576
+            Dim number1 As Integer = 0
 
-        number1 = FileNumber.Read(data, 0, number)
+            Dim number As Integer = 1048576
 
-        ' Read returns 0 at end of file, which ends the chunked copy.
-        Do While number1 > 0
-            FileNumber1.Write(data, 0, number1)
             number1 = FileNumber.Read(data, 0, number)
-        Loop
 
-        FileNumber.Close()
+            ' Read returns 0 at end of file, which ends the chunked copy.
+            Do While number1 > 0
+                FileNumber1.Write(data, 0, number1)
+                number1 = FileNumber.Read(data, 0, number)
+            Loop
 
-        FileNumber1.Close()
+        Finally
+            FileNumber.Close()
+
+            If FileNumber1 IsNot Nothing Then FileNumber1.Close()
+        End Try
 
         ' The original is deleted only after both streams are closed, so it is no longer held
         ' open.
