@@ -55,11 +55,11 @@
 
     Private Sub frmBienLaiHoaDon_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim rect As Rectangle
-        Dim lgbBrush As System.Drawing.Drawing2D.LinearGradientBrush
         rect = New Rectangle(0, 0, Me.Width, Me.Height)
         ' The 90-degree angle makes the gradient run from top to bottom over the whole form.
-        lgbBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(lgbBrush, 0, 0, Me.Width, Me.Height)
+        Using lgbBrush As New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(lgbBrush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub cmbNam_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbNam.SelectedIndexChanged
