@@ -259,6 +259,7 @@ Public Class frmBienLaiThuHoaDonDienTuList
             End If
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Call Thongbao(ex.Message)
         End Try
     End Sub
@@ -399,6 +400,7 @@ Public Class frmBienLaiThuHoaDonDienTuList
             End If
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Call Thongbao(ex.Message)
         End Try
     End Sub
@@ -495,6 +497,7 @@ Public Class frmBienLaiThuHoaDonDienTuList
         ' An angle of 90 degrees draws the gradient from top to bottom.
         Dim bgBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(bgRect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(bgBrush, 0, 0, Width, Height)
+        bgBrush.Dispose()
     End Sub
 
     Private Sub frmBienLaiThuList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
