@@ -4,6 +4,7 @@ Imports Janus.Windows.GridEX
 Imports C1.Win.C1FlexGrid
 Imports System.Data.SqlClient
 Imports System.Data.OleDb
+Imports System.Globalization
 Imports Newtonsoft.Json
 Imports HttpDownload
 
@@ -121,7 +122,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                 If dtpTuNgayPH.Checked Then
 
                     Dim ngay As Date = dtpTuNgayPH.Value
-                    Ls_RF = Ls_RF + " AND ( '" + ngay.ToString("dd/MM/yyyy") + "' <= invoice_date)"
+                    Ls_RF = Ls_RF + " AND ( #" + ngay.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) + "# <= invoice_date)"
                 End If
 
                 If dtpDenNgayPH.Checked Then
@@ -131,7 +132,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                     ' The upper bound is the day after the chosen end date, so an end date of day
                     ' 5 is written as day 6.
                     Dim dtASub As Date = dtpDenNgayPH.Value.AddDays(1)
-                    Ls_RF = Ls_RF + " AND ( '" + dtASub.ToString("dd/MM/yyyy") + "' >= invoice_date)"
+                    Ls_RF = Ls_RF + " AND ( #" + dtASub.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) + "# >= invoice_date)"
                 End If
                 If cmbLoai_thu.SelectedIndex >= 0 Then
                     If cmbLoai_thu.SelectedIndex = 0 Then
@@ -229,11 +230,10 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                     ' already created stay saved.
                     dr = dt.Rows(0)
 
-                    ' The ID is the student code, receipt ID, current day and current minute
-                    ' joined without padding. For example "SV01", "125", "7" and "3" give
-                    ' "SV0112573", so issuing the same receipt again within the same day and
-                    ' minute gives the same ID.
-                    Dim id_hoa_don_dien_tu As String = dv.Item(i)("Ma_sv").ToString & dv.Item(i)("ID_bien_lai").ToString & Now.Day.ToString & Now.Minute.ToString
+                    ' The ID joins the student code, the receipt ID and the current date and time
+                    ' (yyMMddHHmmss) with "-". For example "SV01", "125" at 10:05:09 on 07/03/2026
+                    ' give "SV01-125-260307100509".
+                    Dim id_hoa_don_dien_tu As String = dv.Item(i)("Ma_sv").ToString & "-" & dv.Item(i)("ID_bien_lai").ToString & "-" & Now.ToString("yyMMddHHmmss")
                     dr("ID_hoa_don_dien_tu") = id_hoa_don_dien_tu
                     dr("templateNo") = templateNo
                     If dv.Item(i)("So_tien").ToString <> "" Then
@@ -297,9 +297,10 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
 
             End If
 
-            Me.Cursor = Cursors.Default
         Catch ex As Exception
             Thongbao(ex.Message)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
