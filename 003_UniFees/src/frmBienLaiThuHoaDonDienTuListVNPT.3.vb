@@ -145,9 +145,10 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                         Dim _drBienLai As DataRow = _dtBienLai.Rows(0)
 
                         'Create Transaction Code
-                        Dim _Uniqid As String = _dv.Item(iRowIndex)("Ma_sv").ToString & _dv.Item(iRowIndex)("ID_bien_lai").ToString & Now.Day.ToString & Now.Minute.ToString
-                        ' The key joins Ma_sv, ID_bien_lai, the day and the minute. For example,
-                        ' "SV01", 25, day 7 and minute 3 give "SV012573". The same value becomes
+                        Dim _Uniqid As String = _dv.Item(iRowIndex)("Ma_sv").ToString & "-" & _dv.Item(iRowIndex)("ID_bien_lai").ToString & "-" & Now.ToString("yyMMddHHmmss")
+                        ' The key joins Ma_sv, ID_bien_lai and the current date and time, separated
+                        ' by "-". For example, "SV01", 25 at 07:03:09 on 2024-05-07 give
+                        ' "SV01-25-240507070309". The same value becomes
                         ' oInv.key, tying the invoice to this row.
                         _drBienLai("ID_hoa_don_dien_tu") = _Uniqid
                         _drBienLai("templateNo") = templateNo
@@ -168,7 +169,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                         'Ngày hóa đơn = Ngày phát hành
                         If dtpNgay_phat_hanh.Checked = True Then
                             ' The issue date replaces Ngay_thu only when the picker is checked.
-                            ' ArisingDate below is always today's date regardless.
+                            ' ArisingDate below uses it too, or today's date otherwise.
                             _drBienLai("Ngay_thu") = dtpNgay_phat_hanh.Value
                         End If
 
@@ -313,7 +314,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                         oInvoice.AmountInWords = ChuyenChu(nSumTotal) + " đồng"
                         ' Extra carries the receipt id along with the invoice.
                         oInvoice.Extra = _dv.Item(iRowIndex)("ID_bien_lai")
-                        oInvoice.ArisingDate = DateTime.Now.ToShortDateString()
+                        oInvoice.ArisingDate = If(dtpNgay_phat_hanh.Checked, dtpNgay_phat_hanh.Value, DateTime.Now).ToShortDateString()
                         oInvoice.PaymentStatus = 1
                         oInv.Invoice = oInvoice
                         oInvData.Invoices.Add(oInv)
@@ -321,6 +322,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                     Else
 
                         Call Thongbao("Số phiếu:  " + _dv.Item(iRowIndex)("So_phieu").ToString + " của sinh viên: " + _dv.Item(iRowIndex)("Ho_ten") + ", Mã SV: " + _dv.Item(iRowIndex)("Ma_sv") + " không có khoản thu nào theo yêu cầu tạo hóa đơn!", MsgBoxStyle.Information)
+                        Cursor = Cursors.Default
                         Exit Sub
                     End If
                 End If

@@ -194,7 +194,7 @@ Public Class EInvoiceTests
         Assert.Equal({"Done", "1/001", "C26TAA", "VNPT"}, {ra("InvoiceStatus"), ra("number_form"), ra("symbol"), ra("TenHeThongVNPT")})
         Assert.NotEqual("", ra("invoiceNo"))
         Assert.NotEqual(ra("invoiceNo"), rb("invoiceNo"))
-        Assert.StartsWith(d.Ma_sv & a, ra("idTransaction").ToString())
+        Assert.StartsWith(d.Ma_sv & "-" & a & "-", ra("idTransaction").ToString())
         Assert.Equal("", d.Stored(c)("idTransaction"))
     End Sub
 
