@@ -46,10 +46,10 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
             Dim dt_chi_tiet As DataTable
             Dim row As DataRow
             If grdViewBienLai.CurrentRow IsNot Nothing AndAlso grdViewBienLai.CurrentRow.Index >= 0 Then
-                ' Key is student code, receipt ID, day of month and minute joined with no
-                ' separator, e.g. "SV01", 25, day 7, minute 5 gives "SV012575". Two adjustments of
-                ' one receipt in the same minute on the same day of month get the same key.
-                Dim Key_ma_ID As String = dv.Item(grdViewBienLai.CurrentRow.Index)("Ma_sv").ToString & dv.Item(grdViewBienLai.CurrentRow.Index)("ID_bien_lai").ToString & Now.Day.ToString & Now.Minute.ToString
+                ' Key is student code, receipt ID and the current date and time (yyMMddHHmmss)
+                ' joined with "-", e.g. "SV01", 25 at 10:05:09 on 07/03/2026 gives
+                ' "SV01-25-260307100509".
+                Dim Key_ma_ID As String = dv.Item(grdViewBienLai.CurrentRow.Index)("Ma_sv").ToString & "-" & dv.Item(grdViewBienLai.CurrentRow.Index)("ID_bien_lai").ToString & "-" & Now.ToString("yyMMddHHmmss")
                 ' Transaction of the already issued invoice; adjustInv uses it to identify the
                 ' invoice being adjusted.
                 Dim vIDTransaction As String = dv(grdViewBienLai.CurrentRow.Index)("idTransaction")
@@ -74,7 +74,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                     row = dt.Rows(0)
 
                     ' Rebuilt after the receipt load, so the key uses the time after loading.
-                    Key_ma_ID = dv.Item(grdViewBienLai.CurrentRow.Index)("Ma_sv").ToString & dv.Item(grdViewBienLai.CurrentRow.Index)("ID_bien_lai").ToString & Now.Day.ToString & Now.Minute.ToString
+                    Key_ma_ID = dv.Item(grdViewBienLai.CurrentRow.Index)("Ma_sv").ToString & "-" & dv.Item(grdViewBienLai.CurrentRow.Index)("ID_bien_lai").ToString & "-" & Now.ToString("yyMMddHHmmss")
                     row("ID_hoa_don_dien_tu") = Key_ma_ID
                     row("templateNo") = templateNo
 
