@@ -46,7 +46,11 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
 
             kieuHD = cboHDDT.SelectedIndex
 
-            issuedDateHD = dvBienLai(grdViewBienLai.CurrentRow.Index).Item("invoice_date")
+            If (grdViewBienLai.CurrentRow IsNot Nothing AndAlso grdViewBienLai.CurrentRow.Index >= 0) Then
+                issuedDateHD = dvBienLai(grdViewBienLai.CurrentRow.Index).Item("invoice_date")
+            Else
+                issuedDateHD = System.DateTime.Now
+            End If
             ' Maps months to quarters 1 to 4. For example, August gives (8 - 1) \ 3 + 1 = 3.
             quyHD = (issuedDateHD.Month - 1) \ 3 + 1
             quyNow = (System.DateTime.Now.Month - 1) \ 3 + 1
@@ -59,11 +63,12 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
 
                     Dim InvNoBase As String = dvBienLai(grdViewBienLai.CurrentRow.Index).Item("Ma_sv").ToString()
                     Dim KeyInvoiceNoBase As String = dvBienLai(grdViewBienLai.CurrentRow.Index).Item("ID_bien_lai").ToString
-                    Dim DayNowInvoice As String = Now.Day().ToString
-                    Dim MinuteNowInvociec As String = Now.Minute().ToString
-                    ' The key joins student code, receipt ID, current day and current minute. For
-                    ' example, "SV01", "15", day 7 and minute 5 give "SV011575".
-                    Dim keyInv As String = (InvNoBase).ToString & (KeyInvoiceNoBase).ToString & DayNowInvoice.ToString & MinuteNowInvociec.ToString
+                    Dim DayNowInvoice As String = Now.ToString("yyMMdd")
+                    Dim MinuteNowInvociec As String = Now.ToString("HHmmss")
+                    ' The key joins student code, receipt ID and the current date and time with
+                    ' "-". For example, "SV01", "15" at 10:05:09 on 07/03/2026 give
+                    ' "SV01-15-260307100509".
+                    Dim keyInv As String = (InvNoBase).ToString & "-" & (KeyInvoiceNoBase).ToString & "-" & DayNowInvoice.ToString & MinuteNowInvociec.ToString
                     Dim idTransaction As String = dvBienLai(grdViewBienLai.CurrentRow.Index).Item("idTransaction")
 
                     Dim customerSV As New ServiceHoaDonVNPT.Customer
@@ -96,11 +101,11 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                         dtRow = dtBienLaiThu.Rows(0)
                         Dim InvNoBase2 As String = dvBienLai(grdViewBienLai.CurrentRow.Index).Item("Ma_sv").ToString()
                         Dim KeyInvoiceNoBase2 As String = dvBienLai(grdViewBienLai.CurrentRow.Index).Item("ID_bien_lai").ToString
-                        Dim DayNowInvoice2 As String = Now.Day().ToString
-                        Dim MinuteNowInvociec2 As String = Now.Minute().ToString
+                        Dim DayNowInvoice2 As String = Now.ToString("yyMMdd")
+                        Dim MinuteNowInvociec2 As String = Now.ToString("HHmmss")
                         ' The key is rebuilt from the same parts at this point. This value is the
                         ' one stored in the row and sent as replaceInv.key.
-                        keyInv = (InvNoBase2).ToString & (KeyInvoiceNoBase2).ToString & DayNowInvoice2.ToString & MinuteNowInvociec2.ToString
+                        keyInv = (InvNoBase2).ToString & "-" & (KeyInvoiceNoBase2).ToString & "-" & DayNowInvoice2.ToString & MinuteNowInvociec2.ToString
 
                         dtRow("ID_hoa_don_dien_tu") = keyInv
                         dtRow("templateNo") = templateNo
