@@ -265,31 +265,31 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
 
         ' Each setting is overwritten only when the stored value is non-empty; otherwise the
         ' current value is kept.
-        If Not String.IsNullOrEmpty(oRow("Ten_dang_nhap_hoa_don")) Then
+        If Not String.IsNullOrEmpty(oRow("Ten_dang_nhap_hoa_don").ToString()) Then
             AccountVNPT = oRow("Ten_dang_nhap_hoa_don")
         End If
-        If Not String.IsNullOrEmpty(oRow("Mat_khau_hoa_don")) Then
+        If Not String.IsNullOrEmpty(oRow("Mat_khau_hoa_don").ToString()) Then
             ACPassVNPT = oRow("Mat_khau_hoa_don")
         End If
-        If Not String.IsNullOrEmpty(oRow("Ten_dang_nhap_service_hoa_don")) Then
+        If Not String.IsNullOrEmpty(oRow("Ten_dang_nhap_service_hoa_don").ToString()) Then
             usernameVNPT = oRow("Ten_dang_nhap_service_hoa_don")
         End If
-        If Not String.IsNullOrEmpty(oRow("Mat_khau_service_hoa_don")) Then
+        If Not String.IsNullOrEmpty(oRow("Mat_khau_service_hoa_don").ToString()) Then
             passVNPT = oRow("Mat_khau_service_hoa_don")
         End If
-        If Not String.IsNullOrEmpty(oRow("PatternVNPT")) Then
+        If Not String.IsNullOrEmpty(oRow("PatternVNPT").ToString()) Then
             patternVNPT = oRow("PatternVNPT")
         End If
-        If Not String.IsNullOrEmpty(oRow("SerialVNPT")) Then
+        If Not String.IsNullOrEmpty(oRow("SerialVNPT").ToString()) Then
             serialVNPT = oRow("SerialVNPT")
         End If
-        If Not String.IsNullOrEmpty(oRow("LinkPublishService")) Then
+        If Not String.IsNullOrEmpty(oRow("LinkPublishService").ToString()) Then
             UrlPublishService = oRow("LinkPublishService")
         End If
-        If Not String.IsNullOrEmpty(oRow("LinkPortalService")) Then
+        If Not String.IsNullOrEmpty(oRow("LinkPortalService").ToString()) Then
             UrlPortalService = oRow("LinkPortalService")
         End If
-        If Not String.IsNullOrEmpty(oRow("LinkBusinessService")) Then
+        If Not String.IsNullOrEmpty(oRow("LinkBusinessService").ToString()) Then
             UrlBusinessService = oRow("LinkBusinessService")
         End If
 
@@ -304,6 +304,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
         ' at the bottom.
         Dim brush As Drawing.Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Width, Height)
+        brush.Dispose()
     End Sub
 
     Private Sub frmBienLaiThuList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -398,10 +399,11 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
     Private Sub cmdList_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdList.Click
         Try
             Cursor = Cursors.WaitCursor
-            ' Any exception skips the cursor reset below, leaving the wait cursor showing.
+            ' Any exception skips the cursor reset below; the Catch resets it instead.
             Load_BienLai()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
