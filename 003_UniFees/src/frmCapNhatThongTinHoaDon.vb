@@ -92,8 +92,13 @@ Public Class frmCapNhatThongTinHoaDon
     Else
       clsBL = New GarviLin.BLL.Business.BienLaiThuHoaDonDienTu_BLL()
       Dim res As Integer = clsBL.Update_HoaDonDienTu(gobjUser.UserID, UserName_Hoadon, MatKhau_Hoadon, UserName_Service_Hoadon, MatKhau_Service_Hoadon, LinkPublishService, LinkPortalService, PatternVNPT, SerialVNPT, LinkBusinessService)
-      Call Thongbao("Thông tin đã được cập nhật!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, _
-    "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
+      If res > 0 Then
+        Call Thongbao("Thông tin đã được cập nhật!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, _
+      "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
+      Else
+        Call Thongbao("Cập nhật thông tin không thành công!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, _
+      "Thông báo", System.Drawing.ContentAlignment.MiddleCenter)
+      End If
     End If
   End Sub
  
