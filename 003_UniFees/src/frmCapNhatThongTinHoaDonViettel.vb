@@ -49,6 +49,7 @@ Public Class frmCapNhatThongTinHoaDonViettel
         ' gBgColor1 to gBgColor2.
         Dim oImageBrush As Brush = New LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(oImageBrush, 0, 0, Me.Width, Me.Height)
+        oImageBrush.Dispose()
     End Sub
 
     Private Sub frmCapNhatThongTinHoaDonViettel_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
@@ -147,6 +148,7 @@ Public Class frmCapNhatThongTinHoaDonViettel
             Dim dt = objectBO.Load_HoaDonDienTuViettelCauHinh_List()
             Dim errCode As String = ""
             Dim description As String = ""
+            Dim bCalled As Boolean = False
             If dt.Rows.Count > 0 Then
                 ' Same rule as the login test: a blank saved Supplier keeps the supplier used
                 ' last.
@@ -158,20 +160,22 @@ Public Class frmCapNhatThongTinHoaDonViettel
                         Dim serviceCallObject = New ServiceHoadonViettel.InvoiceCreate
                         Dim result = New ServiceHoadonViettel.InvoiceResult
                         result = serviceCallObject.TestCreateInvoice(dt.Rows(0))
+                        bCalled = True
                         errCode = result.errorCode
                         description = result.description
                     Case "BKAV".ToUpper()
                         Dim serviceCallObject = New ServiceHoaDonBKAV.InvoiceCreate
                         Dim result = New ServiceHoaDonBKAV.InvoiceResult
                         result = serviceCallObject.TestCreateInvoice(dt.Rows(0))
+                        bCalled = True
                         errCode = result.errorCode
                         description = result.description
                     Case "VNPT".ToUpper()
                 End Select
 
-                ' Success is judged only by an empty errorCode. Otherwise the provider's
-                ' description is shown.
-                If (errCode = "") Then
+                ' Success is judged by a completed provider call with an empty errorCode. Otherwise
+                ' the provider's description is shown.
+                If (bCalled AndAlso errCode = "") Then
                     Thongbao("Đã kiểm thử tạo hóa đơn của đối tác " & Doi_tac_tich_hop & " thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Else
                     Thongbao("Tạo hóa đơn điện tử của đối tác " & Doi_tac_tich_hop & " không thành công, bạn kiểm tra lại thông tin Link API, Tên tài khoản, mật khẩu. Lỗi tạo hóa đơn như sau: " & description, MsgBoxStyle.Critical, "Thông báo", ContentAlignment.MiddleCenter)
