@@ -31,6 +31,7 @@ Public Class frmDMKhoanThuNhapHoc
             Dim dtKhoanThu As DataView = objKhoanThuNhapHoc_BLL.Load_KhoanThu_NhapHoc_List(cmbNam_hoc.Text, CInt(cmbID_he.SelectedValue)).DefaultView
             grdKhoanThuNhapHoc.DataSource = dtKhoanThu
         Catch ex As Exception
+            grdKhoanThuNhapHoc.DataSource = Nothing
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -59,6 +60,7 @@ Public Class frmDMKhoanThuNhapHoc
         ' An angle of 90 draws the gradient from top to bottom across the whole form.
         aBrush = New System.Drawing.Drawing2D.LinearGradientBrush(aRectangle, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(aBrush, 0, 0, Width, Height)
+        aBrush.Dispose()
     End Sub
 
     Private Sub frmDMKhoanThuNhapHoc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -146,6 +148,7 @@ Public Class frmDMKhoanThuNhapHoc
                 Thongbao("Bạn phải chọn năm học, hệ đào tạo !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
