@@ -38,8 +38,9 @@ Public Class frmDMLoaiThuChi
 #Region "Paint"
     Private Sub frmLapDanhSachThuKhac_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim rect As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        Using br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 #End Region
 
@@ -286,6 +287,8 @@ Public Class frmDMLoaiThuChi
             End If
             ' The grid row index addresses dv directly because the grid is bound to this view.
             mIdx = Me.grdViewLoaiThuChi.CurrentRow.Index
+            'Get We Save To update
+            mID_thu_chi = dv(mIdx).Item("ID_thu_chi")
 
             txtTen_thu_chi.Text = dv(mIdx).Item("Ten_thu_chi")
             txtSo_tien.Text = dv(mIdx).Item("So_tien")
@@ -317,8 +320,6 @@ Public Class frmDMLoaiThuChi
             If dv(mIdx).Item("Kinh_phi_DT") Then
                 chkKinh_phi_dao_tao.Checked = True
             End If
-            'Get We Save To update
-            mID_thu_chi = dv(mIdx).Item("ID_thu_chi")
 
         Catch ex As Exception
         End Try
