@@ -25,6 +25,7 @@
         Dim theRectangle As New Rectangle(0, 0, Me.Width, Me.Height)
         myBrush = New Drawing2D.LinearGradientBrush(theRectangle, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        myBrush.Dispose()
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
