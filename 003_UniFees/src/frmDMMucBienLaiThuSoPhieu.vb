@@ -34,8 +34,9 @@ Public Class frmDMMucBienLaiThuSoPhieu
     End Sub
     Private Sub frmDMMucHocPhiTinChi_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim rect As New Rectangle(0, 0, Width, Height)
-        Dim bgBrush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
-        e.Graphics.FillRectangle(bgBrush, 0, 0, Me.Width, Me.Height)
+        Using bgBrush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(bgBrush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
     Private Sub frmDMMucHocPhiTinChi_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If (e.KeyCode = Keys.Delete) Then : HandleCombo_Delkey(CType(Me, Form))
