@@ -117,6 +117,7 @@ Public Class frmDMMucHocPhiTinChi
         ' gBgColor2 at the bottom.
         Dim brush As Brush = New Drawing2D.LinearGradientBrush(rectBg, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
 
     ''' <summary>
@@ -232,6 +233,7 @@ Public Class frmDMMucHocPhiTinChi
                 Thongbao("Bạn phải chọn học kỳ, năm học, đợt, hệ đào tạo !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
