@@ -90,6 +90,7 @@ Public Class frmDanhSachDoiTuongNopHocPhi
         ' the bottom.
         Dim brush As System.Drawing.Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)
+        brush.Dispose()
     End Sub
     Private Sub frmDanhSachDoiTuongNopHocPhi_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' KeyPreview is set in the designer, so the form sees Delete before the focused control
