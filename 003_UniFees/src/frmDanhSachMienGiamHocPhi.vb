@@ -41,6 +41,7 @@ Public Class frmDanhSachMienGiamHocPhi
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
         Dim meBrush As Brush = New LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(meBrush, 0, 0, Me.Width, Me.Height)
+        meBrush.Dispose()
     End Sub
     Private Sub frmDanhSachMienGiamHocPhi_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' KeyPreview is on, so the form sees Delete before the focused control does.
@@ -265,6 +266,7 @@ Public Class frmDanhSachMienGiamHocPhi
                 Thongbao("Bạn phải chọn học kỳ, năm học, khoản thu được miễn giảm !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -292,6 +294,7 @@ Public Class frmDanhSachMienGiamHocPhi
             Me.Cursor = Cursors.Default
             Thongbao("Đã xóa danh sách miễn giảm thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -317,7 +320,7 @@ Public Class frmDanhSachMienGiamHocPhi
                     snamhocNext = CInt(Mid(namhoc, 1, 4)) + 1 & "-" & CInt(Mid(namhoc, 1, 4)) + 2
                     ' Semester 3 keeps the source year. This question is asked before the main
                     ' confirmation.
-                    If Thongbao("Bạn có sao chép sang học kỳ 3 không?", MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
+                    If hocky <> 3 AndAlso Thongbao("Bạn có sao chép sang học kỳ 3 không?", MsgBoxStyle.YesNo, "Thông báo", ContentAlignment.MiddleCenter) = MsgBoxResult.Yes Then
                         lhockyNext2 = 3
                         snamhocNext2 = namhoc
                     End If
@@ -384,6 +387,7 @@ Public Class frmDanhSachMienGiamHocPhi
     Private Sub cmdImportExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImportExcel.Click
         Dim frm As New frmNhapMienGiamExcel
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
     Private Sub cmdExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExcel.Click
         Try
