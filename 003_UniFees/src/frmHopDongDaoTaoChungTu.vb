@@ -44,8 +44,9 @@ Public Class frmHopDongDaoTaoChungTu
         End If
     End Sub
     Private Sub frmHopDongDaoTaoChungTu_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Dim objBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(objBrush, 0, 0, Me.Width, Me.Height)
+        Using objBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(objBrush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
     Private Function getValueFromUI() As HopDongDaoTaoThanhToan
         Dim obj As HopDongDaoTaoThanhToan = New HopDongDaoTaoThanhToan
@@ -64,6 +65,7 @@ Public Class frmHopDongDaoTaoChungTu
             obj.Ghi_chu = txtGhi_chu.Text.Trim()
         Catch ex As Exception
             Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
+            Return Nothing
         End Try
         Return obj
     End Function
@@ -106,6 +108,7 @@ Public Class frmHopDongDaoTaoChungTu
             Dim obj As HopDongDaoTaoThanhToan = New HopDongDaoTaoThanhToan
             Dim objBLL As HopDongDaoTaoThanhToan_BLL = New HopDongDaoTaoThanhToan_BLL
             obj = getValueFromUI()
+            If obj Is Nothing Then Exit Sub
             obj.CreateDate = Now
             obj.ModifyDate = Now
             obj.ID_hd = mID_hd
@@ -131,40 +134,41 @@ Public Class frmHopDongDaoTaoChungTu
                 Call Thongbao("Bạn phải lưu chứng từ trước khi in !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Exit Sub
             End If
-            Dim myForm As New frmReportView
-            Dim objBLL As New HopDongDaoTaoThanhToan_BLL
-            Dim tb As DataTable = objBLL.Load_HopDongDaoTaoThanhToanChungTu_List(mID_CT)
-            'Ma số thuế
-            Dim obj_ThamSo As New ThamSoHeThong_BLL
+            Using myForm As New frmReportView
+                Dim objBLL As New HopDongDaoTaoThanhToan_BLL
+                Dim tb As DataTable = objBLL.Load_HopDongDaoTaoThanhToanChungTu_List(mID_CT)
+                'Ma số thuế
+                Dim obj_ThamSo As New ThamSoHeThong_BLL
 
-            Dim ma_so_thue As String = obj_ThamSo.Doc_tham_so("Ma_so_thue")
-            Dim Mau_so As String = obj_ThamSo.Doc_tham_so("Mau_so")
-            Dim So_phieu_header As String = obj_ThamSo.Doc_tham_so("So_phieu_header")
+                Dim ma_so_thue As String = obj_ThamSo.Doc_tham_so("Ma_so_thue")
+                Dim Mau_so As String = obj_ThamSo.Doc_tham_so("Mau_so")
+                Dim So_phieu_header As String = obj_ThamSo.Doc_tham_so("So_phieu_header")
 
-            ' Thông tin phiếu thu/chi
-            Dim IsThuChi As Boolean = False
+                ' Thông tin phiếu thu/chi
+                Dim IsThuChi As Boolean = False
 
-            tb.Columns.Add("Ma_so_thue")
-            tb.Columns.Add("Mau_so")
-            tb.Columns.Add("So_phieu_header")
-            tb.Columns.Add("So_tien_chu")
-            tb.Columns.Add("Nguoi_thu")
+                tb.Columns.Add("Ma_so_thue")
+                tb.Columns.Add("Mau_so")
+                tb.Columns.Add("So_phieu_header")
+                tb.Columns.Add("So_tien_chu")
+                tb.Columns.Add("Nguoi_thu")
 
-            ' Only the first row gets the tax code, headers, amount in words and collector. With
-            ' no rows IsThuChi stays False and the payment voucher report is used.
-            If tb.Rows.Count > 0 Then
-                tb.Rows(0).Item("Ma_so_thue") = ma_so_thue
-                tb.Rows(0).Item("Mau_so") = Mau_so
-                tb.Rows(0).Item("So_phieu_header") = So_phieu_header
-                tb.Rows(0).Item("So_tien_chu") = ChuyenChu(CStr(tb.Rows(0).Item("So_tien")))
-                tb.Rows(0).Item("Nguoi_thu") = gobjUser.FullName
-                IsThuChi = CBool(tb.Rows(0).Item("Thu"))
-            End If
-            If IsThuChi Then
-                myForm.ShowDialog("PhieuThuHopDongDaoTao", tb, "", "", "", "", False)
-            Else
-                myForm.ShowDialog("PhieuChiHopDongDaoTao", tb, "", "", "", "", False)
-            End If
+                ' Only the first row gets the tax code, headers, amount in words and collector. With
+                ' no rows IsThuChi stays False and the payment voucher report is used.
+                If tb.Rows.Count > 0 Then
+                    tb.Rows(0).Item("Ma_so_thue") = ma_so_thue
+                    tb.Rows(0).Item("Mau_so") = Mau_so
+                    tb.Rows(0).Item("So_phieu_header") = So_phieu_header
+                    tb.Rows(0).Item("So_tien_chu") = ChuyenChu(CStr(tb.Rows(0).Item("So_tien")))
+                    tb.Rows(0).Item("Nguoi_thu") = gobjUser.FullName
+                    IsThuChi = CBool(tb.Rows(0).Item("Thu"))
+                End If
+                If IsThuChi Then
+                    myForm.ShowDialog("PhieuThuHopDongDaoTao", tb, "", "", "", "", False)
+                Else
+                    myForm.ShowDialog("PhieuChiHopDongDaoTao", tb, "", "", "", "", False)
+                End If
+            End Using
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default

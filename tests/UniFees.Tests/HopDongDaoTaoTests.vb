@@ -140,6 +140,17 @@ Public Class HopDongDaoTaoTests
             Assert.Equal(200000, CInt(hd("Chi_phi_tin_chi")))
             Assert.Equal(#12/1/2030#, hd("Han_thanh_toan_dot2"))
 
+            ' An amount beyond what a voucher holds is refused, not saved as 0.
+            Chon_hop_dong(frm, soHD)
+            Chay(Sub() frm.btnAddChungTu.PerformClick(),
+                 Sub(f)
+                     Dim c As frmHopDongDaoTaoChungTu = CType(f, frmHopDongDaoTaoChungTu)
+                     c.txtSo_chung_tu.Text = "PT3000000000"
+                     c.txtSo_tien.Text = "3000000000"
+                     c.cmdSave.PerformClick()
+                 End Sub, box)
+            Assert.DoesNotContain("Đã cập nhật thành công !", box.Texts)
+
             ' Two receipts: paid 1,500,000, remaining 2,000,000.
             For Each tien As String In {"1000000", "500000"}
                 Chon_hop_dong(frm, soHD)
