@@ -586,7 +586,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle6.Format = "dd/MM/yyyy"
         Me.Ngay_ket_thuc_hop_dong.DefaultCellStyle = DataGridViewCellStyle6
-        Me.Ngay_ket_thuc_hop_dong.Frozen = True
+        Me.Ngay_ket_thuc_hop_dong.Frozen = False
         Me.Ngay_ket_thuc_hop_dong.HeaderText = "Ngày kết thúc HĐ"
         Me.Ngay_ket_thuc_hop_dong.Name = "Ngay_ket_thuc_hop_dong"
         Me.Ngay_ket_thuc_hop_dong.ReadOnly = True
@@ -594,7 +594,7 @@ Partial Class frmHopDongDaoTaoList
         'Noi_dung_hop_dong
         '
         Me.Noi_dung_hop_dong.DataPropertyName = "Noi_dung_hop_dong"
-        Me.Noi_dung_hop_dong.Frozen = True
+        Me.Noi_dung_hop_dong.Frozen = False
         Me.Noi_dung_hop_dong.HeaderText = "Nội dung HĐ"
         Me.Noi_dung_hop_dong.Name = "Noi_dung_hop_dong"
         Me.Noi_dung_hop_dong.ReadOnly = True
@@ -602,7 +602,7 @@ Partial Class frmHopDongDaoTaoList
         'Ma_lop
         '
         Me.Ma_lop.DataPropertyName = "Ma_lop"
-        Me.Ma_lop.Frozen = True
+        Me.Ma_lop.Frozen = False
         Me.Ma_lop.HeaderText = "Mã lớp"
         Me.Ma_lop.MinimumWidth = 50
         Me.Ma_lop.Name = "Ma_lop"
@@ -611,7 +611,7 @@ Partial Class frmHopDongDaoTaoList
         'Ten_lop
         '
         Me.Ten_lop.DataPropertyName = "Ten_lop"
-        Me.Ten_lop.Frozen = True
+        Me.Ten_lop.Frozen = False
         Me.Ten_lop.HeaderText = "Tên lớp"
         Me.Ten_lop.MinimumWidth = 120
         Me.Ten_lop.Name = "Ten_lop"
@@ -623,7 +623,7 @@ Partial Class frmHopDongDaoTaoList
         Me.Khoa.DataPropertyName = "Khoa"
         DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         Me.Khoa.DefaultCellStyle = DataGridViewCellStyle7
-        Me.Khoa.Frozen = True
+        Me.Khoa.Frozen = False
         Me.Khoa.HeaderText = "Khóa"
         Me.Khoa.MinimumWidth = 80
         Me.Khoa.Name = "Khoa"
@@ -636,7 +636,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle8.Format = "d"
         DataGridViewCellStyle8.NullValue = Nothing
         Me.Ngay_khai_giang.DefaultCellStyle = DataGridViewCellStyle8
-        Me.Ngay_khai_giang.Frozen = True
+        Me.Ngay_khai_giang.Frozen = False
         Me.Ngay_khai_giang.HeaderText = "Ngày khai giảng"
         Me.Ngay_khai_giang.MinimumWidth = 80
         Me.Ngay_khai_giang.Name = "Ngay_khai_giang"
@@ -645,7 +645,7 @@ Partial Class frmHopDongDaoTaoList
         'Dia_chi
         '
         Me.Dia_chi.DataPropertyName = "Dia_chi"
-        Me.Dia_chi.Frozen = True
+        Me.Dia_chi.Frozen = False
         Me.Dia_chi.HeaderText = "Địa chỉ"
         Me.Dia_chi.MinimumWidth = 150
         Me.Dia_chi.Name = "Dia_chi"
@@ -654,7 +654,7 @@ Partial Class frmHopDongDaoTaoList
         'Dien_thoai_lien_lac
         '
         Me.Dien_thoai_lien_lac.DataPropertyName = "Dien_thoai_lien_lac"
-        Me.Dien_thoai_lien_lac.Frozen = True
+        Me.Dien_thoai_lien_lac.Frozen = False
         Me.Dien_thoai_lien_lac.HeaderText = "Điện thoại liên lạc"
         Me.Dien_thoai_lien_lac.MinimumWidth = 100
         Me.Dien_thoai_lien_lac.Name = "Dien_thoai_lien_lac"
@@ -665,7 +665,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle9.Format = "N0"
         Me.So_hoc_vien.DefaultCellStyle = DataGridViewCellStyle9
-        Me.So_hoc_vien.Frozen = True
+        Me.So_hoc_vien.Frozen = False
         Me.So_hoc_vien.HeaderText = "Số học viên"
         Me.So_hoc_vien.MinimumWidth = 50
         Me.So_hoc_vien.Name = "So_hoc_vien"
@@ -677,7 +677,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle10.Format = "N0"
         Me.Muc_hoc_phi.DefaultCellStyle = DataGridViewCellStyle10
-        Me.Muc_hoc_phi.Frozen = True
+        Me.Muc_hoc_phi.Frozen = False
         Me.Muc_hoc_phi.HeaderText = "Mức học phí"
         Me.Muc_hoc_phi.MinimumWidth = 80
         Me.Muc_hoc_phi.Name = "Muc_hoc_phi"
@@ -690,7 +690,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle11.Format = "N0"
         DataGridViewCellStyle11.NullValue = Nothing
         Me.Thanh_tien.DefaultCellStyle = DataGridViewCellStyle11
-        Me.Thanh_tien.Frozen = True
+        Me.Thanh_tien.Frozen = False
         Me.Thanh_tien.HeaderText = "Thành tiền"
         Me.Thanh_tien.MinimumWidth = 80
         Me.Thanh_tien.Name = "Thanh_tien"
@@ -699,7 +699,7 @@ Partial Class frmHopDongDaoTaoList
         'So_tin_chi
         '
         Me.So_tin_chi.DataPropertyName = "So_tin_chi"
-        Me.So_tin_chi.Frozen = True
+        Me.So_tin_chi.Frozen = False
         Me.So_tin_chi.HeaderText = "Số tín chỉ"
         Me.So_tin_chi.MinimumWidth = 50
         Me.So_tin_chi.Name = "So_tin_chi"
@@ -708,7 +708,7 @@ Partial Class frmHopDongDaoTaoList
         'Chi_phi_tin_chi
         '
         Me.Chi_phi_tin_chi.DataPropertyName = "Chi_phi_tin_chi"
-        Me.Chi_phi_tin_chi.Frozen = True
+        Me.Chi_phi_tin_chi.Frozen = False
         Me.Chi_phi_tin_chi.HeaderText = "Chi phí/ tín chỉ"
         Me.Chi_phi_tin_chi.MinimumWidth = 50
         Me.Chi_phi_tin_chi.Name = "Chi_phi_tin_chi"
@@ -720,7 +720,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle12.Format = "N0"
         Me.So_tien_bo_sung1.DefaultCellStyle = DataGridViewCellStyle12
-        Me.So_tien_bo_sung1.Frozen = True
+        Me.So_tien_bo_sung1.Frozen = False
         Me.So_tien_bo_sung1.HeaderText = "Phụ lục bổ sung"
         Me.So_tien_bo_sung1.MinimumWidth = 80
         Me.So_tien_bo_sung1.Name = "So_tien_bo_sung1"
@@ -732,7 +732,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle13.Format = "N0"
         Me.So_tien_bo_sung2.DefaultCellStyle = DataGridViewCellStyle13
-        Me.So_tien_bo_sung2.Frozen = True
+        Me.So_tien_bo_sung2.Frozen = False
         Me.So_tien_bo_sung2.HeaderText = "Chi phí khác"
         Me.So_tien_bo_sung2.MinimumWidth = 80
         Me.So_tien_bo_sung2.Name = "So_tien_bo_sung2"
@@ -744,7 +744,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle14.Format = "N0"
         Me.Tong_thu.DefaultCellStyle = DataGridViewCellStyle14
-        Me.Tong_thu.Frozen = True
+        Me.Tong_thu.Frozen = False
         Me.Tong_thu.HeaderText = "Tổng giá trị"
         Me.Tong_thu.MinimumWidth = 80
         Me.Tong_thu.Name = "Tong_thu"
@@ -756,7 +756,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle19.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle19.Format = "N0"
         Me.Da_thanh_toan.DefaultCellStyle = DataGridViewCellStyle19
-        Me.Da_thanh_toan.Frozen = True
+        Me.Da_thanh_toan.Frozen = False
         Me.Da_thanh_toan.HeaderText = "Đã thanh toán"
         Me.Da_thanh_toan.MinimumWidth = 80
         Me.Da_thanh_toan.Name = "Da_thanh_toan"
@@ -768,7 +768,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle20.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle20.Format = "N0"
         Me.So_tien_con_lai.DefaultCellStyle = DataGridViewCellStyle20
-        Me.So_tien_con_lai.Frozen = True
+        Me.So_tien_con_lai.Frozen = False
         Me.So_tien_con_lai.HeaderText = "Số tiền còn lại"
         Me.So_tien_con_lai.MinimumWidth = 80
         Me.So_tien_con_lai.Name = "So_tien_con_lai"
@@ -777,7 +777,7 @@ Partial Class frmHopDongDaoTaoList
         'Thanh_toan_dot1
         '
         Me.Thanh_toan_dot1.DataPropertyName = "Thanh_toan_dot1"
-        Me.Thanh_toan_dot1.Frozen = True
+        Me.Thanh_toan_dot1.Frozen = False
         Me.Thanh_toan_dot1.HeaderText = "Thanh toán đợt 1"
         Me.Thanh_toan_dot1.Name = "Thanh_toan_dot1"
         '
@@ -787,7 +787,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle21.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle21.Format = "dd/MM/yyyy"
         Me.Han_thanh_toan_dot1.DefaultCellStyle = DataGridViewCellStyle21
-        Me.Han_thanh_toan_dot1.Frozen = True
+        Me.Han_thanh_toan_dot1.Frozen = False
         Me.Han_thanh_toan_dot1.HeaderText = "Hạn thanh toán đợt1"
         Me.Han_thanh_toan_dot1.MinimumWidth = 80
         Me.Han_thanh_toan_dot1.Name = "Han_thanh_toan_dot1"
@@ -797,7 +797,7 @@ Partial Class frmHopDongDaoTaoList
         'Thanh_toan_dot2
         '
         Me.Thanh_toan_dot2.DataPropertyName = "Thanh_toan_dot2"
-        Me.Thanh_toan_dot2.Frozen = True
+        Me.Thanh_toan_dot2.Frozen = False
         Me.Thanh_toan_dot2.HeaderText = "Thanh toán đợt 2"
         Me.Thanh_toan_dot2.Name = "Thanh_toan_dot2"
         '
@@ -807,7 +807,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle22.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle22.Format = "dd/MM/yyyy"
         Me.Han_thanh_toan_dot2.DefaultCellStyle = DataGridViewCellStyle22
-        Me.Han_thanh_toan_dot2.Frozen = True
+        Me.Han_thanh_toan_dot2.Frozen = False
         Me.Han_thanh_toan_dot2.HeaderText = "Hạn thanh toán đợt 2"
         Me.Han_thanh_toan_dot2.MinimumWidth = 80
         Me.Han_thanh_toan_dot2.Name = "Han_thanh_toan_dot2"
@@ -817,7 +817,7 @@ Partial Class frmHopDongDaoTaoList
         'Thanh_toan_dot3
         '
         Me.Thanh_toan_dot3.DataPropertyName = "Thanh_toan_dot3"
-        Me.Thanh_toan_dot3.Frozen = True
+        Me.Thanh_toan_dot3.Frozen = False
         Me.Thanh_toan_dot3.HeaderText = "Thanh toán đợt 3"
         Me.Thanh_toan_dot3.Name = "Thanh_toan_dot3"
         '
@@ -827,7 +827,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle23.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle23.Format = "dd/MM/yyyy"
         Me.Han_thanh_toan_dot3.DefaultCellStyle = DataGridViewCellStyle23
-        Me.Han_thanh_toan_dot3.Frozen = True
+        Me.Han_thanh_toan_dot3.Frozen = False
         Me.Han_thanh_toan_dot3.HeaderText = "Hạn thanh toán đợt 3"
         Me.Han_thanh_toan_dot3.MinimumWidth = 80
         Me.Han_thanh_toan_dot3.Name = "Han_thanh_toan_dot3"
@@ -837,7 +837,7 @@ Partial Class frmHopDongDaoTaoList
         'Thanh_toan_dot4
         '
         Me.Thanh_toan_dot4.DataPropertyName = "Thanh_toan_dot4"
-        Me.Thanh_toan_dot4.Frozen = True
+        Me.Thanh_toan_dot4.Frozen = False
         Me.Thanh_toan_dot4.HeaderText = "Thanh toán đợt 4"
         Me.Thanh_toan_dot4.Name = "Thanh_toan_dot4"
         '
@@ -847,7 +847,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle24.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle24.Format = "dd/MM/yyyy"
         Me.Han_thanh_toan_dot4.DefaultCellStyle = DataGridViewCellStyle24
-        Me.Han_thanh_toan_dot4.Frozen = True
+        Me.Han_thanh_toan_dot4.Frozen = False
         Me.Han_thanh_toan_dot4.HeaderText = "Hạn thanh toán đợt 4"
         Me.Han_thanh_toan_dot4.MinimumWidth = 80
         Me.Han_thanh_toan_dot4.Name = "Han_thanh_toan_dot4"
@@ -860,7 +860,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle25.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle25.Format = "N0"
         Me.So_tien_tra_benA.DefaultCellStyle = DataGridViewCellStyle25
-        Me.So_tien_tra_benA.Frozen = True
+        Me.So_tien_tra_benA.Frozen = False
         Me.So_tien_tra_benA.HeaderText = "Số tiền trả bên A"
         Me.So_tien_tra_benA.Name = "So_tien_tra_benA"
         '
@@ -870,7 +870,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle26.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle26.Format = "N0"
         Me.So_tien_da_tra_benA.DefaultCellStyle = DataGridViewCellStyle26
-        Me.So_tien_da_tra_benA.Frozen = True
+        Me.So_tien_da_tra_benA.Frozen = False
         Me.So_tien_da_tra_benA.HeaderText = "Số tiền đã TT bên A"
         Me.So_tien_da_tra_benA.Name = "So_tien_da_tra_benA"
         '
@@ -880,7 +880,7 @@ Partial Class frmHopDongDaoTaoList
         DataGridViewCellStyle27.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle27.Format = "N0"
         Me.So_tien_con_lai_benA.DefaultCellStyle = DataGridViewCellStyle27
-        Me.So_tien_con_lai_benA.Frozen = True
+        Me.So_tien_con_lai_benA.Frozen = False
         Me.So_tien_con_lai_benA.HeaderText = "Số tiền còn lại bên A"
         Me.So_tien_con_lai_benA.Name = "So_tien_con_lai_benA"
         '
@@ -888,7 +888,7 @@ Partial Class frmHopDongDaoTaoList
         '
         Me.Thanh_ly_hop_dong.DataPropertyName = "Thanh_ly_hop_dong"
         Me.Thanh_ly_hop_dong.FalseValue = "0"
-        Me.Thanh_ly_hop_dong.Frozen = True
+        Me.Thanh_ly_hop_dong.Frozen = False
         Me.Thanh_ly_hop_dong.HeaderText = "Thanh_ly_hop_dong"
         Me.Thanh_ly_hop_dong.Name = "Thanh_ly_hop_dong"
         Me.Thanh_ly_hop_dong.ReadOnly = True
