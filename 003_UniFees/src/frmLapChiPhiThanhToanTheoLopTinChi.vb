@@ -74,6 +74,7 @@ Public Class frmLapChiPhiThanhToanTheoLopTinChi
         Dim rec As New Rectangle(0, 0, Me.Width, Me.Height)
         br = New Drawing2D.LinearGradientBrush(rec, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 
 #End Region
@@ -203,6 +204,7 @@ Public Class frmLapChiPhiThanhToanTheoLopTinChi
                 frm = New frmReportView()
                 ' The view passed here carries the current RowFilter.
                 frm.ShowDialog("DanhSachSoTienMoLopTinChi", dv, strTitle, strTieuDe, strHocKy, "", False)
+                frm.Dispose()
             Else
                 mdlMsg.Thongbao("Bạn phải tổng hợp danh sách trước khi in dữ liệu !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
