@@ -171,9 +171,10 @@ Public Class frmLapDanhSachKhoanThuTinChi
     ''' </summary>
     Private Sub frmLapDanhSachKhoanThuTinChi_Paint(sender As Object, e As PaintEventArgs) Handles MyBase.Paint
         Dim rectangule1 As New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rectangule1, gBgColor1, gBgColor2, 90.0F)
+        Using br As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rectangule1, gBgColor1, gBgColor2, 90.0F)
 
-        e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+            e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
     ''' <summary>
     ''' KeyPreview is set in the designer, so Delete pressed in any child control reaches this
