@@ -37,8 +37,9 @@ Public Class frmLapDanhSachKhoanThuTinChiMonDangKy
     Private Sub frmLapDanhSachKhoanThuTinChiMonDangKy_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim rBox As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
         ' An angle of 90 runs the gradient from top to bottom.
-        Dim bgFill As Brush = New LinearGradientBrush(rBox, gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(bgFill, 0, 0, Me.Width, Me.Height)
+        Using bgFill As Brush = New LinearGradientBrush(rBox, gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(bgFill, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
 
