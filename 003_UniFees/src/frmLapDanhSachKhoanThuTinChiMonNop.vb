@@ -44,8 +44,9 @@ Public Class frmLapDanhSachKhoanThuTinChiMonNop
 
     Private Sub frmLapDanhSachKhoanThuTinChiMonDangKy_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim bBrush As Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
-        e.Graphics.FillRectangle(bBrush, 0, 0, Me.Width, Me.Height)
+        Using bBrush As Brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
+            e.Graphics.FillRectangle(bBrush, 0, 0, Me.Width, Me.Height)
+        End Using
     End Sub
 
     Private Sub cmdExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExcel.Click
