@@ -26,9 +26,10 @@ Public Class frmLapDanhSachNoHocPhiNienChe
         'Tạo Background cho nguyên form
 
         Dim screenRect As New Rectangle(0, 0, Me.Width, Me.Height)
-        Dim formBack As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(screenRect, gBgColor1, gBgColor2, 90.0F)
+        Using formBack As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(screenRect, gBgColor1, gBgColor2, 90.0F)
 
-        e.Graphics.FillRectangle(formBack, 0, 0, Me.Width, Me.Height)
+            e.Graphics.FillRectangle(formBack, 0, 0, Me.Width, Me.Height)
+        End Using
 
     End Sub
 
