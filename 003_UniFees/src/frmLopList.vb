@@ -21,6 +21,7 @@ Public Class frmLopList
         Dim g As Drawing.Drawing2D.LinearGradientBrush
         g = New Drawing.Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(g, 0, 0, Me.Width, Me.Height)
+        g.Dispose()
     End Sub
 
     Private Sub TreeViewChuyenNganh_Select() Handles TreeViewChuyenNganh.TreeNodeSelected_
@@ -38,6 +39,7 @@ Public Class frmLopList
             If frm.mID_lop <> "0" Then
                 TreeViewChuyenNganh.Load_TreeView(chkRa_truong.Checked)
             End If
+            frm.Dispose()
             Load_data()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -152,7 +154,7 @@ Public Class frmLopList
             Else
                 dv.RowFilter = "Ra_truong=0"
             End If
-            Dim fil As String = "1=1"
+            Dim fil As String = dv.RowFilter
             If ID_he > 0 Then
                 fil &= " And ID_he=" & CStr(ID_he)
             End If
@@ -228,6 +230,7 @@ Public Class frmLopList
             If dt.Rows.Count = 0 Then Exit Sub
             txtSo_qd.Text = dt.Rows.Item(0)("Quyet_dinh").ToString
         Catch ex As Exception
+            txtSo_qd.Text = ""
         End Try
     End Sub
 
