@@ -58,8 +58,9 @@ Public Class frmNhapDoiTuongHocPhiExcel
         Dim r As Rectangle = New Rectangle(0, 0, Width, Height)
         ' An angle of 90 degrees makes the gradient run from gBgColor1 at the top to gBgColor2 at
         ' the bottom.
-        Dim b As Brush = New Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90.0!)
-        e.Graphics.FillRectangle(b, 0, 0, Width, Height)
+        Using b As Brush = New Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90.0!)
+            e.Graphics.FillRectangle(b, 0, 0, Width, Height)
+        End Using
     End Sub
 
     'Ham lam cho co phim delete khi an vao thi xoa
