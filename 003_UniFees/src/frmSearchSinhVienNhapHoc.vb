@@ -25,18 +25,21 @@ Public Class frmSearchSinhVienNhapHoc
             mdlCommon.SetUpDataGridView(grdDanhSachSinhVien)
             Exit Sub
         End If
+        Dim ID_he_truyen As Integer = mID_he_nhap_hoc
+        Dim ID_nganh_truyen As Integer = mID_nganh_nhap_hoc
         Load_danh_muc_he_dao_tao()
         Load_danh_muc_nganh_dao_tao()
         ' These run after the lists are filled, so the ids passed to ShowDialog replace the
         ' default first item.
-        cmbID_he_nhap_hoc.SelectedValue = mID_he_nhap_hoc
-        cmbID_nganh_nhap_hoc.SelectedValue = mID_nganh_nhap_hoc
+        If ID_he_truyen <> 0 Then cmbID_he_nhap_hoc.SelectedValue = ID_he_truyen
+        If ID_nganh_truyen <> 0 Then cmbID_nganh_nhap_hoc.SelectedValue = ID_nganh_truyen
         mdlCommon.SetUpDataGridView(grdDanhSachSinhVien)
     End Sub
     Private Sub frmSearchSinhVien_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim rect As Rectangle = New Rectangle(0, 0, Width, Height)
-        Dim filBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90)
-        e.Graphics.FillRectangle(filBrush, 0, 0, Width, Height)
+        Using filBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90)
+            e.Graphics.FillRectangle(filBrush, 0, 0, Width, Height)
+        End Using
     End Sub
 
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
@@ -53,7 +56,7 @@ Public Class frmSearchSinhVienNhapHoc
         If dtpNgay_sinh.Checked Then
             ' The date is turned into text in the current culture's format, and the row filter
             ' below compares Ngay_sinh against that same text.
-            Ngay_sinh = dtpNgay_sinh.Value
+            Ngay_sinh = dtpNgay_sinh.Value.Date
         End If
 
         mFillter = "1=1"
@@ -123,10 +126,11 @@ Public Class frmSearchSinhVienNhapHoc
             cmbID_he_nhap_hoc.Focus()
             Exit Sub
         End If
+        ' Idx is taken from the grid's current row; with no current row nothing is chosen.
+        If grdDanhSachSinhVien.CurrentRow Is Nothing Then Exit Sub
+        Idx = grdDanhSachSinhVien.CurrentRow.Index
         ' Tag 1 tells the caller a student was chosen; cmdClose sets 0.
         Tag = 1
-        ' Idx is the last current row from CurrentCellChanged. It is 0 if no row was ever
-        ' selected.
         mID_sv = DTVSv(Idx).Item("ID_sv")
         mID_he_nhap_hoc = CInt(cmbID_he_nhap_hoc.SelectedValue)
         mID_nganh_nhap_hoc = CInt(cmbID_nganh_nhap_hoc.SelectedValue)
