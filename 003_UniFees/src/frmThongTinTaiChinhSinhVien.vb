@@ -137,6 +137,7 @@ Public Class frmThongTinTaiChinhSinhVien
         ' bottom.
         brush = New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, Me.Height)        'Vẽ một hình chữ nhật đặc và đổ bóng
+        brush.Dispose()
     End Sub
 
     ''' <summary>
