@@ -53,6 +53,7 @@ Public Class frmThongTinTaiChinhSinhVienHoTroHP
         br = New System.Drawing.Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90)
         ' Sử dụng phương thức FillRectangle để vẽ
         e.Graphics.FillRectangle(br, 0, 0, Me.Width, Me.Height)
+        br.Dispose()
     End Sub
 #End Region
 
