@@ -32,5 +32,6 @@ Public Class frmTienTrinh
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
         myBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90.0F)
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        myBrush.Dispose()
     End Sub
 End Class
