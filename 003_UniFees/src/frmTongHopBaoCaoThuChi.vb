@@ -20,6 +20,7 @@ Public Class frmTongHopBaoCaoThuChi
         ' At 90 degrees the gradient runs from gBgColor1 at the top to gBgColor2 at the bottom.
         Dim b As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
 
     Private Sub frmTongHopBaoCaoThuChi_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -72,6 +73,7 @@ Public Class frmTongHopBaoCaoThuChi
             lblTong_thieu.Text = Format(tongthieu, "###,###0")
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
