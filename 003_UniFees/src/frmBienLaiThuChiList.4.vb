@@ -124,10 +124,6 @@ Partial Public Class frmBienLaiThuChiList
         lblSo_sv.Text = CStr(sv.Count)
     End Sub
 
-    Private Shared Function LikeText(ByVal s As String) As String
-        Return s.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]")
-    End Function
-
     Private Sub cmdList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdList.Click
         Try
             Load_BienLai()

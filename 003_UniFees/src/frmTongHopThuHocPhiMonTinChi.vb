@@ -73,7 +73,7 @@ Public Class frmTongHopThuHocPhiMonTinChi
                     ' the RowFilter expression. The keyword matches Ky_hieu exactly, or any part
                     ' of Ten_mon.
                     Dim Tu_khoa As String = txtTen_mon.Text.Trim.Replace("'", "''")
-                    Where &= " AND (Ky_hieu='" & Tu_khoa & "' OR Ten_mon LIKE '%" & Tu_khoa & "%')"
+                    Where &= " AND (Ky_hieu='" & Tu_khoa & "' OR Ten_mon LIKE '%" & LikeText(txtTen_mon.Text.Trim) & "%')"
                 End If
 
                 ' This filter is set on the grid's own view, so the grid shows only matching rows.
@@ -132,6 +132,7 @@ Public Class frmTongHopThuHocPhiMonTinChi
         ' At an angle of 90 the gradient runs vertically across the whole form.
         Dim gBrush As Brush = New Drawing2D.LinearGradientBrush(gRegion, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(gBrush, 0, 0, Me.Width, Me.Height)
+        gBrush.Dispose()
 
     End Sub
 

@@ -297,4 +297,9 @@ Partial Public Module mdlCommon
         End If
         Return String.Join(" ", w)
     End Function
+
+    ''' <summary>Text for a RowFilter LIKE pattern: quotes doubled, and [ * % taken as themselves.</summary>
+    Public Function LikeText(ByVal s As String) As String
+        Return s.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]")
+    End Function
 End Module
