@@ -100,6 +100,7 @@ Public Class frmTongHopThuHocPhiTinChi
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
         rBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(rBrush, 0, 0, Me.Width, Me.Height)
+        rBrush.Dispose()
     End Sub
 
     Private Sub frmTongHopThuHocPhi_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
