@@ -567,6 +567,7 @@ Public Class frmTongHopThuLePhi
         Dim gradientBrush As Drawing.Brush = New Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
 
         e.Graphics.FillRectangle(gradientBrush, 0, 0, Me.Width, Me.Height)
+        gradientBrush.Dispose()
     End Sub
     Private Sub frmTongHopThuHocPhi_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If (e.KeyCode = Windows.Forms.Keys.Delete) Then
