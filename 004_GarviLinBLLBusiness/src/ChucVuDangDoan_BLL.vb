@@ -78,7 +78,7 @@ Public Class ChucVuDangDoan_BLL
     Public Function CheckExist_hrChucVuDangDoan(ByVal ID_chuc_vu_dang_doan As Integer) As Boolean
         Try
             Dim objDAL As New ChucVuDangDoan_DAL
-            objDAL.CheckExist_ChucVuDangDoan(ID_chuc_vu_dang_doan)
+            Return objDAL.CheckExist_ChucVuDangDoan(ID_chuc_vu_dang_doan)
         Catch ex As Exception
             Throw ex
         End Try
