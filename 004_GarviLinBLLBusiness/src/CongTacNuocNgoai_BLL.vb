@@ -89,7 +89,7 @@ Public Class CongTacNuocNgoai_BLL
     Public Function CheckExist_hrCongTacNuocNgoai(ByVal ID_cong_tac_NN As Integer) As Boolean
         Try
             Dim objDAL As New CongTacNuocNgoai_DAL
-            objDAL.CheckExist_CongTacNuocNgoai(ID_cong_tac_NN)
+            Return objDAL.CheckExist_CongTacNuocNgoai(ID_cong_tac_NN)
         Catch ex As Exception
             Throw ex
         End Try
@@ -97,7 +97,7 @@ Public Class CongTacNuocNgoai_BLL
     Public Function CheckExist_CongTacNuocNgoai(ByVal objCongTac As CongTacNuocNgoai) As Boolean
         Try
             Dim objDAL As New CongTacNuocNgoai_DAL
-            objDAL.CheckExist_CongTacNuocNgoai(objCongTac)
+            Return objDAL.CheckExist_CongTacNuocNgoai(objCongTac)
         Catch ex As Exception
             Throw ex
         End Try
