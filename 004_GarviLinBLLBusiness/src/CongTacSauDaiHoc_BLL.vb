@@ -76,7 +76,7 @@ Public Class CongTacSauDaiHoc_BLL
     Public Function CheckExist_hrCongTacSauDaiHoc(ByVal ID_cong_tac_SDH As Integer) As Boolean
         Try
             Dim objDAL As New CongTacSauDaiHoc_DAL
-            objDAL.CheckExist_CongTacSauDaiHoc(ID_cong_tac_SDH)
+            Return objDAL.CheckExist_CongTacSauDaiHoc(ID_cong_tac_SDH)
         Catch ex As Exception
             Throw ex
         End Try
