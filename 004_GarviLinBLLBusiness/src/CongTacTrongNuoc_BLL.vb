@@ -87,7 +87,7 @@ Public Class CongTacTrongNuoc_BLL
     Public Function CheckExist_hrCongTacTrongNuoc(ByVal ID_cong_tac As Integer) As Boolean
         Try
             Dim objDAL As New CongTacTrongNuoc_DAL
-            objDAL.CheckExist_CongTacTrongNuoc(ID_cong_tac)
+            Return objDAL.CheckExist_CongTacTrongNuoc(ID_cong_tac)
         Catch ex As Exception
             Throw ex
         End Try
@@ -95,7 +95,7 @@ Public Class CongTacTrongNuoc_BLL
     Public Function CheckExist_CongTacTrongNuoc(ByVal objCongTac As CongTacTrongNuoc) As Boolean
         Try
             Dim objDAL As New CongTacTrongNuoc_DAL
-            objDAL.CheckExist_CongTacTrongNuoc(objCongTac)
+            Return objDAL.CheckExist_CongTacTrongNuoc(objCongTac)
         Catch ex As Exception
             Throw ex
         End Try
