@@ -71,7 +71,7 @@ Public Class DeTaiNghienCuuKhoaHoc_BLL
         Try
             Dim objDeTaiNghienCuuKhoaHoc_DAL As New DeTaiNghienCuuKhoaHoc_DAL
             Dim Exist As Boolean
-            objDeTaiNghienCuuKhoaHoc_DAL.CheckExist_DeTaiNghienCuuKhoaHoc(ID_de_tai)
+            Exist = objDeTaiNghienCuuKhoaHoc_DAL.CheckExist_DeTaiNghienCuuKhoaHoc(ID_de_tai)
             Return Exist
         Catch ex As Exception
             Throw ex
@@ -81,7 +81,7 @@ Public Class DeTaiNghienCuuKhoaHoc_BLL
         Try
             Dim objDeTaiNghienCuuKhoaHoc_DAL As New DeTaiNghienCuuKhoaHoc_DAL
             Dim IDMaxExist As Integer
-            objDeTaiNghienCuuKhoaHoc_DAL.GetMaxID_DeTaiNghienCuuKhoaHoc(ID_de_tai)
+            IDMaxExist = objDeTaiNghienCuuKhoaHoc_DAL.GetMaxID_DeTaiNghienCuuKhoaHoc(ID_de_tai)
             Return IDMaxExist
         Catch ex As Exception
             Throw ex
