@@ -433,6 +433,7 @@ Public Class InTKB_VELLAVO_BLL
 
         dtb.Columns.Add("Tu_ngay", GetType(String))
         dtb.Columns.Add("Den_ngay", GetType(String))
+        dtb.Columns.Add("Tu_ngay_sx", GetType(Date))
 
         dtb.Columns.Add("ID_he", GetType(Integer))
         dtb.Columns.Add("Ten_he", GetType(String))
@@ -557,9 +558,10 @@ Public Class InTKB_VELLAVO_BLL
                 If s <> "" Then r("Thu" + (j + 2).ToString) = s
             Next
 
-            ' Tu_ngay and Den_ngay are String columns, so the dates are stored as text and the
-            ' sort below orders them as text.
+            ' Tu_ngay and Den_ngay are String columns, so the dates are stored as text; the
+            ' sort below uses the Date column Tu_ngay_sx instead.
             r("Tu_ngay") = aLops_TKB(i).Tu_ngay
+            r("Tu_ngay_sx") = aLops_TKB(i).Tu_ngay
             r("Den_ngay") = aLops_TKB(i).Den_ngay
             r("ID_lop_nc_list") = aLops_TKB(i).ID_lop_nc_list
 
@@ -569,7 +571,7 @@ Public Class InTKB_VELLAVO_BLL
 
             dtb.Rows.Add(r)
         Next
-        dtb.DefaultView.Sort = "Ten_mon, Ten_lop_tc, Tu_ngay"
+        dtb.DefaultView.Sort = "Ten_mon, Ten_lop_tc, Tu_ngay_sx"
         Return dtb
     End Function
 
@@ -602,9 +604,9 @@ Public Class InTKB_VELLAVO_BLL
                                 result &= "Chủ nhật" & "(T" & (sk.Tiet + 1).ToString & "-" & (sk.Tiet + sk.So_tiet).ToString & ")" + vbCrLf
                             End If
                             So_tiet_hoc += sk.So_tiet
-                            ' The check is by substring, so a room whose name is contained in
-                            ' one already listed is not added again.
-                            If ds_phong.Contains(sk.Ten_phong) = False Then
+                            ' The check is by whole line, so a room already listed is not
+                            ' added again; an empty room name is never added.
+                            If sk.Ten_phong <> "" And (vbCrLf & ds_phong).Contains(vbCrLf & sk.Ten_phong & vbCrLf) = False Then
                                 ds_phong += sk.Ten_phong & vbCrLf
                             End If
                             If ds_ca_hoc.Contains(sk.Ten_ca_hoc) = False Then
