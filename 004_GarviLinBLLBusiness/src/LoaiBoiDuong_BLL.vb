@@ -85,7 +85,7 @@ Public Class LoaiBoiDuong_BLL
     Public Function CheckExist_hrLoaiBoiDuong(ByVal Loai_boi_duong As String) As Integer
         Try
             Dim objDAL As New LoaiBoiDuong_DAL
-            objDAL.CheckExist_LoaiBoiDuong(Loai_boi_duong)
+            Return objDAL.CheckExist_LoaiBoiDuong(Loai_boi_duong)
         Catch ex As Exception
             Throw ex
         End Try
