@@ -87,7 +87,7 @@ Public Class LoaiHopDong_BLL
     Public Function CheckExist_hrLoaiHopDong(ByVal Loai_hop_dong As String) As Integer
         Try
             Dim objDAL As New LoaiHopDong_DAL
-            objDAL.CheckExist_LoaiHopDong(Loai_hop_dong)
+            Return objDAL.CheckExist_LoaiHopDong(Loai_hop_dong)
         Catch ex As Exception
             Throw ex
         End Try
