@@ -85,7 +85,7 @@ Public Class LoaiNgachLuong_BLL
     Public Function CheckExist_hrLoaiNgachLuong(ByVal Loai_ngach_luong As String) As Integer
         Try
             Dim objDAL As New LoaiNgachLuong_DAL
-            objDAL.CheckExist_LoaiNgachLuong(Loai_ngach_luong)
+            Return objDAL.CheckExist_LoaiNgachLuong(Loai_ngach_luong)
         Catch ex As Exception
             Throw ex
         End Try
