@@ -95,7 +95,7 @@ Public Class LoaiPhuCap_BLL
     Public Function CheckExist_hrLoaiPhuCap(ByVal Ma_phu_cap As String) As Integer
         Try
             Dim objDAL As New LoaiPhuCap_DAL
-            objDAL.CheckExist_LoaiPhuCap(Ma_phu_cap)
+            Return objDAL.CheckExist_LoaiPhuCap(Ma_phu_cap)
         Catch ex As Exception
             Throw ex
         End Try
