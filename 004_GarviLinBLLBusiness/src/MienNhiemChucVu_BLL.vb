@@ -28,7 +28,7 @@ Public Class MienNhiemChucVu_BLL
                 ' integer 1 becomes "1" and DBNull becomes "".
                 If r("Hinh_thuc_mien_nhiem").ToString() = "1" Then
                     r("HinhThuc_MienNhiem") = "Miễn nhiệm"
-                ElseIf r("Hinh_thuc_mien_nhiem") = "0" Then
+                ElseIf r("Hinh_thuc_mien_nhiem").ToString() = "0" Then
                     r("HinhThuc_MienNhiem") = "Từ chức"
                 End If
             Next
