@@ -85,7 +85,7 @@ Public Class NgayCongThang_BLL
             If drNgayCongThang("Thang").ToString() <> "" Then objNgayCong.Thang = drNgayCongThang("Thang").ToString()
             If drNgayCongThang("Nam").ToString() <> "" Then objNgayCong.Nam = drNgayCongThang("Nam").ToString()
             If drNgayCongThang("So_ngay_cong_thang").ToString() <> "" Then objNgayCong.So_ngay_cong_thang = drNgayCongThang("So_ngay_cong_thang").ToString()
-            If drNgayCongThang("So_ngay_cong_thuc_te").ToString() <> "" Then objNgayCong.So_ngay_cong_thuc_te = CInt(drNgayCongThang("Ngay_huong_phu_cap").ToString())
+            If drNgayCongThang("So_ngay_cong_thuc_te").ToString() <> "" Then objNgayCong.So_ngay_cong_thuc_te = CInt(drNgayCongThang("So_ngay_cong_thuc_te").ToString())
             ' A DBNull user name becomes "".
             objNgayCong.CreateUserName = drNgayCongThang("CreateUserName").ToString()
             ' CreateDate is set from text, so the implicit conversion parses it using the current
