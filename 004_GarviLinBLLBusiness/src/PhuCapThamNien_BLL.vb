@@ -64,7 +64,7 @@ Public Class PhuCapThamNien_BLL
         Try
             Dim objPhuCapThamNien_DAL As New PhuCapThamNien_DAL
             Dim Exist As Boolean
-            objPhuCapThamNien_DAL.CheckExist_PhuCapThamNien(ID_phu_cap_tham_nien)
+            Exist = objPhuCapThamNien_DAL.CheckExist_PhuCapThamNien(ID_phu_cap_tham_nien)
             Return Exist
         Catch ex As Exception
             Throw ex
