@@ -75,7 +75,7 @@ Public Class TrangThaiLamViec_BLL
         Try
             Dim objTrangThaiLamViec_DAL As New TrangThaiLamViec_DAL
             Dim TrangThaiLamViecExist As Integer
-            objTrangThaiLamViec_DAL.CheckExist_TrangThaiLamViec(ID_trang_thai_lam_viec)
+            TrangThaiLamViecExist = objTrangThaiLamViec_DAL.CheckExist_TrangThaiLamViec(ID_trang_thai_lam_viec)
             Return TrangThaiLamViecExist
         Catch ex As Exception
             Throw ex
