@@ -423,5 +423,6 @@ Partial Public Class frmBienLaiThu
         Dim rect As Rectangle = New Rectangle(0, 0, Width, Height)
         Dim filBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(filBrush, 0, 0, Width, Height)
+        filBrush.Dispose()
     End Sub
 End Class

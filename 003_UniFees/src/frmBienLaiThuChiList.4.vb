@@ -55,6 +55,7 @@ Partial Public Class frmBienLaiThuChiList
         Dim rect As Rectangle = New Rectangle(0, 0, Width, Height)
         Dim filBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(filBrush, 0, 0, Width, Height)
+        filBrush.Dispose()
     End Sub
 
     Private Sub frmBienLaiThuChiList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

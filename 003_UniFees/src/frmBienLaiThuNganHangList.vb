@@ -167,6 +167,7 @@ Public Class frmBienLaiThuNganHangList
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
         Dim myBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(myBrush, 0, 0, Me.Width, Me.Height)
+        myBrush.Dispose()
     End Sub
 
 

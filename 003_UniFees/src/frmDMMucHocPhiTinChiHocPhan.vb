@@ -64,6 +64,7 @@ Public Class frmDMMucHocPhiTinChiHocPhan
     Private Sub frmDMMucHocPhiTinChiHocPhan_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Me.Paint
         Dim br As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Width, Height)
+        br.Dispose()
     End Sub
 
     Private Function Da_chon() As Boolean

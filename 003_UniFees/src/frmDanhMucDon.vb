@@ -79,6 +79,7 @@ Public MustInherit Class frmDanhMucDon
     Private Sub frmDanhMucDon_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles Me.Paint
         Dim br As Brush = New Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Width, Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(br, 0, 0, Width, Height)
+        br.Dispose()
     End Sub
 
     Private Sub Load_data()

@@ -130,6 +130,7 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
         ' Paints a vertical gradient from gBgColor1 to gBgColor2 across the whole form.
         Dim oBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(oRect, gBgColor1, gBgColor2, 90.0!)
         e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
+        oBrush.Dispose()
     End Sub
 
     Private Sub frmDanhSachDoiTuongNopHocPhi_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown

@@ -86,6 +86,7 @@ Public Class frmDanhSachLop
         Dim r1 As Rectangle = New Rectangle(0, 0, Me.Width, Me.Height)
         Dim b As Brush = New Drawing2D.LinearGradientBrush(r1, gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(b, 0, 0, Me.Width, Me.Height)
+        b.Dispose()
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click

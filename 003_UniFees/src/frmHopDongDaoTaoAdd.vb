@@ -35,6 +35,7 @@ Public Class frmHopDongDaoTaoAdd
         ' colours gBgColor1 and gBgColor2.
         Dim sb As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90)
         e.Graphics.FillRectangle(sb, 0, 0, Me.Width, Me.Height)
+        sb.Dispose()
     End Sub
 
     ' KeyDown

@@ -28,6 +28,7 @@ Public Class frmHopDongDaoTaoList
         ' bottom, from gBgColor1 to gBgColor2.
         Dim BackBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(New Rectangle(0, 0, Me.Width, Me.Height), gBgColor1, gBgColor2, 90.0F)
         e.Graphics.FillRectangle(BackBrush, 0, 0, Me.Width, Me.Height)
+        BackBrush.Dispose()
     End Sub
 
     Private Sub frmHopDongDaoTaoList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

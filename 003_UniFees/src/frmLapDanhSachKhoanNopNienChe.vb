@@ -224,6 +224,7 @@ Public Class frmLapDanhSachKhoanNopNienChe
         ' An angle of 90 runs the gradient from top to bottom, from gBgColor1 to gBgColor2.
         fillbrush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, mdlCommon.gBgColor1, mdlCommon.gBgColor2, 90.0!)
         e.Graphics.FillRectangle(fillbrush, 0, 0, Me.Width, Me.Height)
+        fillbrush.Dispose()
     End Sub
 
     Private Sub frmLapDanhSachKhoanNopNienChe_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown

@@ -56,7 +56,9 @@ Public Class frmLapDanhSachKhoanThuHocLaiThiLai
 
     Private Sub frmLapDanhSachKhoanThuHocLaiThiLai_Paint(ByVal sender As Object, ByVal e As PaintEventArgs) Handles MyBase.Paint
         Dim rect As New Rectangle(0, 0, Me.Width, Me.Height)
-        e.Graphics.FillRectangle(New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F), rect)
+        Using br As New Drawing2D.LinearGradientBrush(rect, gBgColor1, gBgColor2, 90.0F)
+            e.Graphics.FillRectangle(br, rect)
+        End Using
     End Sub
 
     Private Sub frmLapDanhSachKhoanThuHocLaiThiLai_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown

@@ -63,6 +63,7 @@ Public Class frmNhapBienLaiExcel
         Dim gBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(r, gBgColor1, gBgColor2, 90.0F)
         ' Vẽ nền cho form
         e.Graphics.FillRectangle(gBrush, 0, 0, Me.Width, Me.Height)
+        gBrush.Dispose()
     End Sub
 
     ''' <summary>

@@ -57,6 +57,7 @@ Public Class frmNhapMienGiamExcel
                                                                                gBgColor2, _
                                                                                90.0F)
         e.Graphics.FillRectangle(gBrush, 0, 0, Me.Width, Me.Height)
+        gBrush.Dispose()
     End Sub
 
     ''' <summary>

@@ -18,6 +18,7 @@ Public Class frmTongHopThongTinHoTro
         Dim oRect As Rectangle = New Rectangle(0, 0, Width, Height)
         Dim oBrush As Brush = New System.Drawing.Drawing2D.LinearGradientBrush(oRect, gBgColor1, gBgColor2, 90.0!)
         e.Graphics.FillRectangle(oBrush, 0, 0, Me.Width, Me.Height)
+        oBrush.Dispose()
     End Sub
 
     Private Sub cmdTongHop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTongHop.Click
