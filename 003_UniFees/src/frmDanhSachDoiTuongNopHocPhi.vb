@@ -155,7 +155,7 @@ Public Class frmDanhSachDoiTuongNopHocPhi
                 str = ""
                 If Me.txtHo_ten.Text <> "" Then
                     Dim tu_khoa As String = Me.txtHo_ten.Text.Replace("'", "''")
-                    str = "Ma_sv='" & tu_khoa & "' OR Ho_ten LIKE '%" & tu_khoa & "%' OR Ho_khau_tt LIKE '%" & tu_khoa & "%' OR Xep_loai_tot_nghiep LIKE '%" & tu_khoa & "%'"
+                    str = "Ma_sv='" & tu_khoa & "' OR Ho_ten LIKE '%" & LikeText(Me.txtHo_ten.Text) & "%' OR Ho_khau_tt LIKE '%" & LikeText(Me.txtHo_ten.Text) & "%' OR Xep_loai_tot_nghiep LIKE '%" & LikeText(Me.txtHo_ten.Text) & "%'"
                 End If
                 dt.RowFilter = str
                 Me.txtSo_sv.Text = dt.Count

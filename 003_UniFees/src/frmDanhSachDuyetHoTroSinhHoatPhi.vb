@@ -205,7 +205,7 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
                     ' the filter expression.
                     Dim sHo_ten As String = txtHo_ten.Text.Replace("'", "''")
                     ' The student code must match exactly, while the name matches any substring.
-                    sFilter = sFilter & " AND (Ma_sv='" & sHo_ten & "' OR Ho_ten LIKE '%" & sHo_ten & "%')"
+                    sFilter = sFilter & " AND (Ma_sv='" & sHo_ten & "' OR Ho_ten LIKE '%" & LikeText(txtHo_ten.Text) & "%')"
                 End If
                 dvDanhSach.RowFilter = sFilter
                 grdViewDanhSachHoTroSHP.DataSource = dvDanhSach

@@ -345,7 +345,7 @@ Public Class frmDanhSachLop
             If txtHo_ten.Text <> "" Then
                 ' Apostrophes are doubled so a name such as O'Neil becomes 'O''Neil' inside the
                 ' filter literal instead of ending the string early.
-                filter &= " and Ho_ten like '%" & txtHo_ten.Text.Replace("'", "''") & "%' "
+                filter &= " and Ho_ten like '%" & LikeText(txtHo_ten.Text) & "%' "
             End If
             dv.RowFilter = filter
             ' Gender counts run on a copy of the table so that changing its RowFilter leaves the

@@ -132,7 +132,7 @@ Public Class frmDanhSachMienGiamHocPhi
             ' The text matches part of Ho_ten or all of Ma_sv. Single quotes are doubled so a name
             ' containing an apostrophe stays a valid filter expression.
             If txtHo_ten.Text <> "" Then
-                sFilter += " AND (Ho_ten like '%" & txtHo_ten.Text.Replace("'", "''") & "%' OR Ma_sv='" & txtHo_ten.Text.Replace("'", "''") & "')"
+                sFilter += " AND (Ho_ten like '%" & LikeText(txtHo_ten.Text) & "%' OR Ma_sv='" & txtHo_ten.Text.Replace("'", "''") & "')"
             End If
             If cmbDoi_tuong.SelectedIndex >= 0 Then
                 sFilter += " AND ID_doi_tuong_TS=" & cmbDoi_tuong.SelectedValue.ToString

@@ -71,7 +71,7 @@ Public Class frmHopDongDaoTaoList
                 strFilter = strFilter & " AND So_HD='" & txtSo_hop_dong.Text.Replace("'", "''") & "'"
             End If
             If txtDia_chi.Text <> "" Then
-                strFilter = strFilter & " AND Dia_chi LIKE '%" & txtDia_chi.Text.Replace("'", "''") & "%'"
+                strFilter = strFilter & " AND Dia_chi LIKE '%" & LikeText(txtDia_chi.Text) & "%'"
             End If
             If strFilter <> "1=1" Then
                 dtHopDongDaoTao.RowFilter = strFilter

@@ -387,7 +387,7 @@ Public Class frmLapDanhSachKhoanNopNienChe
             Dim strHoTen As String = txtHo_ten.Text.Replace("'", "''")
             If txtHo_ten.Text <> "" Then
                 ' Matches either an exact student code or any part of the name.
-                strFilter += " and (Ma_sv='" & strHoTen & "' OR Ho_ten like '%" & strHoTen & "%')"
+                strFilter += " and (Ma_sv='" & strHoTen & "' OR Ho_ten like '%" & LikeText(txtHo_ten.Text) & "%')"
             End If
             ' A selected value of 0 or less adds no condition.
             If cmbDoi_tuong_hoc_phi.SelectedValue > 0 Then

@@ -242,7 +242,7 @@ Public Class frmLapDanhSachKhoanThuTinChi
             Dim RowFilter As String = "1=1"
             ' Matches either the exact student code or any part of the name. Single quotes are
             ' doubled so text such as a'b stays a valid literal inside the filter expression.
-            If txtHo_ten.Text <> "" Then RowFilter += " and (Ma_sv='" & txtHo_ten.Text.Replace("'", "''") & "' OR Ho_ten like '%" & txtHo_ten.Text.Replace("'", "''") & "%')"
+            If txtHo_ten.Text <> "" Then RowFilter += " and (Ma_sv='" & txtHo_ten.Text.Replace("'", "''") & "' OR Ho_ten like '%" & LikeText(txtHo_ten.Text) & "%')"
             If dv IsNot Nothing Then
                 ' This replaces the whole filter, so the registered-only and still-owing checkbox
                 ' filters are dropped while searching by name.

@@ -86,7 +86,7 @@ Public Class frmLapDanhSachNoHocPhiNienChe
                 ' Quotes are doubled so the text stays inside the RowFilter literal. The code must
                 ' match Ma_sv exactly, while Ho_ten matches anywhere in the name.
                 Dim strTim As String = txtHo_ten.Text.Replace("'", "''")
-                ffilter += " and (Ma_sv='" & strTim & "' OR Ho_ten like '%" & strTim & "%')"
+                ffilter += " and (Ma_sv='" & strTim & "' OR Ho_ten like '%" & LikeText(txtHo_ten.Text) & "%')"
             End If
             If Not objDefault Is Nothing Then
                 objDefault.RowFilter = ffilter

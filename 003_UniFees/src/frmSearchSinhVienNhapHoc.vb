@@ -89,7 +89,7 @@ Public Class frmSearchSinhVienNhapHoc
         mFillter = "1=1"
         If Ho_ten <> "" Then
             ' Doubling single quotes keeps a name like O'Neil from breaking the filter expression.
-            mFillter = mFillter & " and Ho_ten like'%" & Ho_ten.Replace("'", "''") & "%'"
+            mFillter = mFillter & " and Ho_ten like'%" & LikeText(Ho_ten) & "%'"
         End If
         If Ngay_sinh <> "" Then
             mFillter = mFillter & " and Ngay_sinh ='" & Ngay_sinh & "'"

@@ -488,7 +488,7 @@ Public Class frmTongHopThuLePhi
                 If txtHo_ten.Text <> "" Then
                     ' Quotes are doubled so a name containing an apostrophe does not break the
                     ' filter expression. The text matches a code exactly or any part of a name.
-                    strFilter = strFilter & " AND (Ma_sv='" & txtHo_ten.Text.Trim.Replace("'", "''") & "' OR Ho_ten LIKE '%" & txtHo_ten.Text.Trim.Replace("'", "''") & "%')"
+                    strFilter = strFilter & " AND (Ma_sv='" & txtHo_ten.Text.Trim.Replace("'", "''") & "' OR Ho_ten LIKE '%" & LikeText(txtHo_ten.Text.Trim) & "%')"
                 End If
 
 
