@@ -186,14 +186,14 @@ Public Class frmBienLaiThuHoaDonDienTuList
                     dt.Columns.Add("serialNo")
                     dt.Columns.Add("paymentMethod")
                     dt.Columns.Add("userNameCreator")
-                    'Tạo ID_hoa_don_dien_tu: Mã sinh viên + mã biên lai + ngày + phút hiện tại
+                    'Tạo ID_hoa_don_dien_tu: Mã sinh viên + mã biên lai + ngày giờ hiện tại
                     dr = dt.Rows(0)
-                    ' The ID is the student code, receipt ID, current day and current minute
-                    ' joined with no padding or separator. For example, "SV01", receipt 123, day 5
-                    ' and minute 7 give "SV0112357". The ERP cancel later sends this stored value
-                    ' back, so it must be the same value saved by Update_BienLaiThu_HoaDonDienTu
-                    ' below.
-                    ID_hoa_don_dien_tu = Dv(i)("Ma_sv").ToString + Dv(i)("ID_bien_lai").ToString + Now.Day.ToString + Now.Minute.ToString
+                    ' The ID is the student code, receipt ID and the current date and time
+                    ' (yyMMddHHmmss) joined with "-". For example, "SV01", receipt 123 at 10:05:09
+                    ' on 07/03/2026 give "SV01-123-260307100509". The ERP cancel later sends this
+                    ' stored value back, so it must be the same value saved by
+                    ' Update_BienLaiThu_HoaDonDienTu below.
+                    ID_hoa_don_dien_tu = Dv(i)("Ma_sv").ToString + "-" + Dv(i)("ID_bien_lai").ToString + "-" + Now.ToString("yyMMddHHmmss")
                     dr("ID_hoa_don_dien_tu") = ID_hoa_don_dien_tu
                     dr("templateNo") = templateNo
                     dr("So_tien_chu") = Dv(i)("So_tien_chu").ToString
@@ -348,9 +348,9 @@ Public Class frmBienLaiThuHoaDonDienTuList
                         dt.Columns.Add("ID_hoa_don_dien_tu")
                     End If
 
-                    'Tạo ID_hoa_don_dien_tu: Mã sinh viên + mã biên lai + ngày + phút hiện tại
+                    'Tạo ID_hoa_don_dien_tu: Mã sinh viên + mã biên lai + ngày giờ hiện tại
                     dr = dt.Rows(0)
-                    ID_hoa_don_dien_tu = Dv(i)("Ma_sv").ToString + Dv(i)("ID_bien_lai").ToString + Now.Day.ToString + Now.Minute.ToString
+                    ID_hoa_don_dien_tu = Dv(i)("Ma_sv").ToString + "-" + Dv(i)("ID_bien_lai").ToString + "-" + Now.ToString("yyMMddHHmmss")
                     dr("ID_hoa_don_dien_tu") = ID_hoa_don_dien_tu
                     dr("templateNo") = templateNo
 

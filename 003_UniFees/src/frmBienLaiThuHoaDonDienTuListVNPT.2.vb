@@ -379,7 +379,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
 
                     dr = dt.Rows(0)
 
-                    Dim id_hoa_don_dien_tu As String = dv.Item(i)("Ma_sv").ToString & dv.Item(i)("ID_bien_lai").ToString & Now.Day.ToString & Now.Minute.ToString
+                    Dim id_hoa_don_dien_tu As String = dv.Item(i)("Ma_sv").ToString & "-" & dv.Item(i)("ID_bien_lai").ToString & "-" & Now.ToString("yyMMddHHmmss")
                     dr("ID_hoa_don_dien_tu") = id_hoa_don_dien_tu
                     dr("templateNo") = templateNo
                     ' An empty Gian_thu counts as cash. AndAlso keeps the empty string from being
