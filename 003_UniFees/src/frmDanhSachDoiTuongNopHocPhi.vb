@@ -119,6 +119,7 @@ Public Class frmDanhSachDoiTuongNopHocPhi
             End If
 
         Catch ex As Exception
+            Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -138,6 +139,7 @@ Public Class frmDanhSachDoiTuongNopHocPhi
                 Cursor = Cursors.Default
             End If
         Catch ex As Exception
+            Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -271,6 +273,7 @@ Public Class frmDanhSachDoiTuongNopHocPhi
                 Thongbao("Bạn phải chọn học kỳ, năm học, đối tượng học phí !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -304,6 +307,7 @@ Public Class frmDanhSachDoiTuongNopHocPhi
             Me.Cursor = Cursors.Default
             Thongbao("Đã xóa danh sách đối tượng học phí thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub

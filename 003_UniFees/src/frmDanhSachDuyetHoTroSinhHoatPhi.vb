@@ -159,6 +159,7 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
             Cursor = Cursors.Default
 
         Catch ex As Exception
+            Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -292,6 +293,7 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
             End If
 
         Catch ex As Exception
+            Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -345,6 +347,7 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
 
             End If
         Catch ex As Exception
+            Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub

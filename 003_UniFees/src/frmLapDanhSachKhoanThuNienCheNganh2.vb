@@ -458,6 +458,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
                 Me.Cursor = Cursors.Default
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -478,6 +479,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
                 Me.Cursor = Cursors.Default
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -595,6 +597,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
                 Me.Cursor = Cursors.Default
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -613,6 +616,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
             End If
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -670,6 +674,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
                         Me.Cursor = Cursors.Default
                         mdlMsg.Thongbao("Đã thêm danh sách khoản phải nộp thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                     Catch ex As Exception
+                        Me.Cursor = Cursors.Default
                         mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                     End Try
                 Else
@@ -714,6 +719,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
 
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub

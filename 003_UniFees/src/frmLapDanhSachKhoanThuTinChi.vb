@@ -200,6 +200,7 @@ Public Class frmLapDanhSachKhoanThuTinChi
             Next
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -216,6 +217,7 @@ Public Class frmLapDanhSachKhoanThuTinChi
             Next
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -472,6 +474,7 @@ Public Class frmLapDanhSachKhoanThuTinChi
                     Thongbao("Bạn phải chọn học kỳ, năm học, khoản thu phải nộp !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 End If
             Catch ex As Exception
+                Me.Cursor = Cursors.Default
                 Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End Try
         Catch ex As Exception
@@ -501,6 +504,7 @@ Public Class frmLapDanhSachKhoanThuTinChi
             Me.Cursor = Cursors.Default
             Thongbao("Đã xóa danh sách khoản nộp thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub

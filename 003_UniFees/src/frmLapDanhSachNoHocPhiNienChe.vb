@@ -71,6 +71,7 @@ Public Class frmLapDanhSachNoHocPhiNienChe
             Me.Cursor = Cursors.Default
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
    
@@ -144,6 +145,7 @@ Public Class frmLapDanhSachNoHocPhiNienChe
                 Thongbao("Bạn phải chọn học kỳ, năm học !", vbInformation, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
