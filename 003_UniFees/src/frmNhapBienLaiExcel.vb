@@ -381,6 +381,7 @@ Public Class frmNhapBienLaiExcel
             Me.Cursor = Cursors.Default
             Thongbao("Đã nhập khẩu dữ liệu biên lai thành công !")
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message)
         End Try
     End Sub
@@ -412,6 +413,7 @@ Public Class frmNhapBienLaiExcel
             Me.Cursor = Cursors.Default
             Thongbao("Đã hủy dữ liệu nhập khẩu thành công !")
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message)
         End Try
     End Sub

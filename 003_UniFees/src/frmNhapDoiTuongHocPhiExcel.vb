@@ -249,6 +249,7 @@ Public Class frmNhapDoiTuongHocPhiExcel
             Me.Cursor = Cursors.Default
             Thongbao("Đã thêm danh sách đối tượng học phí thành công !" & If(sKhong_co = "", "", vbCrLf & "Không tìm thấy mã sinh viên (không nhập): " & sKhong_co), MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
         
@@ -293,6 +294,7 @@ Public Class frmNhapDoiTuongHocPhiExcel
             End If
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub

@@ -231,6 +231,7 @@ Public Class frmNhapKhoanThuExcel
                 mdlMsg.Thongbao("Đã thêm danh sách khoản phải nộp thành công !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -266,6 +267,7 @@ Public Class frmNhapKhoanThuExcel
 
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub

@@ -253,6 +253,7 @@ Public Class frmNhapMienGiamExcel
             Me.Cursor = Cursors.Default
             Call Thongbao("Đã thêm danh sách miễn giảm thành công !" & If(sKhong_co = "", "", vbCrLf & "Không tìm thấy mã sinh viên (không nhập): " & sKhong_co), MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
@@ -286,6 +287,7 @@ Public Class frmNhapMienGiamExcel
             End If
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Call Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
