@@ -431,6 +431,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
 
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message)
         End Try
     End Sub

@@ -238,6 +238,7 @@ Public Class frmTongHopThuHocPhiTinChi
             frmTongHopSV.ShowDialog("DanhSachTongHopHocPhiChiTietSinhVienMonTinChiChuyenNganh", dtview, title, subtitle, sKhoa_list, "", False)
             Me.Cursor = Cursors.Default
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
     End Sub
