@@ -158,6 +158,7 @@
             strDiaDanh = "NĂM " & cmbNam.Text
             Dim v As New frmReportView
             v.ShowDialog("BaoCaoTinhHinhSuDungHoaDon", dvBienLaiHoaDon_BaoCaoSuDung_List, strTieuDe, strDiaDanh, strThoiGian, "", False)
+            v.Dispose()
             ' ShowDialog is modal, so the cursor is reset only after the report window closes.
             Me.Cursor = Cursors.Default
         Catch ex As Exception

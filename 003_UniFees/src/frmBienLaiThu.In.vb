@@ -16,6 +16,7 @@ Partial Public Class frmBienLaiThu
             Dim frm As New frmReportView
             frm.ShowDialog(Ten_bao_cao, dv, "BIÊN LAI THU TIỀN", "Ký hiệu: " & dv(0)("So_phieu_header").ToString() & "   Số: " & dv(0)("So_phieu").ToString(),
                            "Ngày " & dv(0)("Ngay_thu").ToString(), "", chkPrint.Checked)
+            frm.Dispose()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

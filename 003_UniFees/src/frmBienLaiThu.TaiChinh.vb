@@ -3,5 +3,6 @@ Partial Public Class frmBienLaiThu
     Private Sub XemTaiChinhSinhVien()
         Dim frm As New frmThongTinTaiChinhSinhVien
         frm.ShowDialog(mID_sv)
+        frm.Dispose()
     End Sub
 End Class

@@ -9,5 +9,6 @@ Partial Public Class frmBienLaiThu
             If dt.Rows.Count > 0 Then txtMa_sv.Text = dt.Rows(0)("Ma_sv").ToString()
             HienThiSinhVien()
         End If
+        frm.Dispose()
     End Sub
 End Class

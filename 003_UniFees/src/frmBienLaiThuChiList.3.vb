@@ -49,6 +49,7 @@ Partial Public Class frmBienLaiThuChiList
             'Hiển thị báo cáo
             Dim frm As frmReportView = New frmReportView
             frm.ShowDialog("BienLaiThuDanhSachChiTiet", dvBienLaiThu, vTitle, vTieuDe, vTuNgayDenNgay, "", False)
+            frm.Dispose()
 
             ' Reset con trỏ
             Me.Cursor = Cursors.Default
@@ -95,6 +96,7 @@ Partial Public Class frmBienLaiThuChiList
             'Hiển thị báo cáo
             Dim frm As frmReportView = New frmReportView
             frm.ShowDialog("BienLaiThuDanhSachChiTietMau2", dvBienLaiThu, vTitle, vTieuDe, vTuNgayDenNgay, "", False)
+            frm.Dispose()
 
             ' Reset con trỏ
             Me.Cursor = Cursors.Default
@@ -140,6 +142,7 @@ Partial Public Class frmBienLaiThuChiList
             'Hiển thị báo cáo
             Dim frm As frmReportView = New frmReportView
             frm.ShowDialog("BienLaiThuDanhSachChiTietMau3", dvBienLaiThu, vTitle, vTieuDe, vTuNgayDenNgay, "", False)
+            frm.Dispose()
 
             ' Reset con trỏ
             Me.Cursor = Cursors.Default
@@ -183,6 +186,7 @@ Partial Public Class frmBienLaiThuChiList
             'Hiển thị báo cáo
             Dim frm As frmReportView = New frmReportView
             frm.ShowDialog("BienLaiThuDanhSachTongHopTheoHe", dvBienLaiThu, vTitle, vTieuDe, vTuNgayDenNgay, "", False)
+            frm.Dispose()
 
             ' Reset con trỏ
             Me.Cursor = Cursors.Default
@@ -250,6 +254,7 @@ Partial Public Class frmBienLaiThuChiList
                 ' 11880 and 2850.
                 TaoBaoCaoBienLaiThuDanhSachChiTietKhoanThu(c1Rpt, 5640, 9015, 0, 590, "BienLaiThuDanhSachChiTietKhoanThu", dvBienLaiThu, vTitle, vTieuDe, vTuNgayDenNgay, dtKhoanThu)
                 frm.ShowDialog(c1Rpt)
+                frm.Dispose()
             End If
 
             ' Reset con trỏ
@@ -314,6 +319,7 @@ Partial Public Class frmBienLaiThuChiList
             'Hiển thị báo cáo
             Dim frm As New frmReportView
             frm.ShowDialog("BienLaiThuDanhSachTongHop", dvBienLaiThu, vTitle, vTieuDe, vTuNgayDenNgay, "", False)
+            frm.Dispose()
             ' Reset con trỏ
             Me.Cursor = Cursors.Default
         Catch ex As Exception
@@ -406,6 +412,7 @@ Partial Public Class frmBienLaiThuChiList
                 ' vTieuDe is still empty at this point. The date range goes in the next argument
                 ' and the last two text arguments are empty.
                 frm.ShowDialog(vMauBaoCao, dvBienLaiThu, vTieuDe, vTuNgayDenNgay, "", "", False)
+                frm.Dispose()
                 ' Reset con trỏ
                 Me.Cursor = Cursors.Default
             Else
@@ -462,6 +469,7 @@ Partial Public Class frmBienLaiThuChiList
             'Hiển thị báo cáo
             Dim frm As frmReportView = New frmReportView
             frm.ShowDialog(c1Rpt)
+            frm.Dispose()
 
             ' Reset con trỏ
             Me.Cursor = Cursors.Default
@@ -517,6 +525,7 @@ Partial Public Class frmBienLaiThuChiList
             'Hiển thị báo cáo
             Dim frm As frmReportView = New frmReportView
             frm.ShowDialog(c1Rpt)
+            frm.Dispose()
 
             ' Reset con trỏ
             Me.Cursor = Cursors.Default

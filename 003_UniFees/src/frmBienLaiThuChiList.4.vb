@@ -164,9 +164,11 @@ Partial Public Class frmBienLaiThuChiList
             If CBool(r("Thu_chi")) Then
                 Dim frm As New frmBienLaiThu()
                 frm.ShowDialog(CInt(r("ID_bien_lai")), CInt(r("ID_sv")), CInt(r("Loai_thu")), CBool(r("Nhap_hoc")))
+                frm.Dispose()
             Else
                 Dim frm As New frmBienLaiChi()
                 frm.ShowDialog(CInt(r("ID_bien_lai")), CInt(r("ID_sv")))
+                frm.Dispose()
             End If
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -244,6 +246,7 @@ Partial Public Class frmBienLaiThuChiList
             End Select
             Dim frm As New frmBienLaiThu()
             frm.ShowDialog(0, 0, Loai_thu, CType(sender, ToolStripItem).Name.EndsWith("_NhapHoc"))
+            frm.Dispose()
             If grdViewBienLai.DataSource IsNot Nothing Then Load_BienLai()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -254,6 +257,7 @@ Partial Public Class frmBienLaiThuChiList
         Try
             Dim frm As New frmBienLaiChi()
             frm.ShowDialog(0, 0)
+            frm.Dispose()
             If grdViewBienLai.DataSource IsNot Nothing Then Load_BienLai()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)

@@ -269,6 +269,7 @@ Public Class frmBienLaiThuNganHangList
             Dim frm As New frmReportView()
             ' The report receives the view exactly as filtered on screen.
             frm.ShowDialog("BienLaiThuDanhSachChiTiet", dv, sTitle, sUnit, subTitle, "", False)
+            frm.Dispose()
 
 
             Me.Cursor = Cursors.Default
@@ -316,9 +317,11 @@ Public Class frmBienLaiThuNganHangList
                 If Thu_chi = True Then
                     Dim frm As New frmBienLaiThu()
                     frm.ShowDialog(ID_bien_lai, ID_sv, Loai_thu, Nhap_hoc)
+                    frm.Dispose()
                 Else
                     Dim frm As New frmBienLaiChi()
                     frm.ShowDialog(ID_bien_lai, ID_sv)
+                    frm.Dispose()
                 End If
 
             Else
@@ -400,6 +403,7 @@ Public Class frmBienLaiThuNganHangList
     Private Sub cmdGachNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGachNo.Click
         Dim frm As frmBienLaiThuNganHangGachNo = New frmBienLaiThuNganHangGachNo()
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
     ''' <summary>
