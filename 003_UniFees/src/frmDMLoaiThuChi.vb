@@ -123,6 +123,7 @@ Public Class frmDMLoaiThuChi
                 Dim mIdLTC As Integer = dvLTC(numRow)("ID_thu_chi")
                 'Call frm 
                 frmDMLoaiThuChiSyn.ShowDialog(mIdLTC, dvLTC)
+                frmDMLoaiThuChiSyn.Dispose()
                 ' Reloads the grid so that changes made in the sync dialog are shown.
                 Load_data()
             Else

@@ -382,6 +382,7 @@ Public Class frmDanhSachDoiTuongNopHocPhi
             Dim rptViewer As frmReportView = New frmReportView
             Dim Reportname As String = "DanhSachDoiTuongHocPhiChiTiet"
             rptViewer.ShowDialog(Reportname, dt.ToTable(), tieu_de_chinh, tieu_de_phu, Nguoi_ky, "", False)
+            rptViewer.Dispose()
             Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -407,6 +408,7 @@ Public Class frmDanhSachDoiTuongNopHocPhi
             Dim rptViewer As frmReportView = New frmReportView
             Dim Reportname As String = "DanhSachDoiTuongHocPhiTongHop"
             rptViewer.ShowDialog(Reportname, dt.ToTable(), tieu_de_chinh, tieu_de_phu, Nguoi_ky, "", False)
+            rptViewer.Dispose()
             Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -418,6 +420,7 @@ Public Class frmDanhSachDoiTuongNopHocPhi
             ' The grids are not reloaded when this dialog closes.
             Dim frm As New frmNhapDoiTuongHocPhiExcel
             frm.ShowDialog()
+            frm.Dispose()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

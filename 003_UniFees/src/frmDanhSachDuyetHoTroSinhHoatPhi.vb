@@ -378,6 +378,7 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
             frm.mReportName = "DanhSachHoTroTienSinhHoatPhiChiTiet"
             frm.mdtData = dt
             frm.ShowDialog(C1Report1)
+            frm.Dispose()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
@@ -407,6 +408,7 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
             frm.mReportName = "DanhSachHoTroTienSinhHoatPhiChiTietMau2"
             frm.mdtData = dt
             frm.ShowDialog(C1Report1)
+            frm.Dispose()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try
@@ -429,6 +431,7 @@ Public Class frmDanhSachDuyetHoTroSinhHoatPhi
             ' The summary report also uses the filtered view, so it matches what is on screen.
             frm.ShowDialog("DanhSachHoTroTienSinhHoatPhiTongHop", _
             dv, sTieu_de, sKhoa_Lop, sTen_nhom, "", False)
+            frm.Dispose()
 
 
         Catch ex As Exception

@@ -94,6 +94,7 @@ Public Class frmDanhSachLop
         Dim frm As New frmDanhsach_lop_add(ID_lop)
         ' Modal (it was Show()), so the reload below shows the students just added.
         frm.ShowDialog()
+        frm.Dispose()
         trvLop_Select()
     End Sub
 
@@ -147,6 +148,7 @@ Public Class frmDanhSachLop
                 Dim frm As New frmChuyenLopHoc(khoa_hoc, ID_svs, ID_he)
                 ' ShowDialog blocks, so the reload below shows the moves made in the dialog.
                 frm.ShowDialog()
+                frm.Dispose()
                 trvLop_Select()
             Else
                 Thongbao("Bạn hãy chọn sinh viên chuyển lớp !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -181,6 +183,7 @@ Public Class frmDanhSachLop
             ' filtered and sorted view. If nothing is loaded, dt is Nothing and the exception ends
             ' up in the message below.
             frm.ShowDialog(mReportName, dt.Table, mTitle, mNote, mContact, "", chkPrint.Checked)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             ' The cursor is reset on both paths so a failed report does not leave the wait cursor
@@ -209,6 +212,7 @@ Public Class frmDanhSachLop
             End If
 
             frm.ShowDialog(mReportName, dt.Table, mTitle, mNote, mContact, "", chkPrint.Checked)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -234,6 +238,7 @@ Public Class frmDanhSachLop
             End If
 
             frm.ShowDialog(mReportName, dt.Table, mTitle, mNote, mContact, "", chkPrint.Checked)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -259,6 +264,7 @@ Public Class frmDanhSachLop
             End If
 
             frm.ShowDialog(mReportName, dt.Table, mTitle, mNote, mContact, "", chkPrint.Checked)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default

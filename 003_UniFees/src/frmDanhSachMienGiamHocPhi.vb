@@ -359,6 +359,7 @@ Public Class frmDanhSachMienGiamHocPhi
             Dim sTenBaocao As String = "DanhSachMienGiamChiTiet"
             ' The report receives the rows on screen (the filters applied).
             frm.ShowDialog(sTenBaocao, dtMienGiam.ToTable(), pTitle, pSubTitle, pDonvi, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -378,6 +379,7 @@ Public Class frmDanhSachMienGiamHocPhi
             Dim frm As New frmReportView
             Dim sTenBaocao As String = "DanhSachMienGiamTongHop"
             frm.ShowDialog(sTenBaocao, dtMienGiam.ToTable(), pTitle, pSubTitle, pNguoiKy, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default

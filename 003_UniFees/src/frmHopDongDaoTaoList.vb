@@ -283,6 +283,7 @@ Public Class frmHopDongDaoTaoList
             ' The add path passes no entity and ID 0. The edit path passes the selected row and
             ' its ID.
             frm.ShowDialog(Nothing, 0)
+            frm.Dispose()
             ' The list is reloaded whatever the dialog result, which also clears any text filter.
             Load_danh_sach_hop_dong()
 
@@ -304,6 +305,7 @@ Public Class frmHopDongDaoTaoList
                 ID_hd = dtHopDong.Item(grdDanhSachHopDong.CurrentCell.RowIndex)("ID_hd")
                 obj = getValueFromRow(dtHopDong.Item(grdDanhSachHopDong.CurrentCell.RowIndex).Row)
                 frm.ShowDialog(obj, ID_hd)
+                frm.Dispose()
                 'Load lại dữ liệu
                 Load_danh_sach_hop_dong()
             End If
@@ -376,6 +378,7 @@ Public Class frmHopDongDaoTaoList
             ' This prints the current DataView, so the active RowFilter and grid sort apply to the
             ' printed list.
             frm.ShowDialog(ReportName, dtHopDong, Header, Header, TitleEng, "", False)
+            frm.Dispose()
             Me.Cursor = System.Windows.Forms.Cursors.Default
         Catch ex As Exception
             Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -412,6 +415,7 @@ Public Class frmHopDongDaoTaoList
             ' The voucher dialog receives the current contract entity and its ID. Both come from
             ' the last row-change event.
             frm.ShowDialog(mobjHD, mID_hd, Nothing, 0)
+            frm.Dispose()
             Load_danh_sach_chung_tu(mID_hd)
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -430,6 +434,7 @@ Public Class frmHopDongDaoTaoList
                 ID_tt = dtChungTu.Item(grdDanhSachChungTu.CurrentCell.RowIndex)("ID_tt")
                 obj = getValueFromRowChungTu(dtChungTu.Item(grdDanhSachChungTu.CurrentCell.RowIndex).Row)
                 frm.ShowDialog(mobjHD, mID_hd, obj, ID_tt)
+                frm.Dispose()
                 'Load lại dữ liệu
                 Load_danh_sach_chung_tu(mID_hd)
             End If
@@ -490,6 +495,7 @@ Public Class frmHopDongDaoTaoList
                 dt.Rows(0)("Mau_so") = str_Mau_so
             End If
             frm.ShowDialog("DanhSachHopDongDaoTaoChungTu", dt, "", "", "", "", False)
+            frm.Dispose()
         Catch ex As Exception
             Me.Cursor = System.Windows.Forms.Cursors.Default
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -620,6 +626,7 @@ Public Class frmHopDongDaoTaoList
                 Title_English = ""
                 Header = " "
                 frm.ShowDialog(rptName, dt.DefaultView, Header, Header, Title_English, "", False)
+                frm.Dispose()
             End If
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)

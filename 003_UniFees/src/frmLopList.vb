@@ -69,6 +69,7 @@ Public Class frmLopList
             objLop.Ten_lop = CStr(dvData(ind)("Ten_lop"))
             Dim frm As New frmLop(objLop)
             frm.ShowDialog()
+            frm.Dispose()
             Load_data()
             TreeViewChuyenNganh.Load_TreeView(chkRa_truong.Checked)
         Catch ex As Exception
@@ -195,6 +196,7 @@ Public Class frmLopList
 
             frm.ShowDialog("QuyetDinhThanhLapLop", dv, blanh_dao, tieude1, tieude2, "", _
                         False)
+            frm.Dispose()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

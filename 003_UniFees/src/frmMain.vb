@@ -349,6 +349,7 @@ Public Class frmMain
             frm.ShowDialog()
             ' Any other Tag, including none, counts as a failed login, and the main window closes.
             If frm.Tag = 1 Then Ret = True
+            frm.Dispose()
         End If
         If Ret = True Then
             ' Menus need gobjUser from login, so they are built only after Ret is True. Settings
@@ -365,6 +366,7 @@ Public Class frmMain
                 Thongbao("Mật khẩu của bạn không an toàn, hãy thay đổi mật khẩu khác !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
                 Dim frmchange As New frmChangePassword()
                 frmchange.ShowDialog()
+                frmchange.Dispose()
             End If
         Else
             Me.Close()
@@ -380,6 +382,7 @@ Public Class frmMain
         If e.KeyCode = Keys.F2 Then
             Dim objTmp As New frmTest()
             objTmp.ShowDialog()
+            objTmp.Dispose()
         End If
     End Sub
 
@@ -428,6 +431,7 @@ Public Class frmMain
     Private Sub mnuInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuInfo.Click
         Dim frm As New frmUniSoftInfo
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
 
 End Class
