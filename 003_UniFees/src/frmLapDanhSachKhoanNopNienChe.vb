@@ -593,6 +593,7 @@ Public Class frmLapDanhSachKhoanNopNienChe
             Dim fr As New frmNhapKhoanThuExcel()
             fr.Loai_khoan_nop = LOAI
             fr.ShowDialog(cmbHoc_ky.SelectedIndex + 1, cmbNam_hoc.Text, cmbDot.SelectedIndex + 1, cmbKhoan_thu.SelectedValue)
+            fr.Dispose()
             ' Only the assigned list is reloaded after the import dialog closes.
             Load_danh_sach_hoc_sinh_khoan_nop()
         Else
@@ -614,6 +615,7 @@ Public Class frmLapDanhSachKhoanNopNienChe
             Dim frm = New frmReportView
             Dim ReportName = "DanhSachKhoanThuChiTiet"
             frm.ShowDialog(ReportName, dv_, Tieu_de, TieuDe2, Tieu_de_truong_khoa, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -659,6 +661,7 @@ Public Class frmLapDanhSachKhoanNopNienChe
             Dim fr As New frmReportView
             c1Report.ReportName = "DanhSachKhoanThuChiTietNhieuKhoan"
             fr.ShowDialog(c1Report)
+            fr.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -677,6 +680,7 @@ Public Class frmLapDanhSachKhoanNopNienChe
             Dim frm = New frmReportView
             Dim ReportName = "DanhSachKhoanThuTongHop"
             frm.ShowDialog(ReportName, dv_, Tieu_de, TieuDe2, Tieu_de_truong_khoa, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -695,6 +699,7 @@ Public Class frmLapDanhSachKhoanNopNienChe
             Dim frm = New frmReportView
             Dim ReportName = "DanhSachKhoanThuTongHopNhieuKhoanTheoLop"
             frm.ShowDialog(ReportName, mDv, Tieu_de, Tieu_de_truong_khoa, toDate, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -713,6 +718,7 @@ Public Class frmLapDanhSachKhoanNopNienChe
             Dim frm = New frmReportView
             Dim ReportName = "DanhSachKhoanThuTongHopNhieuKhoan"
             frm.ShowDialog(ReportName, mDv, Tieu_de, Tieu_de_truong_khoa, toDate, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -731,6 +737,7 @@ Public Class frmLapDanhSachKhoanNopNienChe
             Dim frm = New frmReportView
             Dim ReportName = "DanhSachKhoanThuChiTietMienGiam"
             frm.ShowDialog(ReportName, dv_, Tieu_de, TieuDe2, Tieu_de_truong_khoa, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default

@@ -729,6 +729,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
             Dim fr As New frmNhapKhoanThuExcel()
             fr.Loai_khoan_nop = NGANH2
             fr.ShowDialog(cmbHoc_ky.SelectedIndex + 1, cmbNam_hoc.Text, cmbDot.SelectedIndex + 1, cmbKhoan_thu.SelectedValue)
+            fr.Dispose()
             ' Only the assigned list is reloaded after the import dialog closes.
             Load_danh_sach_hoc_sinh_khoan_nop()
         Else
@@ -779,6 +780,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
             Dim frm = New frmReportView
             Dim ReportName = "DanhSachKhoanThuChiTiet"
             frm.ShowDialog(ReportName, dv_, Tieu_de, TieuDe2, Tieu_de_truong_khoa, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -824,6 +826,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
             Dim fr As New frmReportView
             c1Report.ReportName = "DanhSachKhoanThuChiTietNhieuKhoan"
             fr.ShowDialog(c1Report)
+            fr.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -842,6 +845,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
             Dim frm = New frmReportView
             Dim ReportName = "DanhSachKhoanThuTongHop"
             frm.ShowDialog(ReportName, dv_, Tieu_de, TieuDe2, Tieu_de_truong_khoa, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -860,6 +864,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
             Dim frm = New frmReportView
             Dim ReportName = "DanhSachKhoanThuTongHopNhieuKhoanTheoLop"
             frm.ShowDialog(ReportName, mDv, Tieu_de, Tieu_de_truong_khoa, toDate, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -878,6 +883,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
             Dim frm = New frmReportView
             Dim ReportName = "DanhSachKhoanThuTongHopNhieuKhoan"
             frm.ShowDialog(ReportName, mDv, Tieu_de, Tieu_de_truong_khoa, toDate, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -896,6 +902,7 @@ Public Class frmLapDanhSachKhoanThuNienCheNganh2
             Dim frm = New frmReportView
             Dim ReportName = "DanhSachKhoanThuChiTietMienGiam"
             frm.ShowDialog(ReportName, dv_, Tieu_de, TieuDe2, Tieu_de_truong_khoa, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default

@@ -524,6 +524,7 @@ Public Class frmLapDanhSachKhoanThuTinChi
                     RowIndex = grdDanhSachSinhVien.CurrentCell.RowIndex
                     frm = New frmLapDanhSachKhoanThuTinChiMonDangKy
                     frm.ShowDialog(Me.cmbHoc_ky.SelectedIndex + 1, Me.cmbNam_hoc.Text, Me.cmbDot.SelectedIndex + 1, dv.Item(RowIndex).Item("ID_sv"))
+                    frm.Dispose()
                 End If
             End If
         Catch ex As Exception
@@ -544,6 +545,7 @@ Public Class frmLapDanhSachKhoanThuTinChi
                     RowIndex = grdDanhSachHocPhi.CurrentCell.RowIndex
                     frm = New frmLapDanhSachKhoanThuTinChiMonNop
                     frm.ShowDialog(Me.cmbHoc_ky.SelectedIndex + 1, Me.cmbNam_hoc.Text, Me.cmbDot.SelectedIndex + 1, dv.Item(RowIndex).Item("ID_sv"))
+                    frm.Dispose()
                 End If
             End If
         Catch ex As Exception
@@ -565,6 +567,7 @@ Public Class frmLapDanhSachKhoanThuTinChi
             Dim pFrom As New frmReportView
             Dim mReportFile As String = "DanhSachKhoanThuChiTietTinChi"
             pFrom.ShowDialog(mReportFile, CType(dv, Object), TieuDe, TieuDe2, TieuDe3, "", False)
+            pFrom.Dispose()
 
             Me.Cursor = Cursors.Default
         Catch ex As Exception
@@ -584,6 +587,7 @@ Public Class frmLapDanhSachKhoanThuTinChi
             Dim pFrom As New frmReportView
             Dim mReportFile As String = "DanhSachKhoanThuTongHopTinChi"
             pFrom.ShowDialog(mReportFile, CType(dv, Object), TieuDe, TieuDe2, TieuDe3, "", False)
+            pFrom.Dispose()
 
             Me.Cursor = Cursors.Default
         Catch ex As Exception
@@ -603,6 +607,7 @@ Public Class frmLapDanhSachKhoanThuTinChi
             Dim pFrom As New frmReportView
             Dim mReportFile As String = "DanhSachKhoanThuTongHopTinChiKhoaHoc"
             pFrom.ShowDialog(mReportFile, CType(dv, Object), TieuDe, TieuDe2, TieuDe3, "", False)
+            pFrom.Dispose()
 
             Me.Cursor = Cursors.Default
         Catch ex As Exception
@@ -627,6 +632,7 @@ Public Class frmLapDanhSachKhoanThuTinChi
             Dim gv As DataView = dv.Table.Copy.DefaultView
             gv.RowFilter = "So_tien_mien_giam>0"
             pFrom.ShowDialog(mReportFile, CType(gv, Object), TieuDe, TieuDe2, TieuDe3, "", False)
+            pFrom.Dispose()
 
             Me.Cursor = Cursors.Default
         Catch ex As Exception
@@ -650,6 +656,7 @@ Public Class frmLapDanhSachKhoanThuTinChi
             Dim gv As DataView = dv.Table.Copy.DefaultView
             gv.RowFilter = "So_tien_bu_kinh_phi>0"
             pFrom.ShowDialog(mReportFile, CType(gv, Object), TieuDe, TieuDe2, TieuDe3, "", False)
+            pFrom.Dispose()
 
             Me.Cursor = Cursors.Default
         Catch ex As Exception
@@ -672,6 +679,7 @@ Public Class frmLapDanhSachKhoanThuTinChi
             ' grid.
             Dim gv As DataView = dv.Table.Copy.DefaultView
             pFrom.ShowDialog(mReportFile, CType(gv, Object), TieuDe, TieuDe2, TieuDe3, "", False)
+            pFrom.Dispose()
 
             Me.Cursor = Cursors.Default
         Catch ex As Exception
