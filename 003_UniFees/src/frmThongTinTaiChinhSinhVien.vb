@@ -162,6 +162,7 @@ Public Class frmThongTinTaiChinhSinhVien
                                                                   "Thông báo", ContentAlignment.MiddleCenter)
             End If
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub txtMa_sv_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtMa_sv.KeyDown
@@ -209,6 +210,7 @@ Public Class frmThongTinTaiChinhSinhVien
         Dim frmThongTinTaiChinhHp As frmThongTinTaiChinhSinhVienHoTroHP = New frmThongTinTaiChinhSinhVienHoTroHP
         ' mID_sv may be 0 here if no student has been found.
         frmThongTinTaiChinhHp.ShowDialog(mID_sv)
+        frmThongTinTaiChinhHp.Dispose()
     End Sub
 
     Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
@@ -268,6 +270,7 @@ Public Class frmThongTinTaiChinhSinhVien
 
             frmRpPreview.ShowDialog("ThongTinTaiChinhSinhVien", tbTongHop, "ThongTinTaiChinhSinhVienPhaiNop", _
                                     tbChiTiet, "ThongTinTaiChinhSinhVienBienLai", tbBienLai, Noi_dung, Tu_ngay, Den_ngay, "", False)
+            frmRpPreview.Dispose()
 
         Catch ex As Exception
             ' Errors are shown to the user and not rethrown.

@@ -89,6 +89,7 @@ Public Class frmThongTinTaiChinhSinhVienHoTroHP
             ' Each report section name is passed just before the view it prints; the third pair is
             ' left empty.
             Call frm.ShowDialog("ThongTinTaiChinhSinhVienHoTroHP", dv1, "ThongTinTaiChinhSinhVienHoTroSHP", dv2, "", Nothing, TieuDe, TieuDePhu, footerItem1, footerItem2, False)
+            frm.Dispose()
         Catch ex As Exception
             Call mdlMsg.Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

@@ -58,6 +58,7 @@ Public Class frmTimKiemDonGian
     Private Sub Mo_thong_tin_tai_chinh(ByVal ID_sv As Integer)
         Dim frm As New frmThongTinTaiChinhSinhVien
         frm.ShowDialog(ID_sv)
+        frm.Dispose()
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click

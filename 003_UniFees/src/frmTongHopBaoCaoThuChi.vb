@@ -98,6 +98,7 @@ Public Class frmTongHopBaoCaoThuChi
             Dim frm As frmReportView = New frmReportView
             Dim dv As DataView = CType(grdViewTongHop.DataSource, DataView)
             frm.ShowDialog("DanhSachTongHopBaoCaoThuChi", dv, tieude, ghichu, tailieu, "", False)
+            frm.Dispose()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

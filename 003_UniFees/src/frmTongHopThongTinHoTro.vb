@@ -49,6 +49,7 @@ Public Class frmTongHopThongTinHoTro
             Dim frm As New frmReportView
             frm.ShowDialog("TongHopThongTinHoTro", CType(grdViewTongHop.DataSource, DataView),
                            "TỔNG HỢP THÔNG TIN HỖ TRỢ HỌC KỲ " & cmbHoc_ky.Text & " NĂM HỌC " & cmbNam_hoc.Text, HeKhoaKhoaLop1.Tieu_de, "", "", False)
+            frm.Dispose()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

@@ -150,6 +150,7 @@ Public Class frmTongHopThuHocPhiMonTinChi
                 Dim cloneDT As DataTable = dv.Table.Copy
                 cloneDT.DefaultView.RowFilter = dv.RowFilter
                 frm.ShowDialog(cloneDT.DefaultView)
+                frm.Dispose()
             Else
                 Thongbao("Không có sinh viên này để gửi tin nhắn, bạn hãy tổng hợp dữ liệu trước khi gửi !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
@@ -171,6 +172,7 @@ Public Class frmTongHopThuHocPhiMonTinChi
             If i >= 0 Then
                 Dim frm As New frmThongTinTaiChinhSinhVien
                 frm.ShowDialog(dv(i).Item("ID_sv"))
+                frm.Dispose()
             Else
                 Thongbao("Bạn phải chọn sinh viên để xem", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
@@ -277,6 +279,7 @@ Public Class frmTongHopThuHocPhiMonTinChi
             dv_in.Sort = "Ma_sv, Ten_lop, Chuyen_nganh2"
 
             frm.ShowDialog("DanhSachTongHopHocPhiChiTietSinhVienMonTinChi", dv_in, tieu_de, ten_bao_cao, ngay_thang, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -305,6 +308,7 @@ Public Class frmTongHopThuHocPhiMonTinChi
             dv_in.Sort = "Ma_sv, Ten_lop, Chuyen_nganh2"
 
             frm.ShowDialog("DanhSachTongHopHocPhiChiTietSinhVienMonTinChiChuyenNganh", dv_in, tieu_de, ten_bao_cao, ngay_thang, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -332,6 +336,7 @@ Public Class frmTongHopThuHocPhiMonTinChi
             dv_in.RowFilter = dv.RowFilter
 
             frm.ShowDialog("DanhSachTongHopTheoMonTinChi", dv_in, tieu_de, ten_bao_cao, ngay_thang, "", False)
+            frm.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default

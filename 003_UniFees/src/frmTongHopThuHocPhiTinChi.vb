@@ -115,6 +115,7 @@ Public Class frmTongHopThuHocPhiTinChi
                 Dim dtview As DataTable = dvTongHop.Table.Copy
                 dtview.DefaultView.RowFilter = dvTongHop.RowFilter
                 frmSendSMS.ShowDialog(dtview.DefaultView)
+                frmSendSMS.Dispose()
             Else
                 Thongbao("Không có sinh viên này để gửi tin nhắn, bạn hãy tổng hợp dữ liệu trước khi gửi !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
@@ -138,6 +139,7 @@ Public Class frmTongHopThuHocPhiTinChi
             If rownum >= 0 Then
                 frmThongTinTaiChinhSinhVien = New frmThongTinTaiChinhSinhVien
                 frmThongTinTaiChinhSinhVien.ShowDialog(dvTongHop(rownum)("ID_sv"))
+                frmThongTinTaiChinhSinhVien.Dispose()
             Else
                 Thongbao("Bạn phải chọn sinh viên để xem", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
             End If
@@ -218,6 +220,7 @@ Public Class frmTongHopThuHocPhiTinChi
             ' The bound view carries the current filter, so the report lists only the rows visible
             ' in the grid.
             frmTongHopSV.ShowDialog("DanhSachTongHopHocPhiChiTietSinhVien", dvData, title, subtitle, sKhoa_list, "", False)
+            frmTongHopSV.Dispose()
 
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
@@ -236,6 +239,7 @@ Public Class frmTongHopThuHocPhiTinChi
             dtview.RowFilter = dvData.RowFilter
             dtview.Sort = "Ma_sv, Ten_lop, Chuyen_nganh2"
             frmTongHopSV.ShowDialog("DanhSachTongHopHocPhiChiTietSinhVienMonTinChiChuyenNganh", dtview, title, subtitle, sKhoa_list, "", False)
+            frmTongHopSV.Dispose()
             Me.Cursor = Cursors.Default
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -252,6 +256,7 @@ Public Class frmTongHopThuHocPhiTinChi
             Dim frmTongHopSV As New frmReportView
             Dim dvData As DataView = CType(grdViewTongHop.DataSource, DataView)
             frmTongHopSV.ShowDialog("DanhSachTongHopTheoLop", dvData, title, subtitle, sKhoa_list, "", False)
+            frmTongHopSV.Dispose()
         Catch ex As Exception
             Thongbao(ex.Message, MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)
         End Try

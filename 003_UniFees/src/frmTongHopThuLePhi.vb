@@ -594,6 +594,7 @@ Public Class frmTongHopThuLePhi
             If dr_index >= 0 Then
                 Dim frm As New frmThongTinTaiChinhSinhVien
                 frm.ShowDialog(dtView(dr_index)("ID_sv"))
+                frm.Dispose()
             Else
                 Thongbao("Bạn phải chọn sinh viên để xem")
                 Exit Sub
@@ -737,6 +738,7 @@ Public Class frmTongHopThuLePhi
                 Dim dt As DataTable = dtView.Table.Copy()
                 dt.DefaultView.RowFilter = dtView.RowFilter
                 frm.ShowDialog(dt.DefaultView)
+                frm.Dispose()
             Else
                 Thongbao("Không có sinh viên nào để gửi tin nhắn, bạn hãy tổng hợp dữ liệu trước khi gửi !")
             End If
@@ -893,6 +895,7 @@ Public Class frmTongHopThuLePhi
             Else
                 frm.ShowDialog("DanhSachTongHopHocPhiChiTietSinhVienToanKhoa", dtView, ReportName, ReportCaption, ReportTitleDonVi, "", False)
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             Thongbao(ex.Message)
@@ -927,6 +930,7 @@ Public Class frmTongHopThuLePhi
             Else
                 frm.ShowDialog("DanhSachTongHopTheoLopToanKhoa", dtView, ReportName, ReportCaption, ReportTitleDonVi, "", False)
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             Thongbao(ex.Message)
@@ -963,6 +967,7 @@ Public Class frmTongHopThuLePhi
             frm = New frmReportView
             Dim dtView As DataView = grdViewTongHop.DataSource
             frm.ShowDialog("DanhSachTongHopTheoNopHocPhi", dtView, ReportName, ReportSubTitleDonVi, ReportTitleDonVi, "", False)
+            frm.Dispose()
 
         Catch ex As Exception
             Thongbao(ex.Message)
@@ -995,6 +1000,7 @@ Public Class frmTongHopThuLePhi
             frm = New frmReportView
             Dim dtView As DataView = grdViewTongHop.DataSource
             frm.ShowDialog("DanhSachTongHopTheoNopLePhiLapThu", dtView, ReportName, ReportSubTitleDonVi, ReportTitleDonVi, "", False)
+            frm.Dispose()
 
         Catch ex As Exception
             Thongbao(ex.Message)
@@ -1028,6 +1034,7 @@ Public Class frmTongHopThuLePhi
                     dt.Rows.Add(dRow)
                     dt.AcceptChanges()
                     frm.ShowDialog("GiayXacNhanHoanThanhNghiaVuTaiChinh", dt, ReportName, ReportCaption, ReportTitleDonVi, "", False)
+                    frm.Dispose()
                 Else
                     Thongbao("Bạn hãy chọn 1 sinh viên để in giấy xác nhận")
                 End If
@@ -1069,6 +1076,7 @@ Public Class frmTongHopThuLePhi
                             dt.AcceptChanges()
                             frm.ShowDialog("GiayXacNhanHoanThanhNghiaVuTaiChinh", dt, ReportName, ReportCaption, ReportTitleDonVi, "", True)
                         Next
+                        frm.Dispose()
                         ' The count is the number of rows in the filtered view, not a count of
                         ' confirmed prints.
                         Thongbao("Đã in giấy xác nhận cho " + dtView.Count.ToString + " sinh viên thành công !")
