@@ -17,5 +17,5 @@ CREATE DATABASE \`$DB\` CHARACTER SET utf8mb4 COLLATE utf8mb4_unicode_ci;
 GRANT ALL ON \`$DB\`.* TO 'unifees'@'127.0.0.1';
 GRANT ALL ON \`$DB\`.* TO 'unifees'@'localhost';
 SQL
-mysql "$DB" < 005_GarviLinDAL/db/schema.sql
-mysql "$DB" < 005_GarviLinDAL/db/seed.sql
+mysql "$DB" < GarviLin.DAL/db/schema.sql
+mysql "$DB" < GarviLin.DAL/db/seed.sql

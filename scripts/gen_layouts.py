@@ -241,7 +241,7 @@ def xml(name, land, margin, groups, secs, fs):
 
 def main():
     root = os.path.join(os.path.dirname(os.path.abspath(__file__)), "..")
-    path = os.path.join(root, "005_GarviLinDAL", "db", "seed.sql")
+    path = os.path.join(root, "GarviLin.DAL", "db", "seed.sql")
     head = "-- reports: layouts (written by scripts/gen_layouts.py)\n"
     rows = ",\n".join("('%s', '%s')" % (n, layout(n, c, o).replace("'", "''")) for n, (c, o) in sorted(R.items()))
     block = head + "INSERT INTO htBaoCao (ReportName, ReportNote) VALUES\n" + rows + ";\n-- reports: layouts end\n"

@@ -6,7 +6,7 @@ set -e
 cd "$(dirname "$0")/.."
 . scripts/env.sh
 scripts/db.sh unifees --keep
-EXE=003_UniFees/src/bin/Debug/net48/UniFees.exe
+EXE=UniFees/src/bin/Debug/net48/UniFees.exe
 [ -f "$EXE" ] || dotnet build UniFees.sln >/dev/null
 pgrep -f "LocalServer.exe 8765" >/dev/null || (mono stubs/LocalServer/bin/Debug/net48/LocalServer.exe 8765 "$HOME/.local/share/UniFees/requests" </dev/null >/dev/null 2>&1 &)
 exec mono "$EXE" "$@"
