@@ -1,6 +1,6 @@
 Imports GarviLin.BLL.Business
 
-' The EFY e-invoice of a saved receipt; implements the partial method declared in frmBienLaiThu.2.vb.
+' The EFY e-invoice of a saved receipt; implements the partial method declared in frmBienLaiThu.NhapPhieu.vb.
 Partial Public Class frmBienLaiThu
     Private Sub TaoHoaDonDienTuEFY(ByVal ID_bien_lai As Integer)
         Try

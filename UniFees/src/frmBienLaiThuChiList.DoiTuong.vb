@@ -1,6 +1,6 @@
 Imports GarviLin.BLL.Business
 
-' The filter combos with the fee and policy categories; implements the partial method of frmBienLaiThuChiList.4.vb.
+' The filter combos with the fee and policy categories; implements the partial method of frmBienLaiThuChiList.DanhSach.vb.
 Partial Public Class frmBienLaiThuChiList
     ''' <summary>
     ''' Fills the term, academic-year and payer-group filters and the charge list. Any exception
