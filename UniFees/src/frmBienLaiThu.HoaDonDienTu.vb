@@ -27,10 +27,7 @@ Partial Public Class frmBienLaiThu
             If Not drBT.Table.Columns.Contains("ID_hoa_don_dien_tu") Then
                 drBT.Table.Columns.Add("ID_hoa_don_dien_tu", GetType(String))
             End If
-            ' The ID joins the student code, the receipt ID and the current date and time
-            ' (yyMMddHHmmss) with "-". For example, "SV01", 25 at 10:05:09 on 07/03/2026 give
-            ' "SV01-25-260307100509".
-            ID_hoa_don_dien_tu = txtMa_sv.Text + "-" + ID_bien_lai.ToString + "-" + Now.ToString("yyMMddHHmmss")
+            ID_hoa_don_dien_tu = KhoaHoaDonDienTu(txtMa_sv.Text, ID_bien_lai)
             drBT("ID_hoa_don_dien_tu") = ID_hoa_don_dien_tu
             drBT("templateNo") = templateNo
             ' A blank or false Gian_thu means cash, and anything else is sent as "CK".

@@ -188,12 +188,9 @@ Public Class frmBienLaiThuHoaDonDienTuList
                     dt.Columns.Add("userNameCreator")
                     'Tạo ID_hoa_don_dien_tu: Mã sinh viên + mã biên lai + ngày giờ hiện tại
                     dr = dt.Rows(0)
-                    ' The ID is the student code, receipt ID and the current date and time
-                    ' (yyMMddHHmmss) joined with "-". For example, "SV01", receipt 123 at 10:05:09
-                    ' on 07/03/2026 give "SV01-123-260307100509". The ERP cancel later sends this
-                    ' stored value back, so it must be the same value saved by
-                    ' Update_BienLaiThu_HoaDonDienTu below.
-                    ID_hoa_don_dien_tu = Dv(i)("Ma_sv").ToString + "-" + Dv(i)("ID_bien_lai").ToString + "-" + Now.ToString("yyMMddHHmmss")
+                    ' The ERP cancel later sends this stored value back, so it must be the same
+                    ' value saved by Update_BienLaiThu_HoaDonDienTu below.
+                    ID_hoa_don_dien_tu = KhoaHoaDonDienTu(Dv(i)("Ma_sv"), Dv(i)("ID_bien_lai"))
                     dr("ID_hoa_don_dien_tu") = ID_hoa_don_dien_tu
                     dr("templateNo") = templateNo
                     dr("So_tien_chu") = Dv(i)("So_tien_chu").ToString
@@ -350,7 +347,7 @@ Public Class frmBienLaiThuHoaDonDienTuList
 
                     'Tạo ID_hoa_don_dien_tu: Mã sinh viên + mã biên lai + ngày giờ hiện tại
                     dr = dt.Rows(0)
-                    ID_hoa_don_dien_tu = Dv(i)("Ma_sv").ToString + "-" + Dv(i)("ID_bien_lai").ToString + "-" + Now.ToString("yyMMddHHmmss")
+                    ID_hoa_don_dien_tu = KhoaHoaDonDienTu(Dv(i)("Ma_sv"), Dv(i)("ID_bien_lai"))
                     dr("ID_hoa_don_dien_tu") = ID_hoa_don_dien_tu
                     dr("templateNo") = templateNo
 

@@ -230,10 +230,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                     ' already created stay saved.
                     dr = dt.Rows(0)
 
-                    ' The ID joins the student code, the receipt ID and the current date and time
-                    ' (yyMMddHHmmss) with "-". For example "SV01", "125" at 10:05:09 on 07/03/2026
-                    ' give "SV01-125-260307100509".
-                    Dim id_hoa_don_dien_tu As String = dv.Item(i)("Ma_sv").ToString & "-" & dv.Item(i)("ID_bien_lai").ToString & "-" & Now.ToString("yyMMddHHmmss")
+                    Dim id_hoa_don_dien_tu As String = KhoaHoaDonDienTu(dv.Item(i)("Ma_sv"), dv.Item(i)("ID_bien_lai"))
                     dr("ID_hoa_don_dien_tu") = id_hoa_don_dien_tu
                     dr("templateNo") = templateNo
                     If dv.Item(i)("So_tien").ToString <> "" Then
@@ -379,7 +376,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
 
                     dr = dt.Rows(0)
 
-                    Dim id_hoa_don_dien_tu As String = dv.Item(i)("Ma_sv").ToString & "-" & dv.Item(i)("ID_bien_lai").ToString & "-" & Now.ToString("yyMMddHHmmss")
+                    Dim id_hoa_don_dien_tu As String = KhoaHoaDonDienTu(dv.Item(i)("Ma_sv"), dv.Item(i)("ID_bien_lai"))
                     dr("ID_hoa_don_dien_tu") = id_hoa_don_dien_tu
                     dr("templateNo") = templateNo
                     ' An empty Gian_thu counts as cash. AndAlso keeps the empty string from being

@@ -46,10 +46,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
             Dim dt_chi_tiet As DataTable
             Dim row As DataRow
             If grdViewBienLai.CurrentRow IsNot Nothing AndAlso grdViewBienLai.CurrentRow.Index >= 0 Then
-                ' Key is student code, receipt ID and the current date and time (yyMMddHHmmss)
-                ' joined with "-", e.g. "SV01", 25 at 10:05:09 on 07/03/2026 gives
-                ' "SV01-25-260307100509".
-                Dim Key_ma_ID As String = dv.Item(grdViewBienLai.CurrentRow.Index)("Ma_sv").ToString & "-" & dv.Item(grdViewBienLai.CurrentRow.Index)("ID_bien_lai").ToString & "-" & Now.ToString("yyMMddHHmmss")
+                Dim Key_ma_ID As String = KhoaHoaDonDienTu(dv.Item(grdViewBienLai.CurrentRow.Index)("Ma_sv"), dv.Item(grdViewBienLai.CurrentRow.Index)("ID_bien_lai"))
                 ' Transaction of the already issued invoice; adjustInv uses it to identify the
                 ' invoice being adjusted.
                 Dim vIDTransaction As String = dv(grdViewBienLai.CurrentRow.Index)("idTransaction")
@@ -74,7 +71,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                     row = dt.Rows(0)
 
                     ' Rebuilt after the receipt load, so the key uses the time after loading.
-                    Key_ma_ID = dv.Item(grdViewBienLai.CurrentRow.Index)("Ma_sv").ToString & "-" & dv.Item(grdViewBienLai.CurrentRow.Index)("ID_bien_lai").ToString & "-" & Now.ToString("yyMMddHHmmss")
+                    Key_ma_ID = KhoaHoaDonDienTu(dv.Item(grdViewBienLai.CurrentRow.Index)("Ma_sv"), dv.Item(grdViewBienLai.CurrentRow.Index)("ID_bien_lai"))
                     row("ID_hoa_don_dien_tu") = Key_ma_ID
                     row("templateNo") = templateNo
 

@@ -60,10 +60,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                     ' Load_BienLaiThu_All must return at least one row. Otherwise this throws, the
                     ' outer Catch ends the whole loop, and later selected receipts get no email.
                     Dim oRow As DataRow = dtBienLai.Rows(0)
-                    ' The key joins the student code, receipt ID and the current date and time
-                    ' (yyMMddHHmmss) with "-". For example "SV01", 25 at 10:05:09 on 07/03/2026
-                    ' gives "SV01-25-260307100509".
-                    Dim ID_hoa_don_dien_tu = dvBienLai(i)("Ma_sv").ToString() & "-" & dvBienLai(i)("ID_bien_lai").ToString & "-" & DateTime.Now.ToString("yyMMddHHmmss")
+                    Dim ID_hoa_don_dien_tu = KhoaHoaDonDienTu(dvBienLai(i)("Ma_sv"), dvBienLai(i)("ID_bien_lai"))
                     oRow("ID_hoa_don_dien_tu") = ID_hoa_don_dien_tu
 
                     oRow("templateNo") = templateNo

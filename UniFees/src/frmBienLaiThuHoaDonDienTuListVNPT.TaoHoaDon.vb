@@ -145,11 +145,8 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                         Dim _drBienLai As DataRow = _dtBienLai.Rows(0)
 
                         'Create Transaction Code
-                        Dim _Uniqid As String = _dv.Item(iRowIndex)("Ma_sv").ToString & "-" & _dv.Item(iRowIndex)("ID_bien_lai").ToString & "-" & Now.ToString("yyMMddHHmmss")
-                        ' The key joins Ma_sv, ID_bien_lai and the current date and time, separated
-                        ' by "-". For example, "SV01", 25 at 07:03:09 on 2024-05-07 give
-                        ' "SV01-25-240507070309". The same value becomes
-                        ' oInv.key, tying the invoice to this row.
+                        Dim _Uniqid As String = KhoaHoaDonDienTu(_dv.Item(iRowIndex)("Ma_sv"), _dv.Item(iRowIndex)("ID_bien_lai"))
+                        ' The same value becomes oInv.key, tying the invoice to this row.
                         _drBienLai("ID_hoa_don_dien_tu") = _Uniqid
                         _drBienLai("templateNo") = templateNo
                         'END

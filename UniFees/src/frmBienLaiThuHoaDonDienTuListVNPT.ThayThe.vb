@@ -63,12 +63,7 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
 
                     Dim InvNoBase As String = dvBienLai(grdViewBienLai.CurrentRow.Index).Item("Ma_sv").ToString()
                     Dim KeyInvoiceNoBase As String = dvBienLai(grdViewBienLai.CurrentRow.Index).Item("ID_bien_lai").ToString
-                    Dim DateNowInvoice As String = Now.ToString("yyMMdd")
-                    Dim TimeNowInvoice As String = Now.ToString("HHmmss")
-                    ' The key joins student code, receipt ID and the current date and time with
-                    ' "-". For example, "SV01", "15" at 10:05:09 on 07/03/2026 give
-                    ' "SV01-15-260307100509".
-                    Dim keyInv As String = InvNoBase & "-" & KeyInvoiceNoBase & "-" & DateNowInvoice & TimeNowInvoice
+                    Dim keyInv As String = KhoaHoaDonDienTu(InvNoBase, KeyInvoiceNoBase)
                     Dim idTransaction As String = dvBienLai(grdViewBienLai.CurrentRow.Index).Item("idTransaction")
 
                     Dim customerSV As New ServiceHoaDonVNPT.Customer
@@ -101,11 +96,9 @@ Partial Public Class frmBienLaiThuHoaDonDienTuListVNPT
                         dtRow = dtBienLaiThu.Rows(0)
                         Dim InvNoBase2 As String = dvBienLai(grdViewBienLai.CurrentRow.Index).Item("Ma_sv").ToString()
                         Dim KeyInvoiceNoBase2 As String = dvBienLai(grdViewBienLai.CurrentRow.Index).Item("ID_bien_lai").ToString
-                        Dim DateNowInvoice2 As String = Now.ToString("yyMMdd")
-                        Dim TimeNowInvoice2 As String = Now.ToString("HHmmss")
                         ' The key is rebuilt from the same parts at this point. This value is the
                         ' one stored in the row and sent as replaceInv.key.
-                        keyInv = InvNoBase2 & "-" & KeyInvoiceNoBase2 & "-" & DateNowInvoice2 & TimeNowInvoice2
+                        keyInv = KhoaHoaDonDienTu(InvNoBase2, KeyInvoiceNoBase2)
 
                         dtRow("ID_hoa_don_dien_tu") = keyInv
                         dtRow("templateNo") = templateNo

@@ -298,6 +298,14 @@ Partial Public Module mdlCommon
         Return String.Join(" ", w)
     End Function
 
+    ''' <summary>
+    ''' The key of a receipt's e-invoice: student code, receipt ID and the current date and time (yyMMddHHmmss)
+    ''' joined with "-", e.g. "SV01", 25 at 10:05:09 on 07/03/2026 give "SV01-25-260307100509".
+    ''' </summary>
+    Public Function KhoaHoaDonDienTu(ByVal Ma_sv As Object, ByVal ID_bien_lai As Object) As String
+        Return Ma_sv.ToString & "-" & ID_bien_lai.ToString & "-" & Now.ToString("yyMMddHHmmss")
+    End Function
+
     ''' <summary>Text for a RowFilter LIKE pattern: quotes doubled, and [ * % taken as themselves.</summary>
     Public Function LikeText(ByVal s As String) As String
         Return s.Replace("'", "''").Replace("[", "[[]").Replace("*", "[*]").Replace("%", "[%]")
