@@ -149,6 +149,8 @@ Public Class HopDongDaoTao_BLL
                 NewRow("Ghi_chu") = objHDDT.Ghi_chu
                 NewRow("CreateUserName") = objHDDT.CreateUserName
                 NewRow("ModifyUserName") = objHDDT.ModifyUserName
+                If objHDDT.CreateDate <> Nothing Then NewRow("CreateDate") = objHDDT.CreateDate
+                If objHDDT.ModifyDate <> Nothing Then NewRow("ModifyDate") = objHDDT.ModifyDate
                 If objHDDT.Han_thanh_toan_dot1 <> Nothing Then NewRow("Han_thanh_toan_dot1") = objHDDT.Han_thanh_toan_dot1
                 If objHDDT.Han_thanh_toan_dot2 <> Nothing Then NewRow("Han_thanh_toan_dot2") = objHDDT.Han_thanh_toan_dot2
                 If objHDDT.Han_thanh_toan_dot3 <> Nothing Then NewRow("Han_thanh_toan_dot3") = objHDDT.Han_thanh_toan_dot3

@@ -133,7 +133,7 @@ Public Class frmHopDongDaoTaoAdd
     Private Sub setValueToUI(ByVal objsvHopDongDaoTao As HopDongDaoTao)
         Try
             txtSo_HD.Text = objsvHopDongDaoTao.So_HD
-            dtpNgay_HD.Value = objsvHopDongDaoTao.Ngay_ky_hd
+            If objsvHopDongDaoTao.Ngay_ky_hd <> #12:00:00 AM# Then dtpNgay_HD.Value = objsvHopDongDaoTao.Ngay_ky_hd
             txtMa_lop.Text = objsvHopDongDaoTao.Ma_lop
             txtTen_lop.Text = objsvHopDongDaoTao.Ten_lop
             txtKhoa.Text = objsvHopDongDaoTao.Khoa
@@ -247,7 +247,7 @@ Public Class frmHopDongDaoTaoAdd
             ' "1,500". N1 always yields at least "0.0", so the index is never negative.
             txtMuc_hoc_phi.SelectionStart = txtMuc_hoc_phi.TextLength - 2
 
-            txtThanh_tien.Text = Format(IIf(txtSo_hoc_vien.Text.Trim = "", 0, CDbl(txtSo_hoc_vien.Text.Trim)) * Muc_tien, "###,###.0")
+            txtThanh_tien.Text = Format(If(IsNumeric(txtSo_hoc_vien.Text.Trim), CDbl(txtSo_hoc_vien.Text.Trim), 0) * Muc_tien, "###,###.0")
         End If
     End Sub
 

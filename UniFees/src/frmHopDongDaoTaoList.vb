@@ -98,8 +98,8 @@ Public Class frmHopDongDaoTaoList
 
 #Region "Private function"
     ''' <summary>
-    ''' Builds a contract entity from a list row. Blank (DBNull) numbers become 0 and blank optional
-    ''' dates become Nothing. Ngay_ky_hd must be present. On any conversion error the message is
+    ''' Builds a contract entity from a list row. Blank (DBNull) numbers become 0 and blank dates
+    ''' become Nothing. On any conversion error the message is
     ''' shown and the object is returned with only the fields set before the failure.
     ''' </summary>
     Private Function getValueFromRow(ByVal drHopDongDaoTao As DataRow) As HopDongDaoTao
@@ -112,7 +112,7 @@ Public Class frmHopDongDaoTaoList
                 objHopDongDaoTao.ID_hd = 0
             End If
             objHopDongDaoTao.So_HD = drHopDongDaoTao.Item("So_HD").ToString
-            objHopDongDaoTao.Ngay_ky_hd = CDate(drHopDongDaoTao.Item("Ngay_ky_hd").ToString)
+            If drHopDongDaoTao.Item("Ngay_ky_hd").ToString <> "" Then objHopDongDaoTao.Ngay_ky_hd = CDate(drHopDongDaoTao.Item("Ngay_ky_hd").ToString)
             objHopDongDaoTao.Ma_lop = drHopDongDaoTao.Item("Ma_lop").ToString
             objHopDongDaoTao.Ten_lop = drHopDongDaoTao.Item("Ten_lop").ToString
             objHopDongDaoTao.Khoa = drHopDongDaoTao.Item("Khoa").ToString

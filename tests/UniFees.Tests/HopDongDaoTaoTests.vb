@@ -32,6 +32,7 @@ Public Class HopDongDaoTaoTests
         Assert.Equal("3500000", r("Tong_thu"))
         Assert.True(IsDBNull(r("Han_thanh_toan_dot3")))
         Assert.Equal(#12/1/2030#, r("Han_thanh_toan_dot2"))
+        Assert.False(IsDBNull(r("CreateDate")))
         Assert.Null(Row(soHD, True))
 
         Dim edited As HopDongDaoTao = NewContract(soHD)
@@ -42,6 +43,7 @@ Public Class HopDongDaoTaoTests
         Assert.Equal("Hà Nội", r("Dia_chi"))
         Assert.Equal("ghi chú", r("Ghi_chu"))
         Assert.Equal(200000, r("Chi_phi_tin_chi"))
+        Assert.False(IsDBNull(r("ModifyDate")))
 
         Dim tt As New HopDongDaoTaoThanhToan_BLL()
         Dim idThu As Integer = tt.Insert_HopDongDaoTaoThanhToan(New HopDongDaoTaoThanhToan With {.ID_hd = id, .So_chung_tu = "PT1", .Ngay_chung_tu = Now, .So_tien = 1200000, .Thu = True})
@@ -101,14 +103,14 @@ Public Class HopDongDaoTaoTests
             frm.Show()
             frm.cmdLietKeHopDong.PerformClick()
 
-            ' Add: 20 students x 150,000 + 500,000; instalments 2,000,000 due 01/02/2026 and 1,500,000 due 01/12/2030.
+            ' Add: 20 students x 150,000 + 500,000 (the fee typed first); instalments 2,000,000 due 01/02/2026 and 1,500,000 due 01/12/2030.
             Chay(Sub() frm.cmdAddHopDong.PerformClick(),
                  Sub(f)
                      Dim a As frmHopDongDaoTaoAdd = CType(f, frmHopDongDaoTaoAdd)
                      a.txtSo_HD.Text = soHD
                      a.txtTen_lop.Text = "Lớp kế toán ngắn hạn"
-                     a.txtSo_hoc_vien.Text = "20"
                      a.txtMuc_hoc_phi.Text = "150000"
+                     a.txtSo_hoc_vien.Text = "20"
                      a.txtSo_tien_bo_sung1.Text = "500000"
                      a.txtThanh_toan_dot1.Text = "2000000"
                      a.dtpHan_thanh_toan_dot1.Value = #2/1/2026#
@@ -123,7 +125,9 @@ Public Class HopDongDaoTaoTests
             Assert.Equal("Đã cập nhật thành công !", box.LastText)
             Dim id As Integer = CInt(DBHelper.ExecuteScalar("SELECT ID_hd FROM HopDongDaoTao WHERE So_HD=@s", DBHelper.P("@s", soHD)))
 
-            ' Edit: the note and the credits come back on the form and survive the save.
+            ' Edit a contract without a signing date: the note and the credits come back on the form and survive the save.
+            DBHelper.ExecuteNonQuery("UPDATE HopDongDaoTao SET Ngay_ky_hd=NULL WHERE ID_hd=@id", DBHelper.P("@id", id))
+            frm.cmdLietKeHopDong.PerformClick()
             Chon_hop_dong(frm, soHD)
             Chay(Sub() frm.cmdEditHopDong.PerformClick(),
                  Sub(f)
