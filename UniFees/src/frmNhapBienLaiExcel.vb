@@ -309,9 +309,9 @@ Public Class frmNhapBienLaiExcel
                             obj.Thieu_thua_ky_truoc = 0
                             obj.So_tien_nop_ky = 0
                             obj.So_tien_da_nop = 0
-                            ' CInt uses banker's rounding: 1500.5 becomes 1500 and 1501.5 becomes
-                            ' 1502.
-                            obj.So_tien_thuc_nop = CInt(dtKhoanThu.Rows(i)(cmbCot_sotien.SelectedIndex))
+                            ' The receipt's amount, 0 for a blank or non-numeric cell. CInt uses
+                            ' banker's rounding: 1500.5 becomes 1500 and 1501.5 becomes 1502.
+                            obj.So_tien_thuc_nop = CInt(objBienLai.So_tien)
 
                             objBienLaiThuBLL.Update_BienLaiThuChiTiet(obj, ID_bien_lai_sub)
                             update = True
@@ -424,9 +424,7 @@ Public Class frmNhapBienLaiExcel
         Dim objBienLaiThuBLL As New BienLaiThu_BLL
         Dim dtBienLaiImport As DataView = objBienLaiThuBLL.Load_BienLaiThu_List(Me.trvLop.ID_lop_list, mTu_ngay, mDen_ngay).DefaultView
         Dim strWhere As String = "1=1"
-        ' The round filter is added only above the first entry, so the first round shows receipts
-        ' of every round.
-        If cmbLan_thu.SelectedIndex > 0 Then
+        If cmbLan_thu.SelectedIndex >= 0 Then
             strWhere &= " AND Lan_thu=" & (cmbLan_thu.SelectedIndex + 1).ToString()
         End If
         If cmbHoc_ky.SelectedValue > 0 Then

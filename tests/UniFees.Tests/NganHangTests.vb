@@ -226,8 +226,12 @@ Public Class NganHangTests
         Dim d As New ReceiptData
         Dim sv2 As Integer = d.Student("SV2" & d.Tag)
         Dim old As Integer = Receipt(d, 2, d.LePhi, 100000)
+        ' A receipt of the second collection, which an import of the first neither shows nor cancels.
+        Dim lan2 As Integer = New BienLaiThu_BLL().Insert_BienLaiThu(New BienLaiThu With {.ID_sv = sv2, .ID_lop = d.ID_lop, .Hoc_ky = 1, .Nam_hoc = d.Nam_hoc, .Dot_thu = 1, .Lan_thu = 2,
+            .Ngay_thu = Date.Today, .Loai_thu = 2, .Thu_chi = 1, .Gian_thu = 1, .So_tien = 50000, .Username = "admin"}, {New BienLaiThuChiTiet With {.ID_thu_chi = d.LePhi, .Dot = 1, .So_tien_thuc_nop = 50000}})
+        ' The last row, imported first, overwrites with a blank amount before the first row does with 250,000.
         Dim path As String = ListsTests.Tep_excel({"STT", "Ma", "Tien", "Ghi_chu"},
-            New Object() {1, d.Ma_sv, 250000, "Sửa"}, New Object() {2, "KHONGCO" & d.Tag, 90000, ""}, New Object() {3, "SV2" & d.Tag, 300000, "Mới"})
+            New Object() {1, d.Ma_sv, 250000, "Sửa"}, New Object() {2, "KHONGCO" & d.Tag, 90000, ""}, New Object() {3, "SV2" & d.Tag, 300000, "Mới"}, New Object() {4, d.Ma_sv, Nothing, ""})
         SignIn(525)
         Dim cn As Integer = ChonLop(d)
         Dim rest As Integer = -1, shown As Integer = -1
@@ -249,13 +253,14 @@ Public Class NganHangTests
         Assert.Equal("Sửa", o("Ghi_chu").ToString())
         Assert.Equal(250000D, CDec(DBHelper.ExecuteScalar("SELECT So_tien_thuc_nop FROM svBienLaiThuChiTiet WHERE ID_bien_lai=@id", DBHelper.P("@id", old))))
         ' New: a receipt of kind 2 (fees) for the second student, then cancelled.
-        Dim n As DataRow = DBHelper.ExecuteDataTable("SELECT * FROM svBienLaiThu WHERE ID_sv=@s", DBHelper.P("@s", sv2)).Rows.Cast(Of DataRow)().Single()
+        Dim n As DataRow = DBHelper.ExecuteDataTable("SELECT * FROM svBienLaiThu WHERE ID_sv=@s AND Lan_thu=1", DBHelper.P("@s", sv2)).Rows.Cast(Of DataRow)().Single()
         Assert.Equal(2, CInt(n("Loai_thu")))
         Assert.Equal("admin", n("CreateUserName").ToString())
         Assert.Equal(300000D, CDec(n("So_tien")))
         Assert.True(CBool(n("Huy_phieu")))
         Assert.Equal("Hủy phiếu do import excel bị sai", n("Ly_do_huy").ToString())
         Assert.False(CBool(o("Huy_phieu")))
+        Assert.False(CBool(d.ListRow(lan2)("Huy_phieu")))
     End Sub
 
     <Fact>
