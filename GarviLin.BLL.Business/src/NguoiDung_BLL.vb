@@ -5,8 +5,8 @@ Imports GarviLin.Entity.Entity
 ''' <summary>Sign-in, rights and password of the program's users (tables htNguoiDung, htNguoiDungQuyen, htNguoiDungLop).</summary>
 Public Class NguoiDung_BLL
     ''' <summary>
-    ''' The stored form of a password: XCrypto.SHA256 salted with the user name. XCrypto hashes ASCII
-    ''' bytes, so the text goes in as Base64 of its UTF-8 bytes (Vietnamese letters stay distinct).
+    ''' The stored form of a password: XCrypto.SHA256, salted with the user name, of the Base64 of
+    ''' the text's UTF-8 bytes.
     ''' </summary>
     Public Shared Function MaHoaMatKhau(ByVal UserName As String, ByVal PassWord As String) As String
         Dim s As String = UserName.Trim().ToLowerInvariant() & ":" & PassWord

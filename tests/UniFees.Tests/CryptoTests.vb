@@ -14,6 +14,11 @@ Public Class CryptoTests
     End Sub
 
     <Fact>
+    Public Sub XCrypto_TellsApartTextsThatDifferInVietnameseLetters()
+        Assert.NotEqual(GarviLin.BLL.XCrypto.SHA256("Học phí"), GarviLin.BLL.XCrypto.SHA256("Hộc phí"))
+    End Sub
+
+    <Fact>
     Public Sub KCode_EncodeDecode_RoundTrips()
         Dim data As Byte() = System.Text.Encoding.UTF8.GetBytes("Mã SV: 2024001")
         Assert.Equal(data, KCode.Decode(KCode.Encode(CType(data.Clone(), Byte()))))

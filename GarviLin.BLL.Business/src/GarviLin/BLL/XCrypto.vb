@@ -5,9 +5,8 @@ Imports System.Text
 Namespace Global.GarviLin.BLL
 Public Class XCrypto
     Private Shared Function HashData(ByVal algo As HashAlgorithm, ByVal data As String) As String
-        ' ASCII turns every non-ASCII character into '?', so such inputs can share a hash. Passing
-        ' Nothing throws.
-        Dim bytes As Byte() = System.Text.Encoding.ASCII.GetBytes(data)
+        ' Passing Nothing throws.
+        Dim bytes As Byte() = System.Text.Encoding.UTF8.GetBytes(data)
         Dim hash As Byte() = algo.ComputeHash(bytes)
         ' Base64 of the digest: 16 bytes give 24 characters, 20 give 28, 32 give 44, 64 give 88.
         Return Convert.ToBase64String(hash, 0, hash.Length)
