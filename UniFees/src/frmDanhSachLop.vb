@@ -315,6 +315,7 @@ Public Class frmDanhSachLop
                 arr.Add(tieu_de_ten_truong)
                 Dim Tieu_de_day_du As New Xls_title("B2", "F2", trvLop.Tieu_de.ToUpper, New System.Drawing.Font("Arial", 14, FontStyle.Regular), System.Drawing.Color.Black)
                 arr.Add(Tieu_de_day_du)
+                DataGridView2.DataSource = grdDanhSachSinhVien.DataSource
                 clsExcel.ExportFromDataGridViewToExcel(Me.DataGridView2, arr, 4, 1, "Times New Roman", 12)
             Else
                 Thongbao("Chưa có dữ liệu !", MsgBoxStyle.Information, "Thông báo", ContentAlignment.MiddleCenter)

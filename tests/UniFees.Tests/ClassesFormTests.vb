@@ -112,6 +112,13 @@ Partial Public Class ClassesTests
             frm.txtHo_ten.Text = "Bình"
             Assert.Equal(1, dv.Count)
             frm.txtHo_ten.Text = ""
+            ' The admission-approval list holds the listed students.
+            Using box As New MsgBoxCloser()
+                frm.cmdDuyet_tuyen.PerformClick()
+                Using wb As New ClosedXML.Excel.XLWorkbook(box.LastText.Split({vbCrLf}, StringSplitOptions.None).Last())
+                    Assert.Equal({"Nguyễn Văn An", "Trần Thị Bình"}, {wb.Worksheet(1).Cell(5, 2).GetString(), wb.Worksheet(1).Cell(6, 2).GetString()})
+                End Using
+            End Using
 
             Using box As New MsgBoxCloser()
                 Dim ten As String = ""
