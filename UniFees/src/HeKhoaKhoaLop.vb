@@ -122,8 +122,8 @@ Public Class HeKhoaKhoaLop
         End If
     End Sub
     Private Sub cmbID_lop_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbID_lop.SelectedIndexChanged
-        ' A chosen class narrows the list to that one class; nothing chosen gives "-1".
-        If cmbID_lop.SelectedValue > 0 Then mID_lop_list = cmbID_lop.SelectedValue.ToString Else mID_lop_list = "-1"
+        ' A chosen class narrows the list to that one class; "all" gives the classes of the boxes above.
+        If cmbID_lop.SelectedValue > 0 Then mID_lop_list = cmbID_lop.SelectedValue.ToString Else GetDanhSachID_lop()
         For i As Integer = 0 To mdtLop.Rows.Count - 1
             If mdtLop.Rows(i).Item("ID_lop") = cmbID_lop.SelectedValue Then
                 ' A class with no program id gives a program list of "-1".

@@ -104,6 +104,10 @@ Partial Public Class ClassesTests
             Assert.Equal(d.Id("L2").ToString, ctl.ID_lop_list)
             Assert.Equal("7", ctl.ID_dt_list)
             Assert.Equal("Lớp: L2" & d.Tag, ctl.Tieu_de)
+            ' Back to "all": the classes and programmes of the major again.
+            ctl.cmbID_lop.SelectedValue = 0
+            Assert.Equal("L2", d.Ten(ctl.ID_lop_list))
+            Assert.Equal("0,7", ctl.ID_dt_list)
         End Using
     End Sub
 
