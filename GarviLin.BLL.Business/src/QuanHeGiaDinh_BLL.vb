@@ -8,8 +8,8 @@ Imports System.Data.SqlClient
 Public Class QuanHeGiaDinh_BLL
 
     ''' <summary>
-    ''' Returns the staff member's family rows with every relation whose text contains VỢ or CHỒNG
-    ''' taken out. The test ignores case and surrounding spaces.
+    ''' Returns the staff member's family rows with the in-laws taken out: relations that contain VỢ
+    ''' or CHỒNG but are not exactly VỢ or CHỒNG. The test ignores case and surrounding spaces.
     ''' </summary>
     Public Function Load_QuanHeGiaDinhBanThan(ByVal ID_can_bo As Integer) As DataTable
         Try
@@ -19,10 +19,9 @@ Public Class QuanHeGiaDinh_BLL
             ' Walks backwards so that deleting row i never shifts the rows still to be visited.
             ' Each row is read before it is deleted.
             For i As Integer = lngRowsCount To 0 Step -1
-                ' No text can equal both VỢ and CHỒNG, so the first clause is true for every row.
-                ' The net rule is: delete when the relation contains VỢ or CHỒNG. For example, "Bố
-                ' vợ" and "Vợ" go, and "Con" stays. A null relation becomes "" and stays.
-                If (dttData.Rows(i).Item("Quan_he").ToString().Trim().ToUpper <> "VỢ" Or _
+                ' For example, "Bố vợ" goes, and "Vợ" and "Con" stay. A null relation becomes ""
+                ' and stays.
+                If (dttData.Rows(i).Item("Quan_he").ToString().Trim().ToUpper <> "VỢ" And _
                     dttData.Rows(i).Item("Quan_he").ToString().Trim().ToUpper <> "CHỒNG") And _
                     (dttData.Rows(i).Item("Quan_he").ToString().Trim().ToUpper.Contains("VỢ") Or _
                     dttData.Rows(i).Item("Quan_he").ToString().Trim().ToUpper.Contains("CHỒNG")) Then
