@@ -29,7 +29,7 @@ Public Class DuBaoLopTinChi_BLL
         For i As Integer = 0 To dtv.Count - 1
             ' The forecast's So_tin_chi is matched against the detail's So_hoc_trinh, so the same
             ' subject with a different credit count is counted apart.
-            dtv_HPLai.RowFilter = "ID_mon=" & dtv(i)("ID_mon").ToString() & "AND ID_lop=" & dtv(i)("ID_lop").ToString() & " AND So_hoc_trinh=" & dtv(i)("So_tin_chi").ToString()
+            dtv_HPLai.RowFilter = "ID_mon=" & dtv(i)("ID_mon").ToString() & " AND ID_lop=" & dtv(i)("ID_lop").ToString() & " AND So_hoc_trinh=" & dtv(i)("So_tin_chi").ToString()
 
             objDuBaoLopTinChi = New DuBaoLopTinChi
             objDuBaoLopTinChi.Hoc_ky = Hoc_ky
