@@ -167,9 +167,10 @@ Public Class NganHangTests
         End Try
     End Sub
 
-    ' A receipt of term 1 with one fee line, as the import keys it (instalment 1, first collection).
-    Private Shared Function Receipt(ByVal d As ReceiptData, ByVal Loai_thu As Integer, ByVal ID_thu_chi As Integer, ByVal So_tien As Double) As Integer
-        Dim bl As New BienLaiThu With {.ID_sv = d.ID_sv, .ID_lop = d.ID_lop, .Hoc_ky = 1, .Nam_hoc = d.Nam_hoc, .Dot_thu = 1, .Lan_thu = 1, .Ngay_thu = Date.Today,
+    ' A receipt of term 1 with one fee line, as the import keys it (instalment 1, first collection unless given), for d's student unless given.
+    Private Shared Function Receipt(ByVal d As ReceiptData, ByVal Loai_thu As Integer, ByVal ID_thu_chi As Integer, ByVal So_tien As Double,
+                                    Optional ByVal ID_sv As Integer = 0, Optional ByVal Lan_thu As Integer = 1) As Integer
+        Dim bl As New BienLaiThu With {.ID_sv = If(ID_sv > 0, ID_sv, d.ID_sv), .ID_lop = d.ID_lop, .Hoc_ky = 1, .Nam_hoc = d.Nam_hoc, .Dot_thu = 1, .Lan_thu = Lan_thu, .Ngay_thu = Date.Today,
             .Loai_thu = Loai_thu, .Thu_chi = 1, .Gian_thu = 1, .So_tien = So_tien, .Nguoi_thu = "Thu ngân " & d.Tag, .Username = "admin"}
         Return New BienLaiThu_BLL().Insert_BienLaiThu(bl, {New BienLaiThuChiTiet With {.ID_thu_chi = ID_thu_chi, .Dot = 1, .So_tien_thuc_nop = So_tien}})
     End Function
@@ -227,8 +228,7 @@ Public Class NganHangTests
         Dim sv2 As Integer = d.Student("SV2" & d.Tag)
         Dim old As Integer = Receipt(d, 2, d.LePhi, 100000)
         ' A receipt of the second collection, which an import of the first neither shows nor cancels.
-        Dim lan2 As Integer = New BienLaiThu_BLL().Insert_BienLaiThu(New BienLaiThu With {.ID_sv = sv2, .ID_lop = d.ID_lop, .Hoc_ky = 1, .Nam_hoc = d.Nam_hoc, .Dot_thu = 1, .Lan_thu = 2,
-            .Ngay_thu = Date.Today, .Loai_thu = 2, .Thu_chi = 1, .Gian_thu = 1, .So_tien = 50000, .Username = "admin"}, {New BienLaiThuChiTiet With {.ID_thu_chi = d.LePhi, .Dot = 1, .So_tien_thuc_nop = 50000}})
+        Dim lan2 As Integer = Receipt(d, 2, d.LePhi, 50000, sv2, 2)
         ' The last row, imported first, overwrites with a blank amount before the first row does with 250,000.
         Dim path As String = ListsTests.Tep_excel({"STT", "Ma", "Tien", "Ghi_chu"},
             New Object() {1, d.Ma_sv, 250000, "Sửa"}, New Object() {2, "KHONGCO" & d.Tag, 90000, ""}, New Object() {3, "SV2" & d.Tag, 300000, "Mới"}, New Object() {4, d.Ma_sv, Nothing, ""})
